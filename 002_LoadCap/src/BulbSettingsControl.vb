@@ -1,0 +1,241 @@
+Friend Class BulbSettingsControl
+	Inherits System.Windows.Forms.UserControl
+
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+
+	Private Sub CmbCombinazione_SelectedIndexChanged(ByVal a As System.Object, ByVal b As System.EventArgs) Handles CmbCombination.SelectedIndexChanged
+		On Error Resume Next
+
+		' Val reads only the leading number in characters 4 to 9 of the item text; anything else
+		' gives 0 and the notice below.
+		Dim el As Short = CShort(Val(Mid(CmbCombination.Text, 4, 6)))
+		' Both branches set el to 1, so the box always shows layer 1's vertical load; the range
+		' check only decides whether the notice appears.
+		If el > 0 And el <= UBound(ProjectState.Layers) Then
+			el = 1
+		Else
+			el = 1
+			MessageBox.Show("No Results", vbNullString, MessageBoxButtons.OK, MessageBoxIcon.Information)
+		End If
+
+		' Dividing by ForceFactor turns the stored load into the user's unit; PushOk_Click
+		' multiplies it back (stored 180 with factor 10 shows 18).
+		TxtResult.Text = ProjectState.Layers(el).Actions.VerticalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor 'THIS IS THE VERTICAL LOAD
+
+		' Changing the combination clears the three options, so the next OK computes without them
+		' until they are ticked again.
+		ChkLinearLoad.CheckState = CheckState.Unchecked
+		ChkBulbVoltage.CheckState = CheckState.Unchecked
+		ChkColorMap.CheckState = CheckState.Unchecked
+	End Sub
+
+
+	Private Sub FRM_BULBO_Load(ByVal a As System.Object, ByVal b As System.EventArgs) Handles MyBase.Load
+		On Error Resume Next
+
+		LblHeader.Text = HelpModule.LookupTranslation(944, "   Coefficient of  travel:")
+
+		Dim Stringa As String = HelpModule.LookupTranslation(1127, "Wasp Wasp Wasp Wasp/Wasp|Kind of bulb")
+		AppUtilities.ToolTip(CmbFoundationPercent, Stringa)
+		AppUtilities.ToolTip(Btn3D, HelpModule.LookupTranslation(1128, "Geological survey"))
+
+		With CmbFoundationPercent
+			.Items.Clear()
+			.Items.Add("Normal Static")
+			.Items.Add("Static indeterminate")
+			.Items.Add("Dynamic not blocked")
+			.Items.Add("Numeryil Exceptional A")
+			.Items.Add("Numeryil Exceptional B")
+			.Items.Add("Numeryil Seismic A")
+			.Items.Add("Numeryil Seismic B")
+			.Items.Add("Spectra")
+			.Items.Add("Spectra search")
+			.Items.Add("tabled")
+		End With
+	End Sub
+
+	Public Sub LoadDati()
+		Dim i As Short
+		With CmbCombination
+			.Items.Clear()
+			For i = 1 To UBound(ProjectState.Layers)
+				Dim c As String = "Allowable Combination N " & i + 0 & ": " & ProjectState.Layers(i).Name & ": " & HelpModule.LookupTranslation(768, "Total Load") & " =  " & Format(ProjectState.Layers(i).Actions.VerticalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, "individual  ") & ": " & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit
+				.Items.Add(c)
+			Next i
+			If .Items.Count > 0 Then .SelectedIndex = 0
+		End With
+
+		Dim lab() As Label = New Label() {LblUnitMy, LblUnitMx, LblUnitFy, LblUnitFx}
+		Dim loc As Integer
+		For loc = 0 To lab.Length - 1
+			lab(loc).Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).LoadUnit & ")"
+		Next
+
+		' A non-positive total load is replaced by 18 in stored units before it is shown.
+		If ProjectState.GeneralParams.TotalLoad <= 0 Then ProjectState.GeneralParams.TotalLoad = 18
+		LblMaxUnit.Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & ")"
+		TxtResult.Text = Math.Round(ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
+		TxtForceX.Text = ProjectState.GeneralParams.ForceX / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		TxtForceY.Text = ProjectState.GeneralParams.ForceY / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		TxtMomentX.Text = ProjectState.GeneralParams.MomentX / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		TxtMomentY.Text = ProjectState.GeneralParams.MomentY / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		TxtDistance.Text = ProjectState.GeneralParams.Distance
+		TxtCover.Text = ProjectState.GeneralParams.Cover
+
+		If ProjectState.GeneralParams.FlagEnabled = 1 Then
+			ChkFlagEnabled.Checked = True
+		Else
+			ChkFlagEnabled.Checked = False
+		End If
+
+		' Any other DrawMode leaves both radio buttons as they were.
+		If FoundationAnalysis.Project.DrawMode = 1 Then
+			RdoModeA.Checked = True
+		ElseIf FoundationAnalysis.Project.DrawMode = 2 Then
+			RdoModeB.Checked = True
+		End If
+
+		CmbFoundationPercent.Text = ProjectState.GeneralParams.FoundationPercent
+	End Sub
+
+	Private Sub PushHelp_Click(ByVal a As System.Object, ByVal b As System.EventArgs) Handles BtnHelp.Click
+		HelpModule.HTMLHelpContextual(Me, 21872, "")
+	End Sub
+
+	Private Sub PushOk_Click(ByVal a As System.Object, ByVal b As System.EventArgs) Handles BtnOk.Click
+		On Error Resume Next
+
+		' The percent sign is stripped so that "50%" parses as 50.
+		ProjectState.GeneralParams.FoundationPercent = AppUtilities.ValR(Replace(CmbFoundationPercent.Text, "%", "", 1, -1))
+
+		ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(TxtResult.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
+
+		' A zero load, including unparsable text, falls back to 10 in both the field and the
+		' stored value.
+		If ProjectState.GeneralParams.TotalLoad = 0 Then
+			ProjectState.GeneralParams.TotalLoad = 10
+			TxtResult.Text = 10
+		End If
+
+		' Percentages outside 0 to 100 fall back to 50.
+		If ProjectState.GeneralParams.FoundationPercent > 100 Or ProjectState.GeneralParams.FoundationPercent < 0 Then ProjectState.GeneralParams.FoundationPercent = 50
+
+		ProjectState.GeneralParams.ForceX = Val(TxtForceX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		ProjectState.GeneralParams.ForceY = Val(TxtForceY.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		' Val stops at a comma, so commas are turned into dots here to keep the decimals.
+		ProjectState.GeneralParams.MomentX = Val(Replace(TxtMomentX.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		ProjectState.GeneralParams.MomentY = Val(Replace(TxtMomentY.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+
+		ProjectState.GeneralParams.Distance = Val(Replace(TxtDistance.Text, ",", ".", 1, -1))
+
+		ProjectState.GeneralParams.Cover = Val(TxtCover.Text)
+
+		If ChkFlagEnabled.Checked Then ProjectState.GeneralParams.FlagEnabled = 1 Else ProjectState.GeneralParams.FlagEnabled = 0
+		If (RdoModeA.Checked) Then FoundationAnalysis.Project.DrawMode = 1
+		If (RdoModeB.Checked) Then FoundationAnalysis.Project.DrawMode = 2
+		' DrawMode 0 means neither option was chosen; the first mode is used and shown.
+		If (FoundationAnalysis.Project.DrawMode = 0) Then
+			'imposto tensioni estreme
+			FoundationAnalysis.Project.DrawMode = 1
+			RdoModeA.Checked = True
+		End If
+
+		'************************************************************************
+		'
+		'   CALCOLO BULBI DI TENSIONI E PRESENZA ACQUA
+		'
+		'************************************************************************
+
+
+		ReDim MapColorRenderer.LevelBounds(0 To 0, 0 To 1)
+		ReDim ProjectState.Points(0)
+		ReDim ProjectState.Curves(0)
+		ReDim ProjectState.Curves(0)
+		FoundationAnalysis.UseCohesion = (ChkLinearLoad.CheckState = CheckState.Checked)
+
+		Dim i As Short
+		' The arrays follow SoilData.Layers, which starts at index 1; element 0 stays zero.
+		Dim Npre As Short = UBound(SoilData.Layers)
+		Dim Area(Npre) As Single
+		Dim Peso(Npre) As Single
+		Dim por(Npre) As Single
+		Dim Hw(Npre) As Single
+
+		Dim hPre(Npre) As Single
+		Dim gw(Npre) As Single
+
+		Dim Str1 As String
+
+		For i = 1 To Npre
+			Area(i) = SoilData.Layers(i).Area
+			Peso(i) = SoilData.Layers(i).UnitWeight
+			por(i) = SoilData.Layers(i).Porosity
+			Hw(i) = SoilData.Layers(i).WaterHeight
+
+			hPre(i) = SoilData.Layers(i).PreHeight
+			gw(i) = SoilData.Layers(i).SaturatedWeight
+		Next i
+
+
+		Dim ccc As Single
+		ccc = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.FoundationShape, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.Length, FoundationAnalysis.Project.Width, SoilData.WaterTable.Depth, FoundationAnalysis.Project.D, Area, Peso, por)
+
+		Dim qn As Single
+		' Net load is the total minus the ground term, e.g. 18 - 5 = 13; bulbs need it above zero.
+		qn = ProjectState.GeneralParams.TotalLoad - ccc
+
+		If ChkBulbVoltage.Checked And qn > 0 Then
+			FoundationAnalysis.UseGroundwater = True
+		Else
+			FoundationAnalysis.UseGroundwater = False
+		End If
+
+		If FoundationAnalysis.UseGroundwater Then
+			If qn > 0 Then
+				' The percentage becomes a fraction, e.g. 50 gives 0.5.
+				Dim percC As Single = ProjectState.GeneralParams.FoundationPercent / 100
+				Dim Dc As Single = 0
+				StressCalculator.Genera_bulbi(percC, Dc, qn, ProjectState.GeneralParams.Distance)
+			Else
+				Str1 = (HelpModule.LookupTranslation(755, "The Volume of the foundation ")) & "ISGREATEROREQUALTO wedge earth dumped." & vbCrLf
+				Str1 = Str1 & (HelpModule.LookupTranslation(1010, "Archimed Total Weight: ")) & Math.Round(ProjectState.GeneralParams.TotalLoad, 2) & "     t/mt3" & vbCrLf
+				Str1 = Str1 & (HelpModule.LookupTranslation(1011, "Archimed Ground Weight:   ")) & Math.Round(ccc, 2) & "     t/mt3" & vbCrLf
+				Str1 = Str1 & (HelpModule.LookupTranslation(1012, "Difference: ")) & Math.Round(qn, 2) & "     t/mt3" & vbCrLf
+				Str1 = Str1 & (HelpModule.LookupTranslation(1013, "than:")) & Math.Round(ccc, 2) & "     t/mt3   bulbs out" & vbCrLf
+				MessageBox.Show(Str1, "Bulbs", MessageBoxButtons.OK, MessageBoxIcon.Information)
+			End If
+		End If
+
+		FoundationAnalysis.UseSeismicLoad = (ChkColorMap.CheckState = CheckState.Checked)
+
+		If (UBound(ProjectState.Points) > 0 And FoundationAnalysis.UseSeismicLoad) Then MapColorRenderer.Gen_Mappa_color()
+		' 3D starts disabled and is enabled after the first computation.
+		Btn3D.Enabled = True
+
+		My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+
+	End Sub
+
+	Private Sub CMBPercentualeLunghezzaFondazione_SelectedIndexChanged(ByVal a As System.Object, ByVal b As System.EventArgs) Handles CmbFoundationPercent.SelectedIndexChanged
+		' Choosing a percentage reruns the whole computation as if OK were pressed.
+		PushOk_Click(Nothing, b)
+	End Sub
+
+	Private Sub Push3D_Click(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Btn3D.Click
+		My.Forms.CanvasRefresher.DrawingView.View3D(DrawingHelper.ViewCommand.Isometric)
+	End Sub
+
+	Private Sub ChKBulbiTensione_CheckedChanged(ByVal a As System.Object, ByVal b As System.EventArgs) Handles ChkBulbVoltage.CheckedChanged
+
+	End Sub
+
+	Private Sub Push2D_Click(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Btn2D.Click
+		My.Forms.CanvasRefresher.DrawingView.View3D(DrawingHelper.ViewCommand.Top)
+		' After switching to the top view, the drawing is zoomed to fit.
+		My.Forms.CanvasRefresher.DrawingView.View3D(DrawingHelper.ViewCommand.ZoomExtents)
+	End Sub
+End Class

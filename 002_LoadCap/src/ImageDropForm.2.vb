@@ -1,0 +1,550 @@
+Partial Friend Class ImageDropForm
+    Inherits System.Windows.Forms.Form
+
+    '=========================================================================
+    'Function : Riempimento l'Albero
+    '==========================================================================
+    Sub RinfrescaAlbero(ByRef albero As TreeView)
+        Dim chiave As String
+        Dim j As Int16
+
+        With LandTree
+            'Cancello gli elementi dell-albero
+            LandTree.Nodes.Clear()
+            .Nodes.Add(StringTable.erp(48744), HelpModule.LookupTranslation(596, StringTable.erp(48656))).NodeFont = New System.Drawing.Font(LandTree.Font, System.Drawing.FontStyle.Bold)
+            .Nodes(StringTable.erp(48744)).Nodes.Add(StringTable.erp(48670), HelpModule.LookupTranslation(553, ""))
+            ' Soils start at index 1, so entry 0 of ItemStore.tu never appears in the tree. Each
+            ' child key is the prefix plus j, which ties the node to its array index.
+            For j = 1 To UBound(ItemStore.tu)
+                chiave = StringTable.erp(48646) & CStr(j)
+                .Nodes(StringTable.erp(48744)).Nodes(StringTable.erp(48670)).Nodes.Add(chiave, ItemStore.tu(j).ty)
+            Next j
+            .Nodes(StringTable.erp(48744)).Expand()
+            .Nodes(StringTable.erp(48744)).Nodes(StringTable.erp(48670)).Expand()
+
+
+        End With
+    End Sub
+
+    '=========================================================================
+    'Function : Visualizza dati
+    '==========================================================================
+    Private Sub VisualizzaDatiNodo(ByVal nodo As TreeNode)
+        Dim v As Integer, t As String
+        t = Strings.Left(nodo.Name, 2)
+        ' The node name is a two-character prefix followed by the soil's index in ItemStore.tu.
+        ' For a name of two prefix characters plus "12", Val reads 12. Every handler below relies
+        ' on this, so keys must keep a prefix of exactly two characters.
+        v = Val((Strings.Right(nodo.Name, Len(nodo.Name) - 2)))
+        With ItemStore.tu(v)
+            ' Only soil nodes, identified by their prefix, fill the fields. The root and group
+            ' nodes fall through and leave the fields as they were.
+            If t = StringTable.erp(48651) Then      'nodo terreno
+                CodeTextBox.Text = .ty                      'codice titolo
+                RqdTextBox.Text = .um                      'rqd
+                CrTextBox.Text = .uj      'coesione efficace con micropali
+                RrTextBox.Text = .ui     'rapporto di aderienza
+                CvTextBox.Text = .uo      'modulo
+                CsTextBox.Text = .un      'coesione efficace
+                EdTextBox.Text = .uh       'Costante dielettrica
+                DescriptionTextBox.Text = .ua                        'Descrizione
+                GammaTextBox.Text = Format(.ub, StringTable.erp(48652))  'Peso Specifico
+                GammaSatTextBox.Text = Format(.uc, StringTable.erp(48652))      'Peso in immersione
+                FiTextBox.Text = CStr(.ud)         'Angolo di attrito
+                CTextBox.Text = Format(.ue, StringTable.erp(48652))    'Coesione drenata
+                CuTextBox.Text = Format(.uf, StringTable.erp(48652))    'Coesione non drenata
+                EyTextBox.Text = Format(.ug, StringTable.erp(48652))         'Ey
+                PoissonTextBox.Text = CStr(.ul)          'poisson
+                E0TextBox.Text = CStr(.us)          'Mohr
+                IplTextBox.Text = CStr(.ut)          'Rigidita  
+                GTextBox.Text = Format(.uu, StringTable.erp(48652))          'Dr
+                CcTextBox.Text = .va         'bib1
+                AlfaTextBox.Text = .vb            'bib2
+                OcrTextBox.Text = .vc           'google
+                ' Only the values 1 and 2 are mapped. Any other value leaves the combo's previous
+                ' selection in place.
+                Select Case .up                      'tessitura
+                    Case 1
+                        RifCombo.SelectedIndex = 0
+                    Case 2
+                        RifCombo.SelectedIndex = 1
+
+                End Select
+
+                ' Only soil types 1 to 3 are mapped. Any other value leaves the previous selection
+                ' showing.
+                Select Case .tz
+                    Case 1
+                        SoilTypeComboBox.SelectedIndex = 0
+                    Case 2
+                        SoilTypeComboBox.SelectedIndex = 1
+                    Case 3
+                        SoilTypeComboBox.SelectedIndex = 2
+
+
+                End Select
+
+                ' A texture file takes precedence over the colour. The colour in ur is shown only
+                ' when the path in uq does not exist.
+                If System.IO.File.Exists(.uq) Then
+                    DropPicture.Image = System.Drawing.Image.FromFile(.uq)
+                Else
+                    DropPicture.Image = Nothing
+                    DropPicture.BackColor = ColorTranslator.FromOle(.ur)
+                End If
+            End If
+        End With
+    End Sub
+
+    '===========================================================
+    Private Sub Picture1_LostFocus()
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        ItemStore.tu(_currentIndex).uq = ""
+    End Sub
+    '-----------------------------------------------------------
+    Private Sub Pic_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DropPicture.Click
+
+        DropPicture.Image = Nothing
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        Dim cldg As Windows.Forms.ColorDialog = New ColorDialog
+        cldg.Color = System.Drawing.Color.FromArgb(ItemStore.tu(_currentIndex).ur)
+        cldg.ShowDialog()
+        ' uq is cleared so the chosen colour is shown from now on. Otherwise an existing texture
+        ' file would still win when the data is displayed.
+        ItemStore.tu(_currentIndex).uq = ""
+        With ItemStore.tu(_currentIndex)
+            .ur = cldg.Color.ToArgb
+        End With
+        DropPicture.BackColor = cldg.Color
+
+    End Sub
+    'Control Drag Drop
+    Private Sub Pic_DragDrop(ByRef source As Control, ByRef x As Single, ByRef y As Single)
+    End Sub
+    '-----------------------------------------------------------
+
+    Private Sub Trv_NodeClick(eventSender As Object, eventArgs As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles LandTree.NodeMouseClick
+        Dim nodoCliccato As TreeNode = eventArgs.Node
+
+        'selezione elemento dall,elenco
+        On Error Resume Next
+        _defaultNode = nodoCliccato
+
+        If _defaultNode.Index >= 0 Then
+            VisualizzaDatiNodo(nodoCliccato)
+        Else
+            ' MyBase.Controls holds only the controls placed directly on the form. TextBoxes
+            ' inside containers are not cleared by this loop.
+            For Each ctx As Object In MyBase.Controls
+                If TypeOf ctx Is TextBox Then
+                    CallByName(ctx, StringTable.erp(47878), CallType.Set, "")
+                End If
+            Next
+        End If
+    End Sub
+
+    Private Sub txtc_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CTextBox.Enter
+
+        CTextBox.SelectionStart = 0
+        CTextBox.SelectionLength = Len(CTextBox.Text)
+
+    End Sub
+    Private Sub txtc_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .ue = ParseNumber(CTextBox.Text)
+        End With
+    End Sub
+    Private Sub Txtcodice_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CodeTextBox.TextChanged
+        If _defaultNode.Index >= 0 Then
+
+            ' The node text follows the code as it is typed, so the tree label stays in step
+            ' before the value is stored on Leave.
+            _defaultNode.Text = CodeTextBox.Text
+        End If
+    End Sub
+    Private Sub Txtcodice_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CodeTextBox.Enter
+
+        CodeTextBox.SelectionStart = 0
+        CodeTextBox.SelectionLength = Len(CodeTextBox.Text)
+
+    End Sub
+    Private Sub Txtcodice_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CodeTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        ItemStore.tu(_currentIndex).ty = CodeTextBox.Text
+    End Sub
+    Private Sub txtcr_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CrTextBox.Enter
+
+        CrTextBox.SelectionStart = 0
+        CrTextBox.SelectionLength = Len(CrTextBox.Text)
+
+    End Sub
+    Private Sub txtcr_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CrTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .uj = ParseNumber(CrTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtcs_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CsTextBox.Enter
+
+        CsTextBox.SelectionStart = 0
+        CsTextBox.SelectionLength = Len(CsTextBox.Text)
+
+    End Sub
+    Private Sub txtcs_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CsTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .un = ParseNumber(CsTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtcu_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CuTextBox.Enter
+
+        CuTextBox.SelectionStart = 0
+        CuTextBox.SelectionLength = Len(CuTextBox.Text)
+
+    End Sub
+    Private Sub txtcu_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CuTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .uf = ParseNumber(CuTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtcv_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CvTextBox.Enter
+
+        CvTextBox.SelectionStart = 0
+        CvTextBox.SelectionLength = Len(CvTextBox.Text)
+
+    End Sub
+    Private Sub txtcv_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CvTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .uo = ParseNumber(CvTextBox.Text)
+        End With
+    End Sub
+    Private Sub Txtdescrizione_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DescriptionTextBox.TextChanged
+    End Sub
+    Private Sub Txtdescrizione_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DescriptionTextBox.DoubleClick
+
+        ' Copying the description into the code also renames the tree node through the TextChanged
+        ' handler.
+        CodeTextBox.Text = DescriptionTextBox.Text
+
+    End Sub
+    Private Sub Txtdescrizione_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DescriptionTextBox.Enter
+
+        DescriptionTextBox.SelectionStart = 0
+        DescriptionTextBox.SelectionLength = Len(DescriptionTextBox.Text)
+
+    End Sub
+    Private Sub Txtdescrizione_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DescriptionTextBox.Leave
+        Dim indice As Int16
+        indice = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        ItemStore.tu(indice).ua = DescriptionTextBox.Text
+
+    End Sub
+    Private Sub txted_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EdTextBox.Enter
+
+        EdTextBox.SelectionStart = 0
+        EdTextBox.SelectionLength = Len(EdTextBox.Text)
+
+    End Sub
+    Private Sub txted_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EdTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .uh = ParseNumber(EdTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtey_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EyTextBox.Enter
+
+        EyTextBox.SelectionStart = 0
+        EyTextBox.SelectionLength = Len(EyTextBox.Text)
+
+    End Sub
+    Private Sub txtey_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EyTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .ug = ParseNumber(EyTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtfi_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FiTextBox.Enter
+
+        FiTextBox.SelectionStart = 0
+        FiTextBox.SelectionLength = Len(FiTextBox.Text)
+
+    End Sub
+    Private Sub txtfi_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FiTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .ud = ParseNumber(FiTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtgamma_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GammaTextBox.Enter
+
+        GammaTextBox.SelectionStart = 0
+        GammaTextBox.SelectionLength = Len(GammaTextBox.Text)
+
+    End Sub
+    Private Sub txtgamma_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GammaTextBox.Leave
+
+        ' Only this field checks IsNumeric. Non-numeric text here leaves the stored unit weight
+        ' unchanged, while the other fields store 0.
+        If IsNumeric(GammaTextBox.Text) Then
+            _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+            With ItemStore.tu(_currentIndex)
+                .ub = ParseNumber(GammaTextBox.Text)
+            End With
+        End If
+
+    End Sub
+    Private Sub txtgammas_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GammaSatTextBox.Enter
+
+        GammaSatTextBox.SelectionStart = 0
+        GammaSatTextBox.SelectionLength = Len(GammaSatTextBox.Text)
+
+    End Sub
+    Private Sub txtgammas_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GammaSatTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .uc = ParseNumber(GammaSatTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtpoisson_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PoissonTextBox.Enter
+
+        PoissonTextBox.SelectionStart = 0
+        PoissonTextBox.SelectionLength = Len(PoissonTextBox.Text)
+
+    End Sub
+    Private Sub txtpoisson_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PoissonTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .ul = ParseNumber(PoissonTextBox.Text)
+        End With
+    End Sub
+    Private Sub txtrqd_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RqdTextBox.Enter
+
+        RqdTextBox.SelectionStart = 0
+        RqdTextBox.SelectionLength = Len(RqdTextBox.Text)
+
+    End Sub
+    Private Sub txtrqd_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RqdTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .um = ParseNumber((RqdTextBox.Text))
+        End With
+    End Sub
+    Private Sub txtrr_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RrTextBox.Enter
+
+        RrTextBox.SelectionStart = 0
+        RrTextBox.SelectionLength = Len(RrTextBox.Text)
+
+    End Sub
+    Private Sub txtrr_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RrTextBox.Leave
+        _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
+        With ItemStore.tu(_currentIndex)
+            .ui = ParseNumber(RrTextBox.Text)
+        End With
+    End Sub
+    '=========================================================================
+    'Function : nuovo terreno
+    '==========================================================================
+    Sub Mnunuovo_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MnuNuovo.Click
+        Dim c As Int16
+        Dim testo As String
+
+        ' The new soil is appended after the current last entry. ReDim Preserve keeps the existing
+        ' entries.
+        c = UBound(ItemStore.tu) + 1
+        ReDim Preserve ItemStore.tu(c)
+        testo = Replace(HelpModule.LookupTranslation(233, StringTable.erp(48067)), StringTable.erp(42616), "")    'nuovo terreno
+        ItemStore.tu(c).ua = testo
+
+        ' tw is the number that layers use to find their soil (matched against dkq when saving).
+        ' For c = 3 it is 103. Moving entries on delete copies tw along, so layer links survive
+        ' the shift.
+        ItemStore.tu(c).tw = 100 + c      'nome progressivo del terreno
+        ItemStore.tu(c).ty = testo
+        RinfrescaAlbero(LandTree)
+    End Sub
+    '=========================================================================
+    'Function : cancella terreno
+    '==========================================================================
+    Sub mnuelimina_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MnuElimina.Click
+        Dim i As Int16, j As Int16
+
+        ' This uses the last clicked node kept in _defaultNode, not LandTree.SelectedNode.
+        _currentIndex = CInt(Val((Strings.Right(_defaultNode.Name, Len(_defaultNode.Name) - 2))))
+        j = UBound(ItemStore.tu)
+
+        ' Every later soil moves down one slot before the array shrinks. With an upper bound of 5
+        ' and soil 2 deleted, entries 3..5 move to 2..4 and the bound becomes 4. Node keys go
+        ' stale until the tree is rebuilt below.
+        For i = _currentIndex To j - 1
+            ItemStore.tu(i) = ItemStore.tu(i + 1)
+        Next i
+        ReDim Preserve ItemStore.tu(j - 1)
+
+        RinfrescaAlbero(LandTree)
+    End Sub
+    '=========================================================================
+    'Function : MemDati 
+    '==========================================================================
+    Private Sub MemDati()
+        Dim hFile As Short, i As Short, J As Object, j1 As Boolean, a As Short
+
+        hFile = FreeFile()
+        a = UBound(ItemStore.tu)
+
+        For i = 1 To a
+            With ItemStore.tu(i)
+                ' The user-unit conversion factors are applied before the file write and the layer
+                ' copy. Both therefore receive the converted values, and the values in
+                ' ItemStore.tu stay converted afterwards.
+                .ub *= ProjectState.UnitConversions(ProjectState.UserUnit).dcs       'peso unita
+                .uc *= ProjectState.UnitConversions(ProjectState.UserUnit).dcs        'peso efficace
+                .uf *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       'coesione
+                .ue *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       ' coesione Drenata
+                .uh *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       ' costante
+                .ug *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu        'ey 
+                .uu *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       'Derivata angolo 
+            End With
+        Next i
+        RinfrescaAlbero(LandTree)
+        ' The file layout is the Short count first, then the whole array including entry 0. A
+        ' reader must read them in the same order.
+        FileOpen(hFile, ItemStore.tv, OpenMode.Binary, OpenAccess.Write)
+        FilePut(hFile, a)
+        FilePut(hFile, ItemStore.tu)
+        FileClose(hFile)
+
+        'Metto i dati Nella struttura principale
+        If FoundationAnalysis.LayerCount > 0 Then
+            For i = 1 To FoundationAnalysis.LayerCount
+                j1 = 0
+                With SoilData.Layer(i)
+                    ' A layer with dkq of 0 or less is not linked to any soil and is left
+                    ' untouched.
+                    If .dkq > 0 Then
+
+                        For J = 1 To UBound(ItemStore.tu)
+                            ' Every soil is scanned with no early exit. If several soils share the
+                            ' same tw, the last match wins.
+                            If .dkq = ItemStore.tu(J).tw Then
+                                j1 = True
+                                .dlb = ItemStore.tu(J).ua
+                                .dkt = ItemStore.tu(J).ub
+                                .dku = ItemStore.tu(J).uc
+                                .dks = ItemStore.tu(J).ud
+                                .dkv = ItemStore.tu(J).ue
+                                .dkw = ItemStore.tu(J).uf
+                                .e = ItemStore.tu(J).ug
+                                .dko = ItemStore.tu(J).uh
+                                .dli = ItemStore.tu(J).ul
+                                .dkr = ItemStore.tu(J).ur
+                                .dkp = ItemStore.tu(J).un
+                                .dla = ItemStore.tu(J).uq
+                                ' RQD is stored as a percentage and handed to the layer as a
+                                ' fraction: 75 becomes 0.75.
+                                .dlf = (ItemStore.tu(J).um / 100)
+                                .dkz = ItemStore.tu(J).ui
+                                .dlg = ItemStore.tu(J).uj
+                                .dlh = ItemStore.tu(J).up
+                                .dle = ItemStore.tu(J).uo
+
+                                ' These six values are packed into one string with a fixed
+                                ' separator. Code that splits dlj depends on this order: vc, us,
+                                ' ut, uu, va, vb.
+                                .dlj = ItemStore.tu(J).vc & StringTable.erp(42594) & CStr(ItemStore.tu(J).us) & StringTable.erp(42594) & CStr(ItemStore.tu(J).ut) & StringTable.erp(42594) & CStr(ItemStore.tu(J).uu) & StringTable.erp(42594) & ItemStore.tu(J).va & StringTable.erp(42594) & ItemStore.tu(J).vb
+
+
+                            End If
+                        Next J
+                        ' The layer's soil no longer exists, so the link is dropped and the main
+                        ' fields are reset. 16777215 is &HFFFFFF, white as an OLE colour.
+                        If j1 = False Then
+                            .dkq = 0
+                            .dkr = 16777215     'color
+                            .dkt = 0
+                            .dkv = 0
+                            .dlb = ""
+                        End If
+                    End If
+
+                End With
+            Next i
+        End If
+
+
+        ' The canvas is repainted after the layers change so it shows the new soil data before the
+        ' form closes.
+        My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+
+        Me.Close()
+
+
+
+    End Sub
+
+
+    Private Function ParseNumber(ByRef testo As String) As Object
+        ' One separator is replaced by another before Val. Val stops at the first character it
+        ' cannot read and returns 0 for empty text, so bad input is stored as 0 rather than
+        ' rejected.
+        ParseNumber = Val(Replace(testo, StringTable.erp(42512), StringTable.erp(42518)))
+    End Function
+    '=========================================================================
+    'Function : Lista Immagini
+    '==========================================================================
+    Private Sub Button2_Click(eventSender As Object, eventArgs As EventArgs)
+        Dim imgList1 As New ImageList()
+
+        imgList1.Images.Add(System.Drawing.Image.FromFile(StringTable.erp(42509)))
+
+        RetiniList.LargeImageList = imgList1
+    End Sub
+
+    Private Sub TBS_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs) Handles TabMain.SelectedIndexChanged
+        Dim LinguaCorrente As String = Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage
+        ' The tab index selects which texture folder fills RetiniList, with labels in the current
+        ' language.
+        Select Case TabMain.SelectedIndex
+            Case 0
+                TextureLoader.LoadRetini(StringTable.erp(42706), RetiniList, LinguaCorrente, StringTable.erp(42719))
+            Case 1
+                TextureLoader.LoadRetini(StringTable.erp(42702), RetiniList, LinguaCorrente, StringTable.erp(42719))
+            Case 2
+                TextureLoader.LoadRetini(StringTable.erp(42742), RetiniList, LinguaCorrente, StringTable.erp(42719))
+            Case 3
+                TextureLoader.LoadRetini(StringTable.erp(42744), RetiniList, LinguaCorrente, StringTable.erp(42719))
+        End Select
+    End Sub
+
+    Private Sub LV_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs)
+        ' The item Tag holds the texture's file path. Storing it in uq makes the texture override
+        ' the soil's colour.
+        If System.IO.File.Exists(RetiniList.FocusedItem.Tag) Then
+            DropPicture.Image = System.Drawing.Image.FromFile(RetiniList.FocusedItem.Tag)
+            '     Aggiunto il 27.09.10
+            Dim j As Double
+            j = Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2)))
+            ItemStore.tu(j).uq = RetiniList.FocusedItem.Tag
+            ' Part of the item text is removed and the rest becomes the soil description, shown
+            ' and stored at once.
+            DescriptionTextBox.Text = Replace(RetiniList.FocusedItem.Text, StringTable.erp(42722), "")
+            ItemStore.tu(j).ua = DescriptionTextBox.Text
+        End If
+    End Sub
+
+
+    Private Sub LV_Click(eventSender As Object, eventArgs As EventArgs) Handles RetiniList.Click
+        ' The item Tag holds the texture's file path. Nothing changes unless that file exists.
+        If System.IO.File.Exists(RetiniList.FocusedItem.Tag) Then
+            DropPicture.Image = System.Drawing.Image.FromFile(RetiniList.FocusedItem.Tag)
+            '     Aggiunto il 27.09.10
+            Dim j As Double
+            j = Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2)))
+            ItemStore.tu(j).uq = RetiniList.FocusedItem.Tag
+            DescriptionTextBox.Text = Replace(RetiniList.FocusedItem.Text, StringTable.erp(42725), "")
+            ItemStore.tu(j).ua = DescriptionTextBox.Text
+        End If
+    End Sub
+End Class

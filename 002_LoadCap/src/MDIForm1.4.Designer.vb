@@ -1,0 +1,83 @@
+Imports System.Windows.Forms
+Imports C1.Win.Ribbon
+
+Partial Class MDIForm1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox1 As C1.Win.Ribbon.RibbonCheckBox
+    Friend WithEvents Separator1 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents CheckBox2 As C1.Win.Ribbon.RibbonCheckBox
+    Friend WithEvents CheckBox3 As C1.Win.Ribbon.RibbonCheckBox
+    Friend WithEvents Separator2 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button1 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator3 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button2 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator4 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button3 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator5 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button4 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator6 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button5 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator7 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button6 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator8 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button7 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator9 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button8 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator10 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button9 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator11 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents SplitButton1 As C1.Win.Ribbon.RibbonSplitButton
+    Friend WithEvents Button102 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator12 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button112 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button122 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button132 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Tab1 As C1.Win.Ribbon.RibbonTab
+    Friend WithEvents Group1 As C1.Win.Ribbon.RibbonGroup
+    Friend WithEvents Button142 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button152 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button162 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button172 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button182 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Group2 As C1.Win.Ribbon.RibbonGroup
+    Friend WithEvents TextBox1 As C1.Win.Ribbon.RibbonTextBox
+    Friend WithEvents CheckBox4 As C1.Win.Ribbon.RibbonCheckBox
+    Friend WithEvents CheckBox5 As C1.Win.Ribbon.RibbonCheckBox
+    Friend WithEvents Separator13 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents NumericBox1 As C1.Win.Ribbon.RibbonNumericBox
+    Friend WithEvents NumericBox2 As C1.Win.Ribbon.RibbonNumericBox
+    Friend WithEvents Separator14 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents NumericBox3 As C1.Win.Ribbon.RibbonNumericBox
+    Friend WithEvents NumericBox4 As C1.Win.Ribbon.RibbonNumericBox
+    Friend WithEvents Separator15 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button192 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button202 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button212 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Tab2 As C1.Win.Ribbon.RibbonTab
+    Friend WithEvents Group3 As C1.Win.Ribbon.RibbonGroup
+    Friend WithEvents Separator16 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button222 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator17 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button232 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator18 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button242 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator19 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button252 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator20 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button262 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Separator21 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button272 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents TopToolBar1 As C1.Win.Ribbon.RibbonTopToolBar
+    Friend WithEvents StatusBar1 As C1StatusBar
+    Friend WithEvents Label1 As C1.Win.Ribbon.RibbonLabel
+    Friend WithEvents TextBox2 As C1.Win.Ribbon.RibbonTextBox
+    Friend WithEvents TextBox3 As C1.Win.Ribbon.RibbonTextBox
+    Friend WithEvents Separator22 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Separator23 As C1.Win.Ribbon.RibbonSeparator
+    Friend WithEvents Button282 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button292 As RibbonButton
+    Friend WithEvents Button302 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button312 As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents Button322 As C1.Win.Ribbon.RibbonButton
+End Class
