@@ -146,7 +146,7 @@ Public Class Reader
 
                 ' Empty entries are kept, so column positions stay fixed even when a field is
                 ' blank.
-                Dim tmp_array() As String = riga.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+                Dim tmp_array() As String = riga.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
                 ' Column 0 names the section, and lines that match no Case are ignored. Each
                 ' loader consumes its own body rows from the shared reader, so the loop resumes
                 ' after the section.
@@ -288,7 +288,7 @@ Public Class Reader
 
                 ' tmp_array is ByRef, so this also rebinds the caller's variable. CaricaNormativa
                 ' splits the next line afresh, so the value is not reused there.
-                tmp_array = riga.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+                tmp_array = riga.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
                 ' campi m1 e m2
                 coppie_geotecniche.Enqueue(New Classi.Campi.M1M2(tmp_array(2).Trim(),
@@ -336,7 +336,7 @@ Public Class Reader
 
                 riga = sr.ReadLine()
 
-                tmp_array = riga.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+                tmp_array = riga.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
                 equazione_A1_A2.Enqueue(New Classi.Campi.EQU_A1_A2(tmp_array(2).Trim(),
                                    tmp_array(1).Trim(),
@@ -376,7 +376,7 @@ Public Class Reader
 
                 riga = sr.ReadLine()
 
-                tmp_array = riga.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+                tmp_array = riga.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
                 equazioneupl.Enqueue(New Classi.Campi.UPL_class(tmp_array(2).Trim(),
                                    tmp_array(1).Trim(),
@@ -413,7 +413,7 @@ Public Class Reader
 
             Dim GR As String = tmp_array(1).Trim()
 
-            tmp_array = sr.ReadLine.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+            tmp_array = sr.ReadLine.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
             Return LoadBaseGR(sr, tmp_array, nome, GR)
 
         Catch ex As Exception
@@ -440,7 +440,7 @@ Public Class Reader
 gestioneGR:
 
             ' Leggo la riga INVARIANT E FINE
-            tmp_array = sr.ReadLine.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+            tmp_array = sr.ReadLine.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
             ' No name or GR is passed, so each of the 4 entries keeps the name and GR from its own
             ' row.
@@ -480,7 +480,7 @@ gestioneGR:
 gestioneX1X2:
 
             ' Leggo la riga INVARIANT E FINE
-            tmp_array = sr.ReadLine.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+            tmp_array = sr.ReadLine.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
             ' campi x1 e x2
             _Queue.Enqueue(New Classi.Campi.X1X2(tmp_array(2).Trim(),
@@ -523,7 +523,7 @@ gestioneX1X2:
 gestioneX5X6:
 
             ' Leggo la riga INVARIANT E FINE
-            tmp_array = sr.ReadLine.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+            tmp_array = sr.ReadLine.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
             ' campi x5 e x6
             _Queue.Enqueue(New Classi.Campi.X5X6(tmp_array(2).Trim(),
@@ -565,7 +565,7 @@ gestioneX5X6:
 gestioneX3X4:
 
             ' Leggo la riga INVARIANT E FINE
-            tmp_array = sr.ReadLine.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+            tmp_array = sr.ReadLine.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
             ' campi x3 e x4
             _Queue.Enqueue(New Classi.Campi.X3X4(tmp_array(2).Trim(),
@@ -614,7 +614,7 @@ gestioneX3X4:
 gestioneGR:
 
             ' Leggo la riga INVARIANT E FINE
-            tmp_array = sr.ReadLine.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+            tmp_array = sr.ReadLine.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
             _Queue.Enqueue(LoadBaseGR(sr, tmp_array))
 
@@ -649,7 +649,7 @@ gestioneGR:
         ' gives {1.3, 1.3}. Two values give the pair in order, and more than two are rejected. A
         ' row with fewer than 7 columns throws IndexOutOfRangeException, which the caller's Catch
         ' turns into a section error.
-        Dim actor_() As String = tmp_array(3).Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+        Dim actor_() As String = tmp_array(3).Split({CARATTERE_SEPARAZIONE_RIGHE}, StringSplitOptions.None)
 
         If actor_.Length > 2 Then Throw New ArgumentException()
 
@@ -658,7 +658,7 @@ gestioneGR:
 
 
         ' carico B
-        actor_ = tmp_array(4).Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+        actor_ = tmp_array(4).Split({CARATTERE_SEPARAZIONE_RIGHE}, StringSplitOptions.None)
 
         If actor_.Length > 2 Then Throw New ArgumentException()
 
@@ -666,7 +666,7 @@ gestioneGR:
 
 
         '  carico J 
-        actor_ = tmp_array(5).Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+        actor_ = tmp_array(5).Split({CARATTERE_SEPARAZIONE_RIGHE}, StringSplitOptions.None)
 
         If actor_.Length > 2 Then Throw New ArgumentException()
 
@@ -674,7 +674,7 @@ gestioneGR:
 
 
         '  carico K 
-        actor_ = tmp_array(6).Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+        actor_ = tmp_array(6).Split({CARATTERE_SEPARAZIONE_RIGHE}, StringSplitOptions.None)
 
         If actor_.Length > 2 Then Throw New ArgumentException()
 
@@ -710,7 +710,7 @@ gestioneGR:
 gestioneGR:
 
             ' Leggo la riga INVARIANT E FINE
-            tmp_array = sr.ReadLine.Split(CARATTERE_SEPARAZIONE_COLONNE, StringSplitOptions.None)
+            tmp_array = sr.ReadLine.Split({CARATTERE_SEPARAZIONE_COLONNE}, StringSplitOptions.None)
 
             _Queue.Enqueue(LoadBaseGR(sr, tmp_array))
 

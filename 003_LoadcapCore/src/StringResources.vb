@@ -4,7 +4,7 @@ Imports System.Reflection
 Friend NotInheritable Class StringResources
 
     ''' <summary>
-    ''' An unknown key throws KeyNotFoundException from the dictionary.
+    ''' An unknown key gives the placeholder "[key]".
     ''' </summary>
     Public Shared Function Lookup(ByVal key As Integer) As String
         Return ResourceTable.Instance.Get(key)
@@ -51,7 +51,9 @@ Friend NotInheritable Class StringResources
         End Sub
 
         Public Function [Get](ByVal key As Integer) As String
-            Return _entries(key)
+            Dim text As String = Nothing
+            If _entries.TryGetValue(key, text) Then Return text
+            Return "[" & key & "]"
         End Function
     End Class
 
