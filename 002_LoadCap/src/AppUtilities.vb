@@ -385,6 +385,16 @@ err:
     End Sub
 
     ''' <summary>
+    ''' Attaches the handler to the Click of every item, and of the items of each split button.
+    ''' </summary>
+    Public Sub AddItemHandler(ByVal items As RibbonItemCollection, ByVal handler As System.EventHandler)
+        For Each item As RibbonItem In items
+            AddHandler item.Click, handler
+            If TypeOf item Is RibbonSplitButton Then AddItemHandler(DirectCast(item, RibbonSplitButton).Items, handler)
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Element 0 is always Nothing and matches start at 1. A non-numeric Tag reads as 0 and so
     ''' matches id 0. Repeated ids add the same item again. Application-menu items are not searched.
     ''' </summary>

@@ -25,7 +25,7 @@ Partial Friend Class CedimentDiffForm
     Friend WithEvents ThemeController2 As C1.Win.Themes.C1ThemeController
 
 
-    Private Sub ChkSoloDeformata_CheckStateChanged(sender As Object, e As EventArgs) Handles ChkSoloDeformata.CheckStateChanged
+    Private Sub ChkSoloDeformata_CheckStateChanged(sender As Object, e As EventArgs) Handles SoloDeformataCheckBox.CheckStateChanged
         Redraw()
 
         _viewer.View3D(DrawingHelper.ViewCommand.Refresh)

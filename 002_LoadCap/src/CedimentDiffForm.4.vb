@@ -272,7 +272,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub Command14_Click(eventSender As Object, eventArgs As EventArgs) Handles Command14.Click
+    Private Sub Command14_Click(eventSender As Object, eventArgs As EventArgs) Handles Command14Button.Click
         Dim fd As New OpenFileDialog()
 
         fd.Filter = StringTable.GetString(45001)
@@ -294,7 +294,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub Command15_Click(eventSender As Object, eventArgs As EventArgs) Handles Command15.Click
+    Private Sub Command15_Click(eventSender As Object, eventArgs As EventArgs) Handles Command15Button.Click
         Dim fd As New OpenFileDialog()
 
         fd.Filter = StringTable.GetString(45031)
@@ -540,6 +540,34 @@ Partial Friend Class CedimentDiffForm
             AreeCodeTextBox.Text = .Shift
 
             UnitComboBox2.Text = .Limit
+
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The inverse of CaricaImpostazioni: writes the settings boxes back into the settings.
+    ''' </summary>
+    Public Sub SalvaImpostazioni()
+
+        With MeshGeometry.CurrentState.Settings
+
+            .MinimumArea = AppUtilities.ValRD(WidthTextBox2.Text)
+            .MaximumArea = AppUtilities.ValRD(DepthTextBox2.Text)
+            'colore
+            .SampleCount = MeshPictureBox2.BackColor.ToArgb()
+            'passo colore
+            .Scale = AppUtilities.ValR(IsoComboBox.Text)
+
+            .Mode = ShowIsoCedimentoCheckBox.CheckState
+            .Iterations = ShowMeshCheckBox.CheckState
+
+            'Color2
+            .Seed = CurvePictureBox2.BackColor.ToArgb()
+            .Ratio = AppUtilities.ValR(NoteTextBox2.Text)
+
+            .Shift = AppUtilities.ValR(AreeCodeTextBox.Text)
+
+            .Limit = AppUtilities.ValR(UnitComboBox2.Text)
 
         End With
     End Sub

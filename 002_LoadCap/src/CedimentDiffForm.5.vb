@@ -18,6 +18,7 @@ Partial Friend Class CedimentDiffForm
 
 
         Me.MainSplitContainer.Dock = DockStyle.Fill
+        AddHandler MainSplitContainer.Panel1.Paint, AddressOf SplitContainer1_Panel1_Paint
         Me.MainSplitContainer.FixedPanel = FixedPanel.Panel2
         Me.DrawingControl.Dock = DockStyle.Fill
         _viewer.Init(Me.DrawingControl, False, True)
@@ -408,7 +409,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub LblCreaSezione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblCreaSezione.Click
+    Private Sub LblCreaSezione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateSectionLabel.Click
         Dim I As Short
         Dim minX, maxX, minY, maxY As Double
         SalvaDatiSezione()
@@ -477,12 +478,12 @@ Partial Friend Class CedimentDiffForm
         _viewer.View3D(DrawingHelper.ViewCommand.Toggle)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsci.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondaryButton.Click
         Me.Close()
         Me.Dispose()
     End Sub
 
-    Private Sub PushButton2_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAggiornaAreeImp.Click
+    Private Sub PushButton2_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfirmButton.Click
         Dim botRiga, botColonna As Object
         Dim stringa As String
         botRiga = AreeGrid.Row
@@ -518,7 +519,7 @@ Partial Friend Class CedimentDiffForm
     End Sub
 
 
-    Private Sub Command16_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command16.Click
+    Private Sub Command16_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles Command16Button.Click
         Call HTMLHelpContextual(Me, 1900, "")
     End Sub
 
@@ -543,16 +544,16 @@ Partial Friend Class CedimentDiffForm
         End If
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SectionPictureBox.Click
         MessageBox.Show(LookupTranslation(1057, erp(55872)) & erp(55911) & LookupTranslation(1062, erp(55908)) & erp(55821) & LookupTranslation(1061, erp(55857)) & erp(55943) & LookupTranslation(1063, erp(52343)) & erp(52232) & erp(55911) & LookupTranslation(1058, erp(52238)) & erp(55911) & LookupTranslation(1060, erp(52267)), erp(51795), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private Sub Label15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label15.Click
+    Private Sub Label15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewLabel.Click
         ImportaFileTXT(1)
         SalvaAreeImpronte()
     End Sub
 
-    Private Sub LabelImportaStratigrafiche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelImportaStratigrafiche.Click
+    Private Sub LabelImportaStratigrafiche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportStratigraficheLabel.Click
         ' Nothing is stored when no file was read.
         If ImportaFileTXT(0) Then SalvaAreeImpronte()
     End Sub
@@ -562,7 +563,7 @@ Partial Friend Class CedimentDiffForm
         If e.KeyCode = Keys.Delete Then Flex_Copia_Incolla_Seleziona(ImpronteGrid, GridHelpers.EditAction.Cancella, False)
     End Sub
 
-    Private Sub ChkSolodeformata_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSolodeformata.CheckedChanged
+    Private Sub ChkSolodeformata_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SoloDeformataCheckBox.CheckedChanged
         SalvaImpostazioni()
         Redraw()
     End Sub
@@ -573,12 +574,12 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub ChkVisualizzaMesh_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkVisualizzaMesh.CheckedChanged
+    Private Sub ChkVisualizzaMesh_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowMeshCheckBox.CheckedChanged
         SalvaImpostazioni()
         Redraw()
     End Sub
 
-    Private Sub ChkVisualizzaIsoCedimento_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkVisualizzaIsoCedimento.CheckedChanged
+    Private Sub ChkVisualizzaIsoCedimento_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowIsoCedimentoCheckBox.CheckedChanged
         SalvaImpostazioni()
         Redraw()
     End Sub

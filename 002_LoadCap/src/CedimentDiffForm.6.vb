@@ -3,7 +3,7 @@ Imports C1.Win.FlexGrid
 Partial Friend Class CedimentDiffForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub PushButton1_Click_2(a As Object, b As EventArgs) Handles PushButton1.Click
+    Private Sub PushButton1_Click_2(a As Object, b As EventArgs) Handles ImpronteButton.Click
 
         Dim h1, h2
         Dim ss As String
@@ -28,7 +28,7 @@ Partial Friend Class CedimentDiffForm
         _viewer.Zoom(StringTable.GetString(51839), 0, 0, 0, 0)
     End Sub
 
-    Private Sub SplitContainer1_Panel1_Paint(a As Object, b As PaintEventArgs) Handles SplitContainer1Panel1.Paint
+    Private Sub SplitContainer1_Panel1_Paint(a As Object, b As PaintEventArgs)
 
     End Sub
 
@@ -143,7 +143,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub Label16_Click(a As Object, b As EventArgs) Handles Label16.Click, Label16Icon.Click
+    Private Sub Label16_Click(a As Object, b As EventArgs) Handles MeshCaptionLabel2.Click, MeshIconPictureBox2.Click
 
         SalvaAreeImpronte()
 
@@ -152,7 +152,7 @@ Partial Friend Class CedimentDiffForm
         _viewer.Zoom(StringTable.GetString(58028), 0, 0, 0, 0)
     End Sub
 
-    Private Sub Label17_Click(a As Object, b As EventArgs) Handles Label17.Click, Label17Icon.Click
+    Private Sub Label17_Click(a As Object, b As EventArgs) Handles CurveCaptionLabel2.Click, CurveIconPictureBox2.Click
 
         SalvaAreeImpronte()
 
@@ -162,7 +162,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub LblCancellaSezione_Click(a As Object, b As EventArgs) Handles DeleteSectionLabel.Click
+    Private Sub LblCancellaSezione_Click(a As Object, b As EventArgs) Handles CancelSectionLabel2.Click
 
 
         ' ReDim without Preserve discards every section point and keeps one empty slot.
@@ -197,7 +197,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub mnucopy_Click(a As Object, b As EventArgs) Handles CopyMenuItem.Click
+    Private Sub mnucopy_Click(a As Object, b As EventArgs) Handles CopyMenuItem2.Click
 
         ' The sender's Owner is read late-bound and must expose a Flex grid.
         Dim hh2 As Object = a.Owner
@@ -206,7 +206,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub mnupaste_Click(a As Object, b As EventArgs) Handles PasteMenuItem.Click
+    Private Sub mnupaste_Click(a As Object, b As EventArgs) Handles PasteMenuItem2.Click
         Dim hh As C1FlexGrid
         Dim c As Integer
         Dim hh3 As Object
@@ -234,7 +234,7 @@ Partial Friend Class CedimentDiffForm
 
     End Sub
 
-    Private Sub VD_Load(a As Object, b As EventArgs) Handles VD.Load
+    Private Sub VD_Load(a As Object, b As EventArgs) Handles DrawingControl.Load
 
 
     End Sub

@@ -18,26 +18,9 @@ Partial Friend Class CedimentDiffForm
 
     Public WithEvents Command14Button As Button
     Public WithEvents Command15Button As Button
-    Friend WithEvents _mainTabControl As TabControl
-    Friend WithEvents _areeTabPage As TabPage
-    Friend WithEvents _areeGrid As C1.Win.FlexGrid.C1FlexGrid
-    Friend WithEvents _command16Button As Button
     Friend WithEvents _cancelButton As Button
-    Friend WithEvents _areeGroupBox As GroupBox
     Friend WithEvents _browseButton As Button
-    Friend WithEvents _areeNameTextBox As TextBox
-    Friend WithEvents _areeValueTextBox As TextBox
-    Friend WithEvents _areeExtraTextBox As TextBox
-    Friend WithEvents _areeNameLabel As Label
-    Friend WithEvents _areeValueLabel As Label
-    Friend WithEvents _areeExtraLabel As Label
-    Friend WithEvents _areeCodeTextBox As TextBox
-    Friend WithEvents _areeCodeLabel As Label
-    Friend WithEvents _deformataTabPage As TabPage
     Friend WithEvents _enableCheckBox As CheckBox
-    Friend WithEvents _deformataGroupBox As GroupBox
-    Friend WithEvents _analysisButton As Button
-    Friend WithEvents _deformataLabel As Label
     Friend WithEvents _detailsGroup As GroupBox
     Friend WithEvents _detailCheckBox As CheckBox
     Friend WithEvents _detailTextBox1 As TextBox
@@ -47,36 +30,20 @@ Partial Friend Class CedimentDiffForm
     Friend WithEvents _detailTextBox5 As TextBox
     Friend WithEvents _detailTextBox6 As TextBox
     Friend WithEvents _detailLabel1 As Label
-    Friend WithEvents _createSectionLabel As Label
     Friend WithEvents _detailLabel3 As Label
     Friend WithEvents _detailLabel4 As Label
     Friend WithEvents _detailLabel5 As Label
     Friend WithEvents _detailLabel6 As Label
     Friend WithEvents _detailLabel7 As Label
-    Friend WithEvents _mainSplitContainer As SplitContainer
-    Friend WithEvents _drawingControl As VectorDraw.Professional.Control.VectorDrawBaseControl
     Friend WithEvents _exportButton As Button
     Friend WithEvents _gridTabPage As TabPage
-    Friend WithEvents _impronteGrid As C1.Win.FlexGrid.C1FlexGrid
     Friend WithEvents _gridGroup As GroupBox
-    Friend WithEvents _impronteButton As Button
     Friend WithEvents _filterTextBox As TextBox
-    Friend WithEvents _impronteValueTextBox As TextBox
-    Friend WithEvents _impronteDepthTextBox As TextBox
-    Friend WithEvents _impronteComboBox As ComboBox
-    Friend WithEvents _impronteNameLabel As Label
-    Friend WithEvents _impronteValueLabel As Label
-    Friend WithEvents _impronteDepthLabel As Label
     Friend WithEvents _impronteExtraLabel As Label
-    Friend WithEvents _impronteLabel As Label
-    Friend WithEvents _importStratigraficheLabel As Label
     Friend WithEvents _logoPictureBox As PictureBox
     Friend WithEvents _footerLabel As Label
     Friend WithEvents _iconPictureBox As PictureBox
     Friend WithEvents _flagsGroup As GroupBox
-    Friend WithEvents _showMeshCheckBox As CheckBox
-    Friend WithEvents _showIsoCedimentoCheckBox As CheckBox
-    Friend WithEvents _isoComboBox As ComboBox
     Friend WithEvents HeaderLabel As Label
     Friend WithEvents SectionGroupBox As GroupBox
     Friend WithEvents DepthTextBox As TextBox

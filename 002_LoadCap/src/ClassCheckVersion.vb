@@ -162,7 +162,7 @@ Public Class ClassCheckVersion
    ''' <value></value>
    ''' <returns></returns>
    ''' <remarks></remarks>
-   ReadOnly Property IsInizialized As Boolean
+   ReadOnly Property IsInizialized As Boolean Implements ICheckVersion.IsInizialized
        Get
            Return (_Inizializzato)
        End Get

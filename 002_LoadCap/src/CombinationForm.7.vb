@@ -35,7 +35,7 @@ Partial Friend Class CombinationForm
     ''' The combo and ModeCode are both reset to 0 before the load assignment runs, so that call
     ''' always sees the first method.
     ''' </summary>
-    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click 'effettua comb
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles SecondToolButton.Click 'effettua comb
         MethodComboBox.SelectedIndex = 0
         ProjectState.ModeCode = 0
         CmdAssegnaCarico_Click(sender, e)
@@ -44,7 +44,7 @@ Partial Friend Class CombinationForm
     ''' <summary>
     ''' Each table goes in a fixed order: a translated heading line, the grid, then a blank line.
     ''' </summary>
-    Private Sub PushButton1_Click(sender As Object, e As EventArgs) Handles PushButton1.Click
+    Private Sub PushButton1_Click(sender As Object, e As EventArgs) Handles ExtraButton.Click
         Dim Langua As String
 
         Dim flgPeso As Boolean, Stringa As String, intI As Integer
@@ -100,29 +100,29 @@ Partial Friend Class CombinationForm
 
     End Sub
 
-    Private Sub PushCalcola_Click(sender As Object, e As EventArgs) Handles PushCalcola.Click
+    Private Sub PushCalcola_Click(sender As Object, e As EventArgs) Handles CalculateButton.Click
         ' ModeCode is read from the combo at click time, so a later change in the combo has no
         ' effect until the next click.
         ProjectState.ModeCode = MethodComboBox.SelectedIndex
         CalcoloCaricoLimite()
     End Sub
 
-    Private Sub DA1_A1_M1_R1_Click(sender As Object, e As EventArgs) Handles DA1_A1_M1_R1.Click
+    Private Sub DA1_A1_M1_R1_Click(sender As Object, e As EventArgs) Handles DesignCase1Item.Click
         GeneraCombinazioneSLU(0, 1, 1, False)
         LoadAzioniResistenze()
     End Sub
 
-    Private Sub DA1_A2_M2_R2_Click(sender As Object, e As EventArgs) Handles DA1_A2_M2_R2.Click
+    Private Sub DA1_A2_M2_R2_Click(sender As Object, e As EventArgs) Handles DesignCase2Item.Click
         GeneraCombinazioneSLU(0, 2, 2, False)
         LoadAzioniResistenze()
     End Sub
 
-    Private Sub DA2_A1_M1_R3_Click(sender As Object, e As EventArgs) Handles DA2_A1_M1_R3.Click
+    Private Sub DA2_A1_M1_R3_Click(sender As Object, e As EventArgs) Handles DesignCase3Item.Click
         GeneraCombinazioneSLU(0, 1, 3, False)
         LoadAzioniResistenze()
     End Sub
 
-    Private Sub DA3_A1_M2_R3_Click(sender As Object, e As EventArgs) Handles DA3_A1_M2_R3.Click
+    Private Sub DA3_A1_M2_R3_Click(sender As Object, e As EventArgs) Handles DesignCase4Item.Click
         GeneraCombinazioneSLU(0, 2, 3, False)
         LoadAzioniResistenze()
     End Sub
@@ -130,23 +130,23 @@ Partial Friend Class CombinationForm
     ''' <summary>
     ''' These are the same arguments as DA2_A1_M1_R3, so both items build identical combinations.
     ''' </summary>
-    Private Sub NTC2018_A1_M1_R3_Click(sender As Object, e As EventArgs) Handles NTC2018_A1_M1_R3.Click
+    Private Sub NTC2018_A1_M1_R3_Click(sender As Object, e As EventArgs) Handles Ntc2018Item.Click
         GeneraCombinazioneSLU(0, 1, 3, False)
         LoadAzioniResistenze()
     End Sub
 
-    Private Sub SISMAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SISMAToolStripMenuItem.Click
+    Private Sub SISMAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SismaItem.Click
         ' This uses the same arguments as the R3 set, with the seismic flag set to True.
         GeneraCombinazioneSLU(0, 1, 3, True)
         LoadAzioniResistenze()
     End Sub
 
-    Private Sub SLDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SLDToolStripMenuItem.Click
+    Private Sub SLDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SldItem.Click
         GeneraCombinazioneSLD(0)
         LoadAzioniResistenze()
     End Sub
 
-    Private Sub SLEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SLEToolStripMenuItem.Click
+    Private Sub SLEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SleItem.Click
         GeneraCombinazioneSLE(0)
         LoadAzioniResistenze()
     End Sub
@@ -170,7 +170,7 @@ Partial Friend Class CombinationForm
         End If
     End Sub
 
-    Private Async Sub PushHelp_Click(sender As Object, e As EventArgs) Handles PushHelp.Click
+    Private Async Sub PushHelp_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
         ' Only Seismic opens context 1840. Standard, Alternative and an unset Mode all open 18400.
         Select Case Mode
             Case CalculationMode.Seismic
@@ -192,7 +192,7 @@ Partial Friend Class CombinationForm
         End If
     End Sub
 
-    Private Sub ToolStripButton2_CheckStateChanged(sender As Object, e As EventArgs) Handles ToolStripButton2.CheckStateChanged
+    Private Sub ToolStripButton2_CheckStateChanged(sender As Object, e As EventArgs) Handles SecondToolButton.CheckStateChanged
         If FoundationAnalysis.Project.CalcMethod = 0 Then
             ClassicMethodItem.Checked = True
         Else

@@ -194,7 +194,7 @@ Friend Class DrawingHelper
         End Get
     End Property
     Sub newDocument()
-        Vdraw.New()
+        Vdraw.[New]()
         Vdraw.EnsureDefaults()
         Vdraw.ActiveLayOut.BkColorEx = System.Drawing.Color.White
         Vdraw.EnableAutoGripOn = False
@@ -233,7 +233,7 @@ Friend Class DrawingHelper
         FontSize = 0.2
         FontName = "arial.ttf"
         TopMargin = 0
-        Vdraw.New()
+        Vdraw.[New]()
         Vdraw.EnsureDefaults()
         Vl = Vdraw.ActiveLayOut
         Vl.BkColorEx = System.Drawing.Color.White

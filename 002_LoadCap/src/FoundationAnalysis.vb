@@ -62,15 +62,15 @@ Module FoundationAnalysis
     End Structure
 
     Function LimiteConvert(ByRef result As LoadcapCore.BearingCapacitySoil.RisultatiStructure) As LimitStateResult
-        LimiteConvert.SafetyFactor = result.Fs
+        LimiteConvert.SafetyFactor = result.SafetyFactor
         LimiteConvert.FoundationStiffness = result.Kfondazione
-        LimiteConvert.Nc = result.nc
-        LimiteConvert.Ng = result.Ng
-        LimiteConvert.Nq = result.Nq
+        LimiteConvert.Nc = result.BearingFactorNc
+        LimiteConvert.Ng = result.BearingFactorNg
+        LimiteConvert.Nq = result.BearingFactorNq
         ' Only the limit pressure includes the pile increment. Admissible and ultimate loads are
         ' copied unchanged.
         LimiteConvert.LimitPressure = result.Plim + PileCalculator.IncrementoCaricoLimitePali()
-        LimiteConvert.AdmissibleLoad = result.Qa
+        LimiteConvert.AdmissibleLoad = result.AllowableLoad
         LimiteConvert.UltimateLoad = result.Qlim
         LimiteConvert.SettlementMax = result.Smax
         LimiteConvert.VerificationText = result.Verifica

@@ -93,6 +93,47 @@ Partial Friend Class GeneralDataForm
     End Sub
 
     ''' <summary>
+    ''' OK: stores the boxes back into project state, the inverse of the Load handler, then closes.
+    ''' The standard and its factors are stored when it is selected.
+    ''' </summary>
+    Private Sub Command1_Click(a As Object, b As EventArgs)
+        FoundationAnalysis.CaseCode = ManualCheckBox.CheckState
+
+        ProjectState.ProjectSettings.cxs = HiddenNotesBox.Text
+        ProjectState.ProjectSettings.cxt = CommentBox.Text
+        ProjectState.ProjectSettings.cxu = DescriptionBox.Text
+        ProjectState.ProjectSettings.cxv = NotesBox.Text
+        ProjectState.ProjectSettings.cxw = ValidityDatePicker.Value
+        ProjectState.ProjectSettings.cxx = ExtraCheckBox.CheckState
+
+        SeismicParameters.WorkingRecord.ckl = Trim(Me.ZoneBox.Text)
+        SeismicParameters.WorkingRecord.ckm = AppUtilities.ValR(Me.LatitudeBox.Text)
+        SeismicParameters.WorkingRecord.ckn = AppUtilities.ValR(Me.LongitudeBox.Text)
+
+        FoundationAnalysis.State.bvv = AppUtilities.ValR(Me.LimitBox.Text)
+        FoundationAnalysis.Project.bxt = SiteClassCombo.SelectedIndex + 1
+        FoundationAnalysis.UseTerzaghiCorrection = (CorrectionCheckBox.CheckState = CheckState.Checked)
+        FoundationAnalysis.IsShallow = (FiCorrectionCheckBox.CheckState = CheckState.Checked)
+        FoundationAnalysis.State.bvx = AnalysisTypeCombo.SelectedIndex
+
+        FoundationAnalysis.Project.bxf = AppUtilities.ValR(Me.ReferenceValueBox.Text)
+        SeismicParameters.WorkingRecord.cla = AppUtilities.ValR(Me.SecondFactorBox.Text)
+        SeismicParameters.WorkingRecord.clb = AppUtilities.ValR(Me.ThirdFactorBox.Text)
+
+        FoundationAnalysis.State.bvw = FirstOptionCheckBox.CheckState
+        FoundationAnalysis.State.bvl = SecondOptionCheckBox.CheckState
+
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Enter in the analysis-type list confirms the dialog, as OK does.
+    ''' </summary>
+    Private Sub ComboAnalisiSismica_KeyDown(a As Object, b As KeyEventArgs)
+        If b.KeyCode = Keys.Enter Then Command1_Click(a, b)
+    End Sub
+
+    ''' <summary>
     ''' Double-clicking the form clears the address, resets the coordinates, and then rechecks the
     ''' lookup button.
     ''' </summary>

@@ -225,6 +225,37 @@ Partial Friend Class GeometryForm
 
     End Sub
 
+    ''' <summary>
+    ''' Stores the boxes back into the project, the inverse of FRM_GEOMETRIA_Load: lengths shown
+    ''' divided by ddc are multiplied by it again, colours are kept as ARGB. The shape type (bxe)
+    ''' is already stored by Cmbtipologia_SelectedIndexChanged.
+    ''' </summary>
+    Sub Salvadati()
+        FoundationAnalysis.Project.bww = BackgroundColourPicture.BackColor.ToArgb()
+        FoundationAnalysis.Parameters.bwp = MagazineColourPicture.BackColor.ToArgb()
+        FoundationAnalysis.Project.bwy = AppUtilities.ValR(ValueBoxSix.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.SlopeGeometry.bwc = AppUtilities.ValR(DimValueSix.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.SlopeGeometry.bwb = AppUtilities.ValR(DimValueSeven.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.B = AppUtilities.ValR(ValueBoxTwo.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.l = AppUtilities.ValR(ValueBoxOne.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.bxc = AppUtilities.ValR(ValueBoxFive.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.bxr = AppUtilities.ValR(ValueBoxSeven.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.bxk = AppUtilities.ValR(ValueBoxEight.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.bxs = AppUtilities.ValR(ValueBoxNine.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.D = AppUtilities.ValR(ValueBoxThree.Text) * UnitConversions(UserUnit).ddc
+        ' These three are shown without the ddc factor, so they are stored as typed.
+        FoundationAnalysis.Project.bxl = AppUtilities.ValR(ValueBoxFour.Text)
+        FoundationAnalysis.Project.bxm = AppUtilities.ValR(DimValueFive.Text)
+        FoundationAnalysis.SlopeAngle = AppUtilities.ValR(DimValueTwo.Text)
+        FoundationAnalysis.MinOffsetRight = AppUtilities.ValR(DimValueFour.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.MinOffsetLeft = AppUtilities.ValR(DimValueOne.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.SlopeGeometry.bwf = DimCheck.Checked
+        FoundationAnalysis.Parameters.bwn = AppUtilities.ValR(MagazineValueOne.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Parameters.bwo = AppUtilities.ValR(MagazineValueTwo.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Project.bwz = OptionCheckBox.CheckState
+        SoilData.dkf.dkx = AppUtilities.ValR(DimValueThree.Text) * UnitConversions(UserUnit).ddc
+    End Sub
+
     Private Sub PictTRave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ShapeImageFirst.Click, ShapeImageFourth.Click, ShapeImageSecond.Click, ShapeImageThird.Click, ShapeImageLower.Click
 
         ' This only acts if the pointer was over a region at the last mouse move, because every

@@ -46,6 +46,13 @@ Friend Class GraphForm
     End Sub
 
 #Region "Controlli IDE"
+    ''' <summary>
+    ''' Enter in the base-width list redraws the chart for the current selection.
+    ''' </summary>
+    Private Sub Cmbbase_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then Cmbbase_SelectedIndexChanged(sender, e)
+    End Sub
+
     Private Sub Cmbbase_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BaseCombo2.SelectedIndexChanged
 
         'Calcolo numero di punti da calcolare

@@ -36,6 +36,13 @@ Friend Class GraphForm2
         AddHandler ScaleBox.KeyDown, AddressOf CmbL_KeyDown
     End Sub
 
+    ''' <summary>
+    ''' Enter in the width list redraws the chart for the current selection.
+    ''' </summary>
+    Private Sub CmbL_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then CmbL_SelectedIndexChanged(sender, e)
+    End Sub
+
     Private Sub CmbL_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ScaleBox.SelectedIndexChanged
 
         ' Load leaves L_Ew at 0 or less when the width range is unusable; every later selection

@@ -1,4 +1,4 @@
-Public Module GraphRenderer
+Friend Module GraphRenderer
 
 	Public SeriesList() As ChartSeries
 

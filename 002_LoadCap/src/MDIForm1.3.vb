@@ -481,6 +481,12 @@ ERR1:
 
     End Sub
 
+    ''' <summary>
+    ''' Positions of the time-displacement diagram (0) and of the displacement comparison (1);
+    ''' Assegnanuovo resets them.
+    ''' </summary>
+    Private DisplacementPositions(1) As System.Drawing.Point
+
     Sub Assegnanuovo()
 
         My.Forms.DrawingForm.Engine.dwCLS()

@@ -576,6 +576,13 @@ Fine:
         UpdaterFlow.CleanupPreviousBackups()
     End Sub
 
+    ''' <summary>
+    ''' Runs the online update check and, when an update is offered and accepted, the update.
+    ''' </summary>
+    Public Async Sub AvviaControlloAggiornamenti()
+        Await UpdaterFlow.CheckAndOfferAsync()
+    End Sub
+
     Private Sub RbStratigrafia_Click(a As Object, b As EventArgs) Handles RbStratigrafia.Click
 
     End Sub

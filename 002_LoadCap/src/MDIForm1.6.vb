@@ -19,13 +19,13 @@ Partial Public Class MDIForm1
         Dim myProgramPath As String
         myProgramPath = Application.StartupPath
         If CUInt(MessageBox.Show(
-            text:=ik.erp(85783) & myProgramPath & ik.erp(85814),
-            caption:=ik.erp(85961),
+            text:=StringTable.erp(85783) & myProgramPath & StringTable.erp(85814),
+            caption:=StringTable.erp(85961),
             buttons:=MessageBoxButtons.YesNo,
             icon:=MessageBoxIcon.Question)) = DialogResult.Yes Then
             ' The folder goes in as the argument to the program named by ik.erp(86005). The shell
             ' resolves that program because UseShellExecute is True.
-            System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(ik.erp(86005), myProgramPath) With {
+            System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(StringTable.erp(86005), myProgramPath) With {
         .UseShellExecute = True
     })
         End If
@@ -52,7 +52,7 @@ Partial Public Class MDIForm1
 }
             Process.Start(psi)
         Catch ex As Exception
-            MessageBox.Show(ik.erp(85988) & url & ik.erp(85918) & ex.Message)
+            MessageBox.Show(StringTable.erp(85988) & url & StringTable.erp(85918) & ex.Message)
         End Try
     End Sub
 

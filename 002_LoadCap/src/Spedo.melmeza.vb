@@ -517,5 +517,71 @@ Partial Class CombinationForm
         Next
     End Sub
 
+    ''' <summary>
+    ''' Ultimate limit state (SLU) row with the material set M1 or M2 (tan φ', c', cu) and the
+    ''' resistance set R1, R2 or R3 (bearing, sliding). A seismic row also gets Kh = 1. riga is the
+    ''' row to write; 0 adds a row after the last one. The caller reloads the grids.
+    ''' </summary>
+    Public Sub GeneraCombinazioneSLU(ByVal riga As Integer, ByVal setM As Integer, ByVal setR As Integer, ByVal sismico As Boolean)
+        Dim fi As Single = 1.0, c As Single = 1.0, cu As Single = 1.0
+        Dim rCapacita As Single = 1.0, rScorrimento As Single = 1.0
+
+        If setM = 2 Then
+            fi = 1.25
+            c = 1.25
+            cu = 1.4
+        End If
+
+        Select Case setR
+            Case 2
+                rCapacita = 1.8
+                rScorrimento = 1.1
+            Case 3
+                rCapacita = 2.3
+                rScorrimento = 1.1
+        End Select
+
+        ScriviCombinazione(riga, "SLU M" & setM & "+R" & setR & If(sismico, " sisma", ""), fi, c, cu, rCapacita, rScorrimento, sismico)
+    End Sub
+
+    ''' <summary>
+    ''' Damage limit state (SLD): a seismic row with every factor 1.
+    ''' </summary>
+    Public Sub GeneraCombinazioneSLD(ByVal riga As Integer)
+        ScriviCombinazione(riga, "SLD", 1.0, 1.0, 1.0, 1.0, 1.0, True)
+    End Sub
+
+    ''' <summary>
+    ''' Serviceability limit state (SLE): every factor 1, as the SLE row of CmdGeneraCombinazione_Click.
+    ''' </summary>
+    Public Sub GeneraCombinazioneSLE(ByVal riga As Integer)
+        ScriviCombinazione(riga, "SLE", 1.0, 1.0, 1.0, 1.0, 1.0, False)
+    End Sub
+
+    ''' <summary>
+    ''' Writes one combination row with the fields CmdGeneraCombinazione_Click sets.
+    ''' </summary>
+    Private Sub ScriviCombinazione(ByVal riga As Integer, ByVal caption As String, ByVal fi As Single, ByVal c As Single, ByVal cu As Single, ByVal rCapacita As Single, ByVal rScorrimento As Single, ByVal sismico As Boolean)
+        Dim ultima As Integer = 0
+        If ProjectState.Layers IsNot Nothing Then ultima = ProjectState.Layers.GetUpperBound(0)
+        If riga <= 0 Then riga = ultima + 1
+        If riga > ultima Then ReDim Preserve ProjectState.Layers(riga)
+
+        ReDim Preserve ProjectState.Layers(riga).Geometry.PsiMin(1)
+        ReDim Preserve ProjectState.Layers(riga).Geometry.PsiMax(1)
+
+        ProjectState.Layers(riga).Index = 1
+        ProjectState.Layers(riga).Caption = caption
+        ProjectState.Layers(riga).Geometry.PesoProprioStrutturale = fi
+        ProjectState.Layers(riga).Geometry.Sisma = c
+        ProjectState.Layers(riga).Geometry.PermanentiStrutturali = cu
+        ProjectState.Layers(riga).Geometry.PermanentiNonStrutturali_G2 = 1.0
+        ProjectState.Layers(riga).Geometry.Accidentale = 1.0
+        ProjectState.Layers(riga).Geometry.PsiMax(1) = rCapacita
+        ProjectState.Layers(riga).Geometry.PsiMin(1) = rScorrimento
+        ProjectState.Layers(riga).Geometry.Cs = 2
+        If sismico Then ProjectState.Layers(riga).Parameters.Kh = 1
+    End Sub
+
 
 End Class

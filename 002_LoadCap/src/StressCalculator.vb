@@ -140,7 +140,7 @@ Module StressCalculator
         Exit Sub
 Tensioni_B_err:
 
-        MessageBox.Show(Err.Description, ik.erp(23198), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        MessageBox.Show(Err.Description, StringTable.erp(23198), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Resume Next
 
     End Sub
@@ -215,7 +215,7 @@ Tensioni_B_err:
         End If
 
         If (Cstep > 0) Then
-            ProjectState.Triangulator.Triangoli(Nothing, ProjectState.Points, VMin, VMax, Cstep, ProjectState.Triangles, ProjectState.Curves, D3PuntiCi, TipoInterpolazioneCurve.Bezier, 0, ik.erp(18027))
+            ProjectState.Triangulator.Triangoli(Nothing, ProjectState.Points, VMin, VMax, Cstep, ProjectState.Triangles, ProjectState.Curves, D3PuntiCi, TipoInterpolazioneCurve.Bezier, 0, StringTable.erp(18027))
         End If
 
         ' Triangles start at 1, curves at 0 and curve points at 1. Only x and y are rescaled.

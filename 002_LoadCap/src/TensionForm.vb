@@ -67,7 +67,7 @@ Partial Class TensionForm
             End If
 
             If Depth > 0 Then
-                N = ProjectState.FootingStress.Fmn(io, Ay, Depth, FoundationAnalysis.Project.IntEuler, Tension1)
+                N = ProjectState.FootingStress.ComputeInfluenceValue(io, Ay, Depth, FoundationAnalysis.Project.IntEuler, Tension1)
             End If
             IncY = Rp * N * Dmed
 

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class TextStylePanel
     Inherits System.Windows.Forms.UserControl
 

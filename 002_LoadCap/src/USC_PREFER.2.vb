@@ -573,6 +573,11 @@ Partial Public Class USC_PREFER
         End Set
     End Property
 
+    ''' <summary>
+    ''' Registry key under which the preferences dialog keeps GraficaDimAsseCursone.
+    ''' </summary>
+    Public Const DisplayTabMemory As String = "DisplayTabMemory"
+
     ' Grafica Dimensione del cursore centrale
     Public Property GraficaDimAsseCursone As Single
         Get

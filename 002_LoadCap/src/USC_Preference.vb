@@ -5,13 +5,6 @@ Imports System.Threading
 Partial Public Class USC_PREFER
     Inherits System.Windows.Forms.UserControl
 
-    Public Enum LanguageEnum
-        Italian
-        English
-        Spanish
-        Romanian
-    End Enum
-
     Private Sub ProcessCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
         DownloadProgress.Visible = False
 

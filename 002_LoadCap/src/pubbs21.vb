@@ -120,7 +120,7 @@ Public Sub DrawPrint(ByRef app As DrawingHelper, ByRef txt As String, ByRef x1 A
 End Sub
 Public Sub DrawPrint(ByVal app As DrawingHelper, ByRef txt As String, ByRef x1 As Double, ByRef y1 As Double, ByVal altezzatesto As Double, ByRef rotazione As Double, Optional ByRef colore As Integer = 0)
 
-    app.PrintVD(txt, x1, y1, altezzatesto, rotazione, 0, colore)
+    app.PrintVD(txt, x1, y1, altezzatesto, rotazione, 0, FontColor:=colore)
 
 End Sub
 Public Sub Text_Rect(ByRef app As DrawingHelper, ByRef txt As String, ByRef left As Single, ByRef Top As Single, ByRef width As Single, ByRef height As Single, ByRef txtheight As Single, ByRef justification As Integer, Optional ByRef Color As Integer = 4096)
