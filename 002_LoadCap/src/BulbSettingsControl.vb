@@ -24,7 +24,7 @@ Friend Class BulbSettingsControl
 
 		' Dividing by ForceFactor turns the stored load into the user's unit; PushOk_Click
 		' multiplies it back (stored 180 with factor 10 shows 18).
-		TxtResult.Text = ProjectState.Layers(el).Actions.VerticalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor 'THIS IS THE VERTICAL LOAD
+		TxtResult.Text = ProjectState.Layers(el).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcw 'THIS IS THE VERTICAL LOAD
 
 		' Changing the combination clears the three options, so the next OK computes without them
 		' until they are ticked again.
@@ -63,7 +63,7 @@ Friend Class BulbSettingsControl
 		With CmbCombination
 			.Items.Clear()
 			For i = 1 To UBound(ProjectState.Layers)
-				Dim c As String = "Allowable Combination N " & i + 0 & ": " & ProjectState.Layers(i).Name & ": " & HelpModule.LookupTranslation(768, "Total Load") & " =  " & Format(ProjectState.Layers(i).Actions.VerticalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, "individual  ") & ": " & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit
+				Dim c As String = "Allowable Combination N " & i + 0 & ": " & ProjectState.Layers(i).Caption & ": " & HelpModule.LookupTranslation(768, "Total Load") & " =  " & Format(ProjectState.Layers(i).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, "individual  ") & ": " & ProjectState.UnitConversions(ProjectState.UserUnit).dcv
 				.Items.Add(c)
 			Next i
 			If .Items.Count > 0 Then .SelectedIndex = 0
@@ -72,19 +72,19 @@ Friend Class BulbSettingsControl
 		Dim lab() As Label = New Label() {LblUnitMy, LblUnitMx, LblUnitFy, LblUnitFx}
 		Dim loc As Integer
 		For loc = 0 To lab.Length - 1
-			lab(loc).Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).LoadUnit & ")"
+			lab(loc).Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & ")"
 		Next
 
 		' A non-positive total load is replaced by 18 in stored units before it is shown.
 		If ProjectState.GeneralParams.TotalLoad <= 0 Then ProjectState.GeneralParams.TotalLoad = 18
-		LblMaxUnit.Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & ")"
-		TxtResult.Text = Math.Round(ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
-		TxtForceX.Text = ProjectState.GeneralParams.ForceX / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
-		TxtForceY.Text = ProjectState.GeneralParams.ForceY / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
-		TxtMomentX.Text = ProjectState.GeneralParams.MomentX / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
-		TxtMomentY.Text = ProjectState.GeneralParams.MomentY / ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		LblMaxUnit.Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).dcv & ")"
+		TxtResult.Text = Math.Round(ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
+		TxtForceX.Text = ProjectState.GeneralParams.ddp / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		TxtForceY.Text = ProjectState.GeneralParams.Steps / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		TxtMomentX.Text = ProjectState.GeneralParams.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		TxtMomentY.Text = ProjectState.GeneralParams.Damping / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 		TxtDistance.Text = ProjectState.GeneralParams.Distance
-		TxtCover.Text = ProjectState.GeneralParams.Cover
+		TxtCover.Text = ProjectState.GeneralParams.Mode
 
 		If ProjectState.GeneralParams.FlagEnabled = 1 Then
 			ChkFlagEnabled.Checked = True
@@ -93,9 +93,9 @@ Friend Class BulbSettingsControl
 		End If
 
 		' Any other DrawMode leaves both radio buttons as they were.
-		If FoundationAnalysis.Project.DrawMode = 1 Then
+		If FoundationAnalysis.Project.bxu = 1 Then
 			RdoModeA.Checked = True
-		ElseIf FoundationAnalysis.Project.DrawMode = 2 Then
+		ElseIf FoundationAnalysis.Project.bxu = 2 Then
 			RdoModeB.Checked = True
 		End If
 
@@ -112,7 +112,7 @@ Friend Class BulbSettingsControl
 		' The percent sign is stripped so that "50%" parses as 50.
 		ProjectState.GeneralParams.FoundationPercent = AppUtilities.ValR(Replace(CmbFoundationPercent.Text, "%", "", 1, -1))
 
-		ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(TxtResult.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
+		ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(TxtResult.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
 
 		' A zero load, including unparsable text, falls back to 10 in both the field and the
 		' stored value.
@@ -124,23 +124,23 @@ Friend Class BulbSettingsControl
 		' Percentages outside 0 to 100 fall back to 50.
 		If ProjectState.GeneralParams.FoundationPercent > 100 Or ProjectState.GeneralParams.FoundationPercent < 0 Then ProjectState.GeneralParams.FoundationPercent = 50
 
-		ProjectState.GeneralParams.ForceX = Val(TxtForceX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
-		ProjectState.GeneralParams.ForceY = Val(TxtForceY.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		ProjectState.GeneralParams.ddp = Val(TxtForceX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		ProjectState.GeneralParams.Steps = Val(TxtForceY.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 		' Val stops at a comma, so commas are turned into dots here to keep the decimals.
-		ProjectState.GeneralParams.MomentX = Val(Replace(TxtMomentX.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
-		ProjectState.GeneralParams.MomentY = Val(Replace(TxtMomentY.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LoadFactor
+		ProjectState.GeneralParams.Ratio = Val(Replace(TxtMomentX.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		ProjectState.GeneralParams.Damping = Val(Replace(TxtMomentY.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
 		ProjectState.GeneralParams.Distance = Val(Replace(TxtDistance.Text, ",", ".", 1, -1))
 
-		ProjectState.GeneralParams.Cover = Val(TxtCover.Text)
+		ProjectState.GeneralParams.Mode = Val(TxtCover.Text)
 
 		If ChkFlagEnabled.Checked Then ProjectState.GeneralParams.FlagEnabled = 1 Else ProjectState.GeneralParams.FlagEnabled = 0
-		If (RdoModeA.Checked) Then FoundationAnalysis.Project.DrawMode = 1
-		If (RdoModeB.Checked) Then FoundationAnalysis.Project.DrawMode = 2
+		If (RdoModeA.Checked) Then FoundationAnalysis.Project.bxu = 1
+		If (RdoModeB.Checked) Then FoundationAnalysis.Project.bxu = 2
 		' DrawMode 0 means neither option was chosen; the first mode is used and shown.
-		If (FoundationAnalysis.Project.DrawMode = 0) Then
+		If (FoundationAnalysis.Project.bxu = 0) Then
 			'imposto tensioni estreme
-			FoundationAnalysis.Project.DrawMode = 1
+			FoundationAnalysis.Project.bxu = 1
 			RdoModeA.Checked = True
 		End If
 
@@ -159,7 +159,7 @@ Friend Class BulbSettingsControl
 
 		Dim i As Short
 		' The arrays follow SoilData.Layers, which starts at index 1; element 0 stays zero.
-		Dim Npre As Short = UBound(SoilData.Layers)
+		Dim Npre As Short = UBound(SoilData.Layer)
 		Dim Area(Npre) As Single
 		Dim Peso(Npre) As Single
 		Dim por(Npre) As Single
@@ -171,18 +171,18 @@ Friend Class BulbSettingsControl
 		Dim Str1 As String
 
 		For i = 1 To Npre
-			Area(i) = SoilData.Layers(i).Area
-			Peso(i) = SoilData.Layers(i).UnitWeight
-			por(i) = SoilData.Layers(i).Porosity
-			Hw(i) = SoilData.Layers(i).WaterHeight
+			Area(i) = SoilData.Layer(i).Thickness
+			Peso(i) = SoilData.Layer(i).UnitWeight
+			por(i) = SoilData.Layer(i).SaturatedUnitWeight
+			Hw(i) = SoilData.Layer(i).FrictionAngle
 
-			hPre(i) = SoilData.Layers(i).PreHeight
-			gw(i) = SoilData.Layers(i).SaturatedWeight
+			hPre(i) = SoilData.Layer(i).Cohesion
+			gw(i) = SoilData.Layer(i).UndrainedCohesion
 		Next i
 
 
 		Dim ccc As Single
-		ccc = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.FoundationShape, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.Length, FoundationAnalysis.Project.Width, SoilData.WaterTable.Depth, FoundationAnalysis.Project.D, Area, Peso, por)
+		ccc = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Area, Peso, por)
 
 		Dim qn As Single
 		' Net load is the total minus the ground term, e.g. 18 - 5 = 13; bulbs need it above zero.

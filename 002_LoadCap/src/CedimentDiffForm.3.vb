@@ -101,7 +101,7 @@ Partial Friend Class CedimentDiffForm
             D = MeshGeometry.CurrentState.Impronte(i).Depth
             Alpha = Math.Abs(MeshGeometry.CurrentState.Impronte(i).Cohesion)
 
-            W0 = ProjectState.PressureCalc.Calcpress(_layerThickness, _layerBottomPressure, _layerTopPressure, FoundationAnalysis.LayerCount, Alpha, SoilData.Fondazione.Lf, MsgBoxResult.Yes, 0)
+            W0 = ProjectState.PressureCalc.Calcpress(_layerThickness, _layerBottomPressure, _layerTopPressure, FoundationAnalysis.LayerCount, Alpha, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
 
             CF = MeshGeometry.CurrentState.Impronte(i).Porosity - W0
 
@@ -131,12 +131,12 @@ Partial Friend Class CedimentDiffForm
                 ' If no layer holds the depth, DeltaZt keeps the value from the previous
                 ' footprint.
                 If PzStrato > 0 Then
-                    DeltaZt = SoilData.StrisceDiagramma(1).StratoInProva(PzStrato).DZt
+                    DeltaZt = SoilData.Stratigraphies(1).Layers(PzStrato).Thickness
                 End If
 
                 dZ = X0 - Alpha 'Determino l'ingombro di ciascuna tensione concentrata
                 If dZ > 0 Then
-                    sig0var = ProjectState.FootingStress.VerticalPressureBoussinesq(L, D, ff, ffh, dZ, Xi, Yi, FoundationAnalysis.Project.DistribTens, DeltaZt)
+                    sig0var = ProjectState.FootingStress.VerticalPressureBoussinesq(L, D, ff, ffh, dZ, Xi, Yi, FoundationAnalysis.Project.bxu, DeltaZt)
                     ' Each footprint adds its stress times CF, its load net of W0. Only points
                     ' with a positive dZ contribute.
                     IncrementoTensione3d = IncrementoTensione3d + sig0var * CF 'Sommo gli effetti di tutte le tensioni concentrate
@@ -155,16 +155,16 @@ Partial Friend Class CedimentDiffForm
 
         RealizeaF = 1
 
-        If ProjectState.GeneralParams.DeltaX <= 0 Then ProjectState.GeneralParams.DeltaX = CShort(FoundationAnalysis.Project.B)
-        If ProjectState.GeneralParams.DLagX <= 0 Then ProjectState.GeneralParams.DLagX = CShort(5 * FoundationAnalysis.Project.B)
+        If ProjectState.GeneralParams.ddp <= 0 Then ProjectState.GeneralParams.ddp = CShort(FoundationAnalysis.Project.B)
+        If ProjectState.GeneralParams.Steps <= 0 Then ProjectState.GeneralParams.Steps = CShort(5 * FoundationAnalysis.Project.B)
 
         ' Both steps are kept at 0.05 or more because a For loop with a zero step never ends.
-        If ProjectState.GeneralParams.DeltaZ <= 0.05 Then ProjectState.GeneralParams.DeltaZ = 0.05
-        If ProjectState.GeneralParams.DLagZ <= 0.05 Then ProjectState.GeneralParams.DLagZ = 0.05
-        DXf = ProjectState.GeneralParams.DeltaZ
-        DH = ProjectState.GeneralParams.DLagZ
+        If ProjectState.GeneralParams.Ratio <= 0.05 Then ProjectState.GeneralParams.Ratio = 0.05
+        If ProjectState.GeneralParams.Damping <= 0.05 Then ProjectState.GeneralParams.Damping = 0.05
+        DXf = ProjectState.GeneralParams.Ratio
+        DH = ProjectState.GeneralParams.Damping
         Dim DeltaX As Single = 0.05
-        Dim DeltaZ As Single = ProjectState.GeneralParams.DLagX
+        Dim DeltaZ As Single = ProjectState.GeneralParams.Steps
 
         Dim MinDepth As Single = -2
         Dim MaxDepth As Single = 12
@@ -174,9 +174,9 @@ Partial Friend Class CedimentDiffForm
         ReDim ProjectState.Points(0)
 
         ' Only distributions 1 and 2 are handled; any other value is reset to 1.
-        If FoundationAnalysis.Project.DistribTens <> 1 And FoundationAnalysis.Project.DistribTens <> 2 Then
+        If FoundationAnalysis.Project.bxu <> 1 And FoundationAnalysis.Project.bxu <> 2 Then
             MessageBox.Show(HelpModule.LookupTranslation(654, ""), StringTable.GetString(34828), MessageBoxButtons.OK, MessageBoxIcon.Information)
-            FoundationAnalysis.Project.DistribTens = 1
+            FoundationAnalysis.Project.bxu = 1
 
         End If
 
@@ -207,7 +207,7 @@ Partial Friend Class CedimentDiffForm
                     Dim PzallStrato = PzStratoS(Sezione, Lit)
 
                     If PzallStrato > 0 Then
-                        DeltaZt = SoilData.StrisceDiagramma(1).StratoInProva(PzallStrato).DZt
+                        DeltaZt = SoilData.Stratigraphies(1).Layers(PzallStrato).Thickness
                     End If
 
                     For xx = MinDepth To MaxDepth Step DXf
@@ -218,7 +218,7 @@ Partial Friend Class CedimentDiffForm
                         ' y is measured downward from the footprint's level.
                         ProjectState.Points(NodeIndex).y = Z0 - ZZ
                         ' The load width passed is half of H0.
-                        ProjectState.Points(NodeIndex).z = ProjectState.FootingStress.VerticalPressureBoussinesq(XDes, H0, xx, H0 * BarWidth, ZZ, Xsin, 0, FoundationAnalysis.Project.DistribTens, DeltaZt)
+                        ProjectState.Points(NodeIndex).z = ProjectState.FootingStress.VerticalPressureBoussinesq(XDes, H0, xx, H0 * BarWidth, ZZ, Xsin, 0, FoundationAnalysis.Project.bxu, DeltaZt)
 
                     Next xx
 
@@ -238,7 +238,7 @@ Partial Friend Class CedimentDiffForm
         IFIN = 0
         For I = 1 To _layerCount
             STR1(I) = STR2(I - 1)
-            STR2(I) = STR1(I) + SoilData.StrisceDiagramma(RealizeaF).StratoInProva(I).Spessore
+            STR2(I) = STR1(I) + SoilData.Stratigraphies(RealizeaF).Layers(I).Thickness
             If LIT > STR1(I) And LIT <= STR2(I) Then
                 IFIN = I
                 Exit For

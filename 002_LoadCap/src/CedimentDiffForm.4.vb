@@ -46,7 +46,7 @@ Partial Friend Class CedimentDiffForm
         Z2_ = z2(IndiceStrato)
         Dim g As Single = _layerLoadRatio(IndiceStrato)
 
-        ProjectState.PressureCalc.Calcpress(_layerThickness, _layerBottomPressure, _layerTopPressure, _layerCount, Zcorrente, SoilData.GlobalParameters.WaterLevel, MsgBoxResult.Yes, 0)
+        ProjectState.PressureCalc.Calcpress(_layerThickness, _layerBottomPressure, _layerTopPressure, _layerCount, Zcorrente, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
 
         'chiama la funzione generica
         IncrementoTensioneAttuale = IncrementoTensione3d(Z1_, Z2_, Spessore_iniziale, X, Y, Zcorrente)
@@ -228,15 +228,15 @@ Partial Friend Class CedimentDiffForm
 
         With SoilData.Stratigraphies(IndiceStrato)
             For i = 1 To _layerCount
-                _layerTopPressure(i) = .Layers(i).TopPressure
-                _layerBottomPressure(i) = .Layers(i).BottomPressure
+                _layerTopPressure(i) = .Layers(i).SaturatedUnitWeight
+                _layerBottomPressure(i) = .Layers(i).UnitWeight
                 _layerThickness(i) = .Layers(i).Thickness
-                _layerDepth(i) = .Layers(i).Depth
-                _layerLoadRatio(i) = .Layers(i).LoadRatio
+                _layerDepth(i) = .Layers(i).WaterDepth
+                _layerLoadRatio(i) = .Layers(i).dkp
                 ' The elastic modulus is the fallback whenever the oedometric modulus is zero or
                 ' negative.
-                If .Layers(i).OedometricModulus > 0 Then
-                    _layerModulus(i) = .Layers(i).OedometricModulus
+                If .Layers(i).dko > 0 Then
+                    _layerModulus(i) = .Layers(i).dko
                 Else
                     _layerModulus(i) = .Layers(i).ElasticModulus
                 End If

@@ -12,7 +12,7 @@ Partial Friend Class CedimentDiffForm
         ' From here on, a failing statement in Load is skipped and the remaining setup still runs.
         On Error Resume Next
         ' Any mode other than 1 or 2 is reset to 1.
-        If FoundationAnalysis.Project.CalculationMode <> 1 And FoundationAnalysis.Project.CalculationMode <> 2 Then FoundationAnalysis.Project.CalculationMode = 1
+        If FoundationAnalysis.Project.bxu <> 1 And FoundationAnalysis.Project.bxu <> 2 Then FoundationAnalysis.Project.bxu = 1
         CopyMenuItem2.Text = LookupTranslation(215, erp(44318))
         PasteMenuItem2.Text = LookupTranslation(216, erp(43081))
 
@@ -57,32 +57,32 @@ Partial Friend Class CedimentDiffForm
                 ReDim .Footprints(1)
                 With .Areas(1)
                     .Modulus = ColorTranslator.ToOle(Color.Yellow)
-                    .Kind = SoilData.DefaultKind
+                    .Kind = SoilData.CurrentIndex
                     .UnitWeight = 0
                     .SaturatedUnitWeight = 0
                     .Cohesion = 0
                     ' The default area is four times the foundation's B and Length, so B = 2 and
                     ' Length = 3 give 8 and 12.
                     .FrictionAngle = FoundationAnalysis.Project.B * 4
-                    .Depth = FoundationAnalysis.Project.Length * 4
+                    .Depth = FoundationAnalysis.Project.l * 4
                     .SoilName = erp(53728)
                 End With
 
                 With .Footprints(1)
                     .FrictionAngle = FoundationAnalysis.Project.B
-                    .Depth = FoundationAnalysis.Project.Length
+                    .Depth = FoundationAnalysis.Project.l
                     ' BaseDepth is the foundation depth plus the base thickness.
-                    .BaseDepth = FoundationAnalysis.Project.FoundationDepth + FoundationAnalysis.Project.BaseThickness
+                    .BaseDepth = FoundationAnalysis.Project.D + FoundationAnalysis.Project.bxc
                     ' Uses Areas(1), so the area block above must run first. The value is half the
                     ' gap between the two sizes: B = 2 gives an area of 8, so (8 - 2) * 0.5 = 3.
                     .UnitWeight = (MeshGeometry.CurrentState.Areas(1).FrictionAngle - FoundationAnalysis.Project.B) * 0.5
                     ' Same rule on the other axis: Length = 3 gives 12, so (12 - 3) * 0.5 = 4.5.
-                    .SaturatedUnitWeight = (MeshGeometry.CurrentState.Areas(1).Depth - FoundationAnalysis.Project.Length) * 0.5
+                    .SaturatedUnitWeight = (MeshGeometry.CurrentState.Areas(1).Depth - FoundationAnalysis.Project.l) * 0.5
                     .Porosity = FoundationAnalysis.PressioneFondazione()
                     .Modulus = ColorTranslator.ToOle(Color.Blue)
                     .SoilName = erp(53733)
                     ' Flag is set only for foundation type 4. Otherwise it keeps its default.
-                    If FoundationAnalysis.Project.FoundationType = 4 Then .Flag = 1
+                    If FoundationAnalysis.Project.bxe = 4 Then .Flag = 1
                 End With
             End If
         End With
@@ -372,7 +372,7 @@ Partial Friend Class CedimentDiffForm
 
         ' The second pair is relative to Profile point 3. A cursor at x = 12.5 with XCoords(3) =
         ' 10 shows 2.5.
-        My.Forms.FoundationForm.CoordinatesLabel.Text = Math.Round(mX, 2) & erp(56550) & Math.Round(mYPos, 2) & erp(56464) & Math.Round(mX - FoundationAnalysis.Profile.XCoords(3), 2) & erp(56550) & Math.Round(mYPos - FoundationAnalysis.Profile.YCoords(3), 2)
+        My.Forms.MDIForm1.TextBox2.Text = Math.Round(mX, 2) & erp(56550) & Math.Round(mYPos, 2) & erp(56464) & Math.Round(mX - FoundationAnalysis.Profile.bwl(3), 2) & erp(56550) & Math.Round(mYPos - FoundationAnalysis.Profile.YCoordinates(3), 2)
 
         Dim z As Single
         Dim I As Short

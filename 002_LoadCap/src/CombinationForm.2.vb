@@ -44,31 +44,31 @@ Partial Friend Class CombinationForm
                 FoundationAnalysis.CalcStrat()
 
                 ' Unit weight is density times 9.8, so a density of 1.9 gives 18.62.
-                Dim strGAMMAD As Single = FoundationAnalysis.Project.SoilDensity * 9.8 'gamma terreno da usare nel calcolo
+                Dim strGAMMAD As Single = FoundationAnalysis.Project.bxf * 9.8 'gamma terreno da usare nel calcolo
                 Dim strGAMMAFINITADOWN As Single = ProjectState.ScaleFactor
                 ' Widening is added on both sides; B 2 with widening 0.25 gives BL 2.5. LL is
                 ' built the same way.
-                Dim BL As Single = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.Widening
+                Dim BL As Single = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
                 Dim DL As Single = FoundationAnalysis.Project.D
-                Dim LL As Single = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.Widening
+                Dim LL As Single = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
                 Dim i As Integer
                 ' Layer arrays are sized to the layer upper bound and filled from index 1,
                 ' matching the 1-based layer data. Index 0 stays 0.
-                ReDim layerThickness(SoilData.Layers.GetUpperBound(0)), layerGamma(SoilData.Layers.GetUpperBound(0)), layerGammaSat(SoilData.Layers.GetUpperBound(0)), layerCohesion(SoilData.Layers.GetUpperBound(0)), layerUndrained(SoilData.Layers.GetUpperBound(0)), layerPhi(SoilData.Layers.GetUpperBound(0))
-                For i = 1 To SoilData.Layers.GetUpperBound(0)
-                    layerThickness(i) = SoilData.Layers(i).Thickness
-                    layerGamma(i) = SoilData.Layers(i).UnitWeight
-                    layerGammaSat(i) = SoilData.Layers(i).SaturatedWeight
-                    layerPhi(i) = SoilData.Layers(i).FrictionAngle
-                    layerCohesion(i) = SoilData.Layers(i).Cohesion
-                    layerUndrained(i) = SoilData.Layers(i).UndrainedCohesion
+                ReDim layerThickness(SoilData.Layer.GetUpperBound(0)), layerGamma(SoilData.Layer.GetUpperBound(0)), layerGammaSat(SoilData.Layer.GetUpperBound(0)), layerCohesion(SoilData.Layer.GetUpperBound(0)), layerUndrained(SoilData.Layer.GetUpperBound(0)), layerPhi(SoilData.Layer.GetUpperBound(0))
+                For i = 1 To SoilData.Layer.GetUpperBound(0)
+                    layerThickness(i) = SoilData.Layer(i).Thickness
+                    layerGamma(i) = SoilData.Layer(i).UnitWeight
+                    layerGammaSat(i) = SoilData.Layer(i).SaturatedUnitWeight
+                    layerPhi(i) = SoilData.Layer(i).FrictionAngle
+                    layerCohesion(i) = SoilData.Layer(i).Cohesion
+                    layerUndrained(i) = SoilData.Layer(i).UndrainedCohesion
                 Next
 
-                cdrGamma = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.WaterMode, FoundationAnalysis.Project.WaterLevel, SoilData.BaseLayer.WaterDepth, DL, layerThickness, layerGamma, layerGammaSat)
+                cdrGamma = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, DL, layerThickness, layerGamma, layerGammaSat)
                 ' When WaterDepth is negative and DrainageType is 2, the unit weight used by every
                 ' method is raised by 10 per unit of |WaterDepth|; WaterDepth −1.5 adds 15.
-                If (SoilData.BaseLayer.WaterDepth < 0 And (FoundationAnalysis.Project.DrainageType = 2)) Then
-                    cdrGamma += Math.Abs((SoilData.BaseLayer.WaterDepth)) * 10
+                If (SoilData.FoundationLayer.WaterDepth < 0 And (FoundationAnalysis.Project.bxp = 2)) Then
+                    cdrGamma += Math.Abs((SoilData.FoundationLayer.WaterDepth)) * 10
                 End If
 
                 ' Labels are looked up once, before the combinations loop, and shared by every
@@ -88,17 +88,17 @@ Partial Friend Class CombinationForm
                 ' the clamps run. The bearing factor becomes 1/DefaultResistance (0.5 gives 2),
                 ' the material factors go back to 1, and ResistancePercent takes MinResistance as
                 ' a percentage (0.4 gives 40).
-                If ProjectState.Factors.Standard.Contains(StringTable.GetString(30206)) Then
+                If ProjectState.Factors.cwz.Contains(StringTable.GetString(30206)) Then
                     ' DefaultResistance is forced to 1 when it is zero or negative, so the
                     ' reciprocal taken in the loop cannot divide by zero.
                     If ResistanceTables.DefaultResistance <= 0 Then ResistanceTables.DefaultResistance = 1
                     For indexispz = 1 To ProjectState.Layers.GetUpperBound(0)
-                        ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) = 1 / ResistanceTables.DefaultResistance
-                        ProjectState.Layers(indexispz).Coefficients.SlidingFactors(1) = 1 / ResistanceTables.MaxResistance
+                        ProjectState.Layers(indexispz).Geometry.PsiMax(1) = 1 / ResistanceTables.DefaultResistance
+                        ProjectState.Layers(indexispz).Geometry.PsiMin(1) = 1 / ResistanceTables.MaxResistance
                         FoundationAnalysis.State.ResistancePercent = ResistanceTables.MinResistance * 100
-                        ProjectState.Layers(indexispz).Coefficients.PhiFactor = 1
-                        ProjectState.Layers(indexispz).Coefficients.CohesionFactor = 1
-                        ProjectState.Layers(indexispz).Coefficients.UndrainedFactor = 1
+                        ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale = 1
+                        ProjectState.Layers(indexispz).Geometry.Sisma = 1
+                        ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali = 1
                     Next indexispz
                 End If
 
@@ -108,60 +108,60 @@ Partial Friend Class CombinationForm
                     ' divisor below: design cohesion, design friction angle and admissible load.
                     ' The clamped values are written back into the combination, so they stay there
                     ' after this run.
-                    ProjectState.Layers(indexispz).Coefficients.PhiFactor = IIf(ProjectState.Layers(indexispz).Coefficients.PhiFactor <= 0, 1, ProjectState.Layers(indexispz).Coefficients.PhiFactor)
-                    ProjectState.Layers(indexispz).Coefficients.CohesionFactor = IIf(ProjectState.Layers(indexispz).Coefficients.CohesionFactor <= 0, 1, ProjectState.Layers(indexispz).Coefficients.CohesionFactor)
-                    ProjectState.Layers(indexispz).Coefficients.UndrainedFactor = IIf(ProjectState.Layers(indexispz).Coefficients.UndrainedFactor <= 0, 1, ProjectState.Layers(indexispz).Coefficients.UndrainedFactor)
+                    ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale = IIf(ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale <= 0, 1, ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale)
+                    ProjectState.Layers(indexispz).Geometry.Sisma = IIf(ProjectState.Layers(indexispz).Geometry.Sisma <= 0, 1, ProjectState.Layers(indexispz).Geometry.Sisma)
+                    ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali = IIf(ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali <= 0, 1, ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali)
 
-                    ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) = IIf(ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) > 0, ProjectState.Layers(indexispz).Coefficients.BearingFactors(1), 1)
-                    ProjectState.Layers(indexispz).Coefficients.SlidingFactors(1) = IIf(ProjectState.Layers(indexispz).Coefficients.SlidingFactors(1) > 0, ProjectState.Layers(indexispz).Coefficients.SlidingFactors(1), 1)
+                    ProjectState.Layers(indexispz).Geometry.PsiMax(1) = IIf(ProjectState.Layers(indexispz).Geometry.PsiMax(1) > 0, ProjectState.Layers(indexispz).Geometry.PsiMax(1), 1)
+                    ProjectState.Layers(indexispz).Geometry.PsiMin(1) = IIf(ProjectState.Layers(indexispz).Geometry.PsiMin(1) > 0, ProjectState.Layers(indexispz).Geometry.PsiMin(1), 1)
 
                     ' DrainedCondition is shared state, reset for each combination from
                     ' CombinationType 1. Every method call in this iteration reads it.
-                    FoundationAnalysis.DrainedCondition = (ProjectState.Layers(indexispz).Coefficients.CombinationType = 1)
+                    FoundationAnalysis.DrainedCondition = (ProjectState.Layers(indexispz).Geometry.Cs = 1)
 
                     Dim qtmx As Single = 0
                     Dim qtmy As Single = 0
                     Dim co As Single
                     Dim ar As Single
-                    If ProjectState.Layers(indexispz).Actions.Vertical <> 0 And ProjectState.Layers(indexispz).Actions.LineLoad = 0 Then
+                    If ProjectState.Layers(indexispz).Parameters.Length <> 0 And ProjectState.Layers(indexispz).Parameters.Ratio = 0 Then
                         ' Eccentricity is moment over vertical load, taken as an absolute value so
                         ' the sign of the moment does not matter; MomentX 50 over Vertical 500
                         ' gives 0.1. This branch runs only with a nonzero vertical load and no
                         ' line load, so the division never has a zero divisor.
-                        qtmx = Math.Abs(ProjectState.Layers(indexispz).Actions.MomentX / ProjectState.Layers(indexispz).Actions.Vertical)
-                        qtmy = Math.Abs(ProjectState.Layers(indexispz).Actions.MomentY / ProjectState.Layers(indexispz).Actions.Vertical)
+                        qtmx = Math.Abs(ProjectState.Layers(indexispz).Parameters.EccX / ProjectState.Layers(indexispz).Parameters.Length)
+                        qtmy = Math.Abs(ProjectState.Layers(indexispz).Parameters.EccY / ProjectState.Layers(indexispz).Parameters.Length)
 
-                        If FoundationAnalysis.Project.Shape = 4 Then
+                        If FoundationAnalysis.Project.bxe = 4 Then
                             ' Gross circular area πB²/4 (B 2 gives 3.14). It is used only as the
                             ' reference for the half-area note below.
                             ar = Math.PI * FoundationAnalysis.Project.B ^ 2 / 4
                             ' For a circular base the two moments combine into one resultant
                             ' eccentricity, held in qtmy, and qtmx is set to 0. Mx 30, My 40 and V
                             ' 500 give 50 / 500 = 0.1.
-                            qtmy = Math.Sqrt(ProjectState.Layers(indexispz).Actions.MomentX ^ 2 + ProjectState.Layers(indexispz).Actions.MomentY ^ 2) / ProjectState.Layers(indexispz).Actions.Vertical
+                            qtmy = Math.Sqrt(ProjectState.Layers(indexispz).Parameters.EccX ^ 2 + ProjectState.Layers(indexispz).Parameters.EccY ^ 2) / ProjectState.Layers(indexispz).Parameters.Length
                             qtmx = 0
                             Dim Rp As Single = FoundationAnalysis.Project.B * 0.5
                             Dim tmax_Tens As Single
                             Dim tmin_Tens As Single
                             'Effetto eccentrico di: Fv Nv Mv
-                            CircularFoundation.TensioneCalcoloCircolare(Rp, ProjectState.Layers(indexispz).Actions.Vertical, ProjectState.Layers(indexispz).Actions.MomentX, ProjectState.Layers(indexispz).Actions.MomentY, tmax_Tens, tmin_Tens, areaEff)
+                            CircularFoundation.TensioneCalcoloCircolare(Rp, ProjectState.Layers(indexispz).Parameters.Length, ProjectState.Layers(indexispz).Parameters.EccX, ProjectState.Layers(indexispz).Parameters.EccY, tmax_Tens, tmin_Tens, areaEff)
                             Di = Math.Max(tmax_Tens, tmin_Tens)
                             areaEff = AreaEfficaceFondazioneCircolare(FoundationAnalysis.Project.B, qtmy)
                             Di = 0
                             ' "If areaEff" is a nonzero test. With a zero effective area Di stays
                             ' 0, and the safety-factor blocks below then keep their placeholder
                             ' text.
-                            If areaEff Then Di = ProjectState.Layers(indexispz).Actions.Vertical / areaEff
+                            If areaEff Then Di = ProjectState.Layers(indexispz).Parameters.Length / areaEff
                         Else
                             ar = BL * LL
-                            Di = TensioneCalcolo(ProjectState.Layers(indexispz).Actions.MomentY, ProjectState.Layers(indexispz).Actions.MomentX, ProjectState.Layers(indexispz).Actions.Vertical, BL, LL)
+                            Di = TensioneCalcolo(ProjectState.Layers(indexispz).Parameters.EccY, ProjectState.Layers(indexispz).Parameters.EccX, ProjectState.Layers(indexispz).Parameters.Length, BL, LL)
                             ' Each side of the effective area loses twice its eccentricity: qtmy
                             ' (from MomentY) shortens BL and qtmx (from MomentX) shortens LL. With
                             ' BL 2.5, LL 3, qtmy 0.1 and qtmx 0.2 the area is 2.3 × 2.6 = 5.98.
                             areaEff = (BL - (2 * qtmy)) * (LL - (2 * qtmx))
                             Di = 0
                             If areaEff Then
-                                Di = ProjectState.Layers(indexispz).Actions.Vertical / areaEff
+                                Di = ProjectState.Layers(indexispz).Parameters.Length / areaEff
                             End If
                         End If
 
@@ -171,14 +171,14 @@ Partial Friend Class CombinationForm
                         ' so only the last one is shown.
                         If ClassTranslate.Translate().CurrentLanguage = StringTable.GetString(29194) AndAlso areaEff < (0.5 * ar) Then
                             StatusLabel2.Visible = True
-                            StatusLabel2.Text = ProjectState.Layers(indexispz).Name & StringTable.GetString(29199) & HelpModule.LookupTranslation(1189, StringTable.GetString(29315)).Replace(StringTable.GetString(32287), Math.Round(areaEff, 2)).Replace(StringTable.GetString(32257), ar)
+                            StatusLabel2.Text = ProjectState.Layers(indexispz).Caption & StringTable.GetString(29199) & HelpModule.LookupTranslation(1189, StringTable.GetString(29315)).Replace(StringTable.GetString(32287), Math.Round(areaEff, 2)).Replace(StringTable.GetString(32257), ar)
                         End If
                     Else
                         ' With a line load, or a zero vertical load, Di is the line load itself,
                         ' plus the survey self weight over B for shape 5. The effective area is
                         ' gross and both eccentricities stay 0.
-                        Di = ProjectState.Layers(indexispz).Actions.LineLoad
-                        If (FoundationAnalysis.Project.Shape = 5) And PileCalculator.CurrentSurvey.HasSelfWeight Then
+                        Di = ProjectState.Layers(indexispz).Parameters.Ratio
+                        If (FoundationAnalysis.Project.bxe = 5) And PileCalculator.CurrentSurvey.HasSelfWeight Then
                             PileCalculator.RilevatoPesoProprio(selfWeight, selfLoad, selfNormal, selfShear)
                             Di = Di + (selfLoad / (FoundationAnalysis.Project.B * 1))
                         End If
@@ -186,58 +186,58 @@ Partial Friend Class CombinationForm
                     End If
 
                     Dim qUP As Single = 0
-                    If SoilData.BaseLayer.WaterDepth < 0 Then
+                    If SoilData.FoundationLayer.WaterDepth < 0 Then
                         ' With a negative WaterDepth the design pressure drops by 10 ×
                         ' |WaterDepth| spread over the effective area and is floored at 0. The
                         ' total, qUP = 10 × |WaterDepth| × areaEff, is kept to reduce the normal
                         ' force in the sliding check. WaterDepth −2 over 6 m² lowers Di by 3.33
                         ' and gives qUP 120. With areaEff 0 the Single division gives infinity,
                         ' and the floor turns Di into 0.
-                        Di = Di - ((Math.Abs(SoilData.BaseLayer.WaterDepth) * 10 / areaEff))
+                        Di = Di - ((Math.Abs(SoilData.FoundationLayer.WaterDepth) * 10 / areaEff))
                         If (Di < 0) Then Di = 0
-                        qUP = (10 * Math.Abs(SoilData.BaseLayer.WaterDepth)) * areaEff
+                        qUP = (10 * Math.Abs(SoilData.FoundationLayer.WaterDepth)) * areaEff
                     End If
 
-                    verticalLoad = ProjectState.Layers(indexispz).Actions.Vertical
+                    verticalLoad = ProjectState.Layers(indexispz).Parameters.Length
                     ' Horizontal resultant of the two components; 30 and 40 give 50. It goes to
                     ' the Hansen, Meyerhof and Vesic calls, while Brinch-Hansen gets the
                     ' components.
-                    horizontalLoad = Math.Sqrt(ProjectState.Layers(indexispz).Actions.HorizontalX ^ 2 + ProjectState.Layers(indexispz).Actions.HorizontalY ^ 2)
+                    horizontalLoad = Math.Sqrt(ProjectState.Layers(indexispz).Parameters.OffsetValue ^ 2 + ProjectState.Layers(indexispz).Parameters.Slope ^ 2)
 
-                    If FoundationAnalysis.Project.DrainageType = 2 Then
+                    If FoundationAnalysis.Project.bxp = 2 Then
                         ' Design cohesion for punching and for every method comes from the base
                         ' layer's Cohesion. It is divided by UndrainedFactor when DrainageType is
                         ' 2 and by CohesionFactor otherwise; 20 / 1.25 gives 16.
-                        PunzonamentoNyc = SoilData.BaseLayer.Cohesion / ProjectState.Layers(indexispz).Coefficients.UndrainedFactor
+                        PunzonamentoNyc = SoilData.FoundationLayer.Cohesion / ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali
                     Else
-                        PunzonamentoNyc = SoilData.BaseLayer.Cohesion / ProjectState.Layers(indexispz).Coefficients.CohesionFactor
+                        PunzonamentoNyc = SoilData.FoundationLayer.Cohesion / ProjectState.Layers(indexispz).Geometry.Sisma
                     End If
                     ' Design friction angle is atan(tan φ / PhiFactor) converted back to degrees.
                     ' φ 30° with factor 1.25 gives atan(0.5774 / 1.25) ≈ 24.79°.
-                    d = Math.Atan(Math.Tan(ProjectState.MathHelper.TrafGrRad(SoilData.BaseLayer.FrictionAngle)) / ProjectState.Layers(indexispz).Coefficients.PhiFactor)
+                    d = Math.Atan(Math.Tan(ProjectState.MathHelper.TrafGrRad(SoilData.FoundationLayer.FrictionAngle)) / ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale)
                     d = d * (180 / Math.PI)
 
                     ' Excluded combinations get no LoadCases entry. The factor clamps and design
                     ' parameters above have still been applied to them.
-                    If ProjectState.Layers(indexispz).Actions.Excluded = 0 Then
+                    If ProjectState.Layers(indexispz).Parameters.Kh = 0 Then
                         indexArrayLimite += 1
                         ' indexArrayLimite counts only included combinations, so LoadCases indices
                         ' are 1-based and can differ from the combination indices. ReDim Preserve
                         ' keeps the earlier entries and drops any left over from a longer previous
                         ' run.
                         ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite)
-                        FoundationAnalysis.LoadCases(indexArrayLimite).Index = ProjectState.Layers(indexispz).Coefficients.CombinationType
+                        FoundationAnalysis.LoadCases(indexArrayLimite).Index = ProjectState.Layers(indexispz).Geometry.Cs
                         ' Punching fills IsActive, Factor and Factor2 of the new entry through its
                         ' arguments.
-                        ProjectState.BearingSoil.Punzonamento(cdrGamma, d, PunzonamentoNyc, SoilData.BaseLayer.ElasticModulus, SoilData.BaseLayer.PoissonRatio, FoundationAnalysis.Project.D, BL, FoundationAnalysis.Project.l, FoundationAnalysis.LoadCases(indexArrayLimite).IsActive, FoundationAnalysis.LoadCases(indexArrayLimite).Factor, FoundationAnalysis.LoadCases(indexArrayLimite).Factor2)
-                        Dim lcdrPunzVerific As Single = ProjectState.Layers(indexispz).Coefficients.PhiFactor
+                        ProjectState.BearingSoil.Punzonamento(cdrGamma, d, PunzonamentoNyc, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.Project.D, BL, FoundationAnalysis.Project.l, FoundationAnalysis.LoadCases(indexArrayLimite).IsActive, FoundationAnalysis.LoadCases(indexArrayLimite).Factor, FoundationAnalysis.LoadCases(indexArrayLimite).Factor2)
+                        Dim lcdrPunzVerific As Single = ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale
                         Dim lcdrPunzVerifiPunzonamento As Single
-                        If FoundationAnalysis.Project.DrainageType = 2 Then
-                            lcdrPunzVerifiPunzonamento = ProjectState.Layers(indexispz).Coefficients.UndrainedFactor
+                        If FoundationAnalysis.Project.bxp = 2 Then
+                            lcdrPunzVerifiPunzonamento = ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali
                         Else
-                            lcdrPunzVerifiPunzonamento = ProjectState.Layers(indexispz).Coefficients.CohesionFactor
+                            lcdrPunzVerifiPunzonamento = ProjectState.Layers(indexispz).Geometry.Sisma
                         End If
-                        Dim lcdrPunzVerifiRiaffioramento As Single = ProjectState.Layers(indexispz).Coefficients.SlidingFactors(1)
+                        Dim lcdrPunzVerifiRiaffioramento As Single = ProjectState.Layers(indexispz).Geometry.PsiMin(1)
 
                         Dim baseFriction As Single = 0
                         Dim baseAdhesion As Single = 0
@@ -245,7 +245,7 @@ Partial Friend Class CombinationForm
 
                         Dim PunzonamentoGeom, cdrSlittamentoGeom As Single
                         Dim baseLength, Domega As Single
-                        If FoundationAnalysis.Project.Shape = 5 Then
+                        If FoundationAnalysis.Project.bxe = 5 Then
                             ' For shape 5 the check is made per unit length: LL and the effective
                             ' area use a length of 1. No transverse force goes to the sliding
                             ' check.
@@ -273,8 +273,8 @@ Partial Friend Class CombinationForm
                             ' normal and tangential parts by the base angle. With Domega 0, cos is
                             ' 1 and sin is 0, so the tangential force is only the self-weight
                             ' shear. The uplift is subtracted only from the normal part.
-                            PunzonamentoGeom = embNormal + ((ProjectState.Layers(indexispz).Actions.LineLoad * baseLength) - qUP) * Math.Cos(Domega)
-                            cdrSlittamentoGeom = embShear + ProjectState.Layers(indexispz).Actions.LineLoad * baseLength * Math.Sin(Domega)
+                            PunzonamentoGeom = embNormal + ((ProjectState.Layers(indexispz).Parameters.Ratio * baseLength) - qUP) * Math.Cos(Domega)
+                            cdrSlittamentoGeom = embShear + ProjectState.Layers(indexispz).Parameters.Ratio * baseLength * Math.Sin(Domega)
 
                         Else
                             ' BL and LL are reassigned here and in the shape 5 branch, and they
@@ -287,39 +287,39 @@ Partial Friend Class CombinationForm
                             ' shapes; shape 5 sends 0 for both.
                             baseFriction = FoundationAnalysis.Project.BaseFriction
                             baseAdhesion = FoundationAnalysis.Project.BaseAdhesion
-                            PunzonamentoGeom = ProjectState.Layers(indexispz).Actions.Vertical - qUP
-                            cdrSlittamentoGeom = ProjectState.Layers(indexispz).Actions.HorizontalX
-                            Slittamento = ProjectState.Layers(indexispz).Actions.HorizontalY
+                            PunzonamentoGeom = ProjectState.Layers(indexispz).Parameters.Length - qUP
+                            cdrSlittamentoGeom = ProjectState.Layers(indexispz).Parameters.OffsetValue
+                            Slittamento = ProjectState.Layers(indexispz).Parameters.Slope
                         End If
-                        CollassoSlittamento(PunzonamentoGeom, lcdrPunzVerific, lcdrPunzVerifiPunzonamento, lcdrPunzVerifiRiaffioramento, cdrSlittamentoGeom, Slittamento, qtmy, qtmx, SoilData.Layers(1).FrictionAngle, FoundationAnalysis.State.SlidingShear, SoilData.Layers(1).UnitWeight, FoundationAnalysis.State.SlidingNormal, FoundationAnalysis.State.ResistancePercent, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientX, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientY, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientZ, FoundationAnalysis.LoadCases(indexArrayLimite).Details.IsValid, co, BL, LL, FoundationAnalysis.Project.DrainageType, areaEff, baseFriction, baseAdhesion)
+                        CollassoSlittamento(PunzonamentoGeom, lcdrPunzVerific, lcdrPunzVerifiPunzonamento, lcdrPunzVerifiRiaffioramento, cdrSlittamentoGeom, Slittamento, qtmy, qtmx, SoilData.Layer(1).FrictionAngle, FoundationAnalysis.State.SlidingShear, SoilData.Layer(1).UnitWeight, FoundationAnalysis.State.SlidingNormal, FoundationAnalysis.State.ResistancePercent, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientX, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientY, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientZ, FoundationAnalysis.LoadCases(indexArrayLimite).Details.IsValid, co, BL, LL, FoundationAnalysis.Project.bxp, areaEff, baseFriction, baseAdhesion)
                         ' Height receives the friction angle and Slope the unit weight of layer 1.
                         ' Readers of Details must take these fields with those meanings.
-                        FoundationAnalysis.LoadCases(indexArrayLimite).Details.Height = SoilData.Layers(1).FrictionAngle
+                        FoundationAnalysis.LoadCases(indexArrayLimite).Details.Height = SoilData.Layer(1).FrictionAngle
                         FoundationAnalysis.LoadCases(indexArrayLimite).Details.Shear = FoundationAnalysis.State.SlidingShear
-                        FoundationAnalysis.LoadCases(indexArrayLimite).Details.Slope = SoilData.Layers(1).UnitWeight
+                        FoundationAnalysis.LoadCases(indexArrayLimite).Details.Slope = SoilData.Layer(1).UnitWeight
                         FoundationAnalysis.LoadCases(indexArrayLimite).Details.Normal = FoundationAnalysis.State.SlidingNormal
                         FoundationAnalysis.LoadCases(indexArrayLimite).Details.Span = FoundationAnalysis.State.ResistancePercent
 
                         FoundationAnalysis.LoadCases(indexArrayLimite).Details.Caption = HelpModule.LookupTranslation(761, StringTable.GetString(32465))
                         ' The sliding caption starts as the fail text and turns to pass when
                         ' CoefficientZ reaches SlidingFactors(1); equality passes.
-                        If FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientZ >= ProjectState.Layers(indexispz).Coefficients.SlidingFactors(1) Then FoundationAnalysis.LoadCases(indexArrayLimite).Details.Caption = HelpModule.LookupTranslation(760, StringTable.GetString(32152))
+                        If FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientZ >= ProjectState.Layers(indexispz).Geometry.PsiMin(1) Then FoundationAnalysis.LoadCases(indexArrayLimite).Details.Caption = HelpModule.LookupTranslation(760, StringTable.GetString(32152))
 
                         ' Strata is cut back to the single slot 0 before any method appends, so
                         ' strata from an earlier run of the same case do not survive. Slot 0
                         ' itself is never filled here.
                         ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(0)
 
-                        FoundationAnalysis.LoadCases(indexArrayLimite).Name = ProjectState.Layers(indexispz).Name
+                        FoundationAnalysis.LoadCases(indexArrayLimite).Name = ProjectState.Layers(indexispz).Caption
 
                         ' GroundType 1 runs the soil methods and 2 the rock methods. Any other
                         ' value adds no strata beyond slot 0.
-                        If FoundationAnalysis.Project.GroundType = 1 Then
+                        If FoundationAnalysis.Project.bxt = 1 Then
                             ' Richards runs only when Kh is positive, the combination is drained,
                             ' SeismicMode is 1 and the design friction angle is positive.
                             ' Otherwise the Hansen group runs in its place. The conditions use
                             ' And, so all of them are evaluated.
-                            If FoundationAnalysis.State.SeismicKh > 0 And FoundationAnalysis.DrainedCondition And FoundationAnalysis.State.SeismicMode = 1 And d > 0 Then
+                            If FoundationAnalysis.State.bvy > 0 And FoundationAnalysis.DrainedCondition And FoundationAnalysis.State.bvx = 1 And d > 0 Then
                                 '-------------- metodo di Richards
                                 Dim outter As Integer
                                 ' Each method appends one slot at upper bound + 1, so the first
@@ -327,15 +327,15 @@ Partial Friend Class CombinationForm
                                 ' of these blocks.
                                 outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                 ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                ProjectState.BearingRichards.A_Richards(FoundationAnalysis.BearingPressure, cdrGamma, d, PunzonamentoNyc, BL, DL, Di, strGAMMAD, strGAMMAFINITADOWN, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, Limit, Pes_YD1)
+                                ProjectState.BearingRichards.A_Richards(FoundationAnalysis.BearingPressure, cdrGamma, d, PunzonamentoNyc, BL, DL, Di, strGAMMAD, strGAMMAFINITADOWN, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, Limit, Pes_YD1)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(32183)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                 ' Thickness and Cohesion on a stratum hold the eccentricities qtmy
                                 ' and qtmx, and SettlementMax holds the design pressure Di.
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
@@ -351,7 +351,7 @@ Partial Friend Class CombinationForm
                                     ' rounded to 2 places. 600 / 200 gives 3.00, which passes
                                     ' against a bearing factor of 2.3. A tie also passes.
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = HelpModule.LookupTranslation(760, StringTable.GetString(32152))
                                     Else
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = HelpModule.LookupTranslation(761, StringTable.GetString(32465))
@@ -360,7 +360,7 @@ Partial Friend Class CombinationForm
                                 ' Admissible load is computed even when Di is 0: limit pressure
                                 ' over bearing factor, so 600 / 2.3 gives 260.87. The clamp above
                                 ' keeps the divisor positive.
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                             Else
                                 '---------------metodo di Hansen
@@ -368,28 +368,28 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Hansen(cdrGamma, FoundationAnalysis.Project.Shape, FoundationAnalysis.State.GroundAcceleration, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicMode, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.InertiaFactor, criticalLabel, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, PunzonamentoNyc, d, FoundationAnalysis.Project.LoadMode, qtmx, qtmy, verticalLoad, horizontalLoad, FoundationAnalysis.Project.CalcMethod, BL, LL, DL, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Hansen(cdrGamma, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, criticalLabel, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmx, qtmy, verticalLoad, horizontalLoad, FoundationAnalysis.Project.bxl, BL, LL, DL, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31308)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Cohesion = qtmx
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = StringTable.GetString(31327)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
                                     If Di > 0 Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr2
                                         Else
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr3
                                         End If
                                     End If
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                                 End If
 
@@ -398,15 +398,15 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Terzaghi(cdrGamma, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.Project.Shape, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.SeismicMode, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, PunzonamentoNyc, d, BL, FoundationAnalysis.BearingPressure, DL, LL, FoundationAnalysis.Project.LoadMode, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Terzaghi(cdrGamma, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.bvx, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, PunzonamentoNyc, d, BL, FoundationAnalysis.BearingPressure, DL, LL, FoundationAnalysis.Project.bxn, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31331)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Cohesion = qtmx
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
@@ -416,13 +416,13 @@ Partial Friend Class CombinationForm
                                     ' only when Di is negative.
                                     If Di Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr2
                                         Else
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr3
                                         End If
                                     End If
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                                 End If
 
@@ -431,28 +431,28 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Meyerhof(cdrGamma, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.Project.Shape, FoundationAnalysis.State.GroundAcceleration, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.InertiaFactor, FoundationAnalysis.State.SeismicMode, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, criticalLabel, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.CalcMethod, BL, LL, DL, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Meyerhof(cdrGamma, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, criticalLabel, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.bxl, BL, LL, DL, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31235)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Cohesion = qtmx
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = StringTable.GetString(31327)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
                                     If Di Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr2
                                         Else
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr3
                                         End If
                                     End If
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                                 End If
 
@@ -461,28 +461,28 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Vesic(cdrGamma, FoundationAnalysis.Project.Shape, SoilData.BaseLayer.ElasticModulus, SoilData.BaseLayer.PoissonRatio, FoundationAnalysis.State.GroundAcceleration, FoundationAnalysis.State.SeismicMode, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.InertiaFactor, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, criticalLabel, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.LoadMode, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.Project.CalcMethod, BL, LL, FoundationAnalysis.Project.D, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Vesic(cdrGamma, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, criticalLabel, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.Project.bxl, BL, LL, FoundationAnalysis.Project.D, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31285)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Cohesion = qtmx
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = StringTable.GetString(31327)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
                                     If Di Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr2
                                         Else
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr3
                                         End If
                                     End If
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                                 End If
 
@@ -492,28 +492,28 @@ Partial Friend Class CombinationForm
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
 
-                                    ProjectState.BearingSoil.A_Brich_Hansen_Ec8(cdrGamma, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.GroundAcceleration, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.State.SeismicMode, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.Shape, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.InertiaFactor, PunzonamentoNyc, d, FoundationAnalysis.Project.LoadMode, qtmy, qtmx, verticalLoad, ProjectState.Layers(indexispz).Actions.HorizontalX, ProjectState.Layers(indexispz).Actions.HorizontalY, FoundationAnalysis.Project.CalcMethod, BL, LL, DL, Limit, Pes_YD1, 0)
+                                    ProjectState.BearingSoil.A_Brich_Hansen_Ec8(cdrGamma, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmy, qtmx, verticalLoad, ProjectState.Layers(indexispz).Parameters.OffsetValue, ProjectState.Layers(indexispz).Parameters.Slope, FoundationAnalysis.Project.bxl, BL, LL, DL, Limit, Pes_YD1, 0)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31450)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Cohesion = qtmx
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = StringTable.GetString(31327)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
                                     If Di Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                        If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr2
                                         Else
                                             FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr3
                                         End If
                                     End If
-                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                    FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                                 End If
                             End If '---------------- fine metodo di Hansen
@@ -525,19 +525,19 @@ Partial Friend Class CombinationForm
                                 Dim outter As Integer
                                 outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                 ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                ProjectState.BearingSoil.A_Meyerhof_Hanna(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, layerThickness, layerGamma, layerGammaSat, layerPhi, layerCohesion, layerUndrained, SoilData.BaseLayer.WaterDepth, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.Project.D, Limit, ProjectState.Layers(indexispz).Coefficients.PhiFactor, ProjectState.Layers(indexispz).Coefficients.CohesionFactor, ProjectState.Layers(indexispz).Coefficients.UndrainedFactor, Pes_YD1)
+                                ProjectState.BearingSoil.A_Meyerhof_Hanna(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, layerThickness, layerGamma, layerGammaSat, layerPhi, layerCohesion, layerUndrained, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.Project.D, Limit, ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale, ProjectState.Layers(indexispz).Geometry.Sisma, ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali, Pes_YD1)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31378)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = 0
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = 0
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = 0
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = 0
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = StringTable.GetString(31327)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
                                 If Di Then
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                         ' These fallback texts are given inline, while lcdr2 and
                                         ' lcdr3 were looked up with an empty fallback. The two
                                         ' kinds of text differ only when the lookup falls back.
@@ -546,37 +546,37 @@ Partial Friend Class CombinationForm
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = HelpModule.LookupTranslation(761, StringTable.GetString(32465))
                                     End If
                                 End If
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                             End If
-                        ElseIf FoundationAnalysis.Project.GroundType = 2 Then '<- ROCCIA
+                        ElseIf FoundationAnalysis.Project.bxt = 2 Then '<- ROCCIA
 
                             If FoundationAnalysis.UseDepthFactors Then
                                 Dim outter As Integer
                                 outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                 ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.State.SeismicMode, fractureLabel, FoundationAnalysis.Project.WaterMode, FoundationAnalysis.Project.D, FoundationAnalysis.Project.WaterLevel, LL, BL, PunzonamentoNyc, d, SoilData.BaseLayer.UnitWeight, SoilData.BaseLayer.ElasticModulus, SoilData.BaseLayer.PoissonRatio, SoilData.BaseLayer.RockIndex, Limit, Pes_YD1)
+                                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, fractureLabel, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, LL, BL, PunzonamentoNyc, d, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Limit, Pes_YD1)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31608)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Cohesion = qtmx
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = StringTable.GetString(31327)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
                                 If Di Then
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr2
                                     Else
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr3
                                     End If
                                 End If
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
 
                             End If
@@ -588,28 +588,28 @@ Partial Friend Class CombinationForm
                                 ' fractureLabel is refreshed from the same lookup before this
                                 ' call.
                                 fractureLabel = HelpModule.LookupTranslation(1030, StringTable.GetString(30066))
-                                ProjectState.BearingRock.Terzaghi_Roccia(cdrGamma, FoundationAnalysis.Project.WaterMode, FoundationAnalysis.Project.D, FoundationAnalysis.Project.WaterLevel, False, FoundationAnalysis.State.SeismicMode, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, LL, BL, PunzonamentoNyc, fractureLabel, d, SoilData.BaseLayer.UnitWeight, SoilData.BaseLayer.ElasticModulus, SoilData.BaseLayer.PoissonRatio, SoilData.BaseLayer.RockIndex, Limit, Pes_YD1, crt, 0, 0)
+                                ProjectState.BearingRock.Terzaghi_Roccia(cdrGamma, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, False, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, LL, BL, PunzonamentoNyc, fractureLabel, d, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Limit, Pes_YD1, crt, 0, 0)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(26560)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.Cohesion = PunzonamentoNyc
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState = limitResult
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SettlementMax = Di
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedWeight = SoilData.BaseLayer.SaturatedWeight
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.BaseLayer.UnitWeight
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.SaturatedUnitWeight
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.UnitWeight = SoilData.FoundationLayer.UnitWeight
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Thickness = qtmy
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Cohesion = qtmx
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = StringTable.GetString(31327)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = StringTable.GetString(31327)
                                 If Di Then
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor = Math.Round(limitResult.LimitPressure / Di, 2)
-                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Coefficients.BearingFactors(1) Then
+                                    If FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMax(1) Then
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr2
                                     Else
                                         FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.VerificationText = lcdr3
                                     End If
                                 End If
-                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Coefficients.BearingFactors(1)
+                                FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                             End If
                         End If

@@ -35,14 +35,14 @@ Partial Class CombinationForm
             ' triggers the message. The edited value is left in the cell; the message only warns.
             If (ValRT <> 0 And ValRL <> 0) Then
                 RisAtt = Math.Abs(ValRT / ValRL)
-                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.Overhang
+                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
                 If (LungFaseScelta - (2 * RisAtt) <= 0) Then
                     MessageBox.Show(HelpModule.LookupTranslation(940, StringTable.GetString(39244)) & StringTable.GetString(39182) & Format(RisAtt, StringTable.GetString(39217)) & Environment.NewLine & HelpModule.LookupTranslation(941, StringTable.GetString(39220)) & Format(LungFaseScelta, StringTable.GetString(39217)), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             End If
         ElseIf C = 6 Then 'Dim 2 larghezza
-            Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.Overhang
+            Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
             ValRT = AppUtilities.ValR(Convert.ToString(SecondGrid.Item(R, C)))
             ValRL = AppUtilities.ValR(Convert.ToString(SecondGrid.Item(R, 4)))
 
@@ -65,8 +65,8 @@ Partial Class CombinationForm
             End If
 
             If Ok = 1 Then
-                Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.Overhang
-                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.Overhang
+                Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
+                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
 
                 ' The pressure is recomputed only when column 3 holds zero or non-numeric text, so
                 ' a value the user typed is kept. The call passes columns 6, 5 and 4 in that
@@ -111,12 +111,12 @@ Partial Class CombinationForm
             ' With CodeIndex 0 the check cannot be cleared: it is forced back to checked and
             ' TitleText is shown. With CodeIndex 5 the check state chooses column 8: 2.3 when
             ' unchecked, 1.8 when checked.
-            If FoundationAnalysis.State.CodeIndex = 0.0 Then
+            If FoundationAnalysis.State.bvx = 0.0 Then
                 DetailGrid.SetCellCheck(DetailGrid.Row, 2, C1.Win.FlexGrid.CheckEnum.Checked)
 
                 MessageBox.Show(TitleText, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
-            If FoundationAnalysis.State.CodeIndex = 5.0 Then
+            If FoundationAnalysis.State.bvx = 5.0 Then
 
                 If DetailGrid.GetCellCheck(DetailGrid.Row, 2) = C1.Win.FlexGrid.CheckEnum.Unchecked Then
                     DetailGrid.Item(DetailGrid.Row, 8) = CStr(2.3)
@@ -157,7 +157,7 @@ Partial Class CombinationForm
 
                 MainGrid.Item(i, 1) = FoundationAnalysis.LoadCases(i).Name
 
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.HorizontalLimit / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.HorizontalLimit / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 2)
 
                 MainGrid.Item(i, 2) = ValS
 
@@ -166,10 +166,10 @@ Partial Class CombinationForm
                 ValS = FoundationAnalysis.LoadCases(i).Details.Angle
                 MainGrid.Item(i, 4) = ValS
 
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.MomentX / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.MomentX / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
 
                 MainGrid.Item(i, 5) = ValS
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.MomentY / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.MomentY / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
 
                 MainGrid.Item(i, 6) = ValS
                 If FoundationAnalysis.LoadCases(i).Details.SafetyFactor <> 0 Then
@@ -237,11 +237,11 @@ Partial Class CombinationForm
 
                     QlimOutGrid.Item(k, 2) = FoundationAnalysis.LoadCases(i).Strata(n).Label
 
-                    QlimOutGrid.Item(k, 3) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 3) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
 
-                    QlimOutGrid.Item(k, 4) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.DesignPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 4) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.DesignPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
 
-                    QlimOutGrid.Item(k, 5) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.BasePressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 5) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.BasePressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
 
                     QlimOutGrid.Item(k, 6) = FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor
 
@@ -263,19 +263,19 @@ Partial Class CombinationForm
 
                     QlimOutGrid.Item(k, 8) = StringCalc.ToString()
 
-                    QlimOutGrid.Item(k, 9) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.Settlement / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 9) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.Settlement / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.GetString(34392))
 
                     ' Tecnico mode picks the row with the lowest limit pressure and Imperiale mode
                     ' picks the lowest safety factor. In any other mode aa and RifS stay 0, so no
                     ' row is highlighted and slot 0 is assigned to itself.
-                    If ProjectState.ModeCode = ProjectState.UnitMisE.Tecnico Then
+                    If ProjectState.ModeCode = ProjectState.UnitUserE.S_TECNICO Then
                         If (FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure < _footingWidth) Then
                             _footingWidth = FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure
                             RifS = i
                             kb = n
                             aa = k
                         End If
-                    ElseIf ProjectState.ModeCode = ProjectState.UnitMisE.Imperiale Then
+                    ElseIf ProjectState.ModeCode = ProjectState.UnitUserE.S_IMPERIALE Then
                         If (AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor) < rul) Then
                             If AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor) <> 0 Then
                                 rul = FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor
@@ -327,12 +327,12 @@ Partial Class CombinationForm
                 ' Count must fall between 1 and the stratum upper bound before it is used as an
                 ' index. The status text is written only for a positive limit pressure.
                 If FoundationAnalysis.LoadCases(0).Count > 0 And FoundationAnalysis.LoadCases(0).Count <= FoundationAnalysis.LoadCases(0).Strata.GetUpperBound(0) Then
-                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).Result.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).Result.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                     If L21 > 0 Then
                         StringCalc = New StringBuilder(FoundationAnalysis.LoadCases(0).Name & StringTable.GetString(33149))
                         StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(945, StringTable.GetString(33050)) & StringTable.GetString(33027) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).Label & StringTable.GetString(33149))
-                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(128, StringTable.GetString(36453)) & StringTable.GetString(36390) & Format(L21, StringTable.GetString(34392)) & StringTable.GetString(33149) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureLabel)
-                        MyServices.Forms.FoundationForm.StatusText.Text = StringCalc.ToString
+                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(128, StringTable.GetString(36453)) & StringTable.GetString(36390) & Format(L21, StringTable.GetString(34392)) & StringTable.GetString(33149) & ProjectState.UnitConversions(ProjectState.UserUnit).dct)
+                        My.Forms.MDIForm1.TextBox3.Text = StringCalc.ToString
                     End If
                 End If
             End If
@@ -362,7 +362,7 @@ Partial Class CombinationForm
         If ProjectState.UserUnit = ProjectState.UnitUserE.S_IMPERIALE Then
             _scaleFactor = 0.001356F
         Else
-            _scaleFactor = ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
+            _scaleFactor = ProjectState.UnitConversions(ProjectState.UserUnit).dcw
         End If
 
         For i = 1 To ProjectState.Layers.GetUpperBound(0)
@@ -372,32 +372,32 @@ Partial Class CombinationForm
             ControllaCoeffcienti(i)
 
             SecondGrid.Item(i, 1) = Convert.ToString(i)
-            SecondGrid.Item(i, 2) = ProjectState.Layers(i).Name
-            SecondGrid.Item(i, 3) = Convert.ToString(ProjectState.Layers(i).Loads.Pressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
-            SecondGrid.Item(i, 4) = Convert.ToString(ProjectState.Layers(i).Loads.Force / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
-            SecondGrid.Item(i, 5) = Convert.ToString(ProjectState.Layers(i).Loads.MomentX / _scaleFactor)
-            SecondGrid.Item(i, 6) = Convert.ToString(ProjectState.Layers(i).Loads.MomentY / _scaleFactor)
-            SecondGrid.Item(i, 7) = Convert.ToString(ProjectState.Layers(i).Loads.ShearX / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
-            SecondGrid.Item(i, 8) = Convert.ToString(ProjectState.Layers(i).Loads.ShearY / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
+            SecondGrid.Item(i, 2) = ProjectState.Layers(i).Caption
+            SecondGrid.Item(i, 3) = Convert.ToString(ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+            SecondGrid.Item(i, 4) = Convert.ToString(ProjectState.Layers(i).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
+            SecondGrid.Item(i, 5) = Convert.ToString(ProjectState.Layers(i).Parameters.EccX / _scaleFactor)
+            SecondGrid.Item(i, 6) = Convert.ToString(ProjectState.Layers(i).Parameters.EccY / _scaleFactor)
+            SecondGrid.Item(i, 7) = Convert.ToString(ProjectState.Layers(i).Parameters.OffsetValue / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
+            SecondGrid.Item(i, 8) = Convert.ToString(ProjectState.Layers(i).Parameters.Slope / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
             ' Active must hold integer text; Integer.Parse throws otherwise.
-            SecondGrid.SetData(i, 9, Integer.Parse(ProjectState.Layers(i).Loads.Active))
+            SecondGrid.SetData(i, 9, Integer.Parse(ProjectState.Layers(i).Parameters.Kh))
 
             'Coefficienti 
             DetailGrid.Item(i, 1) = Convert.ToString(i)
 
-            If FoundationAnalysis.State.CodeIndex <> 0 Then
-                If ProjectState.Layers(i).Coefficients.CheckState = 1 Or ProjectState.Layers(i).Coefficients.CheckState = 2 Then
-                    DetailGrid.SetCellCheck(i, 2, ProjectState.Layers(i).Coefficients.CheckState)
+            If FoundationAnalysis.State.bvx <> 0 Then
+                If ProjectState.Layers(i).Geometry.Cs = 1 Or ProjectState.Layers(i).Geometry.Cs = 2 Then
+                    DetailGrid.SetCellCheck(i, 2, ProjectState.Layers(i).Geometry.Cs)
                 End If
             End If
 
-            DetailGrid.Item(i, 3) = Convert.ToString(ProjectState.Layers(i).Coefficients.PermanentFactor)
-            DetailGrid.Item(i, 4) = Convert.ToString(ProjectState.Layers(i).Coefficients.VariableFactor)
-            DetailGrid.Item(i, 5) = Convert.ToString(ProjectState.Layers(i).Coefficients.SeismicFactor)
-            DetailGrid.Item(i, 6) = Convert.ToString(ProjectState.Layers(i).Coefficients.BearingFactor)
-            DetailGrid.Item(i, 7) = Convert.ToString(ProjectState.Layers(i).Coefficients.SlidingFactor)
-            DetailGrid.Item(i, 8) = Convert.ToString(ProjectState.Layers(i).Coefficients.BearingFactors(1))
-            DetailGrid.Item(i, 9) = Convert.ToString(ProjectState.Layers(i).Coefficients.SlidingFactors(1))
+            DetailGrid.Item(i, 3) = Convert.ToString(ProjectState.Layers(i).Geometry.PesoProprioStrutturale)
+            DetailGrid.Item(i, 4) = Convert.ToString(ProjectState.Layers(i).Geometry.Sisma)
+            DetailGrid.Item(i, 5) = Convert.ToString(ProjectState.Layers(i).Geometry.PermanentiStrutturali)
+            DetailGrid.Item(i, 6) = Convert.ToString(ProjectState.Layers(i).Geometry.PermanentiNonStrutturali_G2)
+            DetailGrid.Item(i, 7) = Convert.ToString(ProjectState.Layers(i).Geometry.Accidentale)
+            DetailGrid.Item(i, 8) = Convert.ToString(ProjectState.Layers(i).Geometry.PsiMax(1))
+            DetailGrid.Item(i, 9) = Convert.ToString(ProjectState.Layers(i).Geometry.PsiMin(1))
         Next
     End Sub
 
@@ -411,26 +411,26 @@ Partial Class CombinationForm
         If ProjectState.Layers Is Nothing Then Exit Sub
         ' In Visual Basic, comparing with Nothing also matches an empty string, so both get the
         ' default name.
-        If ProjectState.Layers(index).Name = Nothing Then ProjectState.Layers(index).Name = StringTable.GetString(36714)
+        If ProjectState.Layers(index).Caption = Nothing Then ProjectState.Layers(index).Caption = StringTable.GetString(36714)
 
-        If ProjectState.Layers(index).Coefficients.PermanentFactor <= 0.1 Then ProjectState.Layers(index).Coefficients.PermanentFactor = 1
-        If ProjectState.Layers(index).Coefficients.VariableFactor <= 0 Then ProjectState.Layers(index).Coefficients.VariableFactor = 1
-        If ProjectState.Layers(index).Coefficients.SeismicFactor <= 0 Then ProjectState.Layers(index).Coefficients.SeismicFactor = 1
-        If ProjectState.Layers(index).Coefficients.BearingFactor <= 1 Then ProjectState.Layers(index).Coefficients.BearingFactor = 1
-        If ProjectState.Layers(index).Coefficients.SlidingFactor <= 1 Then ProjectState.Layers(index).Coefficients.SlidingFactor = 1
+        If ProjectState.Layers(index).Geometry.PesoProprioStrutturale <= 0.1 Then ProjectState.Layers(index).Geometry.PesoProprioStrutturale = 1
+        If ProjectState.Layers(index).Geometry.Sisma <= 0 Then ProjectState.Layers(index).Geometry.Sisma = 1
+        If ProjectState.Layers(index).Geometry.PermanentiStrutturali <= 0 Then ProjectState.Layers(index).Geometry.PermanentiStrutturali = 1
+        If ProjectState.Layers(index).Geometry.PermanentiNonStrutturali_G2 <= 1 Then ProjectState.Layers(index).Geometry.PermanentiNonStrutturali_G2 = 1
+        If ProjectState.Layers(index).Geometry.Accidentale <= 1 Then ProjectState.Layers(index).Geometry.Accidentale = 1
         ' When the array is Nothing or has no index 1, it is resized to indexes 0..1, keeping
         ' index 0, and index 1 is set to 1.
         Try
-            If ProjectState.Layers(index).Coefficients.BearingFactors(1) <= 1 Then ProjectState.Layers(index).Coefficients.BearingFactors(1) = 1
+            If ProjectState.Layers(index).Geometry.PsiMax(1) <= 1 Then ProjectState.Layers(index).Geometry.PsiMax(1) = 1
         Catch ex As Exception
-            ReDim Preserve ProjectState.Layers(index).Coefficients.BearingFactors(1)
-            ProjectState.Layers(index).Coefficients.BearingFactors(1) = 1
+            ReDim Preserve ProjectState.Layers(index).Geometry.PsiMax(1)
+            ProjectState.Layers(index).Geometry.PsiMax(1) = 1
         End Try
         Try
-            If ProjectState.Layers(index).Coefficients.SlidingFactors(1) <= 1 Then ProjectState.Layers(index).Coefficients.SlidingFactors(1) = 1
+            If ProjectState.Layers(index).Geometry.PsiMin(1) <= 1 Then ProjectState.Layers(index).Geometry.PsiMin(1) = 1
         Catch ex As Exception
-            ReDim Preserve ProjectState.Layers(index).Coefficients.SlidingFactors(1)
-            ProjectState.Layers(index).Coefficients.SlidingFactors(1) = 1
+            ReDim Preserve ProjectState.Layers(index).Geometry.PsiMin(1)
+            ProjectState.Layers(index).Geometry.PsiMin(1) = 1
         End Try
 
     End Sub

@@ -25,40 +25,40 @@ Partial Friend Class CombinationForm
     ReDim ProjectState.Layers(Nd)
 
     For I = 1 To ProjectState.Layers.GetUpperBound(0)
-      ProjectState.Layers(I).Parameters.Index = CShort(I)
+      ProjectState.Layers(I).Parameters.Kind = CShort(I)
       ProjectState.Layers(I).Caption = Convert.ToString(SecondGrid(I, 2)).Trim
       ' Grid values are in the user's units and are stored after multiplying by the unit factors.
       ' Eccentricities use _scaleFactor instead.
-      ProjectState.Layers(I).Parameters.Load = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 3))) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
-      ProjectState.Layers(I).Parameters.LoadX = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 4))) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+      ProjectState.Layers(I).Parameters.Ratio = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 3))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+      ProjectState.Layers(I).Parameters.Length = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 4))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
       ProjectState.Layers(I).Parameters.EccX = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 5))) * _scaleFactor
       ProjectState.Layers(I).Parameters.EccY = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 6))) * _scaleFactor
-      ProjectState.Layers(I).Parameters.LoadY = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 7))) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-      ProjectState.Layers(I).Parameters.LoadZ = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 8))) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+      ProjectState.Layers(I).Parameters.OffsetValue = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 7))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+      ProjectState.Layers(I).Parameters.Slope = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 8))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
       ' An empty cell, a Nothing cell or non-numeric text all end with Code = 0, the last two
       ' through the Catch.
       Try
         If SecondGrid.GetData(I, 9).ToString.Length > 0 Then
-          ProjectState.Layers(I).Parameters.Code = CShort(CInt(SecondGrid.GetData(I, 9)))
+          ProjectState.Layers(I).Parameters.Kh = CShort(CInt(SecondGrid.GetData(I, 9)))
         Else
-          ProjectState.Layers(I).Parameters.Code = 0
+          ProjectState.Layers(I).Parameters.Kh = 0
         End If
 
       Catch ex As Exception
-        ProjectState.Layers(I).Parameters.Code = 0
+        ProjectState.Layers(I).Parameters.Kh = 0
       End Try
 
-      ProjectState.Layers(I).Geometry.Concordant = CShort(Val(DetailGrid.GetCellCheck(I, 2)))    'vedi combinazione generica
-      ProjectState.Layers(I).Geometry.DKx = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 3)))
-      ProjectState.Layers(I).Geometry.DKy = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 4)))
-      ProjectState.Layers(I).Geometry.Gamma = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 5)))
-      ProjectState.Layers(I).Geometry.GammaSta = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 6)))
-      ProjectState.Layers(I).Geometry.GammaSism = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 7)))
+      ProjectState.Layers(I).Geometry.Cs = CShort(Val(DetailGrid.GetCellCheck(I, 2)))    'vedi combinazione generica
+      ProjectState.Layers(I).Geometry.PesoProprioStrutturale = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 3)))
+      ProjectState.Layers(I).Geometry.Sisma = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 4)))
+      ProjectState.Layers(I).Geometry.PermanentiStrutturali = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 5)))
+      ProjectState.Layers(I).Geometry.PermanentiNonStrutturali_G2 = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 6)))
+      ProjectState.Layers(I).Geometry.Accidentale = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 7)))
       ' GammaA(1) and Psi(1) are written after Initialize, so the grid values are the ones left in
       ' place.
       ProjectState.Layers(I).Geometry.Initialize()
-      ProjectState.Layers(I).Geometry.GammaA(1) = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 8)))
-      ProjectState.Layers(I).Geometry.Psi(1) = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 9)))
+      ProjectState.Layers(I).Geometry.PsiMax(1) = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 8)))
+      ProjectState.Layers(I).Geometry.PsiMin(1) = AppUtilities.ValR(Convert.ToString(DetailGrid(I, 9)))
 
     Next I
   End Sub
@@ -246,7 +246,7 @@ Partial Friend Class CombinationForm
       For J = 1 To n
         scarto1 = Convert.ToString(SecondGrid(J, 2)).ToUpper
         If scarto1.IndexOf("G1") >= 0 Or scarto1.IndexOf("g (permanenti)") >= 0 Then
-          FoundationAnalysis.State.SeismicMode = 3
+          FoundationAnalysis.State.bvx = 3
           DetailGrid(0, 2) = HelpModule.LookupTranslation(950, "Attenzione: Impostato il tipo di suolo a D") & Environment.NewLine & ProjectState.Parentesi("Verificare analisi batter variabile con la profondità")
         End If
       Next J
@@ -292,7 +292,7 @@ Partial Friend Class CombinationForm
         End If
       Next J
 
-      If FoundationAnalysis.State.SeismicMode = 1 And FoundationAnalysis.State.PermanentLoad = 0 Then
+      If FoundationAnalysis.State.bvx = 1 And FoundationAnalysis.State.PermanentLoad = 0 Then
         MessageBox.Show("Le azioni non sono definite correttamente (Manca G1?)", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
       End If
 
@@ -391,7 +391,7 @@ Partial Friend Class CombinationForm
   ''' </summary>
   Public Sub GoSub_ADDFG22(I As Integer, DiscreccaG As Integer, DiscreccaK As Double, DKx0 As Double, DKy0 As Double, gamma0 As Double, gammaSfav_Sta As Double, gammaSfav_Sism As Double, gammaSfav_A As Double, psi0 As Double)
     DetailGrid(I, 1) = CStr(I)
-    If FoundationAnalysis.State.SeismicMode <> 0 Then
+    If FoundationAnalysis.State.bvx <> 0 Then
       If DiscreccaK = 1 Then
         DetailGrid.SetCellCheck(I, 2, C1.Win.FlexGrid.CheckEnum.Checked)
       Else
@@ -463,13 +463,13 @@ Partial Friend Class CombinationForm
       ' Finds the first layer whose cumulative thickness exceeds depth D, comparing at 2 decimals.
       ' If the loop runs past the last layer, the index is clamped to it.
       For n = 1 To FoundationAnalysis.LayerCount
-        Dpp += SoilData.Layers(n).Thickness
+        Dpp += SoilData.Layer(n).Thickness
         If Math.Round(Dpp, 2) > Math.Round(FoundationAnalysis.Project.D, 2) Then
           Exit For
         End If
       Next
       If n > FoundationAnalysis.LayerCount Then n = FoundationAnalysis.LayerCount
-      Nsd = SoilData.Layers(n).Cohesion
+      Nsd = SoilData.Layer(n).Cohesion
       bdelta = benta                 'Add per calcolo attrito angolo trave parete
     End If
     If Tgl = 2 Then bdelta = 0.0F

@@ -279,7 +279,7 @@ Partial Friend Class CombinationForm
 
         QlimOutGrid(0, 9) =
             HelpModule.LookupTranslation(949, StringTable.erp(54745)) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcx)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).Label4)
 
 
         GridHelpers.Flex_HeaderGriglia(MainGrid, TextAlignEnum.CenterCenter, 80)
@@ -341,10 +341,10 @@ Partial Friend Class CombinationForm
         OpzioniAnalisiText()
 
         ' Only 1 and 0 are handled. Other bwv values leave both menu items as designed.
-        If FoundationAnalysis.Project.bwv = 1 Then
+        If FoundationAnalysis.Project.CalcMethod = 1 Then
             WeightedMeanItem.CheckState = CheckState.Checked
             ClassicMethodItem.Checked = False
-        ElseIf FoundationAnalysis.Project.bwv = 0 Then
+        ElseIf FoundationAnalysis.Project.CalcMethod = 0 Then
             WeightedMeanItem.CheckState = CheckState.Unchecked
             ClassicMethodItem.Checked = True
         End If

@@ -51,12 +51,12 @@ Partial Friend Class CombinationForm
         flgPeso = False
 
         'apro relazione di calcolo
-        ReportPrinter = New Dormeto.Report.ClassPrintReport
-        ReportPrinter.SelectedLanguage = ClassTranslate.Translate.CurrentLanguage
-        ReportPrinter.IndiceClear()
-        ReportPrinter.showForm(FormWindowState.Maximized)
-        ReportPrinter.SelectedLanguage = ClassTranslate.Translate.CurrentLanguage
-        Dim myTX = ReportPrinter.getTxTextControl
+        ReportHelpers.ReportPrinter = New Dormeto.Report.ClassPrintReport
+        ReportHelpers.ReportPrinter.SelectedLanguage = ClassTranslate.Translate.CurrentLanguage
+        ReportHelpers.ReportPrinter.IndiceClear()
+        ReportHelpers.ReportPrinter.showForm(FormWindowState.Maximized)
+        ReportHelpers.ReportPrinter.SelectedLanguage = ClassTranslate.Translate.CurrentLanguage
+        Dim myTX = ReportHelpers.ReportPrinter.getTxTextControl
 
         ' ReadAndSelect lets the user select and copy report text but not edit it.
         myTX.EditMode = TXTextControl.EditMode.ReadAndSelect

@@ -121,11 +121,11 @@ Partial Class CedimentDiffForm
                 ' Layers stack downward from Cohesion. Each rectangle starts at Cohesion minus the
                 ' running thickness. Thicknesses 2 and 3 under Cohesion 10 give layers starting at
                 ' 8 and 5.
-                For j = 1 To UBound(SoilData.Colore(k).Colore_P)
+                For j = 1 To UBound(SoilData.Stratigraphies(k).Layers)
 
-                    sopra = sopra + SoilData.Colore(k).Colore_P(j).Spessore
+                    sopra = sopra + SoilData.Stratigraphies(k).Layers(j).Thickness
 
-                    _viewer.DwRect(MeshGeometry.CurrentState.Quotatura(i).UnitWeight, MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Quotatura(i).Cohesion - sopra, MeshGeometry.CurrentState.Quotatura(i).FrictionAngle, MeshGeometry.CurrentState.Quotatura(i).Depth, SoilData.Colore(k).Colore_P(j).Spessore, SoilData.Colore(k).Colore_P(j).Colore, SoilData.Colore(k).Colore_P(j).Tipo_Linea_Acad, 0)
+                    _viewer.DwRect(MeshGeometry.CurrentState.Quotatura(i).UnitWeight, MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Quotatura(i).Cohesion - sopra, MeshGeometry.CurrentState.Quotatura(i).FrictionAngle, MeshGeometry.CurrentState.Quotatura(i).Depth, SoilData.Stratigraphies(k).Layers(j).Thickness, SoilData.Stratigraphies(k).Layers(j).dkr, SoilData.Stratigraphies(k).Layers(j).dla, 0)
                 Next
             Next
         End If

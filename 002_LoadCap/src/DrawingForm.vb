@@ -116,7 +116,7 @@ Friend Class DrawingForm
         ReDim SoilData.dke.dkj(0)
         Dim group As New PileCalculator.PileGroup(0.6F, 12.0F, 1.0F, 1.0F, 1, Color.Gray.ToArgb(), False, 1.0F, 1.0F, 1.0F, 1.0F, 0.0F, 200.0F)
         PileCalculator.CurrentSurvey = New PileCalculator.FoundationSurvey(18.0F, group, False, 45.0F, 0.0F, "", New PileCalculator.WaterFlow(0.1F, 0.001F))
-        With ProjectState.SoilData
+        With ProjectState.Accelerogram
             ReDim .Thicknesses(0)
             ReDim .del(0)
             .Count = 0
@@ -127,7 +127,7 @@ Friend Class DrawingForm
         ProjectState.Factors.Inizialized()
         MapColorRenderer.LegendX = 0
         MapColorRenderer.LegendY = 0
-        With My.Forms.FoundationForm.gct
+        With My.Forms.MDIForm1.TextBox3
             .Text = HelpModule.LookupTranslation(1003, StringTable.erp(2424))
             SeismicParameters.Parametri_Sismici_AzzeraVariabili()
             ReinforcementModule.ReinforcedInit()
@@ -171,10 +171,10 @@ Friend Class DrawingForm
             MeshGeometry.CurrentState.cca(0).Initialize()
             ReDim MeshGeometry.CurrentState.ccb(0)
             MeshGeometry.CurrentState.ccb(0).Initialize()
-            ReDim SoilData.dki(1)
-            ReDim SoilData.dki(1).dln(0)
+            ReDim SoilData.Stratigraphies(1)
+            ReDim SoilData.Stratigraphies(1).Layers(0)
             ReDim MeshGeometry.CurrentState.ccf(0)
-            SoilData.dkh = 1
+            SoilData.CurrentIndex = 1
             MapColorRenderer.LegendY = 0
             MeshGeometry.CurrentState.ccc.cat = 0
             MeshGeometry.CurrentState.ccc.cau = 0
@@ -185,7 +185,7 @@ Friend Class DrawingForm
             MapColorRenderer.LegendY = 0
             FoundationAnalysis.Project.B = 0
             FoundationAnalysis.Project.l = 0
-            SoilData.dkf.dkx = 0
+            SoilData.FoundationLayer.WaterDepth = 0
             FoundationAnalysis.Project.bxt = 1
             FoundationAnalysis.UseGroundwater = False
             FoundationAnalysis.UseFriction = False
@@ -199,14 +199,14 @@ Friend Class DrawingForm
             FoundationAnalysis.UseShapeFactors = True
             FoundationAnalysis.UseDepthFactors = True
             FoundationAnalysis.UseSoilLayers = True
-            ProjectState.Foundation.daz.czy = 0
-            ProjectState.Foundation.daz.dam = 0
+            ProjectState.Foundation.Footing.Width = 0
+            ProjectState.Foundation.Footing.Stress = 0
             ' LevelBlocks is resized again here, so two blocks with empty levels remain after the
             ' earlier resize.
             ReDim ProjectState.LevelBlocks(1)
             ReDim ProjectState.LevelBlocks(1).Levels(0)
             ReDim SoilData.Layer(0)
-            My.Forms.FoundationForm.Updatecontrol(My.Forms.FoundationForm.fxe)
+            My.Forms.FoundationForm.Updatecontrol(My.Forms.MDIForm1.MainRibbon)
         End With
     End Sub
 
@@ -241,7 +241,7 @@ Friend Class DrawingForm
             If page.Tag = code Then
                 Dim pageIndex As Integer = page.TabIndex
                 DockingTab.SelectedTab = page
-                My.Forms.FoundationForm.gdl.SelectedIndex = 0
+                My.Forms.MDIForm1.DockingTabMain2.SelectedIndex = 0
             End If
         Next
     End Sub
@@ -608,7 +608,7 @@ err_Canvas_Paint_Refresh:
         ' finds layer 2 and y1 = -2 exactly finds none.
         For K = 1 To FoundationAnalysis.LayerCount
             X = n1
-            n1 = X - SoilData.Layer(K).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            n1 = X - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             If y1 > n1 And y1 < X Then
                 A = K
                 Exit For
@@ -624,8 +624,8 @@ err_Canvas_Paint_Refresh:
             ReDim Preserve SoilData.dke.dkj(FoundationAnalysis.LayerCount)
             SoilData.Layer(A) = SoilData.Layer(A)
             SoilData.Layer(A + 1) = SoilData.Layer(A)
-            SoilData.Layer(A).dky = (X - y1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            SoilData.Layer(A + 1).dky = (y1 - n1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            SoilData.Layer(A).Thickness = (X - y1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            SoilData.Layer(A + 1).Thickness = (y1 - n1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             ' Layers after the split move down one place and are taken from Q, so none is read
             ' after being overwritten.
             For K = A + 2 To FoundationAnalysis.LayerCount
@@ -638,7 +638,7 @@ err_Canvas_Paint_Refresh:
             FoundationAnalysis.LayerCount = FoundationAnalysis.LayerCount + 1
             ReDim Preserve SoilData.Layer(FoundationAnalysis.LayerCount)
             SoilData.Layer(FoundationAnalysis.LayerCount) = Q(FoundationAnalysis.LayerCount - 1)
-            SoilData.Layer(FoundationAnalysis.LayerCount).dky = n1 - y1
+            SoilData.Layer(FoundationAnalysis.LayerCount).Thickness = n1 - y1
         Else
             ' y1 above the top of the profile or exactly on a boundary lands here and nothing is
             ' added.
@@ -650,9 +650,9 @@ err_Canvas_Paint_Refresh:
         ' down each layer.
         ReDim ProjectState.PointCoords(FoundationAnalysis.LayerCount)
         For L = 1 To FoundationAnalysis.LayerCount
-            n2 = n2 - SoilData.Layer(L).dky
-            ProjectState.PointCoords(L).X = FoundationAnalysis.Profile.XCoordinates(FoundationAnalysis.Profile.PointCount)
-            ProjectState.PointCoords(L).Y = CSng(n2 + SoilData.Layer(L).dky * 0.5)
+            n2 = n2 - SoilData.Layer(L).Thickness
+            ProjectState.PointCoords(L).X = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
+            ProjectState.PointCoords(L).Y = CSng(n2 + SoilData.Layer(L).Thickness * 0.5)
         Next
 
         'sistemo nuovamente tutti i valori dell'intervallo degli strati
@@ -675,7 +675,7 @@ err_Canvas_Paint_Refresh:
         For K = 1 To FoundationAnalysis.LayerCount
 
             X = n1
-            n1 = X - SoilData.Layer(K).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            n1 = X - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             If y1 > n1 And y1 < X Then
                 A = K
                 Exit For
@@ -709,7 +709,7 @@ err_Canvas_Paint_Refresh:
         A = 0
         For K = 1 To FoundationAnalysis.LayerCount
             Y7 = n1
-            n1 = Y7 - SoilData.Layer(K).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            n1 = Y7 - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             If y1 > n1 And y1 < Y7 Then
                 A = K
                 Exit For
@@ -740,7 +740,7 @@ err_Canvas_Paint_Refresh:
         For K = 1 To FoundationAnalysis.LayerCount
 
             X1 = x2
-            x2 = X1 - SoilData.Layer(K).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            x2 = X1 - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             If y1 > x2 And y1 < X1 Then
                 a = K
                 Exit For
@@ -752,9 +752,9 @@ err_Canvas_Paint_Refresh:
             ' The prompt shows the thickness divided by ddc and the answer is multiplied back;
             ' with ddc 100 an answer of 2.5 stores 250. Val yields 0 for text it cannot read, so a
             ' cancelled or non-numeric answer fails the X > 0 test and keeps the old thickness.
-            X = CSng(Val(Replace(InputBox(HelpModule.LookupTranslation(490, ""), My.Application.Info.Title, CStr(SoilData.Layer(a).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)), StringTable.erp(14030), StringTable.erp(14028))))
+            X = CSng(Val(Replace(InputBox(HelpModule.LookupTranslation(490, ""), My.Application.Info.Title, CStr(SoilData.Layer(a).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)), StringTable.erp(14030), StringTable.erp(14028))))
             If X > 0 Then
-                SoilData.Layer(a).dky = X * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                SoilData.Layer(a).Thickness = X * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             End If
             Canvas_Paint_Refresh()
         End If
@@ -815,7 +815,7 @@ err_Canvas_Paint_Refresh:
                 Case StringTable.erp(14277)
                     NumTmp = NumTmp + 1
                     ReDim Preserve SoilData.Layer(NumTmp)
-                    SoilData.Layer(NumTmp).dky = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).Thickness = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(14335)
                     SoilData.Layer(NumTmp).dla = Trim(Temp_Valore)
                 Case StringTable.erp(14315)
@@ -832,24 +832,24 @@ err_Canvas_Paint_Refresh:
                             SoilData.Layer(NumTmp).dld = 2
                     End Select
                 Case StringTable.erp(12924)
-                    SoilData.Layer(NumTmp).dlc = CShort(Val(Temp_Valore))
+                    SoilData.Layer(NumTmp).SptBlows = CShort(Val(Temp_Valore))
                 Case StringTable.erp(12855)
                 Case StringTable.erp(13071)
-                    SoilData.Layer(NumTmp).dkt = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).UnitWeight = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(13090)
-                    SoilData.Layer(NumTmp).dku = CSng(Val(Temp_Valore))
+                    SoilData.Layer(NumTmp).SaturatedUnitWeight = CSng(Val(Temp_Valore))
                 Case StringTable.erp(13299)
-                    SoilData.Layer(NumTmp).dks = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).FrictionAngle = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(13287)
-                    SoilData.Layer(NumTmp).dkv = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).Cohesion = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(13294)
-                    SoilData.Layer(NumTmp).dkw = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).UndrainedCohesion = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(13209)
-                    SoilData.Layer(NumTmp).e = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).ElasticModulus = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(13188)
                     SoilData.Layer(NumTmp).dko = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(15915)
-                    SoilData.Layer(NumTmp).dli = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).PoissonRatio = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(16085)
                     SoilData.Layer(NumTmp).dlb = Temp_Valore
             End Select
@@ -861,7 +861,7 @@ err_Canvas_Paint_Refresh:
         FoundationAnalysis.LayerCount = CShort(UBound(SoilData.Layer))
         C = 0
         For i = 1 To CShort(UBound(SoilData.Layer))
-            C = C + SoilData.Layer(i).dky
+            C = C + SoilData.Layer(i).Thickness
             ' And binds tighter than Or, so a layer gets a generated colour when it has no image
             ' file and no colour, or whenever there are more than 20 layers.
             If IO.File.Exists(SoilData.Layer(i).dla) = False And SoilData.Layer(i).dkr = 0 Or FoundationAnalysis.LayerCount > 20 Then
@@ -898,10 +898,10 @@ err_Canvas_Paint_Refresh:
         ' half the total thickness C; layers of 3 and 5 give 4 on each side.
         If FoundationAnalysis.Profile.PointCount = 0 Then
             FoundationAnalysis.Project.B = 2
-            FoundationAnalysis.SlopeGeometry.bwb = C / 2
-            FoundationAnalysis.SlopeGeometry.bwc = C / 2
-            FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.XCoordinates, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
-            ProjectState.Maxmin(FoundationAnalysis.Profile.XCoordinates, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
+            FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = C / 2
+            FoundationAnalysis.SlopeGeometry.SlopeLengthRight = C / 2
+            FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
+            ProjectState.Maxmin(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
             CentraZoom(TargetObject, ProjectState.MaxX, ProjectState.MinX, ProjectState.MaxY, ProjectState.MinY, ProjectState.ZoomLevel)
         End If
         Exit Sub
@@ -1145,11 +1145,11 @@ err_Open_Prova_Penetrometrica:
             If PileCalculator.CurrentSurvey.Description Is Nothing Then PileCalculator.CurrentSurvey.Description = ""
             WriteLine(1, PileCalculator.CurrentSurvey.Description)
             For K = 1 To numerostrati
-                WriteLine(1, SoilData.Layer(K).dkt)
-                WriteLine(1, SoilData.Layer(K).dku)
-                WriteLine(1, SoilData.Layer(K).dks)
-                WriteLine(1, SoilData.Layer(K).dkv)
-                WriteLine(1, SoilData.Layer(K).dkw)
+                WriteLine(1, SoilData.Layer(K).UnitWeight)
+                WriteLine(1, SoilData.Layer(K).SaturatedUnitWeight)
+                WriteLine(1, SoilData.Layer(K).FrictionAngle)
+                WriteLine(1, SoilData.Layer(K).Cohesion)
+                WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
                 WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(SoilData.Layer(K).dkr)))
                 WriteLine(1, SoilData.Layer(K).dla)
                 If SoilData.Layer(K).dlb Is Nothing Then SoilData.Layer(K).dlb = ""
@@ -1159,11 +1159,11 @@ err_Open_Prova_Penetrometrica:
 
             WriteLine(1, FoundationAnalysis.LayerCount)
             For K = 1 To numerostrati
-                WriteLine(1, SoilData.Layer(K).dkt)
-                WriteLine(1, SoilData.Layer(K).dku)
-                WriteLine(1, SoilData.Layer(K).dks)
-                WriteLine(1, SoilData.Layer(K).dkv)
-                WriteLine(1, SoilData.Layer(K).dkw)
+                WriteLine(1, SoilData.Layer(K).UnitWeight)
+                WriteLine(1, SoilData.Layer(K).SaturatedUnitWeight)
+                WriteLine(1, SoilData.Layer(K).FrictionAngle)
+                WriteLine(1, SoilData.Layer(K).Cohesion)
+                WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
                 WriteLine(1, SoilData.Layer(K).dkr)
                 WriteLine(1, SoilData.Layer(K).dla)
                 WriteLine(1, SoilData.Layer(K).dlb)
@@ -1172,7 +1172,7 @@ err_Open_Prova_Penetrometrica:
         End If
         WriteLine(1, StringTable.erp(14623))
         ' The water flag is 2 when a water depth is set and 0 otherwise.
-        If SoilData.dkf.dkx <> 0 Then VarT = 2 Else VarT = 0
+        If SoilData.FoundationLayer.WaterDepth <> 0 Then VarT = 2 Else VarT = 0
         WriteLine(1, VarT)
         ' At least two seismic points must exist.
         WriteLine(1, ProjectState.SeismicPoints(1).X, ProjectState.SeismicPoints(1).Y)
@@ -1194,7 +1194,7 @@ err_Open_Prova_Penetrometrica:
         ' Writes the largest cye among the layers, or 0 when none is above 0.
         For IK1 = 1 To CShort(UBound(ProjectState.Layers))
 
-            If (ProjectState.Layers(IK1).Parameters.cye > x) Then x = ProjectState.Layers(IK1).Parameters.cye
+            If (ProjectState.Layers(IK1).Parameters.Ratio > x) Then x = ProjectState.Layers(IK1).Parameters.Ratio
         Next IK1
         WriteLine(1, x, PileCalculator.CurrentSurvey.BaseUpper)
         WriteLine(1, StringTable.erp(14778))
@@ -1262,7 +1262,7 @@ err_Open_Prova_Penetrometrica:
                 End Try
             End If
 
-            My.Forms.FoundationForm.gct.Text = StringTable.erp(8740) + file_manegiabile_con_slope + StringTable.erp(8740) + VoC
+            My.Forms.MDIForm1.TextBox3.Text = StringTable.erp(8740) + file_manegiabile_con_slope + StringTable.erp(8740) + VoC
         ElseIf IO.File.Exists(file_manegiabile_con_slope) = False Then
             ' When the program is missing, the user may open a page in the default browser
             ' instead.
@@ -1375,25 +1375,25 @@ err_Open_Prova_Penetrometrica:
                         FoundationAnalysis.Project.bxl = CShort(Val(ValTemp))
 
                     Case 5
-                        FoundationAnalysis.State.bvs.bux = AppUtilities.ValR(ValTemp)
+                        FoundationAnalysis.State.GeometryAlt.Offset = AppUtilities.ValR(ValTemp)
 
                     Case 6
-                        SoilData.Layer(1).dky = AppUtilities.ValR(ValTemp)
+                        SoilData.Layer(1).Thickness = AppUtilities.ValR(ValTemp)
 
                     Case 7
-                        SoilData.Layer(1).dkt = AppUtilities.ValR(ValTemp)
+                        SoilData.Layer(1).UnitWeight = AppUtilities.ValR(ValTemp)
 
                     Case 8
-                        SoilData.Layer(1).dks = AppUtilities.ValR(ValTemp)
+                        SoilData.Layer(1).FrictionAngle = AppUtilities.ValR(ValTemp)
 
                     Case 9
-                        SoilData.Layer(1).dkv = AppUtilities.ValR(ValTemp)
+                        SoilData.Layer(1).Cohesion = AppUtilities.ValR(ValTemp)
 
                     Case 10
-                        SoilData.Layer(1).e = AppUtilities.ValR(ValTemp)
+                        SoilData.Layer(1).ElasticModulus = AppUtilities.ValR(ValTemp)
 
                     Case 11
-                        SoilData.Layer(1).dli = AppUtilities.ValR(ValTemp)
+                        SoilData.Layer(1).PoissonRatio = AppUtilities.ValR(ValTemp)
 
                 End Select
             End While
@@ -1401,14 +1401,14 @@ err_Open_Prova_Penetrometrica:
 
             ' The single layer gets a fixed colour, and its dli and dky are copied into dkf.
             SoilData.Layer(1).dkr = &HC0FFC0
-            With SoilData.dkf
-                .dli = SoilData.Layer(1).dli
-                .dky = SoilData.Layer(1).dky
+            With SoilData.FoundationLayer
+                .PoissonRatio = SoilData.Layer(1).PoissonRatio
+                .Thickness = SoilData.Layer(1).Thickness
             End With
-            FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.XCoordinates, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
+            FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
 
             ProjectState.ZoomLevel = 0
-            ProjectState.Maxmin(FoundationAnalysis.Profile.XCoordinates, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
+            ProjectState.Maxmin(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
             CentraZoom((TargetObject), ProjectState.MaxX, ProjectState.MinX, ProjectState.MaxY, ProjectState.MinY, ProjectState.ZoomLevel)
             ProjectState.PreviousZoom = ProjectState.ZoomLevel
             ProjectState.Init(True)
@@ -1509,7 +1509,7 @@ err_Open_Prova_Penetrometrica:
 
         With My.Forms.FoundationForm
             ' The status bar shows the cursor coordinates, then the offset from profile point 3.
-            .gcs.Text = CStr(Math.Round(PtX, 2)) & " " & CStr(Math.Round(PtY, 2)) & StringTable.erp(22019) & CStr(Math.Round(PtX - FoundationAnalysis.Profile.XCoordinates(3), 2)) & " " & CStr(Math.Round(PtY - FoundationAnalysis.Profile.YCoordinates(3), 2))
+            .TextBox2.Text = CStr(Math.Round(PtX, 2)) & " " & CStr(Math.Round(PtY, 2)) & StringTable.erp(22019) & CStr(Math.Round(PtX - FoundationAnalysis.Profile.bwl(3), 2)) & " " & CStr(Math.Round(PtY - FoundationAnalysis.Profile.YCoordinates(3), 2))
         End With
 
         Select Case SectionDrawer.ActiveStyle
@@ -1544,7 +1544,7 @@ err_Open_Prova_Penetrometrica:
                                 ' Y reached at the far side of the profile along that angle; the
                                 ' drag is accepted only while both the cursor and this Y stay
                                 ' below the limit level.
-                                Variabiley_1 = CSng(PtY + (FoundationAnalysis.Profile.XCoordinates(FoundationAnalysis.Profile.PointCount) - FoundationAnalysis.Profile.XCoordinates(1)) * Math.Tan(ProjectState.MathHelper.Rad(Variabiley1)))
+                                Variabiley_1 = CSng(PtY + (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount) - FoundationAnalysis.Profile.bwl(1)) * Math.Tan(ProjectState.MathHelper.Rad(Variabiley1)))
                                 If PtY < (FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex - 1) - 0.1) And Variabiley_1 < FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex - 1) Then
 
                                     WaterTableMoved = True
@@ -1556,7 +1556,7 @@ err_Open_Prova_Penetrometrica:
                                     StartY = CSng(PtY)
                                     ' The angle is written to the layer during the drag, before
                                     ' the mouse is released.
-                                    SoilData.Layer(SelectedLine).dkx = Variabiley1
+                                    SoilData.Layer(SelectedLine).WaterDepth = Variabiley1
                                 Else
                                     ' Out of range: the redraw clears any stale preview and the
                                     ' stored values stay unchanged.
@@ -1569,14 +1569,14 @@ err_Open_Prova_Penetrometrica:
                             ' 1 the first-point branch runs.
                             Case LonArray
                                 Variabiley1 = CSng(Math.Atan((PtY - ProjectState.ProfileSlices(SelectedLine).Points(NumArray).Y) / (ProjectState.ProfileSlices(SelectedLine).Points(NumArray).X - ProjectState.ProfileSlices(SelectedLine).Points(1).X)) * 57.35)
-                                Variabiley_1 = CSng(PtY - (FoundationAnalysis.Profile.XCoordinates(FoundationAnalysis.Profile.PointCount) - FoundationAnalysis.Profile.XCoordinates(1)) * Math.Tan(ProjectState.MathHelper.Rad(Variabiley1)))
+                                Variabiley_1 = CSng(PtY - (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount) - FoundationAnalysis.Profile.bwl(1)) * Math.Tan(ProjectState.MathHelper.Rad(Variabiley1)))
                                 If PtY < FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex - 1) And Variabiley_1 < FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex - 1) Then
                                     WaterTableMoved = True
                                     altezzaMissing = CSng(ProjectState.ProfileSlices(SelectedLine).Points(SelectedPoint).Y - PtY)
                                     TempEntity = DrawingHelpers.VDLine(DrawingCanvas.ActiveDocument, ProjectState.ProfileSlices(SelectedLine).Points(1).X, ProjectState.ProfileSlices(SelectedLine).Points(1).Y + altezzaMissing, ProjectState.ProfileSlices(SelectedLine).Points(LonArray).X, ProjectState.ProfileSlices(SelectedLine).Points(LonArray).Y - altezzaMissing)
                                     TempEntity.Update()
                                     TempEntity.TextString = System.Math.Round(altezzaMissing, 2)
-                                    SoilData.Layer(SelectedLine).dkx = Variabiley1
+                                    SoilData.Layer(SelectedLine).WaterDepth = Variabiley1
                                 Else
                                     Canvas_Paint_Refresh()
                                 End If
@@ -1584,7 +1584,7 @@ err_Open_Prova_Penetrometrica:
                                 Variabilex_1 = altezzaMissing
                             Case NumArray
                                 'se entro all'interno della pole allora è da spostare la piezometrica
-                                Variabiley = PtY - (ProjectState.ProfileSlices(SelectedLine).Points(NumArray).X - ProjectState.ProfileSlices(SelectedLine).Points(1).X) * Math.Tan(ProjectState.MathHelper.Rad(SoilData.Layer(SelectedLine).dkx))
+                                Variabiley = PtY - (ProjectState.ProfileSlices(SelectedLine).Points(NumArray).X - ProjectState.ProfileSlices(SelectedLine).Points(1).X) * Math.Tan(ProjectState.MathHelper.Rad(SoilData.Layer(SelectedLine).WaterDepth))
                                 If PtY < FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex - 1) - 0.1 And Variabiley < FoundationAnalysis.Profile.YCoordinates(2) Then
                                     iconIndex = 9
                                     SetMouseIcon(iconIndex)
@@ -1677,7 +1677,7 @@ err_Open_Prova_Penetrometrica:
 
                     TempEntity.Update()
                     TempEntity.Measurement = True
-                    My.Forms.FoundationForm.gct.Text = Vdist
+                    My.Forms.MDIForm1.TextBox3.Text = Vdist
                     ' Jumps past the triangle lookup so its text does not replace the measurement
                     ' in the status bar.
                     GoTo exMisura
@@ -1697,9 +1697,9 @@ err_Open_Prova_Penetrometrica:
                     PointZ = ProjectState.Triangulator.Zp(PtX, PtY, .a.x, .a.y, .a.z, .b.x, .b.y, .b.z, .c.x, .c.y, .c.z)
                 End With
                 zz = PointZ / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                My.Forms.FoundationForm.gct.Text = StringTable.erp(22479) & Format(zz, "0.0") & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                My.Forms.MDIForm1.TextBox3.Text = StringTable.erp(22479) & Format(zz, "0.0") & ProjectState.UnitConversions(ProjectState.UserUnit).dct
             Else
-                My.Forms.FoundationForm.gct.Text = StringTable.erp(22420) & HelpModule.LookupTranslation(609, "")
+                My.Forms.MDIForm1.TextBox3.Text = StringTable.erp(22420) & HelpModule.LookupTranslation(609, "")
             End If
         End If
 ' VA is updated after every move in every mode.
@@ -1742,7 +1742,7 @@ exMisura:
                 If SelectedPoint = 2 And Not WaterTableMoved And SelectedLine > 0 Then
                     ' A click on the second point without a drag only asks for the angle.
                     D0001007 = HelpModule.LookupTranslation(795, "")
-                    SoilData.Layer(SelectedLine).dkx = AppUtilities.ValR(InputBox(D0001007, My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).dkx)))
+                    SoilData.Layer(SelectedLine).WaterDepth = AppUtilities.ValR(InputBox(D0001007, My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).WaterDepth)))
                     Canvas_Paint_Refresh()
                     WaterTableMoved = False
                     Variabilex_1 = 0
@@ -1753,7 +1753,7 @@ exMisura:
                     If SelectedPoint = 1 Or SelectedPoint = UBound(ProjectState.ProfileSlices(SelectedLine).Points) - 1 Or SelectedPoint = 2 Then
                         'se scelgo una delle pole estreme della piezometrica allora
                         D0001007 = HelpModule.LookupTranslation(795, "")
-                        SoilData.Layer(SelectedLine).dkx = AppUtilities.ValR(InputBox(D0001007, My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).dkx)))
+                        SoilData.Layer(SelectedLine).WaterDepth = AppUtilities.ValR(InputBox(D0001007, My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).WaterDepth)))
                         Canvas_Paint_Refresh()
                         WaterTableMoved = False
                         Variabilex_1 = 0
@@ -1763,13 +1763,13 @@ exMisura:
                         ' The default thickness adds the drag depth. altezzaMissing is cursor Y
                         ' minus point Y, so a layer of 5 dragged down 1.5 gives -1.5 and a default
                         ' of 6.5.
-                        A0 = SoilData.Layer(SelectedLine).dky - Variabilex_1
+                        A0 = SoilData.Layer(SelectedLine).Thickness - Variabilex_1
                         ' A cancelled, zero or negative answer keeps the old thickness.
                         Spessore = AppUtilities.ValR(InputBox(D0001007, My.Application.Info.Title, CStr(A0)))
                         '
                         If Spessore > 0 Then
                             'Modifico il valore di Spessore derivato dall'ulteriore profondità desiderata
-                            SoilData.Layer(SelectedLine).dky = Spessore
+                            SoilData.Layer(SelectedLine).Thickness = Spessore
                         End If
                         Canvas_Paint_Refresh()
                         WaterTableMoved = False
@@ -1780,8 +1780,8 @@ exMisura:
                 If BaseMoved Then
                     ' The drag offset is subtracted only to form the prompt default; the answer
                     ' replaces it. A depth of 2 dragged up 0.5 offers 1.5.
-                    SoilData.dkf.dkx = SoilData.dkf.dkx - Variabilex_1
-                    SoilData.dkf.dkx = AppUtilities.ValR(InputBox(HelpModule.LookupTranslation(371, StringTable.erp(22005)), My.Application.Info.Title, CStr(SoilData.dkf.dkx)))
+                    SoilData.FoundationLayer.WaterDepth = SoilData.FoundationLayer.WaterDepth - Variabilex_1
+                    SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(InputBox(HelpModule.LookupTranslation(371, StringTable.erp(22005)), My.Application.Info.Title, CStr(SoilData.FoundationLayer.WaterDepth)))
                     Canvas_Paint_Refresh()
                     Variabilex_1 = 0
                     BaseMoved = False
@@ -1935,10 +1935,10 @@ exMisura:
                 ' In select mode, a click between profile points 2 and 4 and below the water depth
                 ' dkx opens the colour dialog for that area; ColorTranslator converts between the
                 ' stored OLE colour and the .NET colour.
-                If SoilData.dkf.dkx > 0 Then
+                If SoilData.FoundationLayer.WaterDepth > 0 Then
                     With FoundationAnalysis.Profile
                         If PtX > .XCoordinates(2) And PtX < .XCoordinates(4) Then
-                            If PtY > .YCoordinates(4) And PtY < .YCoordinates(2) - SoilData.dkf.dkx Then
+                            If PtY > .YCoordinates(4) And PtY < .YCoordinates(2) - SoilData.FoundationLayer.WaterDepth Then
                                 colorDialog1.Color = System.Drawing.ColorTranslator.FromOle(ConfigFile.Settings.bss)
                                 colorDialog1.ShowDialog()
                                 ConfigFile.Settings.bss = ColorTranslator.ToOle(colorDialog1.Color)

@@ -68,23 +68,23 @@ Partial Public Class FRM_RILEVATO
         Try
             ' If any conversion in this block throws, the exception is swallowed. The fields after
             ' the failing one keep their previous values, and the rest of the method still runs.
-            FoundationAnalysis.Project.B = AppUtilities.ValR(Me.Text_Base_Inferiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-            FoundationAnalysis.Project.B1 = 0.0#
-            FoundationAnalysis.Project.h = AppUtilities.ValR(Me.Text_Altezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+            FoundationAnalysis.Project.B = AppUtilities.ValR(Me.Text_Base_Inferiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            FoundationAnalysis.Project.bxc = 0.0#
+            FoundationAnalysis.Project.bxr = AppUtilities.ValR(Me.Text_Altezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
-            PileCalculator.CurrentSurvey.Vertices(1).X = AppUtilities.ValR(Me.TB_CoordV1x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-            PileCalculator.CurrentSurvey.Vertices(1).Y = AppUtilities.ValR(Me.TB_CoordV1y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+            PileCalculator.CurrentSurvey.Vertices(1).X = AppUtilities.ValR(Me.TB_CoordV1x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(1).Y = AppUtilities.ValR(Me.TB_CoordV1y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
-            PileCalculator.CurrentSurvey.Vertices(2).X = AppUtilities.ValR(Me.TB_CoordV2x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-            PileCalculator.CurrentSurvey.Vertices(2).Y = AppUtilities.ValR(Me.TB_CoordV2y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+            PileCalculator.CurrentSurvey.Vertices(2).X = AppUtilities.ValR(Me.TB_CoordV2x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(2).Y = AppUtilities.ValR(Me.TB_CoordV2y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
-            PileCalculator.CurrentSurvey.Vertices(3).X = AppUtilities.ValR(Me.TB_CoordV3x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-            PileCalculator.CurrentSurvey.Vertices(3).Y = AppUtilities.ValR(Me.TB_CoordV3y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+            PileCalculator.CurrentSurvey.Vertices(3).X = AppUtilities.ValR(Me.TB_CoordV3x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(3).Y = AppUtilities.ValR(Me.TB_CoordV3y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
-            PileCalculator.CurrentSurvey.Vertices(4).X = AppUtilities.ValR(Me.TB_CoordV4x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-            PileCalculator.CurrentSurvey.Vertices(4).Y = AppUtilities.ValR(Me.TB_CoordV4y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+            PileCalculator.CurrentSurvey.Vertices(4).X = AppUtilities.ValR(Me.TB_CoordV4x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(4).Y = AppUtilities.ValR(Me.TB_CoordV4y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
-            FoundationAnalysis.Project.l = AppUtilities.ValR(Me.TbLunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+            FoundationAnalysis.Project.l = AppUtilities.ValR(Me.TbLunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         Catch ex As Exception
         End Try
 
@@ -111,23 +111,23 @@ Partial Public Class FRM_RILEVATO
             FoundationAnalysis.MinOffsetRight = 0
         End If
         With PileCalculator.CurrentSurvey
-            .BaseUpper = AppUtilities.ValR(Me.Text_Base_Superiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+            .BaseUpper = AppUtilities.ValR(Me.Text_Base_Superiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             ' This runs after the freeform override, so in freeform mode Reserved2 holds the
             ' computed V1–V4 distance, not the typed lower base.
             .Reserved2 = FoundationAnalysis.Project.B
-            .Reserved1 = FoundationAnalysis.Project.h
-            .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForcePerVolume
+            .Reserved1 = FoundationAnalysis.Project.bxr
+            .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
             .Hydraulics.Pcar = AppUtilities.ValR(Me.Tb_Portata.Text)
             .Description = Me.TbDescrizione.Text
             .FrictionAngle = AppUtilities.ValR(Me.TbAngAttr.Text)
-            .Cohesion = AppUtilities.ValR(Me.TbCoesione.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).Pressure
+            .Cohesion = AppUtilities.ValR(Me.TbCoesione.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             .IsChecked = Me.OptionCheckBox.Checked
 
             With .Piles
-                .dia = AppUtilities.ValR(Me.Tb_Diametro.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-                .lun = AppUtilities.ValR(Me.Tb_Lunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-                .inteasseIX = AppUtilities.ValR(Me.Tb_IX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-                .inteasseIZ = AppUtilities.ValR(Me.Tb_Iz.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+                .dia = AppUtilities.ValR(Me.Tb_Diametro.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .lun = AppUtilities.ValR(Me.Tb_Lunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .inteasseIX = AppUtilities.ValR(Me.Tb_IX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .inteasseIZ = AppUtilities.ValR(Me.Tb_Iz.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
                 .GRIGLIAPALI = Me.OptionsComboBox.SelectedIndex
                 PileCalculator.CurrentSurvey.Hydraulics.permeabilita = AppUtilities.ValR(Me.Tb_permeabilita.Text)
                 .singolipali = Me.PolesActiveCheckBox.Checked
@@ -143,8 +143,8 @@ Partial Public Class FRM_RILEVATO
 
 
                 .CriterioColoreBack = Me.ClickablePicture.BackColor.ToArgb()
-                .modulo = AppUtilities.ValR(Me.TbElasticita.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForcePerArea
-                .Carico_Limite_singolo_Palo = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).Force
+                .modulo = AppUtilities.ValR(Me.TbElasticita.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .Carico_Limite_singolo_Palo = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
             End With
         End With
 
@@ -198,32 +198,32 @@ Partial Public Class FRM_RILEVATO
 
 
         '**SETTAGGIO DEGI ATTRIBUTI
-        FoundationAnalysis.Project.Lay_Cols = Me.ColoreFondazPicture.BackColor.ToArgb()
-        FoundationAnalysis.SlopeGeometry.x1 = AppUtilities.ValR(Me.Text1_13.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
-        FoundationAnalysis.SlopeGeometry.y1 = AppUtilities.ValR(Me.Text1_14.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+        FoundationAnalysis.Project.bww = Me.ColoreFondazPicture.BackColor.ToArgb()
+        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(Me.Text1_13.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(Me.Text1_14.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         ' The default of 4.0 applies only when both are non-positive. If just one is non-positive,
         ' it is kept as entered. The 4.0 is already in internal units and is not scaled.
-        If FoundationAnalysis.SlopeGeometry.x1 <= 0 AndAlso FoundationAnalysis.SlopeGeometry.y1 <= 0 Then
-            FoundationAnalysis.SlopeGeometry.y1 = 4.0#
-            FoundationAnalysis.SlopeGeometry.x1 = 4.0#
+        If FoundationAnalysis.SlopeGeometry.SlopeLengthRight <= 0 AndAlso FoundationAnalysis.SlopeGeometry.SlopeLengthLeft <= 0 Then
+            FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = 4.0#
+            FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 4.0#
         End If
         '**FALDA
         FoundationAnalysis.Project.a0 = 0.0#
         ' This is the horizontal offset of each sloping side of a symmetric trapezoid. For
         ' example, B = 10 and BaseUpper = 6 give 2 per side. In freeform mode B is the V1–V4
         ' distance while BaseUpper still comes from the text box.
-        FoundationAnalysis.Project.al_S = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
-        FoundationAnalysis.Project.god = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.bxs = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.bxk = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
 
         FoundationAnalysis.Project.D = 0.0#
         ' Reserved3 is treated as radians and converted to degrees here. For example, 0.5 rad
         ' gives about 28.65°. In trapezoid mode it is 0, so the angle is 0.
-        FoundationAnalysis.Project.al_I = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
-        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.al_I
+        FoundationAnalysis.Project.bxl = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
+        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.bxl
         '**DATI SPINTE
-        If SoilData.Inputs.D_theta <= 0.0# Then SoilData.Inputs.D_theta = 20.0#
+        If SoilData.FoundationLayer.FrictionAngle <= 0.0# Then SoilData.FoundationLayer.FrictionAngle = 20.0#
         FoundationAnalysis.Project.npSpinta = 5
-        FoundationAnalysis.Project.Nst = 1
+        FoundationAnalysis.Project.npSpinta = 1
         FoundationAnalysis.MinOffsetLeft = 0.0#
         FoundationAnalysis.Project.Opz_Input = 1
         If FoundationAnalysis.Project.Opz_Input = 0 AndAlso FoundationAnalysis.Project.a0 = 0.0# Then
@@ -231,15 +231,15 @@ Partial Public Class FRM_RILEVATO
             Return mess
         End If
         '**Falda
-        FoundationAnalysis.Parameters.ALaV = 0.0#
-        FoundationAnalysis.Parameters.ALaVD = 0.0#
+        FoundationAnalysis.Parameters.bwn = 0.0#
+        FoundationAnalysis.Parameters.bwo = 0.0#
         FoundationAnalysis.Parameters.elast = 1
-        If FoundationAnalysis.Parameters.ALaV = 0.0# AndAlso FoundationAnalysis.Parameters.ALaVD = 0.0# Then FoundationAnalysis.Parameters.elast = 0
+        If FoundationAnalysis.Parameters.bwn = 0.0# AndAlso FoundationAnalysis.Parameters.bwo = 0.0# Then FoundationAnalysis.Parameters.elast = 0
         ' Zero is treated as unset, so a stored value of 0 is replaced by green.
-        If FoundationAnalysis.Parameters.Lay_Cols2 = 0 Then FoundationAnalysis.Parameters.Lay_Cols2 = RGB(0, 255, 0)
+        If FoundationAnalysis.Parameters.bwp = 0 Then FoundationAnalysis.Parameters.bwp = RGB(0, 255, 0)
 
         ' The water table level is stored here, but UseGroundwater is set to False just below.
-        SoilData.Inputs.YW = AppUtilities.ValR(Me.TxtFalda.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dimension
+        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(Me.TxtFalda.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         FoundationAnalysis.UseGroundwater = False
         FoundationAnalysis.UseSeismicLoad = False
         FoundationAnalysis.UseCohesion = False
@@ -256,8 +256,8 @@ Partial Public Class FRM_RILEVATO
         '**calcolo dimensioni dalle quote del poligono
         Try
             FoundationAnalysis.Project.B = AppUtilities.ValR(Me.Text_Base_Inferiore.Text)
-            FoundationAnalysis.Project.B1 = 0.0#
-            FoundationAnalysis.Project.h = AppUtilities.ValR(Me.Text_Altezza.Text)
+            FoundationAnalysis.Project.bxc = 0.0#
+            FoundationAnalysis.Project.bxr = AppUtilities.ValR(Me.Text_Altezza.Text)
 
             PileCalculator.CurrentSurvey.Vertices(1).X = AppUtilities.ValR(Me.TB_CoordV1x.Text)
             PileCalculator.CurrentSurvey.Vertices(1).Y = AppUtilities.ValR(Me.TB_CoordV1y.Text)
@@ -292,7 +292,7 @@ Partial Public Class FRM_RILEVATO
         With PileCalculator.CurrentSurvey
             .BaseUpper = AppUtilities.ValR(Me.Text_Base_Superiore.Text)
             .Reserved2 = FoundationAnalysis.Project.B
-            .Reserved1 = FoundationAnalysis.Project.h
+            .Reserved1 = FoundationAnalysis.Project.bxr
             .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text)
 
             .Hydraulics.Pcar = AppUtilities.ValR(Me.Tb_Portata.Text)
@@ -363,25 +363,25 @@ Partial Public Class FRM_RILEVATO
 
 
         '**SETTAGGIO DEGI ATTRIBUTI
-        FoundationAnalysis.Project.Lay_Cols = Me.ColoreFondazPicture.BackColor.ToArgb()
-        FoundationAnalysis.SlopeGeometry.x1 = AppUtilities.ValR(Me.Text1_13.Text)
-        FoundationAnalysis.SlopeGeometry.y1 = AppUtilities.ValR(Me.Text1_14.Text)
-        If FoundationAnalysis.SlopeGeometry.x1 <= 0 And FoundationAnalysis.SlopeGeometry.y1 <= 0 Then
-            FoundationAnalysis.SlopeGeometry.y1 = 4.0#
-            FoundationAnalysis.SlopeGeometry.x1 = 4.0#
+        FoundationAnalysis.Project.bww = Me.ColoreFondazPicture.BackColor.ToArgb()
+        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(Me.Text1_13.Text)
+        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(Me.Text1_14.Text)
+        If FoundationAnalysis.SlopeGeometry.SlopeLengthRight <= 0 And FoundationAnalysis.SlopeGeometry.SlopeLengthLeft <= 0 Then
+            FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = 4.0#
+            FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 4.0#
         End If
         '**FALDA
         FoundationAnalysis.Project.a0 = 0.0#
-        FoundationAnalysis.Project.al_S = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
-        FoundationAnalysis.Project.god = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.bxs = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.bxk = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
 
         FoundationAnalysis.Project.D = 0.0#
-        FoundationAnalysis.Project.al_I = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
-        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.al_I
+        FoundationAnalysis.Project.bxl = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
+        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.bxl
         '**DATI SPINTE
-        If SoilData.Inputs.D_theta <= 0.0# Then SoilData.Inputs.D_theta = 20.0#
+        If SoilData.FoundationLayer.FrictionAngle <= 0.0# Then SoilData.FoundationLayer.FrictionAngle = 20.0#
         FoundationAnalysis.Project.npSpinta = 5
-        FoundationAnalysis.Project.Nst = 1
+        FoundationAnalysis.Project.npSpinta = 1
         FoundationAnalysis.MinOffsetLeft = 0.0#
         FoundationAnalysis.Project.Opz_Input = 1
         If FoundationAnalysis.Project.Opz_Input = 0 AndAlso FoundationAnalysis.Project.a0 = 0.0# Then
@@ -389,13 +389,13 @@ Partial Public Class FRM_RILEVATO
             Return mess
         End If
         '**Falda
-        FoundationAnalysis.Parameters.ALaV = 0.0#
-        FoundationAnalysis.Parameters.ALaVD = 0.0#
+        FoundationAnalysis.Parameters.bwn = 0.0#
+        FoundationAnalysis.Parameters.bwo = 0.0#
         FoundationAnalysis.Parameters.elast = 1
-        If FoundationAnalysis.Parameters.ALaV = 0.0# And FoundationAnalysis.Parameters.ALaVD = 0.0# Then FoundationAnalysis.Parameters.elast = 0
-        If FoundationAnalysis.Parameters.Lay_Cols2 = 0 Then FoundationAnalysis.Parameters.Lay_Cols2 = RGB(0, 255, 0)
+        If FoundationAnalysis.Parameters.bwn = 0.0# And FoundationAnalysis.Parameters.bwo = 0.0# Then FoundationAnalysis.Parameters.elast = 0
+        If FoundationAnalysis.Parameters.bwp = 0 Then FoundationAnalysis.Parameters.bwp = RGB(0, 255, 0)
 
-        SoilData.Inputs.YW = AppUtilities.ValR(Me.TxtFalda.Text)
+        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(Me.TxtFalda.Text)
         FoundationAnalysis.UseGroundwater = False
         FoundationAnalysis.UseSeismicLoad = False
         FoundationAnalysis.UseCohesion = False
@@ -419,7 +419,7 @@ Partial Public Class FRM_RILEVATO
     Private Sub PictColoreFondaz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColoreFondazPicture.Click
         Dim f As New ColorDialog
         ' The dialog opens on the stored project colour, not on the picture's current colour.
-        f.Color = System.Drawing.Color.FromArgb(FoundationAnalysis.Project.Lay_Cols)
+        f.Color = System.Drawing.Color.FromArgb(FoundationAnalysis.Project.bww)
         f.ShowDialog()
         ' The dialog result is not checked. On Cancel, f.Color still holds the initial project
         ' colour, so the picture reverts to Lay_Cols. Lay_Cols itself changes only when Salvadati

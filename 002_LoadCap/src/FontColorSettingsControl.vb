@@ -7,17 +7,17 @@ Partial Class FontColorSettingsControl
 
     Private Sub CmdApplica_Click(sender As System.Object, e As System.EventArgs) Handles ApplyButton.Click
         With ProjectState.SoilMaterials
-            .Primary.FontSize = AppUtilities.ValR(Me.FirstValueCombo.Text)
+            .dbw.dbp = AppUtilities.ValR(Me.FirstValueCombo.Text)
             ' One font name from the single font box goes to all three label groups.
-            .Primary.FontName = Me.FontComboBox.Text
+            .dbw.FontName = Me.FontComboBox.Text
             ' Colours are stored as ARGB integers; LoadDati turns them back with Color.FromArgb.
-            .Primary.LabelColor = Me.FirstColorBox.BackColor.ToArgb
-            .Secondary.FontSize = AppUtilities.ValR(Me.SecondValueCombo.Text)
-            .Secondary.FontName = Me.FontComboBox.Text
-            .Secondary.LabelColor = Me.SecondColorBox.BackColor.ToArgb
-            .Tertiary.FontSize = AppUtilities.ValR(Me.ThirdValueCombo.Text)
+            .dbw.dbr = Me.FirstColorBox.BackColor.ToArgb
+            .dbx.dbp = AppUtilities.ValR(Me.SecondValueCombo.Text)
+            .dbx.FontName = Me.FontComboBox.Text
+            .dbx.dbr = Me.SecondColorBox.BackColor.ToArgb
+            .Tertiary.dbp = AppUtilities.ValR(Me.ThirdValueCombo.Text)
             .Tertiary.FontName = Me.FontComboBox.Text
-            .Tertiary.LabelColor = Me.ThirdColorBox.BackColor.ToArgb
+            .Tertiary.dbr = Me.ThirdColorBox.BackColor.ToArgb
         End With
         ' The redraw runs after all nine values are stored, so the drawing never mixes old and new
         ' settings.
@@ -28,24 +28,24 @@ Partial Class FontColorSettingsControl
         With ProjectState.SoilMaterials
             ' A size of zero or less or an empty font name is replaced in the project itself
             ' before the controls are filled.
-            If .Primary.FontSize <= 0 Then .Primary.FontSize = 0.11
-            If Len(.Primary.FontName) <= 0 Then .Primary.FontName = "Center"
-            If .Tertiary.FontSize <= 0 Then .Tertiary.FontSize = 0.11
+            If .dbw.dbp <= 0 Then .dbw.dbp = 0.11
+            If Len(.dbw.FontName) <= 0 Then .dbw.FontName = "Center"
+            If .Tertiary.dbp <= 0 Then .Tertiary.dbp = 0.11
             If Len(.Tertiary.FontName) <= 0 Then .Tertiary.FontName = "Center"
-            If .Secondary.FontSize <= 0 Then .Secondary.FontSize = 0.11
-            If Len(.Secondary.FontName) <= 0 Then .Secondary.FontName = "Center"
+            If .dbx.dbp <= 0 Then .dbx.dbp = 0.11
+            If Len(.dbx.FontName) <= 0 Then .dbx.FontName = "Center"
         End With
         ' The font box is set three times, so the Tertiary name, set last, is the one it shows.
         With ProjectState.SoilMaterials
-            Me.FirstValueCombo.Text = .Primary.FontSize
-            Me.FontComboBox.Text = .Primary.FontName
-            Me.FirstColorBox.BackColor = Color.FromArgb(.Primary.LabelColor)
-            Me.SecondValueCombo.Text = .Secondary.FontSize
-            Me.FontComboBox.Text = .Secondary.FontName
-            Me.SecondColorBox.BackColor = Color.FromArgb(.Secondary.LabelColor)
-            Me.ThirdValueCombo.Text = .Tertiary.FontSize
+            Me.FirstValueCombo.Text = .dbw.dbp
+            Me.FontComboBox.Text = .dbw.FontName
+            Me.FirstColorBox.BackColor = Color.FromArgb(.dbw.dbr)
+            Me.SecondValueCombo.Text = .dbx.dbp
+            Me.FontComboBox.Text = .dbx.FontName
+            Me.SecondColorBox.BackColor = Color.FromArgb(.dbx.dbr)
+            Me.ThirdValueCombo.Text = .Tertiary.dbp
             Me.FontComboBox.Text = .Tertiary.FontName
-            Me.ThirdColorBox.BackColor = Color.FromArgb(.Tertiary.LabelColor)
+            Me.ThirdColorBox.BackColor = Color.FromArgb(.Tertiary.dbr)
         End With
     End Sub
 

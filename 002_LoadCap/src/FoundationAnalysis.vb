@@ -92,16 +92,16 @@ Module FoundationAnalysis
 
         Dim leftSlope As Single = SlopeGeometry.SlopeLengthLeft - MinOffsetLeft
         Dim leftFlat As Single = MinOffsetLeft
-        Dim footWidth As Single = Project.Width + 2.0! * Parameters.Spacing
+        Dim footWidth As Single = Project.B + 2.0! * Parameters.bwn
         Dim rightFlat As Single = MinOffsetRight
         Dim rightSlope As Single = SlopeGeometry.SlopeLengthRight - MinOffsetRight
-        Dim footDepth As Single = Project.Depth
+        Dim footDepth As Single = Project.D
         Dim leftAngle As Single = ProjectState.MathHelper.Rad(SlopeAngle)
-        Dim rightAngle As Single = ProjectState.MathHelper.Rad(Project.GroundSlope)
-        Dim baseAngle As Single = ProjectState.MathHelper.Rad(Project.BaseAngle)
+        Dim rightAngle As Single = ProjectState.MathHelper.Rad(Project.bxm)
+        Dim baseAngle As Single = ProjectState.MathHelper.Rad(Project.bxl)
         ' When SlopeDirection is non-zero, the berms and the ground beside the footing follow the
         ' slope angles. Otherwise they stay level.
-        Dim convex As Boolean = SlopeGeometry.SlopeDirection <> 0
+        Dim convex As Boolean = SlopeGeometry.bwf <> 0
 
         'Punto 1 per Rankine e Coulomb Lato 1
         xs(1) = 0
@@ -154,7 +154,7 @@ Module FoundationAnalysis
         ProfileIndex = 4
 
         'Calcolo le coordinate del piano campagna per i disegni grafici
-        If Project.FoundationShape = 5 And PileCalculator.CurrentSurvey.HasSlopeProfile Then 'valido solo per pendii
+        If Project.bxe = 5 And PileCalculator.CurrentSurvey.HasSlopeProfile Then 'valido solo per pendii
             ProfileIndex = 1
             Profile.PointCount = 4
             xs(1) = 0
@@ -170,8 +170,8 @@ Module FoundationAnalysis
         ' The unit conversion runs last, so both layouts are scaled exactly once. It covers only
         ' the first PointCount points, and the conversion factor must be non-zero.
         For i As Integer = 1 To Profile.PointCount
-            xs(i) = xs(i) / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionFactor
-            ys(i) = ys(i) / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionFactor
+            xs(i) = xs(i) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            ys(i) = ys(i) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         Next
     End Sub
 
@@ -180,8 +180,8 @@ Module FoundationAnalysis
         Dim groundAngle As Single
 
         'Angolo esterno parete
-        Dim wallAngle As Single = ProjectState.MathHelper.TrafGrRad(Project.BaseAngle)   'espresso in Radianti
-        groundAngle = ProjectState.MathHelper.TrafGrRad(Project.GroundSlope)
+        Dim wallAngle As Single = ProjectState.MathHelper.TrafGrRad(Project.bxl)   'espresso in Radianti
+        groundAngle = ProjectState.MathHelper.TrafGrRad(Project.bxm)
 
         'Ricavo lo spessore complessivo degli strati
         Dim total As Single = 0.0!
@@ -198,7 +198,7 @@ Module FoundationAnalysis
 
         'Punto 1 Asse Asta
         xs(1) = 0.0!
-        ys(1) = 2 * Project.Width + Project.Depth
+        ys(1) = 2 * Project.B + Project.D
 
         'Punto 2
         If SlopeGeometry.SlopeLengthLeft <= 0.0! Then
@@ -211,11 +211,11 @@ Module FoundationAnalysis
 
         'Punto 3
         xs(3) = xs(2)
-        ys(3) = ys(2) - Project.Depth
+        ys(3) = ys(2) - Project.D
 
         'Punto 4
-        xs(4) = xs(3) + Project.Width + 2.0! * Parameters.Spacing
-        ys(4) = ys(3) - ((Project.Width + 2.0! * Parameters.Spacing) * Math.Sin(wallAngle))
+        xs(4) = xs(3) + Project.B + 2.0! * Parameters.bwn
+        ys(4) = ys(3) - ((Project.B + 2.0! * Parameters.bwn) * Math.Sin(wallAngle))
 
         'Punto 5
         xs(5) = xs(4)
@@ -251,7 +251,7 @@ Module FoundationAnalysis
     Function CalcoloEccB() As Single
         Dim ecc As Single 'Eccentricita'
         Dim center As Single
-        Select Case Project.FoundationShape
+        Select Case Project.bxe
             Case 1, 3
                 ' Only shapes 1 and 3 reset the stored eccentricity. Shapes not listed return 0.
                 ecc = 0.0!
@@ -259,8 +259,8 @@ Module FoundationAnalysis
             Case 2, 4
                 ' Shapes 2 and 4 measure the load centre from the footing centre. Overburden 0.3,
                 ' width 2 and EmbedLength 0.5 give 0.9 − 1 = −0.1, plus the effective X offset.
-                center = Project.Overburden + (Project.Width - (Project.Overburden + Project.EmbedLength)) * 0.5
-                ecc = center - Project.Width * 0.5 + State.Geometry.EffectiveOffsetX
+                center = Project.bxs + (Project.B - (Project.bxs + Project.bxk)) * 0.5
+                ecc = center - Project.B * 0.5 + State.Geometry.Offset
         End Select
         CalcoloEccB = ecc
     End Function
@@ -273,12 +273,12 @@ Module FoundationAnalysis
         ' A surcharge counts only with positive thickness and load and when it sits above the
         ' foundation base. Element 0 of Surcharges is never read.
         If Surcharges(1).LayerThickness > 0.0! And Surcharges(1).Load > 0.0! Then
-            If Project.Depth - Surcharges(1).LayerDepth > 0.0! Then
+            If Project.D - Surcharges(1).LayerDepth > 0.0! Then
                 ' Height appears in both the load and the area, so it cancels out. Each increment
                 ' is Breadth·Load divided by the breadth widened by 2·Δz·tan of the spread angle.
                 Dim totalLoad As Single = Surcharges(1).Breadth * Surcharges(1).Height * Surcharges(1).Load
                 'Base alla profondita' di appoggio del piano di posa
-                Dim area As Single = (Surcharges(1).Breadth + 2 * (Project.Depth - Surcharges(1).LayerDepth) * Math.Tan(0.4707933740191805)) * Surcharges(1).Height
+                Dim area As Single = (Surcharges(1).Breadth + 2 * (Project.D - Surcharges(1).LayerDepth) * Math.Tan(0.4707933740191805)) * Surcharges(1).Height
                 If area > 0 Then
                     increment1 = totalLoad / area
                 End If
@@ -286,10 +286,10 @@ Module FoundationAnalysis
         End If
 
         If Surcharges(2).LayerThickness > 0.0! And Surcharges(2).Load > 0.0! Then
-            If Project.Depth - Surcharges(2).LayerDepth > 0.0! Then
+            If Project.D - Surcharges(2).LayerDepth > 0.0! Then
                 Dim totalLoad As Single = Surcharges(2).Breadth * Surcharges(2).Height * Surcharges(2).Load
                 'Base alla profondita' di appoggio del piano di posa
-                Dim area As Single = (Surcharges(2).Breadth + 2 * (Project.Depth - Surcharges(2).LayerDepth) * Math.Tan(0.4707933740191805)) * Surcharges(2).Height
+                Dim area As Single = (Surcharges(2).Breadth + 2 * (Project.D - Surcharges(2).LayerDepth) * Math.Tan(0.4707933740191805)) * Surcharges(2).Height
                 If area > 0 Then
                     increment2 = totalLoad / area
                 End If
@@ -303,19 +303,19 @@ Module FoundationAnalysis
 
         ' limitValue is taken from AllowableSettlement and written back through ByRef. Here it
         ' sets the time factor.
-        limitValue = Project.AllowableSettlement
+        limitValue = Project.bxb
         Dim pq As Single = pressure
-        Dim footWidth As Single = Project.Width
-        Dim footLength As Single = Project.Length
+        Dim footWidth As Single = Project.B
+        Dim footLength As Single = Project.l
 
         'pressione efficace alla profondita' del piano di posa della fondazione
-        Dim sig As Single = ProjectState.PressureCalc.Calcpress(LayerThickness, LayerWeight, LayerStrength, LayerCount, Project.Depth, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0.0!)
+        Dim sig As Single = ProjectState.PressureCalc.Calcpress(LayerThickness, LayerWeight, LayerStrength, LayerCount, Project.D, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0.0!)
         ' A zero influence depth is replaced by a width-based estimate and written back through
         ' ByRef. B = 2 gives 1.025 + 0.857 − 0.004 = 1.878.
-        If influenceDepth = 0.0! Then influenceDepth = 1.025 + 0.4286 * Project.Width - 0.0009910000000000001 * Project.Width ^ 2.0#
+        If influenceDepth = 0.0! Then influenceDepth = 1.025 + 0.4286 * Project.B - 0.0009910000000000001 * Project.B ^ 2.0#
 
         'Profondita' alla quale si annulla l'incremento di carico
-        Dim h As Single = influenceDepth + Project.Depth
+        Dim h As Single = influenceDepth + Project.D
 
         count = 0
         Dim blowsSum As Single = 0.0!
@@ -329,7 +329,7 @@ Module FoundationAnalysis
             Dim z As Single = total - SoilData.Layer(j).Thickness * 0.5
             ' Only layers whose mid-depth lies between the base and base plus influence depth
             ' count toward the mean blow count.
-            If z >= Project.Depth And z <= h Then
+            If z >= Project.D And z <= h Then
                 'determina lo strato piu' compressibile
                 If minBlows > SoilData.Layer(j).SptBlows Then
                     minBlows = SoilData.Layer(j).SptBlows
@@ -434,12 +434,12 @@ Module FoundationAnalysis
         Congruenza = 0
         ' Returns the number of problems found and shows them all in one message. Zero means the
         ' input passed.
-        If Project.Width <= 0.0! Then message = message & HelpModule.LookupTranslation(475, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
-        If Project.Length <= 0.0! Then message = message & HelpModule.LookupTranslation(476, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
+        If Project.B <= 0.0! Then message = message & HelpModule.LookupTranslation(475, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
+        If Project.l <= 0.0! Then message = message & HelpModule.LookupTranslation(476, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
         If LayerCount <= 0 Then message = message & HelpModule.LookupTranslation(477, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
 
         For j = 1 To LayerCount
-            If Project.ComputeMode = 2 Then
+            If Project.bxp = 2 Then
                 ' In undrained mode, each layer's saturated weight must not be less than its
                 ' natural weight.
                 If SoilData.Layer(j).SaturatedUnitWeight < SoilData.Layer(j).UnitWeight Then message = message & HelpModule.LookupTranslation(478, "") & j & StringTable.GetText(22704) : Congruenza = Congruenza + 1
@@ -451,7 +451,7 @@ Module FoundationAnalysis
             If SoilData.Layer(j).FrictionAngle = 0.0! And SoilData.Layer(j).Cohesion = 0.0! And SoilData.Layer(j).UndrainedCohesion = 0.0! Then message = message & HelpModule.LookupTranslation(480, "") & j & StringTable.GetText(22704) : Congruenza = Congruenza + 1
         Next
 
-        If Project.LoadCombination <> 1 And Project.LoadCombination <> 2 Then message = message & HelpModule.LookupTranslation(481, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
+        If Project.bxt <> 1 And Project.bxt <> 2 Then message = message & HelpModule.LookupTranslation(481, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
         If Congruenza > 0 Then
             MessageBox.Show(message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -496,7 +496,7 @@ Module FoundationAnalysis
             depth = depth + SoilData.Layer(je).Thickness
             ' Rounding to two decimals together with the strict ">" puts a base lying on a layer
             ' boundary into the lower layer.
-            If Math.Round(depth, 2) > Math.Round(Project.Depth, 2) Then Exit For
+            If Math.Round(depth, 2) > Math.Round(Project.D, 2) Then Exit For
         Next
 
         ' When the base lies below every layer, the loop leaves je at LayerCount + 1, so it is
@@ -516,8 +516,8 @@ Module FoundationAnalysis
         'Angolo d'attrito nello strato alla profondita' della fondazione
         phi = SoilData.Layer(je).FrictionAngle
         'Criterio AGI 1989
-        mi = 0.5 * Project.Width * Math.Tan(0.785399 + ProjectState.MathHelper.TrafGrRad(phi) / 2)
-        Dim targetDepth As Single = mi + Project.Depth
+        mi = 0.5 * Project.B * Math.Tan(0.785399 + ProjectState.MathHelper.TrafGrRad(phi) / 2)
+        Dim targetDepth As Single = mi + Project.D
 
         For j As Short = 1 To LayerCount
             total = total + SoilData.Layer(j).Thickness
@@ -525,7 +525,7 @@ Module FoundationAnalysis
 
         ' The last layer is deepened so the bulb never runs past the profile and InflAlt always
         ' finds a layer. The change is undone by the restore below.
-        If Project.Depth + mi > total Then SoilData.Layer(LayerCount).Thickness = SoilData.Layer(LayerCount).Thickness + (Project.Depth + mi) - total
+        If Project.D + mi > total Then SoilData.Layer(LayerCount).Thickness = SoilData.Layer(LayerCount).Thickness + (Project.D + mi) - total
 
         InflAlt(SoilData.Layer, targetDepth, ml, influence)
 
@@ -543,7 +543,7 @@ Module FoundationAnalysis
                     .AdhesionFactor = SoilData.Layer(1).AdhesionFactor
                     .UndrainedCohesion = SoilData.Layer(1).UndrainedCohesion
                 Case Is > 1
-                    If Project.FoundationType = 0 Then
+                    If Project.CalcMethod = 0 Then
                         .Cohesion = SoilData.Layer(je).Cohesion
                         .FrictionAngle = SoilData.Layer(je).FrictionAngle
                         .UnitWeight = SoilData.Layer(je).UnitWeight
@@ -565,7 +565,7 @@ Module FoundationAnalysis
                         ' depth holds the bottom of layer je from the search loop, so this keeps
                         ' only the part of je below the base. The bulb layer keeps only the part
                         ' above the bulb bottom.
-                        SoilData.Layer(je).Thickness = depth - Project.Depth
+                        SoilData.Layer(je).Thickness = depth - Project.D
                         SoilData.Layer(ml).Thickness = influence
 
                         Dim sumCohesion As Single = 0.0!
@@ -609,17 +609,17 @@ Module FoundationAnalysis
             'Profondita del piano di falda
             If SoilData.FoundationLayer.WaterDepth > 0.0! Then
                 submerged = SoilData.FoundationLayer.SaturatedUnitWeight - 9.807
-                waterOffset = SoilData.FoundationLayer.WaterDepth - Project.Depth
+                waterOffset = SoilData.FoundationLayer.WaterDepth - Project.D
                 ' A water table exactly mi below the base matches none of these branches, so
                 ' BearingPressure keeps whatever value it had before this call.
-                If .WaterDepth >= Project.Depth And waterOffset < mi Then
+                If .WaterDepth >= Project.D And waterOffset < mi Then
                     ' Inside the bulb the weight is blended by depth. With mi = 2, water 1 below
                     ' the base, γ = 18 and γsat = 20 (γ' = 10.193): 0.75·18 + 0.25·10.193 = 16.05.
                     BearingPressure = (2 * mi - waterOffset) * waterOffset / mi ^ 2.0# * SoilData.FoundationLayer.UnitWeight +
                         submerged / mi ^ 2 * (mi - waterOffset) ^ 2
-                ElseIf .WaterDepth > Project.Depth And waterOffset > mi Then
+                ElseIf .WaterDepth > Project.D And waterOffset > mi Then
                     BearingPressure = SoilData.FoundationLayer.UnitWeight
-                ElseIf SoilData.FoundationLayer.WaterDepth > 0.0! And SoilData.FoundationLayer.WaterDepth < Project.Depth Then
+                ElseIf SoilData.FoundationLayer.WaterDepth > 0.0! And SoilData.FoundationLayer.WaterDepth < Project.D Then
                     BearingPressure = submerged
                 End If
             Else
@@ -633,7 +633,7 @@ Module FoundationAnalysis
             End If
 
             'Condizione non drenata
-            If Project.ComputeMode = 2 Then
+            If Project.bxp = 2 Then
                 BearingPressure = SoilData.FoundationLayer.SaturatedUnitWeight
                 .FrictionAngle = 0.0!
                 If .UndrainedCohesion > 0.0! Then
@@ -666,7 +666,7 @@ Module FoundationAnalysis
         je = 0
         For je = 1 To LayerCount
             reached = reached + SoilData.Layer(je).Thickness
-            If Math.Round(reached, 2) > Math.Round(Project.Depth, 2) Then Exit For
+            If Math.Round(reached, 2) > Math.Round(Project.D, 2) Then Exit For
         Next
 
         If je = 0 Then
@@ -678,29 +678,29 @@ Module FoundationAnalysis
         phi = SoilData.Layer(je).FrictionAngle
 
         'Criterio AGI 1989
-        mi = 0.5 * Project.Width * Math.Tan(0.785399 + ProjectState.MathHelper.TrafGrRad(phi) / 2)
+        mi = 0.5 * Project.B * Math.Tan(0.785399 + ProjectState.MathHelper.TrafGrRad(phi) / 2)
 
         Select Case LayerCount
             Case 1
-                If SoilData.Layer(1).Thickness < Project.Depth + mi Then
-                    SoilData.Layer(1).Thickness = Project.Depth + mi
+                If SoilData.Layer(1).Thickness < Project.D + mi Then
+                    SoilData.Layer(1).Thickness = Project.D + mi
                 End If
             Case Is > 1
                 total = 0.0!
                 For j = 1 To LayerCount
                     total = total + SoilData.Layer(j).Thickness
                 Next
-                If Project.Depth + mi > total Then SoilData.Layer(LayerCount).Thickness = SoilData.Layer(LayerCount).Thickness + (Project.Depth + mi) - total
+                If Project.D + mi > total Then SoilData.Layer(LayerCount).Thickness = SoilData.Layer(LayerCount).Thickness + (Project.D + mi) - total
 
         End Select
 
-        targetDepth = mi + Project.Depth
+        targetDepth = mi + Project.D
 
         InflAlt(SoilData.Layer, targetDepth, ml, influence)
         If ml = je Then
             SoilData.Layer(je).Thickness = influence
         Else
-            SoilData.Layer(je).Thickness = reached - Project.Depth
+            SoilData.Layer(je).Thickness = reached - Project.D
         End If
 
         sumCohesion = 0 : thick = 0 : sumPhi = 0.0! : sumGamma = 0.0! : sumSaturated = 0
@@ -753,7 +753,7 @@ Module FoundationAnalysis
             SoilData.FoundationLayer.AdhesionFactor = SoilData.Layer(1).AdhesionFactor
         End If
 
-        If Project.FoundationType = 0 Then
+        If Project.CalcMethod = 0 Then
             SoilData.FoundationLayer.Cohesion = SoilData.Layer(je).Cohesion
             SoilData.FoundationLayer.FrictionAngle = SoilData.Layer(je).FrictionAngle
             SoilData.FoundationLayer.UnitWeight = SoilData.Layer(je).UnitWeight
@@ -765,10 +765,10 @@ Module FoundationAnalysis
         End If
 
         phi = SoilData.FoundationLayer.FrictionAngle
-        mi = 0.5 * Project.Width * Math.Tan(0.785399 + ProjectState.MathHelper.TrafGrRad(phi) / 2)
+        mi = 0.5 * Project.B * Math.Tan(0.785399 + ProjectState.MathHelper.TrafGrRad(phi) / 2)
 
         'Terreno in presenza di Falda
-        Select Case Project.ComputeMode
+        Select Case Project.bxp
             Case 1
                 submerged = SoilData.FoundationLayer.SaturatedUnitWeight - 9.807
             Case 2
@@ -784,14 +784,14 @@ Module FoundationAnalysis
                 MessageBox.Show(message, StringTable.GetText(18850), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Select
 
-        waterOffset = SoilData.FoundationLayer.WaterDepth - Project.Depth
+        waterOffset = SoilData.FoundationLayer.WaterDepth - Project.D
 
         ' The same bulb-weighted blend as in CalcStrat, used only when the water lies within mi
         ' below the base.
         If waterOffset < mi And waterOffset >= 0 And SoilData.FoundationLayer.SaturatedUnitWeight > 0.0! Then
             BearingPressure = (2 * mi - waterOffset) * waterOffset / mi ^ 2.0# * SoilData.FoundationLayer.UnitWeight +
                 submerged / mi ^ 2 * (mi - waterOffset) ^ 2
-        ElseIf Project.ComputeMode = 1 Then
+        ElseIf Project.bxp = 1 Then
             BearingPressure = SoilData.FoundationLayer.UnitWeight
         Else
             'Livello falda al piano campagna
@@ -800,10 +800,10 @@ Module FoundationAnalysis
             BearingPressure = SoilData.FoundationLayer.SaturatedUnitWeight
         End If
 
-        If SoilData.FoundationLayer.WaterDepth > 0.0! And SoilData.FoundationLayer.WaterDepth < Project.Depth And SoilData.FoundationLayer.SaturatedUnitWeight > 0.0! And Project.Depth > 0.0! Then
+        If SoilData.FoundationLayer.WaterDepth > 0.0! And SoilData.FoundationLayer.WaterDepth < Project.D And SoilData.FoundationLayer.SaturatedUnitWeight > 0.0! And Project.D > 0.0! Then
             ' With water above the base, the unit weight above the base becomes a depth average of
             ' natural and submerged weight.
-            SoilData.FoundationLayer.UnitWeight = (SoilData.FoundationLayer.UnitWeight * SoilData.FoundationLayer.WaterDepth + submerged * (Project.Depth - SoilData.FoundationLayer.WaterDepth)) / Project.Depth
+            SoilData.FoundationLayer.UnitWeight = (SoilData.FoundationLayer.UnitWeight * SoilData.FoundationLayer.WaterDepth + submerged * (Project.D - SoilData.FoundationLayer.WaterDepth)) / Project.D
             BearingPressure = submerged
         End If
 
@@ -876,7 +876,7 @@ Module FoundationAnalysis
         Next i
 
         'pressione efficace alla profondita' del piano di posa della fondazione
-        Dim sig As Single = ProjectState.PressureCalc.Calcpress(LayerThickness, LayerWeight, LayerStrength, LayerCount, Project.Depth, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0.0!)
+        Dim sig As Single = ProjectState.PressureCalc.Calcpress(LayerThickness, LayerWeight, LayerStrength, LayerCount, Project.D, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0.0!)
         Dim netPressure As Single = pressure - sig 'pressione efficace netta
 
         ' When the net pressure is not positive, result is left untouched.
@@ -891,15 +891,15 @@ Module FoundationAnalysis
 
         thick = SoilData.Layer(layerIndex).Thickness
 
-        If Project.Depth > topDepth(layerIndex) And Project.Depth < bottomDepth(layerIndex) Then
-            thick = bottomDepth(layerIndex) - Project.Depth
+        If Project.D > topDepth(layerIndex) And Project.D < bottomDepth(layerIndex) Then
+            thick = bottomDepth(layerIndex) - Project.D
             ' depth is ByRef, and here it is moved to the middle of the part of the base layer
             ' below the footing.
-            depth = Project.Depth + thick * 0.5
+            depth = Project.D + thick * 0.5
         End If
 
-        Dim z As Single = depth - Project.Depth
-        Dim qlat As Single = ProjectState.PressureCalc.Calcpress(LayerThickness, LayerWeight, LayerStrength, LayerCount, Project.Depth + width * 0.5, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0.0!)
+        Dim z As Single = depth - Project.D
+        Dim qlat As Single = ProjectState.PressureCalc.Calcpress(LayerThickness, LayerWeight, LayerStrength, LayerCount, Project.D + width * 0.5, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0.0!)
 
         'Valore di picco del fattore di deformazione
         peak = 0.5! + 0.1 * Math.Sqrt(netPressure / qlat)
@@ -960,15 +960,15 @@ Module FoundationAnalysis
     ''' </summary>
     Function PressioneFondazione() As Single
         Dim value As Single = 0.0!
-        Select Case Project.FoundationShape
+        Select Case Project.bxe
             Case 1, 3, 4
-                value = State.GeometryAlt.PressureResult
+                value = State.GeometryAlt.Ratio
             Case 2
                 ' Shape 2 uses the reduced area B' = B − 2ex by L' = L − 2ey. B = 2, L = 3, ex =
                 ' 0.2, ey = 0.1 and a load of 500 give 500/4.48 = 111.6.
-                Dim reducedWidth As Single = Project.Width - 2 * State.GeometryAlt.EffectiveOffsetX
-                Dim reducedLength As Single = Project.Length - 2 * State.GeometryAlt.EffectiveOffsetY
-                If reducedWidth * reducedLength > 0.0! Then value = State.GeometryAlt.TotalLoad / (reducedWidth * reducedLength)
+                Dim reducedWidth As Single = Project.B - 2 * State.GeometryAlt.Offset
+                Dim reducedLength As Single = Project.l - 2 * State.GeometryAlt.Slope
+                If reducedWidth * reducedLength > 0.0! Then value = State.GeometryAlt.Length / (reducedWidth * reducedLength)
         End Select
         PressioneFondazione = value
     End Function
@@ -988,7 +988,7 @@ Module FoundationAnalysis
 
         On Error GoTo L3
 
-        savedWidth = Project.Width
+        savedWidth = Project.B
         count = 0
 
         Dim last As Short = UBound(SoilData.Layer)
@@ -1005,7 +1005,7 @@ Module FoundationAnalysis
         Next
 
         'Corregge il Gamma
-        gamma = ProjectState.BearingSoil.Term_GammaD(Project.ComputeMode, LayerCount, Project.DrainageFlag, Project.Depth2, SoilData.FoundationLayer.WaterDepth, Project.Depth, thicknesses, gammas, saturatedGammas)
+        gamma = ProjectState.BearingSoil.Term_GammaD(Project.bxp, LayerCount, Project.bwz, Project.bwy, SoilData.FoundationLayer.WaterDepth, Project.D, thicknesses, gammas, saturatedGammas)
 
         Dim soilTitle As String = HelpModule.LookupTranslation(638, StringTable.GetText(32320) & Chr(224))
         Dim rockTitle As String = HelpModule.LookupTranslation(1030, StringTable.GetText(32363) & Chr(232) & StringTable.GetText(32634))
@@ -1017,12 +1017,12 @@ Module FoundationAnalysis
 
         ' A zero start width is replaced by 0.2, and the new value is written back to the shared
         ' parameters.
-        If ProjectState.GeneralParams.StartWidth = 0 Then ProjectState.GeneralParams.StartWidth = 0.2
-        Dim startWidth As Single = ProjectState.GeneralParams.StartWidth
+        If ProjectState.GeneralParams.WidthMin = 0 Then ProjectState.GeneralParams.WidthMin = 0.2
+        Dim startWidth As Single = ProjectState.GeneralParams.WidthMin
 
         ' The end is padded by a tenth of a step, so accumulated rounding in Single does not drop
         ' the last width. Start 0.2, end 1.0, step 0.2 runs to 1.02.
-        Dim endWidth As Single = ProjectState.GeneralParams.EndWidth + (ProjectState.GeneralParams.WidthStep * 0.1)
+        Dim endWidth As Single = ProjectState.GeneralParams.WidthMax + (ProjectState.GeneralParams.WidthStep * 0.1)
         Dim stepWidth As Single = ProjectState.GeneralParams.WidthStep
 
         'Ciclo sulla larghezza della fondazione
@@ -1030,9 +1030,9 @@ Module FoundationAnalysis
 
             ' Project.Width is changed globally for each pass and put back after the loop. On an
             ' error it is put back only if the saved width was positive.
-            Project.Width = width
+            Project.B = width
 
-            If useBaseWidth Then baseWidth = Project.Width
+            If useBaseWidth Then baseWidth = Project.B
 
             ' The layer averaging depends on the width through mi, so it is redone for every
             ' width.
@@ -1041,36 +1041,36 @@ Module FoundationAnalysis
             If SoilData.FoundationLayer.AdhesionFactor <= 0.0! Then SoilData.FoundationLayer.AdhesionFactor = 0.8
             Select Case method
                 Case 0 ' Hansen
-                    ProjectState.BearingSoil.A_Hansen(gamma, Project.FoundationShape, State.Nc, DrainedCondition, CaseCode, State.ShapeCoefficient, State.Nq,
-                                    State.Ng, Project.ComputeMode, MinOffsetRight, State.Depth, soilTitle, EffectiveWidth, Project.GroundSlope, BearingPressure, IsShallow, UseTerzaghiCorrection,
-                                    SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.FrictionClass, 0.0!, 0.0!, Eccentricity.ShearStrength, Eccentricity.EccentricityValue, Project.BaseAngle,
-                                    Project.Width, baseWidth, Project.Depth, rst, freeMat)
+                    ProjectState.BearingSoil.A_Hansen(gamma, Project.bxe, State.bvw, DrainedCondition, CaseCode, State.bwa, State.bvx,
+                                    State.bvy, Project.bxp, MinOffsetRight, State.bvl, soilTitle, EffectiveWidth, Project.bxm, BearingPressure, IsShallow, UseTerzaghiCorrection,
+                                    SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxn, 0.0!, 0.0!, Eccentricity.ShearStrength, Eccentricity.EccentricityValue, Project.bxl,
+                                    Project.B, baseWidth, Project.D, rst, freeMat)
 
                 Case 1 ' Terzaghi
-                    ProjectState.BearingSoil.A_Terzaghi(gamma, EffectiveWidth, Project.GroundSlope, Project.FoundationShape, MinOffsetRight, IsShallow, UseTerzaghiCorrection, State.Nq, DrainedCondition,
-                                         CaseCode, State.Ng, State.ShapeCoefficient, Project.ComputeMode, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.Width,
-                                         BearingPressure, Project.Depth, baseWidth, Project.FrictionClass, rst, freeMat)
+                    ProjectState.BearingSoil.A_Terzaghi(gamma, EffectiveWidth, Project.bxm, Project.bxe, MinOffsetRight, IsShallow, UseTerzaghiCorrection, State.bvx, DrainedCondition,
+                                         CaseCode, State.bvy, State.bwa, Project.bxp, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.B,
+                                         BearingPressure, Project.D, baseWidth, Project.bxn, rst, freeMat)
 
                 Case 2 ' Meyerhof
-                    ProjectState.BearingSoil.A_Meyerhof(gamma, Project.GroundSlope, Project.FoundationShape, State.Nc, DrainedCondition, CaseCode, State.Depth, State.Nq,
-                                         State.Ng, State.ShapeCoefficient, Project.ComputeMode, MinOffsetRight, EffectiveWidth, soilTitle, IsShallow, UseTerzaghiCorrection, coefficient, 0.0!, 0.0!,
-                                         0.0!, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.BaseAngle, Project.Width, baseWidth, Project.Depth, rst, freeMat)
+                    ProjectState.BearingSoil.A_Meyerhof(gamma, Project.bxm, Project.bxe, State.bvw, DrainedCondition, CaseCode, State.bvl, State.bvx,
+                                         State.bvy, State.bwa, Project.bxp, MinOffsetRight, EffectiveWidth, soilTitle, IsShallow, UseTerzaghiCorrection, coefficient, 0.0!, 0.0!,
+                                         0.0!, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxl, Project.B, baseWidth, Project.D, rst, freeMat)
 
                 Case 3 ' Vesic
-                    ProjectState.BearingSoil.A_Vesic(gamma, Project.FoundationShape, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, State.Nc, State.Nq,
-                                         CaseCode, State.ShapeCoefficient, State.Ng, DrainedCondition, MinOffsetRight, State.Depth, EffectiveWidth, IsShallow, UseTerzaghiCorrection,
-                                         Project.ComputeMode, soilTitle, Project.GroundSlope, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.FrictionClass, coefficient, 0.0!, 0.0!,
-                                         0.0!, Project.BaseAngle, Project.Width, baseWidth, Project.Depth, rst, freeMat)
+                    ProjectState.BearingSoil.A_Vesic(gamma, Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, State.bvw, State.bvx,
+                                         CaseCode, State.bwa, State.bvy, DrainedCondition, MinOffsetRight, State.bvl, EffectiveWidth, IsShallow, UseTerzaghiCorrection,
+                                         Project.bxp, soilTitle, Project.bxm, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxn, coefficient, 0.0!, 0.0!,
+                                         0.0!, Project.bxl, Project.B, baseWidth, Project.D, rst, freeMat)
 
                 Case 4 ' Terzaghi roccia
-                    ProjectState.BearingRock.Terzaghi_Roccia(gamma, Project.DrainageFlag, Project.Depth, Project.Depth2, DrainedCondition, State.Nq, State.Ng,
-                                               State.ShapeCoefficient, Project.ComputeMode, baseWidth, Project.Width, SoilData.FoundationLayer.Cohesion, rockTitle, SoilData.FoundationLayer.FrictionAngle,
+                    ProjectState.BearingRock.Terzaghi_Roccia(gamma, Project.bwz, Project.D, Project.bwy, DrainedCondition, State.bvx, State.bvy,
+                                               State.bwa, Project.bxp, baseWidth, Project.B, SoilData.FoundationLayer.Cohesion, rockTitle, SoilData.FoundationLayer.FrictionAngle,
                                                SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, rst, freeMat,
                                                0.0!, 0.0!, 0.0!)
 
                 Case 5 ' Zienkiewicz roccia
-                    ProjectState.BearingRock.Zienkiewicz_Rock(DrainedCondition, State.Ng, State.ShapeCoefficient, Project.ComputeMode, State.Nq, rockTitle, Project.DrainageFlag,
-                                            Project.Depth, Project.Depth2, baseWidth, Project.Width, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle,
+                    ProjectState.BearingRock.Zienkiewicz_Rock(DrainedCondition, State.bvy, State.bwa, Project.bxp, State.bvx, rockTitle, Project.bwz,
+                                            Project.D, Project.bwy, baseWidth, Project.B, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle,
                                             SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, rst, freeMat)
 
             End Select
@@ -1086,11 +1086,11 @@ Module FoundationAnalysis
             If maxCount > 0 AndAlso count >= maxCount Then Exit For
         Next
 
-        Project.Width = savedWidth
+        Project.B = savedWidth
 
         Exit Sub
 L3:
-        If savedWidth > 0.0! Then Project.Width = savedWidth
+        If savedWidth > 0.0! Then Project.B = savedWidth
 
     End Sub
 
@@ -1100,10 +1100,10 @@ L3:
         ''' The arrays have indices 0 to 10, and the profile uses 1 to PointCount (at most 8).
         ''' Initialize must run before any point is written.
         ''' </summary>
-        <VBFixedArray(10)> Dim XCoordinates() As Single 'X del piano Campagna
+        <VBFixedArray(10)> Dim bwl() As Single 'X del piano Campagna
         <VBFixedArray(10)> Dim YCoordinates() As Single 'Y del piano Campagna
         Public Sub Initialize()
-            ReDim XCoordinates(10)
+            ReDim bwl(10)
             ReDim YCoordinates(10)
         End Sub
     End Structure
@@ -1122,7 +1122,7 @@ L3:
                 Exit Do
             End If
             total = total + SoilData.Layer(j).Thickness
-        Loop While total <= Project.Depth
+        Loop While total <= Project.D
         If j < 0 Then j = 1
         FindLayer = j
     End Function
@@ -1150,7 +1150,7 @@ L3:
         Dim als As Single = PressioneFondazione()
         If als = 0.0! Then MessageBox.Show(HelpModule.LookupTranslation(759, ""), HelpModule.LookupTranslation(294, ""), MessageBoxButtons.OK, MessageBoxIcon.Information) : Exit Sub
         ' Only positive eccentricity beyond half the width stops the calculation.
-        If ecc > 0.5 * Project.Width Then
+        If ecc > 0.5 * Project.B Then
             MessageBox.Show(StringTable.GetText(31986), StringTable.GetText(31730), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
@@ -1161,8 +1161,8 @@ L3:
             mid = depthSum - SoilData.Layer(j).Thickness * 0.5
             ' mid + half thickness is the bottom of the layer, so every layer ending below the
             ' base gets the same total settlement, converted by ×100.
-            If mid + SoilData.Layer(j).Thickness * 0.5 > Project.Depth Then
-                settlements(j) = Settlement.SettlementTotal * 100.0!
+            If mid + SoilData.Layer(j).Thickness * 0.5 > Project.D Then
+                settlements(j) = Settlement.bwi * 100.0!
             End If
         Next
 
@@ -1186,7 +1186,7 @@ L3:
 
         For j As Short = 1 To LayerCount
             thick = SoilData.Layer(j).Thickness
-            cv = SoilData.Layer(j).ConsolidationCoefficient
+            cv = SoilData.Layer(j).dle
             ' Layers with no positive cv keep zero progress and time.
             If cv > 0.0! Then
                 k = 1
@@ -1310,12 +1310,12 @@ L0:
     End Sub
 
     Public Structure FootingGeometry
-        Public TotalLoad As Single
+        Public Length As Single
         Public MomentX As Single
         Public MomentY As Single
-        Public PressureResult As Single
-        Public EffectiveOffsetX As Single
-        Public EffectiveOffsetY As Single
+        Public Ratio As Single
+        Public Offset As Single
+        Public Slope As Single
         Public ShapeCoefX As Single
         Public ShapeCoefY As Single
         Public DepthCoef As Single
@@ -1333,23 +1333,23 @@ L0:
 
     Public Structure FoundationState
         Public BurlandResults As BurlandResult
-        Public Width As Single
-        Public Depth As Single
-        Public Thickness As Single
-        Public Rotation As Single
-        Public Angle As Single
-        Public Cohesion As Single
-        Public Friction As Single
+        Public SlidingShear As Single
+        Public bvl As Single
+        Public SlidingNormal As Single
+        Public ResistancePercent As Single
+        Public bvo As Single
+        Public bvp As Single
+        Public bvq As Single
         Public Geometry As FootingGeometry
         Public GeometryAlt As FootingGeometry
-        Public Method As Short
-        Public Pressure As Single
-        Public Load As Single
-        Public Nc As Single
-        Public Nq As Single
-        Public Ng As Single
-        Public Gamma As Single
-        Public ShapeCoefficient As Single
+        Public EModulus As Short
+        Public PermanentLoad As Single
+        Public bvv As Single
+        Public bvw As Single
+        Public bvx As Single
+        Public bvy As Single
+        Public PressioneFalda As Single
+        Public bwa As Single
     End Structure
 
     Public Structure SlopeInput
@@ -1357,21 +1357,21 @@ L0:
         Public SlopeLengthRight As Single
         Public SlopeHeight As Single
         Public SlopeInclination As Single
-        Public SlopeDirection As Short
+        Public bwf As Short
     End Structure
 
     Public Structure SettlementValues
-        Public Ratio As Single
-        Public SettlementElastic As Single
-        Public SettlementTotal As Single
-        Public SettlementDifference As Single
+        Public bwg As Single
+        Public bwh As Single
+        Public bwi As Single
+        Public bwj As Single
     End Structure
 
     Public Structure FoundationParams
-        Public Spacing As Single
-        Public Embedment As Single
-        Public IterationCount As Integer
-        Public Mode As Byte
+        Public bwn As Single
+        Public bwo As Single
+        Public bwp As Integer
+        Public elast As Byte
     End Structure
 
     Public Structure ShearCoefficients
@@ -1381,36 +1381,36 @@ L0:
     End Structure
 
     Public Structure ProjectData2
-        Public SoilClass As Byte
-        Public FoundationType As Byte
-        Public ProjectId As Integer
-        Public UnitWeightWater As Single
-        Public Depth2 As Single
-        Public DrainageFlag As Byte
-        Public IterationFlag As Byte
-        Public AllowableSettlement As Single
-        Public TotalSettlement As Single
-        Public MaxIterations As Short
-        Public FoundationShape As Short
-        Public LoadRatio As Single
-        Public Partition As Short
-        Public IsSeismic As Boolean
-        Public IsRepeated As Boolean
-        Public LoadDirection As Short
-        Public Width As Single
-        Public Length As Single
-        Public Depth As Single
-        Public EmbedLength As Single
-        Public BaseAngle As Short
-        Public GroundSlope As Single
-        Public FrictionClass As Byte
+        Public FoundationKind As Byte
+        Public CalcMethod As Byte
+        Public bww As Integer
+        Public BaseFriction As Single
+        Public bwy As Single
+        Public bwz As Byte
+        Public DrawingMode As Byte
+        Public bxb As Single
+        Public bxc As Single
+        Public AppArrotondimento As Short
+        Public bxe As Short
+        Public bxf As Single
+        Public Opz_Input As Short
+        Public a0 As Boolean
+        Public npSpinta As Boolean
+        Public TextHeight As Short
+        Public B As Single
+        Public l As Single
+        Public D As Single
+        Public bxk As Single
+        Public bxl As Short
+        Public bxm As Single
+        Public bxn As Byte
         Public Roughness As Single
-        Public ComputeMode As Short
-        Public ShearWidth As Single
-        Public CohesionValue As Single
-        Public Overburden As Single
-        Public LoadCombination As Short
-        Public SerialNumber As Integer
+        Public bxp As Short
+        Public BaseAdhesion As Single
+        Public bxr As Single
+        Public bxs As Single
+        Public bxt As Short
+        Public bxu As Integer
         Public ProjectName As String
     End Structure
 

@@ -13,7 +13,7 @@ Partial Public Class FRM_RILEVATO
         ResultLink.Text = HelpModule.LookupTranslation(1179, StringTable.erp(42132))
         Me.Lbl_Um_Coesione.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
         Me.Lbl_Um_PesoSpec.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcr
-        Me.Lbl_Um_E_Mpa.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcz
+        Me.Lbl_Um_E_Mpa.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Label5
         Me.Lbl_Um_Qlim.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcv
         Dim r As String
         r = ProjectState.UnitConversions(ProjectState.UserUnit).ddb.ToString
@@ -46,10 +46,10 @@ Partial Public Class FRM_RILEVATO
         Me.Text_Base_Superiore.Text = FormatDouble(CurrentSurvey.BaseUpper / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
         Me.Text_Base_Inferiore.Text = FormatDouble(FoundationAnalysis.Project.B / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
         Me.Text_Altezza.Text = FormatDouble(FoundationAnalysis.Project.bxr / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Me.Text1_13.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.bwc / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Me.Text1_14.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.bwb / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Me.Text1_13.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Me.Text1_14.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
 
-        Me.TxtFalda.Text = FormatDouble(SoilData.dkf.dkx / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Me.TxtFalda.Text = FormatDouble(SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
 
         With CurrentSurvey
             Me.TbDescrizione.Text = .Description
@@ -82,7 +82,7 @@ Partial Public Class FRM_RILEVATO
             Me.Tb_PosizioneUltimo_PaloX.Text = .Piles.LastPositionX.ToString
             Me.Tb_PosizionePrimo_PaloZ.Text = .Piles.FirstPositionZ.ToString
             Me.Tb_PosizioneUltimo_PaloZ.Text = .Piles.LastPositionZ.ToString
-            Me.TbElasticita.Text = FormatDouble(.Piles.Elasticity / ProjectState.UnitConversions(ProjectState.UserUnit).dda)
+            Me.TbElasticita.Text = FormatDouble(.Piles.Elasticity / ProjectState.UnitConversions(ProjectState.UserUnit).Factor5)
             Me.TbCaricoLimiteSingoloPalo.Text = CStr(.Piles.LoadLimit / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
 
             ' Tab 1 is vertex input and tab 0 is the trapezoid. Changing the tab fires

@@ -367,9 +367,9 @@ Partial Friend Class GeneralDataForm
     ''' </summary>
     Sub AccelerogrammaCancella()
 
-        ReDim ProjectState.SoilData.del(0)
-        ReDim ProjectState.SoilData.a(0)
-        ProjectState.SoilData.dek = 0
+        ReDim ProjectState.Accelerogram.del(0)
+        ReDim ProjectState.Accelerogram.Thicknesses(0)
+        ProjectState.Accelerogram.Count = 0
         My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
 
     End Sub
@@ -531,16 +531,16 @@ Partial Friend Class GeneralDataForm
             ' Any failure discards partly copied values and resets the table. Indices 1 and 2 are
             ' used, and index 0 is not.
             Try
-                ProjectState.Factors.cwy(1).Ground = ProjectState.NormativeCode.GM_M.G.M1
-                ProjectState.Factors.cwy(2).Ground = ProjectState.NormativeCode.GM_M.G.M2              'COEFFICIENTI PARZIALI DELLE AZIONI 
-                ProjectState.Factors.cwy(1).Seismic = ProjectState.NormativeCode.GM_M.FI.M1
-                ProjectState.Factors.cwy(2).Seismic = ProjectState.NormativeCode.GM_M.FI.M2
-                ProjectState.Factors.cwy(1).Cohesion = ProjectState.NormativeCode.GM_M.C.M1
-                ProjectState.Factors.cwy(2).Cohesion = ProjectState.NormativeCode.GM_M.C.M2
-                ProjectState.Factors.cwy(1).Load = ProjectState.NormativeCode.GM_M.CU.M1
-                ProjectState.Factors.cwy(2).Load = ProjectState.NormativeCode.GM_M.CU.M2
+                ProjectState.Factors.StepFactors(1).Ground = ProjectState.NormativeCode.GM_M.G.M1
+                ProjectState.Factors.StepFactors(2).Ground = ProjectState.NormativeCode.GM_M.G.M2              'COEFFICIENTI PARZIALI DELLE AZIONI 
+                ProjectState.Factors.StepFactors(1).Seismic = ProjectState.NormativeCode.GM_M.FI.M1
+                ProjectState.Factors.StepFactors(2).Seismic = ProjectState.NormativeCode.GM_M.FI.M2
+                ProjectState.Factors.StepFactors(1).Cohesion = ProjectState.NormativeCode.GM_M.C.M1
+                ProjectState.Factors.StepFactors(2).Cohesion = ProjectState.NormativeCode.GM_M.C.M2
+                ProjectState.Factors.StepFactors(1).Load = ProjectState.NormativeCode.GM_M.CU.M1
+                ProjectState.Factors.StepFactors(2).Load = ProjectState.NormativeCode.GM_M.CU.M2
             Catch ex As Exception
-                ProjectState.Factors.cwy = New ProjectState.StepFactor(2) {}
+                ProjectState.Factors.StepFactors = New ProjectState.StepFactor(2) {}
             End Try
 
             ' Indices 1 to 4 are used for both the bearing (First) and sliding (Second) pairs. On

@@ -198,8 +198,8 @@ Partial Friend Class GeometryForm
         ' Lengths are stored in one unit and shown divided by ddc. For example, 150 with ddc 100
         ' shows 1.5 before formatting.
         ValueBoxSix.Text = Format$(FoundationAnalysis.Project.bwy / UnitConversions(UserUnit).ddc, erp(70763))
-        DimValueSix.Text = Format$(FoundationAnalysis.SlopeGeometry.bwc / UnitConversions(UserUnit).ddc, erp(70763))
-        DimValueSeven.Text = Format$(FoundationAnalysis.SlopeGeometry.bwb / UnitConversions(UserUnit).ddc, erp(70763))
+        DimValueSix.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / UnitConversions(UserUnit).ddc, erp(70763))
+        DimValueSeven.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / UnitConversions(UserUnit).ddc, erp(70763))
         ValueBoxTwo.Text = Format$(FoundationAnalysis.Project.B / UnitConversions(UserUnit).ddc, erp(70763))
         ValueBoxOne.Text = Format$(FoundationAnalysis.Project.l / UnitConversions(UserUnit).ddc, erp(70763))
         ValueBoxFive.Text = Format$(FoundationAnalysis.Project.bxc / UnitConversions(UserUnit).ddc, erp(70763))
@@ -221,7 +221,7 @@ Partial Friend Class GeometryForm
         MagazineValueOne.Text = Format$(FoundationAnalysis.Parameters.bwn / UnitConversions(UserUnit).ddc, erp(70763))
         MagazineValueTwo.Text = Format$(FoundationAnalysis.Parameters.bwo / UnitConversions(UserUnit).ddc, erp(70763))
         OptionCheckBox.CheckState = FoundationAnalysis.Project.bwz
-        DimValueThree.Text = Format$(SoilData.dkf.dkx / UnitConversions(UserUnit).ddc, erp(70763))
+        DimValueThree.Text = Format$(SoilData.FoundationLayer.WaterDepth / UnitConversions(UserUnit).ddc, erp(70763))
 
     End Sub
 
@@ -234,8 +234,8 @@ Partial Friend Class GeometryForm
         FoundationAnalysis.Project.bww = BackgroundColourPicture.BackColor.ToArgb()
         FoundationAnalysis.Parameters.bwp = MagazineColourPicture.BackColor.ToArgb()
         FoundationAnalysis.Project.bwy = AppUtilities.ValR(ValueBoxSix.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.SlopeGeometry.bwc = AppUtilities.ValR(DimValueSix.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.SlopeGeometry.bwb = AppUtilities.ValR(DimValueSeven.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(DimValueSix.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(DimValueSeven.Text) * UnitConversions(UserUnit).ddc
         FoundationAnalysis.Project.B = AppUtilities.ValR(ValueBoxTwo.Text) * UnitConversions(UserUnit).ddc
         FoundationAnalysis.Project.l = AppUtilities.ValR(ValueBoxOne.Text) * UnitConversions(UserUnit).ddc
         FoundationAnalysis.Project.bxc = AppUtilities.ValR(ValueBoxFive.Text) * UnitConversions(UserUnit).ddc
@@ -253,7 +253,7 @@ Partial Friend Class GeometryForm
         FoundationAnalysis.Parameters.bwn = AppUtilities.ValR(MagazineValueOne.Text) * UnitConversions(UserUnit).ddc
         FoundationAnalysis.Parameters.bwo = AppUtilities.ValR(MagazineValueTwo.Text) * UnitConversions(UserUnit).ddc
         FoundationAnalysis.Project.bwz = OptionCheckBox.CheckState
-        SoilData.dkf.dkx = AppUtilities.ValR(DimValueThree.Text) * UnitConversions(UserUnit).ddc
+        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(DimValueThree.Text) * UnitConversions(UserUnit).ddc
     End Sub
 
     Private Sub PictTRave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ShapeImageFirst.Click, ShapeImageFourth.Click, ShapeImageSecond.Click, ShapeImageThird.Click, ShapeImageLower.Click

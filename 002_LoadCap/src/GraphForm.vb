@@ -82,7 +82,7 @@ Friend Class GraphForm
 
         ' The tab is renamed only when the selected tab's Tag holds a Form with that name. A Tag
         ' that is not a Form throws here.
-        If CType(My.Forms.FoundationForm.gdl.SelectedTab.Tag, Form).Name.ToUpper = StringTable.erp(14888) Then My.Forms.FoundationForm.gdl.SelectedTab.Text = chartTitle
+        If CType(My.Forms.MDIForm1.DockingTabMain2.SelectedTab.Tag, Form).Name.ToUpper = StringTable.erp(14888) Then My.Forms.MDIForm1.DockingTabMain2.SelectedTab.Text = chartTitle
 
     End Sub
 
@@ -109,7 +109,7 @@ Friend Class GraphForm
             MessageBox.Show(HelpModule.LookupTranslation(619, ""), StringTable.erp(12050), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
-        If CType(My.Forms.FoundationForm.gdl.SelectedTab.Tag, Form).Name = StringTable.erp(12058) Then My.Forms.FoundationForm.gdl.SelectedTab.Text = chartTitle
+        If CType(My.Forms.MDIForm1.DockingTabMain2.SelectedTab.Tag, Form).Name = StringTable.erp(12058) Then My.Forms.MDIForm1.DockingTabMain2.SelectedTab.Text = chartTitle
 
     End Sub
 
@@ -182,7 +182,7 @@ Friend Class GraphForm
         ' Only layers 1 to LayerCount count toward the total depth. GraphEarth and GraphRock copy
         ' every layer up to UBound.
         For layer = 1 To FoundationAnalysis.LayerCount
-            totalDepth = totalDepth + SoilData.dkg(layer).dky
+            totalDepth = totalDepth + SoilData.Layer(layer).Thickness
         Next layer
 
         ' This keeps the last plotted depth two steps above the bottom of the layers. Example:
@@ -194,7 +194,7 @@ Friend Class GraphForm
 
 
         'Valori di default se non sono specificati nel file sorgente
-        If ProjectState.GeneralParams.ddk <= 0 Then ProjectState.GeneralParams.ddk = 0.1
+        If ProjectState.GeneralParams.WidthMin <= 0 Then ProjectState.GeneralParams.WidthMin = 0.1
         If ProjectState.GeneralParams.ddj <= 0 Then
             ' This gives four steps, so five depths. Example: ddh 1 and ddi 5 give ddj 1, plotting
             ' depths 1, 2, 3, 4 and 5.
@@ -218,26 +218,26 @@ Friend Class GraphForm
         End If
 
         'Carichi in combo
-        If ProjectState.Limits.ddw <= 0 Then ProjectState.Limits.ddw = 0.3
+        If ProjectState.Limits.ScaleStart <= 0 Then ProjectState.Limits.ScaleStart = 0.3
         ' Example: ddw 0.3 gives ddx 1.2.
-        If ProjectState.Limits.ddx <= 0.4 Then ProjectState.Limits.ddx = 4 * ProjectState.Limits.ddw
-        If ProjectState.Limits.ddy <= 0 Then ProjectState.Limits.ddy = 0.5
+        If ProjectState.Limits.ScaleEnd <= 0.4 Then ProjectState.Limits.ScaleEnd = 4 * ProjectState.Limits.ScaleStart
+        If ProjectState.Limits.ScaleStep <= 0 Then ProjectState.Limits.ScaleStep = 0.5
 
         Me.LoadCombo2.Items.Clear()
         ' The Single step is applied by repeated addition, and values past ddx are excluded.
         ' Example: 0.3 to 1.2 in steps of 0.5 lists only 0.3 and 0.8.
-        For load = ProjectState.Limits.ddw To ProjectState.Limits.ddx Step ProjectState.Limits.ddy
+        For load = ProjectState.Limits.ScaleStart To ProjectState.Limits.ScaleEnd Step ProjectState.Limits.ScaleStep
             Me.LoadCombo2.Items.Add(Format(load * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(22405)))
         Next load
 
         ' ddm gets no default here and must be positive. ddk must not exceed ddl, because Items(0)
         ' below needs at least one entry in each combo.
-        For baseWidth = ProjectState.GeneralParams.ddk To ProjectState.GeneralParams.ddl Step ProjectState.GeneralParams.ddm
+        For baseWidth = ProjectState.GeneralParams.WidthMin To ProjectState.GeneralParams.WidthMax Step ProjectState.GeneralParams.WidthStep
             Me.BaseCombo2.Items.Add(Format(baseWidth * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(22405)))
         Next baseWidth
 
 
-        currentBase = ProjectState.GeneralParams.ddk
+        currentBase = ProjectState.GeneralParams.WidthMin
         ' Setting Text on a DropDownList selects the matching item and raises
         ' SelectedIndexChanged, so CmbL_SelectedIndexChanged runs here. BaseCombo2 has no
         ' selection yet, so Val gives 0 and that handler exits at its zero-base check without
@@ -314,15 +314,15 @@ Friend Class GraphForm
         Dim result As LoadcapCore.BearingCapacitySoil.RisultatiStructure  'portate limite edizione 2005
 
         row = 0
-        Dim lastLayer As Short = UBound(SoilData.dkg)
+        Dim lastLayer As Short = UBound(SoilData.Layer)
         Dim layerDepth(lastLayer), layerT(lastLayer), layerU(lastLayer), layerS(lastLayer), layerV(lastLayer), layerW(lastLayer) As Single
         For layer = 1 To lastLayer
-            layerDepth(layer) = SoilData.dkg(layer).dky
-            layerT(layer) = SoilData.dkg(layer).dkt
-            layerU(layer) = SoilData.dkg(layer).dku
-            layerS(layer) = SoilData.dkg(layer).dks
-            layerV(layer) = SoilData.dkg(layer).dkv
-            layerW(layer) = SoilData.dkg(layer).dkw
+            layerDepth(layer) = SoilData.Layer(layer).Thickness
+            layerT(layer) = SoilData.Layer(layer).UnitWeight
+            layerU(layer) = SoilData.Layer(layer).SaturatedUnitWeight
+            layerS(layer) = SoilData.Layer(layer).FrictionAngle
+            layerV(layer) = SoilData.Layer(layer).Cohesion
+            layerW(layer) = SoilData.Layer(layer).UndrainedCohesion
         Next layer
         methodOptions = HelpModule.LookupTranslation(638, StringTable.erp(21908))
         savedDepth = FoundationAnalysis.Project.D
@@ -334,7 +334,7 @@ Friend Class GraphForm
             FoundationAnalysis.Project.D = depth
 
             'Calcolo del peso di volume efficace
-            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.dkf.dkx, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
+            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
 
             'Aggiorno i livelli stratigrafici ed il peso di volume secondo D passato come parametro
             FoundationAnalysis.CalcStrat()
@@ -345,7 +345,7 @@ Friend Class GraphForm
                 ' Depth is divided by ddc and pressure by dcu to give the axis values in the
                 ' user's units.
                 chartData(row, hansenX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                ProjectState.BearingSoil.A_Hansen(gammaD, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, methodOptions, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.dkf.dkv, SoilData.dkf.dks, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
+                ProjectState.BearingSoil.A_Hansen(gammaD, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, methodOptions, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, hansenY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
@@ -356,28 +356,28 @@ Friend Class GraphForm
                 ' Vesic uses 3 and 4, and columnCount = 4.
                 terzaghiX = hansenY + 1 : terzaghiY = terzaghiX + 1
                 chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                ProjectState.BearingSoil.A_Terzaghi(gammaD, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.bvx, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, SoilData.dkf.dkv, SoilData.dkf.dks, baseWidth, FoundationAnalysis.BearingPressure, FoundationAnalysis.Project.D, load, FoundationAnalysis.Project.bxn, result, extra)
+                ProjectState.BearingSoil.A_Terzaghi(gammaD, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.bvx, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, baseWidth, FoundationAnalysis.BearingPressure, FoundationAnalysis.Project.D, load, FoundationAnalysis.Project.bxn, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
             If useMeyerhof = 1 Then     'Meyerhof
                 meyerhofX = terzaghiY + 1 : meyerhofY = meyerhofX + 1
                 chartData(row, meyerhofX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                ProjectState.BearingSoil.A_Meyerhof(gammaD, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, methodOptions, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.dkf.dkv, SoilData.dkf.dks, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
+                ProjectState.BearingSoil.A_Meyerhof(gammaD, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, methodOptions, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, meyerhofY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
             If useVesic = 1 Then     'Vesic
                 vesicX = meyerhofY + 1 : vesicY = vesicX + 1
                 chartData(row, vesicX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                ProjectState.BearingSoil.A_Vesic(gammaD, FoundationAnalysis.Project.bxe, SoilData.dkf.e, SoilData.dkf.dli, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, methodOptions, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, SoilData.dkf.dkv, SoilData.dkf.dks, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
+                ProjectState.BearingSoil.A_Vesic(gammaD, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, methodOptions, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, vesicY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
             If useBrinch = 1 Then     'Brinch Hansen
                 brinchX = vesicY + 1 : brinchY = brinchX + 1
                 chartData(row, brinchX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                ProjectState.BearingSoil.A_Brich_Hansen_Ec8(gammaD, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, SoilData.dkf.dkv, SoilData.dkf.dks, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra, 0)
+                ProjectState.BearingSoil.A_Brich_Hansen_Ec8(gammaD, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra, 0)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, brinchY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
@@ -456,12 +456,12 @@ Friend Class GraphForm
         useZienkiewicz = 0
 
         'Verifica presenza della coesione
-        If SoilData.dkf.dlf <= 0 Then
+        If SoilData.FoundationLayer.AdhesionFactor <= 0 Then
 
             Call MessageBox.Show(HelpModule.LookupTranslation(1030, StringTable.erp(20865)) & StringTable.erp(24189) & AppUtilities.Bracket(StringTable.erp(24170), StringTable.erp(24081)), StringTable.erp(24087), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ' This writes into the shared soil data, so the 0.8 default persists beyond this chart
             ' and applies to later calculations.
-            SoilData.dkf.dlf = 0.8
+            SoilData.FoundationLayer.AdhesionFactor = 0.8
 
         End If
         'Fine verifica presenza della coesione
@@ -484,16 +484,16 @@ Friend Class GraphForm
         row = 0
         savedDepth = FoundationAnalysis.Project.D
 
-        Dim lastLayer As Short = UBound(SoilData.dkg)
+        Dim lastLayer As Short = UBound(SoilData.Layer)
         Dim layerDepth(lastLayer), layerT(lastLayer), layerU(lastLayer), layerS(lastLayer), layerV(lastLayer), layerW(lastLayer) As Single
 
         For layer = 1 To lastLayer
-            layerDepth(layer) = SoilData.dkg(layer).dky      'Profondita dei piani
-            layerT(layer) = SoilData.dkg(layer).dkt
-            layerU(layer) = SoilData.dkg(layer).dku
-            layerS(layer) = SoilData.dkg(layer).dks
-            layerV(layer) = SoilData.dkg(layer).dkv
-            layerW(layer) = SoilData.dkg(layer).dkw
+            layerDepth(layer) = SoilData.Layer(layer).Thickness      'Profondita dei piani
+            layerT(layer) = SoilData.Layer(layer).UnitWeight
+            layerU(layer) = SoilData.Layer(layer).SaturatedUnitWeight
+            layerS(layer) = SoilData.Layer(layer).FrictionAngle
+            layerV(layer) = SoilData.Layer(layer).Cohesion
+            layerW(layer) = SoilData.Layer(layer).UndrainedCohesion
         Next
 
         HelpModule.LookupTranslation(638, StringTable.erp(24095))
@@ -509,12 +509,12 @@ Friend Class GraphForm
             row = row + 1
 
             'Calcolo del peso di volume efficace
-            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.dkf.dkx, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
+            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
 
             If useTerzaghi = 1 Then     'Terzaghi
                 terzaghiX = 1 : terzaghiY = 2
                 chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                ProjectState.BearingRock.Terzaghi_Roccia(gammaD, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, load, baseWidth, SoilData.dkf.dkv, methodOptions, SoilData.dkf.dks, SoilData.dkf.dkt, SoilData.dkf.e, SoilData.dkf.dli, SoilData.dkf.dlf, result, extra, 0, 0, 0)
+                ProjectState.BearingRock.Terzaghi_Roccia(gammaD, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, load, baseWidth, SoilData.FoundationLayer.Cohesion, methodOptions, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra, 0, 0, 0)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
@@ -523,7 +523,7 @@ Friend Class GraphForm
                 zienkiewiczX = terzaghiY + 1 : zienkiewiczY = zienkiewiczX + 1
                 chartData(row, zienkiewiczX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
-                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, methodOptions, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, load, baseWidth, SoilData.dkf.dkv, SoilData.dkf.dks, SoilData.dkf.dkt, SoilData.dkf.e, SoilData.dkf.dli, SoilData.dkf.dlf, result, extra)
+                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, methodOptions, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, load, baseWidth, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra)
 
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, zienkiewiczY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu

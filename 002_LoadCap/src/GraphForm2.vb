@@ -56,17 +56,17 @@ Friend Class GraphForm2
         ' read, so the separator is swapped first. The items are in user units, so multiplying by
         ' LengthFactor reverses the division made in Load. For example, 1.2 stored as 1.2/f gives
         ' Lc back as 1.2, up to three-decimal rounding.
-        Lc = Val(Replace(ScaleBox.Text, pSeparator, cSeparator)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        Lc = Val(Replace(ScaleBox.Text, pSeparator, cSeparator)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
         ' "#.000" drops the leading zero, so a width of 0.5 reads ".500".
-        strChartTitle = LookupTranslation(627, "") & " - B=" & Format(Lc, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthLabel & " - D=" & Format(FoundationAnalysis.Project.D, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthLabel
+        strChartTitle = LookupTranslation(627, "") & " - B=" & Format(Lc, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & " - D=" & Format(FoundationAnalysis.Project.D, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
 
 
         ' CalcType 1 draws the soil methods and 2 the rock methods. Any other value warns and
         ' keeps the old series, yet the tab below still gets the new title.
-        If FoundationAnalysis.Project.CalcType = 1 Then
+        If FoundationAnalysis.Project.bxt = 1 Then
             Call GraphEarthB(L_mw, L_Ew, Lc)
-        ElseIf FoundationAnalysis.Project.CalcType = 2 Then
+        ElseIf FoundationAnalysis.Project.bxt = 2 Then
             Call GraphRockB(L_mw, L_Ew, Lc)
         Else
             MessageBox.Show(LookupTranslation(619, ""), "Warning", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -75,8 +75,8 @@ Friend Class GraphForm2
         ' Renames only a tab whose Tag form is named FRM_GRAFICO2, case ignored, which relies on
         ' the designer Name "frm_Grafico2". With no tab selected or a Tag that is not a Form, this
         ' line throws.
-        If CType(CType(My.Forms.FoundationForm.DocumentTabs.SelectedTab, TabPage).Tag, Form).Name.ToUpper = "FRM_GRAFICO2" Then
-            My.Forms.FoundationForm.DocumentTabs.SelectedTab.Text = strChartTitle
+        If CType(CType(My.Forms.MDIForm1.DockingTabMain2.SelectedTab, TabPage).Tag, Form).Name.ToUpper = "FRM_GRAFICO2" Then
+            My.Forms.MDIForm1.DockingTabMain2.SelectedTab.Text = strChartTitle
         End If
 
     End Sub
@@ -141,12 +141,12 @@ Friend Class GraphForm2
         If L_Ew <= 0 Then MessageBox.Show(LookupTranslation(621, ""), "Warning", MessageBoxButtons.OK, MessageBoxIcon.Information) : Exit Sub
 
         ' Also resets the step: 1 to 5 by 0.2 gives 21 list items.
-        If ProjectState.Limits.ScaleMax - ProjectState.Limits.ScaleMin <= 0 Then ProjectState.Limits.ScaleMax = 5 : ProjectState.Limits.ScaleMin = 1 : ProjectState.Limits.ScaleStep = 0.2
+        If ProjectState.Limits.ScaleEnd - ProjectState.Limits.ScaleStart <= 0 Then ProjectState.Limits.ScaleEnd = 5 : ProjectState.Limits.ScaleStart = 1 : ProjectState.Limits.ScaleStep = 0.2
         ScaleBox.Items.Clear()
         ' Items are written in user units by dividing by LengthFactor; the selection handler
         ' multiplies back.
-        For X As Single = ProjectState.Limits.ScaleMin To ProjectState.Limits.ScaleMax Step ProjectState.Limits.ScaleStep
-            ScaleBox.Items.Add(Format((X) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "#0.000"))
+        For X As Single = ProjectState.Limits.ScaleStart To ProjectState.Limits.ScaleEnd Step ProjectState.Limits.ScaleStep
+            ScaleBox.Items.Add(Format((X) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "#0.000"))
         Next
         ScaleBox.Text = ScaleBox.Items(0)
         Call CmbL_SelectedIndexChanged(ScaleBox, New System.EventArgs)
@@ -247,7 +247,7 @@ Friend Class GraphForm2
         Ris = New LoadcapCore.BearingCapacitySoil.RisultatiStructure
 
         ' Layer arrays are used from index 1; index 0 stays 0.
-        Dim nLayers As Short = UBound(SoilData.Layers)
+        Dim nLayers As Short = UBound(SoilData.Layer)
         Dim Gam(nLayers) As Single
         Dim Fi(nLayers) As Single
         Dim dpth1(nLayers) As Single
@@ -256,12 +256,12 @@ Friend Class GraphForm2
         Dim Qlimqs(nLayers) As Single
 
         For I = 1 To nLayers
-            Gam(I) = SoilData.Layers(I).Gamma
-            Fi(I) = SoilData.Layers(I).Phi
-            dpth1(I) = SoilData.Layers(I).Depth
-            e(I) = SoilData.Layers(I).Cohesion
-            li(I) = SoilData.Layers(I).Cu
-            Qlimqs(I) = SoilData.Layers(I).GammaSat
+            Gam(I) = SoilData.Layer(I).Thickness
+            Fi(I) = SoilData.Layer(I).UnitWeight
+            dpth1(I) = SoilData.Layer(I).SaturatedUnitWeight
+            e(I) = SoilData.Layer(I).FrictionAngle
+            li(I) = SoilData.Layer(I).Cohesion
+            Qlimqs(I) = SoilData.Layer(I).UndrainedCohesion
         Next I
 
         'intestazione
@@ -272,7 +272,7 @@ Friend Class GraphForm2
 
             FoundationAnalysis.Project.B = ii
             ' Recomputed for every width; the rock chart computes it once.
-            GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.NormYear, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.DaType, FoundationAnalysis.Project.Da, SoilData.Terreno.Gi, FoundationAnalysis.Project.D, Gam, Fi, dpth1)
+            GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Gam, Fi, dpth1)
 
             Call FoundationAnalysis.CalcStrat()
 
@@ -281,62 +281,62 @@ Friend Class GraphForm2
             If VarTemp1 = 1 Then
                 Azmolt = 1 : LunMolt = 2
                 ' X in user length units; the Y column below is in user pressure units.
-                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Hansen(GmonFS, FoundationAnalysis.Project.FoundationType, FoundationAnalysis.State.Eccentricity, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.Moment, FoundationAnalysis.State.LoadH, FoundationAnalysis.State.LoadV, FoundationAnalysis.Project.NormYear, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.Inclination, Title, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.Embedment, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.Terreno.Cu, SoilData.Terreno.Cohesion, FoundationAnalysis.Project.ShapeCode, 0, 0, 0, 0, FoundationAnalysis.Project.SeismicZone, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
+                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                Call ProjectState.BearingSoil.A_Hansen(GmonFS, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, Title, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, LunMolt) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
+                FsR(L, LunMolt) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
             End If
             'se è attivo il metodo di Terzaghi
             If VarTemp2 = 1 Then
                 IfSer = LunMolt + 1 : SottoSerie = IfSer + 1
-                FsR(L, IfSer) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                FsR(L, IfSer) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
                 Call ProjectState.BearingSoil.A_Terzaghi(GmonFS,
                     FoundationAnalysis.EffectiveWidth,
-                    FoundationAnalysis.Project.Embedment,
-                    FoundationAnalysis.Project.FoundationType,
+                    FoundationAnalysis.Project.bxm,
+                    FoundationAnalysis.Project.bxe,
                     FoundationAnalysis.MinOffsetRight,
                     FoundationAnalysis.IsShallow,
                     FoundationAnalysis.UseTerzaghiCorrection,
-                    FoundationAnalysis.State.LoadH,
+                    FoundationAnalysis.State.bvx,
                     FoundationAnalysis.DrainedCondition,
                     FoundationAnalysis.CaseCode,
-                    FoundationAnalysis.State.LoadV,
-                    FoundationAnalysis.State.Moment,
-                    FoundationAnalysis.Project.NormYear,
-                    SoilData.Terreno.Cu,
-                    SoilData.Terreno.Cohesion,
+                    FoundationAnalysis.State.bvy,
+                    FoundationAnalysis.State.bwa,
+                    FoundationAnalysis.Project.bxp,
+                    SoilData.FoundationLayer.Cohesion,
+                    SoilData.FoundationLayer.FrictionAngle,
                     FoundationAnalysis.Project.B,
                     FoundationAnalysis.BearingPressure,
                     FoundationAnalysis.Project.D,
                     c,
-                    FoundationAnalysis.Project.ShapeCode,
+                    FoundationAnalysis.Project.bxn,
                     Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoSerie) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
+                FsR(L, SottoSerie) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
             End If
             'se è attivo il metodo di Meyerhof
             If VarTemp4 = 1 Then
                 VarTemp7 = SottoSerie + 1 : SottoSerieAM = VarTemp7 + 1
-                FsR(L, VarTemp7) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Meyerhof(GmonFS, FoundationAnalysis.Project.Embedment, FoundationAnalysis.Project.FoundationType, FoundationAnalysis.State.Eccentricity, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.Inclination, FoundationAnalysis.State.LoadH, FoundationAnalysis.State.LoadV, FoundationAnalysis.State.Moment, FoundationAnalysis.Project.NormYear, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, Title, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.Terreno.Cu, SoilData.Terreno.Cohesion, FoundationAnalysis.Project.SeismicZone, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
+                FsR(L, VarTemp7) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                Call ProjectState.BearingSoil.A_Meyerhof(GmonFS, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, Title, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoSerieAM) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
+                FsR(L, SottoSerieAM) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
             End If
             'se è attivo il metodo di Vesic
             If VarTemp5 = 1 Then
                 VarTemp8 = SottoSerieAM + 1 : Sottoserievesic = VarTemp8 + 1
-                FsR(L, VarTemp8) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Vesic(GmonFS, FoundationAnalysis.Project.FoundationType, SoilData.Terreno.e, SoilData.Terreno.Ri, FoundationAnalysis.State.Eccentricity, FoundationAnalysis.State.LoadH, FoundationAnalysis.CaseCode, FoundationAnalysis.State.Moment, FoundationAnalysis.State.LoadV, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.Inclination, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.NormYear, Title, FoundationAnalysis.Project.Embedment, FoundationAnalysis.BearingPressure, SoilData.Terreno.Cu, SoilData.Terreno.Cohesion, FoundationAnalysis.Project.ShapeCode, 0, 0, 0, 0, FoundationAnalysis.Project.SeismicZone, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
+                FsR(L, VarTemp8) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                Call ProjectState.BearingSoil.A_Vesic(GmonFS, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, Title, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, Sottoserievesic) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
+                FsR(L, Sottoserievesic) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
             End If
             'se è attivo il metodo di Brich Hansen che comprende ec8
             If VarTemp3 = 1 Then
                 VarTemp9 = Sottoserievesic + 1 : SottoserieBrichHansen = VarTemp9 + 1
-                FsR(L, VarTemp9) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Brich_Hansen_Ec8(GmonFS, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.Eccentricity, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.NormYear, FoundationAnalysis.State.LoadH, FoundationAnalysis.State.LoadV, FoundationAnalysis.State.Moment, FoundationAnalysis.Project.FoundationType, FoundationAnalysis.Project.Embedment, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.Inclination, SoilData.Terreno.Cu, SoilData.Terreno.Cohesion, FoundationAnalysis.Project.ShapeCode, 0, 0, 0, 0, 0, FoundationAnalysis.Project.SeismicZone, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli, 0)
+                FsR(L, VarTemp9) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                Call ProjectState.BearingSoil.A_Brich_Hansen_Ec8(GmonFS, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli, 0)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoserieBrichHansen) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
+                FsR(L, SottoserieBrichHansen) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
             End If
 
         Next ii
@@ -360,8 +360,8 @@ Friend Class GraphForm2
             ' an axis starting at 0.01.
             .AxisX.Min = 0.01
             .Header.Content = strChartTitle
-            .AxisX.Title = LookupTranslation(639, "") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthLabel & LookupTranslation(679, "")
-            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).PressureLabel & LookupTranslation(679, "")
+            .AxisX.Title = LookupTranslation(639, "") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & LookupTranslation(679, "")
+            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).dct & LookupTranslation(679, "")
         End With
 
         Call ChartHelpers.CorreggiDesign(Chart)
@@ -382,7 +382,7 @@ Friend Class GraphForm2
         Dim I As Short
         Dim OldB As Single
 
-        Dim nLayers As Short = UBound(SoilData.Layers)
+        Dim nLayers As Short = UBound(SoilData.Layer)
         Dim Gam(nLayers) As Single
         Dim fim(nLayers) As Single
         Dim dpth1(nLayers) As Single
@@ -402,16 +402,16 @@ Friend Class GraphForm2
         Dim Title As String
 
         For I = 1 To nLayers
-            Gam(I) = CSng(SoilData.Layers(I).Gamma)
-            fim(I) = CSng(SoilData.Layers(I).Phi)
-            dpth1(I) = CSng(SoilData.Layers(I).Depth)
-            e(I) = CSng(SoilData.Layers(I).Cohesion)
-            li(I) = CSng(SoilData.Layers(I).Cu)
-            Qlimqs(I) = CSng(SoilData.Layers(I).GammaSat)
+            Gam(I) = CSng(SoilData.Layer(I).Thickness)
+            fim(I) = CSng(SoilData.Layer(I).UnitWeight)
+            dpth1(I) = CSng(SoilData.Layer(I).SaturatedUnitWeight)
+            e(I) = CSng(SoilData.Layer(I).FrictionAngle)
+            li(I) = CSng(SoilData.Layer(I).Cohesion)
+            Qlimqs(I) = CSng(SoilData.Layer(I).UndrainedCohesion)
         Next I
 
         ' Computed once for all widths.
-        GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.NormYear, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.DaType, FoundationAnalysis.Project.Da, SoilData.Terreno.Gi, FoundationAnalysis.Project.D, Gam, fim, dpth1)
+        GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Gam, fim, dpth1)
 
         'intestazione
         Title = LookupTranslation(638, "")
@@ -443,33 +443,33 @@ Friend Class GraphForm2
 
             If VarTemp1 = 1 Then
                 Azmolt = 1 : LunMolt = 2
-                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingRock.Terzaghi_Roccia(GmonFS, FoundationAnalysis.Project.DaType, FoundationAnalysis.Project.D, FoundationAnalysis.Project.Da, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.LoadH, FoundationAnalysis.State.LoadV, FoundationAnalysis.State.Moment, FoundationAnalysis.Project.NormYear, c, FoundationAnalysis.Project.B, SoilData.Terreno.Cu, T1, SoilData.Terreno.Cohesion, SoilData.Terreno.Phi, SoilData.Terreno.e, SoilData.Terreno.Ri, SoilData.Terreno.Rqd, Ris, Dettagli, 0, 0, 0)
+                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                Call ProjectState.BearingRock.Terzaghi_Roccia(GmonFS, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, c, FoundationAnalysis.Project.B, SoilData.FoundationLayer.Cohesion, T1, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Ris, Dettagli, 0, 0, 0)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
                 ' Rock pressures are multiplied by RockFactor, whereas the soil chart divides by
                 ' PressureFactor.
-                FsR(L, LunMolt) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).RockFactor)
+                FsR(L, LunMolt) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
             End If
             If VarTemp2 = 1 Then
                 Ifser = LunMolt + 1 : SottoSerieVes = Ifser + 1
-                FsR(L, Ifser) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                FsR(L, Ifser) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
                 Call ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition,
-                    FoundationAnalysis.State.LoadV,
-                    FoundationAnalysis.State.Moment,
-                    FoundationAnalysis.Project.NormYear,
-                    FoundationAnalysis.State.LoadH,
+                    FoundationAnalysis.State.bvy,
+                    FoundationAnalysis.State.bwa,
+                    FoundationAnalysis.Project.bxp,
+                    FoundationAnalysis.State.bvx,
                     T1,
-                    FoundationAnalysis.Project.DaType,
+                    FoundationAnalysis.Project.bwz,
                     FoundationAnalysis.Project.D,
-                    FoundationAnalysis.Project.Da,
+                    FoundationAnalysis.Project.bwy,
                     c,
                     FoundationAnalysis.Project.B,
-                    SoilData.Terreno.Cu,
-                    SoilData.Terreno.Cohesion,
-                    SoilData.Terreno.Phi,
-                    SoilData.Terreno.e, SoilData.Terreno.Ri, SoilData.Terreno.Rqd, Ris, Dettagli)
+                    SoilData.FoundationLayer.Cohesion,
+                    SoilData.FoundationLayer.FrictionAngle,
+                    SoilData.FoundationLayer.UnitWeight,
+                    SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoSerieVes) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).RockFactor)
+                FsR(L, SottoSerieVes) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
 
             End If
         Next ii
@@ -487,8 +487,8 @@ Friend Class GraphForm2
             If Ifser > 0 Then tmp += 1 : AddSeries(Chart, FsR, "Z - Cu", Ifser, SottoSerieVes, tmp)
             .AxisX.Min = 0.01
             .Header.Content = strChartTitle
-            .AxisX.Title = LookupTranslation(1029, "") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthLabel & LookupTranslation(679, "")
-            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).PressureLabel & LookupTranslation(679, "")
+            .AxisX.Title = LookupTranslation(1029, "") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & LookupTranslation(679, "")
+            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).dct & LookupTranslation(679, "")
         End With
 
         Call ChartHelpers.CorreggiDesign(Chart)

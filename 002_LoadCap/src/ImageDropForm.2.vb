@@ -56,11 +56,11 @@ Partial Friend Class ImageDropForm
                 EyTextBox.Text = Format(.ug, StringTable.erp(48652))         'Ey
                 PoissonTextBox.Text = CStr(.ul)          'poisson
                 E0TextBox.Text = CStr(.us)          'Mohr
-                IplTextBox.Text = CStr(.ut)          'Rigidita  
+                IplTextBox.Text = CStr(.Ipl)          'Rigidita  
                 GTextBox.Text = Format(.uu, StringTable.erp(48652))          'Dr
-                CcTextBox.Text = .va         'bib1
+                CcTextBox.Text = .Cc         'bib1
                 AlfaTextBox.Text = .vb            'bib2
-                OcrTextBox.Text = .vc           'google
+                OcrTextBox.Text = .Ocr           'google
                 ' Only the values 1 and 2 are mapped. Any other value leaves the combo's previous
                 ' selection in place.
                 Select Case .up                      'tessitura
@@ -347,7 +347,7 @@ Partial Friend Class ImageDropForm
     '=========================================================================
     'Function : nuovo terreno
     '==========================================================================
-    Sub Mnunuovo_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MnuNuovo.Click
+    Sub Mnunuovo_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles NewMenuItem.Click
         Dim c As Int16
         Dim testo As String
 
@@ -368,7 +368,7 @@ Partial Friend Class ImageDropForm
     '=========================================================================
     'Function : cancella terreno
     '==========================================================================
-    Sub mnuelimina_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MnuElimina.Click
+    Sub mnuelimina_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles DeleteMenuItem.Click
         Dim i As Int16, j As Int16
 
         ' This uses the last clicked node kept in _defaultNode, not LandTree.SelectedNode.
@@ -411,7 +411,7 @@ Partial Friend Class ImageDropForm
         RinfrescaAlbero(LandTree)
         ' The file layout is the Short count first, then the whole array including entry 0. A
         ' reader must read them in the same order.
-        FileOpen(hFile, ItemStore.tv, OpenMode.Binary, OpenAccess.Write)
+        FileOpen(hFile, ItemStore.DatabasePath, OpenMode.Binary, OpenAccess.Write)
         FilePut(hFile, a)
         FilePut(hFile, ItemStore.tu)
         FileClose(hFile)
@@ -431,20 +431,20 @@ Partial Friend Class ImageDropForm
                             If .dkq = ItemStore.tu(J).tw Then
                                 j1 = True
                                 .dlb = ItemStore.tu(J).ua
-                                .dkt = ItemStore.tu(J).ub
-                                .dku = ItemStore.tu(J).uc
-                                .dks = ItemStore.tu(J).ud
-                                .dkv = ItemStore.tu(J).ue
-                                .dkw = ItemStore.tu(J).uf
-                                .e = ItemStore.tu(J).ug
+                                .UnitWeight = ItemStore.tu(J).ub
+                                .SaturatedUnitWeight = ItemStore.tu(J).uc
+                                .FrictionAngle = ItemStore.tu(J).ud
+                                .Cohesion = ItemStore.tu(J).ue
+                                .UndrainedCohesion = ItemStore.tu(J).uf
+                                .ElasticModulus = ItemStore.tu(J).ug
                                 .dko = ItemStore.tu(J).uh
-                                .dli = ItemStore.tu(J).ul
+                                .PoissonRatio = ItemStore.tu(J).ul
                                 .dkr = ItemStore.tu(J).ur
                                 .dkp = ItemStore.tu(J).un
                                 .dla = ItemStore.tu(J).uq
                                 ' RQD is stored as a percentage and handed to the layer as a
                                 ' fraction: 75 becomes 0.75.
-                                .dlf = (ItemStore.tu(J).um / 100)
+                                .AdhesionFactor = (ItemStore.tu(J).um / 100)
                                 .dkz = ItemStore.tu(J).ui
                                 .dlg = ItemStore.tu(J).uj
                                 .dlh = ItemStore.tu(J).up
@@ -453,7 +453,7 @@ Partial Friend Class ImageDropForm
                                 ' These six values are packed into one string with a fixed
                                 ' separator. Code that splits dlj depends on this order: vc, us,
                                 ' ut, uu, va, vb.
-                                .dlj = ItemStore.tu(J).vc & StringTable.erp(42594) & CStr(ItemStore.tu(J).us) & StringTable.erp(42594) & CStr(ItemStore.tu(J).ut) & StringTable.erp(42594) & CStr(ItemStore.tu(J).uu) & StringTable.erp(42594) & ItemStore.tu(J).va & StringTable.erp(42594) & ItemStore.tu(J).vb
+                                .Description = ItemStore.tu(J).Ocr & StringTable.erp(42594) & CStr(ItemStore.tu(J).us) & StringTable.erp(42594) & CStr(ItemStore.tu(J).Ipl) & StringTable.erp(42594) & CStr(ItemStore.tu(J).uu) & StringTable.erp(42594) & ItemStore.tu(J).Cc & StringTable.erp(42594) & ItemStore.tu(J).vb
 
 
                             End If
@@ -463,8 +463,8 @@ Partial Friend Class ImageDropForm
                         If j1 = False Then
                             .dkq = 0
                             .dkr = 16777215     'color
-                            .dkt = 0
-                            .dkv = 0
+                            .UnitWeight = 0
+                            .Cohesion = 0
                             .dlb = ""
                         End If
                     End If

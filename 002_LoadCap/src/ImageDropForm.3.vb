@@ -4,7 +4,7 @@ Imports System.IO
 Partial Friend Class ImageDropForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub LV_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles LV_Materiali.ItemDrag
+    Private Sub LV_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles RetiniList.ItemDrag
         'Start the drag
 
         DoDragDrop(e.Item, DragDropEffects.Copy)

@@ -36,7 +36,7 @@ Partial Friend Class ImageDropForm
 
         ' The combo is 0-based and the stored code is 1-based. With no selection (-1), 0 is
         ' stored.
-        ItemStore.Layers(_currentIndex).Consolidation = ConsolidazCombo.SelectedIndex + 1
+        ItemStore.tu(_currentIndex).Consolidation = ConsolidazCombo.SelectedIndex + 1
     End Sub
 
     Private Sub cmbrif_SelectedIndexChanged(a As Object, b As EventArgs) Handles RifCombo.SelectedIndexChanged
@@ -47,7 +47,7 @@ Partial Friend Class ImageDropForm
 
         ' The stored reference code is SelectedIndex + 1. The label switching below handles only
         ' indexes 0 and 1, so any other index leaves the labels unchanged.
-        ItemStore.Layers(_currentIndex).Reference = RifCombo.SelectedIndex + 1
+        ItemStore.tu(_currentIndex).up = RifCombo.SelectedIndex + 1
 
         Select Case RifCombo.SelectedIndex
             Case 0
@@ -85,7 +85,7 @@ Partial Friend Class ImageDropForm
                 UnitLabel9.Enabled = False
                 CaptionLabel9.Enabled = True
                 ConsolidazCombo.Enabled = True
-                ItemStore.Layers(_currentIndex).SoilType = 1
+                ItemStore.tu(_currentIndex).tz = 1
             Case 1
                 CaptionLabel9.Enabled = True
                 CaptionLabel10.Enabled = False
@@ -96,7 +96,7 @@ Partial Friend Class ImageDropForm
                 CaptionLabel7.Enabled = False
                 UnitLabel9.Enabled = False
                 ConsolidazCombo.Enabled = False
-                ItemStore.Layers(_currentIndex).SoilType = 2
+                ItemStore.tu(_currentIndex).tz = 2
             Case 2
                 CaptionLabel10.Enabled = False
                 CaptionLabel4.Enabled = False
@@ -105,12 +105,12 @@ Partial Friend Class ImageDropForm
                 CaptionLabel6.Enabled = False
                 CaptionLabel7.Enabled = False
                 ConsolidazCombo.Enabled = False
-                ItemStore.Layers(_currentIndex).SoilType = 3
+                ItemStore.tu(_currentIndex).tz = 3
         End Select
 
     End Sub
 
-    Private Sub Command1_Click(a As Object, b As EventArgs) Handles OkButton.Click
+    Private Sub Command1_Click(a As Object, b As EventArgs) Handles ConfirmButton.Click
         MemDati()
         Close()
 
@@ -147,27 +147,27 @@ Partial Friend Class ImageDropForm
 
         TextureLoader.LoadRetini(StringTable.GetString(34593), RetiniList, ClassTranslate.Translate().CurrentLanguage, StringTable.GetString(34772))
 
-        LabelField1.Text = ProjectState.UnitConversions(ProjectState.UserUnit).StressLabel
-        LabelField2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).StressLabel
-        LabelField4.Text = ProjectState.UnitConversions(ProjectState.UserUnit).WeightLabel
-        LabelField5.Text = ProjectState.UnitConversions(ProjectState.UserUnit).WeightLabel
-        LabelField6.Text = ProjectState.UnitConversions(ProjectState.UserUnit).StressLabel
-        LabelField7.Text = ProjectState.UnitConversions(ProjectState.UserUnit).StressLabel
-        LabelField8.Text = ProjectState.UnitConversions(ProjectState.UserUnit).StressLabel
+        LabelField1.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        LabelField2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        LabelField4.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcr
+        LabelField5.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcr
+        LabelField6.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        LabelField7.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        LabelField8.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
 
         Dim I As Short
         ' The loop starts at 1, so Layers(0) is never converted. Each load divides every stored
         ' value once by the user-unit factor. With a factor of 10, a stored 180 shows as 18.
-        For I = 1 To UBound(ItemStore.Layers)
-            With ItemStore.Layers(I)
-                .WeightParam1 = .WeightParam1 / ProjectState.UnitConversions(ProjectState.UserUnit).WeightFactor
-                .WeightParam2 = .WeightParam2 / ProjectState.UnitConversions(ProjectState.UserUnit).WeightFactor
-                .StressParam2 = .StressParam2 / ProjectState.UnitConversions(ProjectState.UserUnit).StressFactor
-                .StressParam1 = .StressParam1 / ProjectState.UnitConversions(ProjectState.UserUnit).StressFactor
-                .StressParam4 = .StressParam4 / ProjectState.UnitConversions(ProjectState.UserUnit).StressFactor
-                .StressParam3 = .StressParam3 / ProjectState.UnitConversions(ProjectState.UserUnit).StressFactor
+        For I = 1 To UBound(ItemStore.tu)
+            With ItemStore.tu(I)
+                .ub = .ub / ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                .uc = .uc / ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                .uf = .uf / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .ue = .ue / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .uh = .uh / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .ug = .ug / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                 ' G is scaled by the stress factor, the same as the stress parameters.
-                .G = .G / ProjectState.UnitConversions(ProjectState.UserUnit).StressFactor
+                .uu = .uu / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End With
         Next
         RinfrescaAlbero(LandTree)
@@ -213,9 +213,9 @@ Partial Friend Class ImageDropForm
         ' any other entry writes the formatted text layout.
         If [tO].FilterIndex = 1 Then
             FileOpen(NumF, NomeFile, OpenMode.Output)
-            For I = 1 To UBound(ItemStore.Layers)
-                With ItemStore.Layers(I)
-                    Select Case .SoilType
+            For I = 1 To UBound(ItemStore.tu)
+                With ItemStore.tu(I)
+                    Select Case .tz
                         Case 1
                             DESC_LAY = HelpModule.LookupTranslation(597, StringTable.GetString(33631))
                         Case 2
@@ -225,9 +225,9 @@ Partial Friend Class ImageDropForm
                     End Select
                     ' The field order fixes the column layout of the delimited file. Changing the
                     ' order shifts every column after it.
-                    Rigo = .LayerName & StringTable.GetString(36434) & .Description & StringTable.GetString(36434) & DESC_LAY & StringTable.GetString(36434) & .WeightParam1 & StringTable.GetString(36434) & .WeightParam2 & StringTable.GetString(36434) & .Param1 & StringTable.GetString(36434) & .StressParam1 & StringTable.GetString(36434) & .StressParam2 _
-                        & StringTable.GetString(36434) & .StressParam3 & StringTable.GetString(36434) & .Param2 & StringTable.GetString(36434) & .Ocr & StringTable.GetString(36434) & .Param4 & StringTable.GetString(36434) & .Param3 & StringTable.GetString(36434) &
-                         .Param5 & StringTable.GetString(36434) & .Param6 & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .G & StringTable.GetString(36434) & .Cc & StringTable.GetString(36434) & .Param7 & StringTable.GetString(36434) & .Param8
+                    Rigo = .ty & StringTable.GetString(36434) & .ua & StringTable.GetString(36434) & DESC_LAY & StringTable.GetString(36434) & .ub & StringTable.GetString(36434) & .uc & StringTable.GetString(36434) & .ud & StringTable.GetString(36434) & .ue & StringTable.GetString(36434) & .uf _
+                        & StringTable.GetString(36434) & .ug & StringTable.GetString(36434) & .ui & StringTable.GetString(36434) & .Ocr & StringTable.GetString(36434) & .ul & StringTable.GetString(36434) & .uj & StringTable.GetString(36434) &
+                         .um & StringTable.GetString(36434) & .un & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .uu & StringTable.GetString(36434) & .Cc & StringTable.GetString(36434) & .uo & StringTable.GetString(36434) & .Param8
 
                     PrintLine(NumF, Rigo)
                 End With
@@ -239,27 +239,27 @@ Partial Friend Class ImageDropForm
             ' Header written once, before the first layer block.
             PrintLine(NumF, StringTable.GetString(36338))
 
-            For I = 1 To UBound(ItemStore.Layers)
-                With ItemStore.Layers(I)
+            For I = 1 To UBound(ItemStore.tu)
+                With ItemStore.tu(I)
 
-                    PrintLine(NumF, StringTable.GetString(35528) & .SoilType & StringTable.GetString(35248) & .LayerName & StringTable.GetString(35261) & .Description & StringTable.GetString(46677))
-                    PrintLine(NumF, StringTable.GetString(46682) & .WeightParam1 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46618) & .WeightParam2 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46814) & .StressParam1 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46958) & .StressParam2 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45652) & .StressParam3 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45594) & .Param2 & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(35528) & .tz & StringTable.GetString(35248) & .ty & StringTable.GetString(35261) & .ua & StringTable.GetString(46677))
+                    PrintLine(NumF, StringTable.GetString(46682) & .ub & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46618) & .uc & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46814) & .ue & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46958) & .uf & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45652) & .ug & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45594) & .ui & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45614) & .Ocr & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45798) & .StressParam4 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45897) & .Param3 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46062) & .Param4 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45143) & .Param5 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45157) & .Param6 & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45091) & .E0 & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45798) & .uh & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45897) & .uj & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46062) & .ul & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45143) & .um & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45157) & .un & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45091) & .us & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45308) & .Ipl & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45236) & .G & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45236) & .uu & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45387) & .Cc & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45315) & .Param7 & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45315) & .uo & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45526) & .Param8 & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45542))
                 End With
@@ -276,7 +276,7 @@ Partial Friend Class ImageDropForm
 
         ' The text is assigned with an implicit conversion rather than ParseNumber. With a numeric
         ' target, text that is not a number raises a conversion error.
-        ItemStore.Layers(_currentIndex).Alfa = AlfaTextBox.Text
+        ItemStore.tu(_currentIndex).vb = AlfaTextBox.Text
 
     End Sub
 
@@ -284,7 +284,7 @@ Partial Friend Class ImageDropForm
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
         ' The text is converted implicitly, the same as for Alfa.
-        ItemStore.Layers(_currentIndex).Cc = CcTextBox.Text
+        ItemStore.tu(_currentIndex).Cc = CcTextBox.Text
     End Sub
 
     Private Sub TB_E0_Leave(a As Object, b As EventArgs) Handles E0TextBox.Leave
@@ -292,26 +292,26 @@ Partial Friend Class ImageDropForm
 
         ' The doubled parentheses pass the text by value, so ParseNumber cannot write back to the
         ' control.
-        ItemStore.Layers(_currentIndex).E0 = ParseNumber((E0TextBox.Text))
+        ItemStore.tu(_currentIndex).us = ParseNumber((E0TextBox.Text))
     End Sub
 
     Private Sub TB_G_Leave(a As Object, b As EventArgs) Handles GTextBox.Leave
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
-        ItemStore.Layers(_currentIndex).G = ParseNumber((GTextBox.Text))
+        ItemStore.tu(_currentIndex).uu = ParseNumber((GTextBox.Text))
     End Sub
 
     Private Sub TB_IPL_Leave(a As Object, b As EventArgs) Handles IplTextBox.Leave
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
-        ItemStore.Layers(_currentIndex).Ipl = ParseNumber((IplTextBox.Text))
+        ItemStore.tu(_currentIndex).Ipl = ParseNumber((IplTextBox.Text))
     End Sub
 
     Private Sub TB_OCR_Leave(a As Object, b As EventArgs) Handles OcrTextBox.Leave
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
         ' The text is converted implicitly, the same as for Alfa.
-        ItemStore.Layers(_currentIndex).Ocr = OcrTextBox.Text
+        ItemStore.tu(_currentIndex).Ocr = OcrTextBox.Text
     End Sub
 
     Private Sub Trv_MouseUp(a As Object, b As System.Windows.Forms.MouseEventArgs) Handles LandTree.MouseUp

@@ -67,19 +67,19 @@ Module LiquefactionCalculator
         Dim act_SVR As Single
         h_Press = 0
         For indice = 1 To FoundationAnalysis.LayerCount
-            h_Press = h_Press + SoilData.dkg(indice).dky
+            h_Press = h_Press + SoilData.Layer(indice).Thickness
             act_SVR = h_Press
             ' SVR keeps the raw Calcpress value; only h_Press_rid carries the 0.10197 scaling.
-            SVR(indice) = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, act_SVR, SoilData.dkf.dkx, MsgBoxResult.Yes, Press_Tot)
+            SVR(indice) = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, act_SVR, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, Press_Tot)
             h_Press_rid = SVR(indice) * 0.10197
             Siga_rid = h_Press_rid
 
             Dim Dato As Single
             sigma_v = Press_Tot * 0.10197
-            Dato = SoilData.dkg(indice).dlc
+            Dato = SoilData.Layer(indice).SptBlows
             ' Same qc1 and cnr rules as the form's METODO_CNR.
             qc1 = 1.7 / (Siga_rid / 10 + 0.7) * Dato
-            Dr = SoilData.dkg(indice).dlf
+            Dr = SoilData.Layer(indice).AdhesionFactor
 
             If Dr > 10 Then
                 cnr = qc1 + (10 * (Dr / 100) + 4)
@@ -98,7 +98,7 @@ Module LiquefactionCalculator
             End If
             ' The cycle ratios, FS and label are computed only when all five conditions hold; dld
             ' must equal 2 here, which the form's version does not require.
-            If act_SVR > FoundationAnalysis.Project.D And SoilData.dkg(indice).dlc > 0 And SoilData.dkg(indice).dld = 2 And FoundationAnalysis.Project.bxf <> 0 And act_SVR > SoilData.dkf.dkx Then
+            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And SoilData.Layer(indice).dld = 2 And FoundationAnalysis.Project.bxf <> 0 And act_SVR > SoilData.FoundationLayer.WaterDepth Then
                 nl = act_SVR
                 Siga_max = FoundationAnalysis.Project.bxf
 

@@ -116,20 +116,20 @@ Partial Friend Class LiquefactionForm
         For indice = 1 To FoundationAnalysis.LayerCount
             ' Running sum of dky through this layer, stored as Depth; values 2 and 3 give 2 then
             ' 5.
-            h_Press = h_Press + SoilData.dkg(indice).dky
+            h_Press = h_Press + SoilData.Layer(indice).Thickness
             act_SVR = h_Press
-            If act_SVR > FoundationAnalysis.Project.D And SoilData.dkg(indice).dlc > 0 And FoundationAnalysis.Project.bxf <> 0 Then
+            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And FoundationAnalysis.Project.bxf <> 0 Then
                 ' The return value and Press_Tot, read back afterwards, are both scaled by
                 ' 0.10197, about 1/9.80665.
-                R_Press = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, act_SVR, SoilData.dkf.dkx, MsgBoxResult.Yes, Press_Tot) * 0.10197 ' pressione effettiva
+                R_Press = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, act_SVR, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, Press_Tot) * 0.10197 ' pressione effettiva
                 Siga_rid = R_Press
                 sigma_v = Press_Tot * 0.10197
 
-                Dato = SoilData.dkg(indice).dlc
+                Dato = SoilData.Layer(indice).SptBlows
                 ' For example, Siga_rid 3 and Dato 10 give 1.7 / 1.0 × 10 = 17; the denominator
                 ' stays positive for Siga_rid of 0 or more.
                 qc1 = 1.7 / (Siga_rid / 10 + 0.7) * Dato
-                Dr = SoilData.dkg(indice).dlf
+                Dr = SoilData.Layer(indice).AdhesionFactor
 
                 ' Dr above 10 adds Dr/10 + 4 (Dr 20 adds 6); Dr 6 to 10 add 1 to 5; 5 or less adds
                 ' nothing.
@@ -161,7 +161,7 @@ Partial Friend Class LiquefactionForm
                 FS = tau_cycR / tau_cyc
 
                 ' Layers not deeper than dkx get 809 whatever FS is.
-                If act_SVR > SoilData.dkf.dkx Then
+                If act_SVR > SoilData.FoundationLayer.WaterDepth Then
                     If FS > 1.25 Then
                         stringa = HelpModule.LookupTranslation(809, "")
                     ElseIf FS >= 1 Then

@@ -237,7 +237,7 @@ Partial Public Class MDIForm1
         On Error GoTo errgefsp
         Dim blocco As Boolean
         With FoundationAnalysis.State
-            blocco = (.CoeffDiUrto > 0 Or .CoeffDiMare > 0)
+            blocco = (.bvy > 0 Or .bwa > 0)
         End With
         If Not blocco Then
             Exit Sub

@@ -62,13 +62,13 @@ Partial Public Class MDIForm1
 
         Me.RibbonButtonLicense2.Visible = False
 
-        ReDim Layers(0)
+        ReDim ProjectState.Layers(0)
         ReDim LoadCases(0)
-        DisplayFlags.ShowGrid = True
-        DisplayFlags.ShowAxes = True
-        DisplayFlags.ShowLabels = True
-        DisplayFlags.GridStyle = 1
-        DisplayFlags.AxisStyle = 1
+        DisplayFlags.dcb = True
+        DisplayFlags.dcc = True
+        DisplayFlags.dcd = True
+        DisplayFlags.dcj = 1
+        DisplayFlags.dck = 1
         Me.Button312.Visible = False
         Factors.Inizialized()
         Me.RibbonToggleButtonCalc2.Enabled = False
@@ -285,7 +285,7 @@ Partial Public Class MDIForm1
         Put_FileTemp((File1))
 
         ' Shape 5 uses its own construction dialog.
-        If Project.FoundationShape = 5 Then
+        If Project.bxe = 5 Then
             My.Forms.FormCostruzioneABS.ShowDialog()
         Else
             My.Forms.FormCostruzione.ShowDialog()
@@ -307,22 +307,22 @@ Partial Public Class MDIForm1
         PreviousZoom = ZoomLevel
         ZoomLevel = 0
 
-        CoordinateDisegno(Profile.XCoords, Profile.ZCoords, Profile.PointIndex)
-        Maxmin(Profile.XCoords, Profile.ZCoords, Profile.PointIndex, MaxX, MaxY, MinX, MinY)
+        CoordinateDisegno(Profile.bwl, Profile.YCoordinates, Profile.PointCount)
+        Maxmin(Profile.bwl, Profile.YCoordinates, Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
 
 
         My.Forms.DrawingForm.RipristinaPostesto()
         '
         Dim Z0 As Single
-        Z0 = Profile.ZCoords(2)
-        ReDim PointCoords(LayerCount)
+        Z0 = Profile.YCoordinates(2)
+        ReDim PointCoords(FoundationAnalysis.LayerCount)
 
         ' Walks down from the top level in Profile.ZCoords(2) and places each label at the middle
         ' of its layer. For example, a top of 0 with thicknesses 2, 2, 2 gives Y = -1, -3, -5.
         ' Index 0 of PointCoords is never filled.
-        For j = 1 To LayerCount
+        For j = 1 To FoundationAnalysis.LayerCount
             Z0 = Z0 - SoilData.Layer(j).Thickness
-            PointCoords(j).X = Profile.XCoords(Profile.PointIndex)
+            PointCoords(j).X = Profile.bwl(Profile.PointCount)
             PointCoords(j).Y = Z0 + SoilData.Layer(j).Thickness * 0.5
         Next j
 
@@ -342,13 +342,13 @@ ERR1:
     Sub MostraStratigrafia()
         ' 1 shows the layers dialog and 2 the help form. Any other value is reset to 1 before the
         ' layers dialog opens.
-        If Project.LoadCombination = 1 Then
+        If Project.bxt = 1 Then
             My.Forms.FormStrati.ShowDialog()
-        ElseIf Project.LoadCombination = 2 Then
+        ElseIf Project.bxt = 2 Then
             My.Forms.FormHelp.ShowDialog()
             My.Forms.FormHelp.Dispose()
         Else
-            Project.LoadCombination = 1
+            Project.bxt = 1
             My.Forms.FormStrati.ShowDialog()
         End If
 
@@ -360,14 +360,14 @@ ERR1:
         UseFriction = False
 
         Dim i As Integer
-        CoordinateDisegno(Profile.XCoords, Profile.ZCoords, Profile.PointIndex)
-        Dim z0 = Profile.ZCoords(2)
-        ReDim PointCoords(LayerCount)
+        CoordinateDisegno(Profile.bwl, Profile.YCoordinates, Profile.PointCount)
+        Dim z0 = Profile.YCoordinates(2)
+        ReDim PointCoords(FoundationAnalysis.LayerCount)
         ' Same layer-midpoint calculation as in Mnu_applica_sistema_fondazione. Keep the two in
         ' step.
-        For i = 1 To LayerCount
+        For i = 1 To FoundationAnalysis.LayerCount
             z0 -= SoilData.Layer(i).Thickness
-            PointCoords(i).X = Profile.XCoords(Profile.PointIndex)
+            PointCoords(i).X = Profile.bwl(Profile.PointCount)
             PointCoords(i).Y = z0 + SoilData.Layer(i).Thickness * 0.5
         Next i
         My.Forms.DrawingForm.Canvas_Paint_Refresh()
@@ -390,10 +390,10 @@ ERR1:
         Me.Show()
 
 
-        CoordinateDisegno(Profile.XCoords, Profile.ZCoords, Profile.PointIndex)
+        CoordinateDisegno(Profile.bwl, Profile.YCoordinates, Profile.PointCount)
         ZoomLevel = 0
-        Maxmin(Profile.XCoords, Profile.ZCoords, Profile.PointIndex, MaxX, MaxY, MinX, MinY)
-        My.Forms.DrawingForm.CentraZoom(Nothing, MaxX, MinX, MaxY, MinY, ZoomLevel)
+        Maxmin(Profile.bwl, Profile.YCoordinates, Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
+        My.Forms.DrawingForm.CentraZoom(Nothing, ProjectState.MaxX, ProjectState.MinX, ProjectState.MaxY, ProjectState.MinY, ZoomLevel)
         PreviousZoom = ZoomLevel
 
 
@@ -430,7 +430,7 @@ ERR1:
         ' only Name and Thickness come from the file. The first three slots keep the remaining
         ' defaults from Assegnanuovo, and any slot past the third starts empty.
         Assegnanuovo()
-        LayerCount = 0
+        FoundationAnalysis.LayerCount = 0
         FileOpen(num, File, OpenMode.Input)
 
         Do While Not EOF(num)
@@ -452,30 +452,30 @@ ERR1:
 
                 Case "404"
 
-                    SoilData.BaseLayer.Level = linea(1)
+                    SoilData.FoundationLayer.WaterDepth = linea(1)
 
                 Case "510"
 
-                    LayerCount = LayerCount + 1
-                    ReDim Preserve SoilData.Layer(LayerCount)
-                    SoilData.Layer(LayerCount).Name = (linea(2)) 'Nome Della Formazione
+                    FoundationAnalysis.LayerCount = FoundationAnalysis.LayerCount + 1
+                    ReDim Preserve SoilData.Layer(FoundationAnalysis.LayerCount)
+                    SoilData.Layer(FoundationAnalysis.LayerCount).dlb = (linea(2)) 'Nome Della Formazione
 
                     ' Val always reads a dot as the decimal separator, whatever the culture, and
                     ' returns 0 for text that does not start with a number.
-                    SoilData.Layer(LayerCount).Thickness = Val(Replace(linea(1), "|", ";"))
+                    SoilData.Layer(FoundationAnalysis.LayerCount).Thickness = Val(Replace(linea(1), "|", ";"))
             End Select
 
         Loop
         FileClose(num)
 
-        CoordinateDisegno(Profile.XCoords, Profile.ZCoords, Profile.PointIndex)
+        CoordinateDisegno(Profile.bwl, Profile.YCoordinates, Profile.PointCount)
 
         ZoomLevel = 0
-        Maxmin(Profile.XCoords, Profile.ZCoords, Profile.PointIndex, MaxX, MaxY, MinX, MinY)
+        Maxmin(Profile.bwl, Profile.YCoordinates, Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
         Me.Show()
 
 
-        My.Forms.DrawingForm.CentraZoom(Nothing, MaxX, MinX, MaxY, MinY, ZoomLevel)
+        My.Forms.DrawingForm.CentraZoom(Nothing, ProjectState.MaxX, ProjectState.MinX, ProjectState.MaxY, ProjectState.MinY, ZoomLevel)
         PreviousZoom = ZoomLevel
 
 
@@ -492,48 +492,48 @@ ERR1:
         My.Forms.DrawingForm.Engine.dwCLS()
 
         IsSeismic = True
-        SoilData.BaseLayer.Level = 0
+        SoilData.FoundationLayer.WaterDepth = 0
 
-        LayerCount = 3
-        ReDim SoilData.Layer(LayerCount)
+        FoundationAnalysis.LayerCount = 3
+        ReDim SoilData.Layer(FoundationAnalysis.LayerCount)
 
         BaseLength = 9806.65
         ConsolidationGrade = 2
 
         With State
-            .GeometryAlt.Pressure = 196.133
-            .GeometryAlt.Width = 60
-            .Geometry.Pressure = 235.3596
-            .Geometry.Width = 50
+            .GeometryAlt.Ratio = 196.133
+            .GeometryAlt.Length = 60
+            .Geometry.Ratio = 235.3596
+            .Geometry.Length = 50
             .Geometry.Offset = 0
-            .Angle = 196.133
-            .Cohesion = 20
-            .Friction = 30
+            .bvo = 196.133
+            .bvp = 20
+            .bvq = 30
         End With
 
         With Project
-            .AllowableSettlement = 10
-            .FoundationType = 1
+            .bxb = 10
+            .CalcMethod = 1
             .ProjectName = "formation"
-            .LoadCombination = 1
-            .FrictionClass = 1
-            .FoundationShape = 1
-            .DrainageFlag = 1
-            .Depth2 = 1
-            .ComputeMode = 1
-            .ProjectId = 8454016
-            .SoilClass = 0
-            .TotalSettlement = 0.3
-            .CohesionValue = 0.3
-            .Width = 1
-            .Overburden = 0.4
-            .EmbedLength = 0.4
+            .bxt = 1
+            .bxn = 1
+            .bxe = 1
+            .bwz = 1
+            .bwy = 1
+            .bxp = 1
+            .bww = 8454016
+            .FoundationKind = 0
+            .bxc = 0.3
+            .bxr = 0.3
+            .B = 1
+            .bxs = 0.4
+            .bxk = 0.4
             .Roughness = 3
-            .Length = 1
-            .Depth = 0.7
-            .GroundSlope = 0
-            .BaseAngle = 0
-            .SerialNumber = 1
+            .l = 1
+            .D = 0.7
+            .bxm = 0
+            .bxl = 0
+            .bxu = 1
         End With
 
 
@@ -544,65 +544,65 @@ ERR1:
         End With
 
         With SoilData.Layer(1)
-            .Method = 2
-            .HoleWidth = 25
+            .dlh = 2
+            .FrictionAngle = 25
             .Thickness = 2
-            .B1 = 25
-            .Beta = 17.5
-            .A0 = 19
-            .YoungModulus = 29700
-            .Level = 0
-            .E1Min = 29700
-            .Nu = 0.45
-            .Color = 10941172
-            .MaxE = 0.5
+            .UndrainedCohesion = 25
+            .UnitWeight = 17.5
+            .SaturatedUnitWeight = 19
+            .ElasticModulus = 29700
+            .WaterDepth = 0
+            .dko = 29700
+            .PoissonRatio = 0.45
+            .dkr = 10941172
+            .dle = 0.5
         End With
 
         SoilData.Layer(2) = SoilData.Layer(1)
         SoilData.Layer(3) = SoilData.Layer(1)
 
-        SoilData.Layer(2).Color = 10905060
-        SoilData.Layer(3).Color = 10905181
+        SoilData.Layer(2).dkr = 10905060
+        SoilData.Layer(3).dkr = 10905181
 
-        With SoilData.BaseLayer
-            .Nu = 0.3
+        With SoilData.FoundationLayer
+            .PoissonRatio = 0.3
             .Thickness = 20
         End With
 
         With GeneralParams
-            .Spacing = 0.5
-            .Depth = 6
-            .Radius = 0.25
-            .Angle = 0.5
-            .Friction = 6
-            .MinFactor = 0.25
-            .Threshold = 50
+            .ddh = 0.5
+            .ddi = 6
+            .ddj = 0.25
+            .WidthMin = 0.5
+            .WidthMax = 6
+            .WidthStep = 0.25
+            .FoundationPercent = 50
             ' These depend on Project, so this block must stay after the Project block. With Width
             ' 1 and Depth 0.7: Iterations 1, Steps 2.8, Ratio 0.1. Ratio is floored at 0.1, and
             ' Damping follows it.
-            .Iterations = Project.Width
-            .Steps = Project.Depth * 4
-            .Ratio = Project.Width * 0.1
+            .ddp = Project.B
+            .Steps = Project.D * 4
+            .Ratio = Project.B * 0.1
             If .Ratio < 0.1 Then .Ratio = 0.1
             .Damping = .Ratio
         End With
 
 
         With Limits
-            .MinX = GeneralParams.Angle
-            .MaxX = GeneralParams.Friction * 2
+            .ScaleStart = GeneralParams.WidthMin
+            .ScaleEnd = GeneralParams.WidthMax * 2
             ' Uses the GeneralParams values just set. With Angle 0.5 and Friction 6: MinX 0.5,
             ' MaxX 12, Scale 2.875.
-            .Scale = (Limits.MaxX - Limits.MinX) / 4
+            .ScaleStep = (Limits.ScaleEnd - Limits.ScaleStart) / 4
         End With
 
         With SoilMaterials
-            .Primary.Coefficient = 0.11
-            .Primary.Unit = "time"
-            .Tertiary.Coefficient = 0.11
-            .Tertiary.Unit = "time"
-            .Secondary.Coefficient = 0.11
-            .Secondary.Unit = "time"
+            .dbw.dbp = 0.11
+            .dbw.FontName = "time"
+            .Tertiary.dbp = 0.11
+            .Tertiary.FontName = "time"
+            .dbx.dbp = 0.11
+            .dbx.FontName = "time"
         End With
 
         'AZZERO POSIZIONE DIAGRAMMA TEMPO SPOSTAMENTI E CONFRONTO SPOSTAMENTI
@@ -611,10 +611,10 @@ ERR1:
 
         ' Stores a copy of the layers as set 1, with index 0 unused. Items gets the same upper
         ' bound as Layer, so Array.Copy of Layer.Length fits exactly.
-        ReDim SoilData.LayerSets(1)
-        ReDim SoilData.LayerSets(1).Items(SoilData.Layer.GetUpperBound(0))
-        Array.Copy(SoilData.Layer, SoilData.LayerSets(1).Items, SoilData.Layer.Length)
-        SoilData.LayerSetCount = 1
+        ReDim SoilData.Stratigraphies(1)
+        ReDim SoilData.Stratigraphies(1).Layers(SoilData.Layer.GetUpperBound(0))
+        Array.Copy(SoilData.Layer, SoilData.Stratigraphies(1).Layers, SoilData.Layer.Length)
+        SoilData.CurrentIndex = 1
         Updatecontrol(Me.MainRibbon)
 
     End Sub

@@ -27,39 +27,39 @@ Partial Public Class MDIForm1
             FoundationAnalysis.Project.l = 6
             FoundationAnalysis.Project.B = 0.7
             FoundationAnalysis.Project.D = 1
-            FoundationAnalysis.Project.Thickness1 = 0.15
-            FoundationAnalysis.Project.Thickness2 = 0.15
-            FoundationAnalysis.Project.Width1 = 0.4
-            FoundationAnalysis.Project.Width2 = 0.4
-            FoundationAnalysis.Project.TotalWidth = FoundationAnalysis.Project.Width1 + FoundationAnalysis.Project.Width2 + 0.1
-            FoundationAnalysis.SlopeGeometry.Height = 3
-            FoundationAnalysis.SlopeGeometry.Width = 3
+            FoundationAnalysis.Project.bxc = 0.15
+            FoundationAnalysis.Project.bxr = 0.15
+            FoundationAnalysis.Project.bxs = 0.4
+            FoundationAnalysis.Project.bxk = 0.4
+            FoundationAnalysis.Project.Roughness = FoundationAnalysis.Project.bxs + FoundationAnalysis.Project.bxk + 0.1
+            FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = 3
+            FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 3
 
         End If
-        My.Forms.FoundationForm.ShowDialog()
+        My.Forms.GeometryForm.ShowDialog()
         ' With no layers yet, the user is offered stratigraphy entry, and the ribbon is refreshed
         ' right after it.
         If FoundationAnalysis.LayerCount = 0 Then
             Dim msgBSpess As String = StringTable.GetString(81934) & Chr(232) & StringTable.GetString(81969)
             If MessageBox.Show(HelpModule.LookupTranslation(1017, msgBSpess), StringTable.GetString(82122), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                FoundationAnalysis.Project.InputMode = 1
+                FoundationAnalysis.Project.bxt = 1
                 My.Forms.StratigraphyForm.ShowDialog()
                 Call Updatecontrol(Me.MainRibbon)
                 FoundationAnalysis.UseGroundwater = False
                 FoundationAnalysis.UseSeismicLoad = False
                 FoundationAnalysis.UseCohesion = False
                 FoundationAnalysis.UseFriction = False
-                Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.XCoords, FoundationAnalysis.Profile.YCoords, FoundationAnalysis.Profile.PointCount)
-                Dim zp As Single = FoundationAnalysis.Profile.YCoords(2)
+                Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
+                Dim zp As Single = FoundationAnalysis.Profile.YCoordinates(2)
                 ' Indexes run from 1 to LayerCount, so element 0 is unused. Each label point sits
                 ' mid-layer. With a top at 0 and thicknesses 2 and 3, zp becomes -2 then -5, and Y
                 ' becomes -1 then -3.5.
                 ReDim ProjectState.PointCoords(FoundationAnalysis.LayerCount)
                 For i = 1 To FoundationAnalysis.LayerCount
-                    zp -= SoilData.Layers(i).Thickness
+                    zp -= SoilData.Layer(i).Thickness
                     ' Every layer label shares the X of the last profile point.
-                    ProjectState.PointCoords(i).X = FoundationAnalysis.Profile.XCoords(FoundationAnalysis.Profile.PointCount)
-                    ProjectState.PointCoords(i).Y = zp + (SoilData.Layers(i).Thickness * 0.5)
+                    ProjectState.PointCoords(i).X = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
+                    ProjectState.PointCoords(i).Y = zp + (SoilData.Layer(i).Thickness * 0.5)
                 Next
                 Call My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 My.Forms.DrawingForm.Engine.Zoom(StringTable.GetString(82162), 0, 0, 0, 0)
@@ -154,9 +154,9 @@ Partial Public Class MDIForm1
                 ' Survey file slots are read from index 1. Entries that don't exist on disk are
                 ' skipped. Only entries with the table extension cause the sibling file to load as
                 ' hatch patterns.
-                irs = SoilData.Surveys(1).Files.GetUpperBound(0)
+                irs = SoilData.Stratigraphies(1).Layers.GetUpperBound(0)
                 For i As Integer = 1 To irs
-                    AppoDir = SoilData.Surveys(1).Files(i).FilePath
+                    AppoDir = SoilData.Stratigraphies(1).Layers(i).dla
                     If IO.File.Exists(AppoDir) Then
                         If Path.GetExtension(AppoDir) = StringTable.GetString(82306) Then
                             AppoDir = AppoDir.Replace(StringTable.GetString(82306), StringTable.GetString(82309))
@@ -238,9 +238,9 @@ Partial Public Class MDIForm1
         MapColorRenderer.LegendY = 0
         ' Drawing coordinates must be rebuilt before Maxmin reads them. The zoom is reset to 0
         ' before CentraZoom, and PreviousZoom is taken afterwards.
-        Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.XCoords, FoundationAnalysis.Profile.YCoords, FoundationAnalysis.Profile.PointCount)
+        Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
         ProjectState.ZoomLevel = 0
-        Call ProjectState.Maxmin(FoundationAnalysis.Profile.XCoords, FoundationAnalysis.Profile.YCoords, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
+        Call ProjectState.Maxmin(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
         Dim Inizializzato As Boolean = True
         Call ProjectState.Init(Inizializzato)
         Call ProjectState.StatoBCircular()
@@ -270,10 +270,10 @@ Partial Public Class MDIForm1
             Call ProjectState.Factors.Inizialized()
             Call ProjectState.Legge_Dati(ProjectState.ActiveFile)
 
-            Dim startPath As Integer = SoilData.Surveys(1).Files.GetUpperBound(0)
+            Dim startPath As Integer = SoilData.Stratigraphies(1).Layers.GetUpperBound(0)
             Dim AppoDir As String
             For i As Integer = 1 To startPath
-                AppoDir = SoilData.Surveys(1).Files(i).FilePath
+                AppoDir = SoilData.Stratigraphies(1).Layers(i).dla
                 If File.Exists(AppoDir) Then
                     If Path.GetExtension(AppoDir) = StringTable.GetString(85561) Then
                         AppoDir = AppoDir.Replace(StringTable.GetString(85561), StringTable.GetString(85564))
@@ -282,9 +282,9 @@ Partial Public Class MDIForm1
                 End If
             Next
             Call FoundationAnalysis.Profile.Initialize()
-            Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.XCoords, FoundationAnalysis.Profile.YCoords, FoundationAnalysis.Profile.PointCount)
+            Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
             ProjectState.ZoomLevel = 0
-            Call ProjectState.Maxmin(FoundationAnalysis.Profile.XCoords, FoundationAnalysis.Profile.YCoords, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
+            Call ProjectState.Maxmin(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, ProjectState.MaxX, ProjectState.MaxY, ProjectState.MinX, ProjectState.MinY)
 
             ProjectState.PreviousZoom = ProjectState.ZoomLevel
             Dim Inizializzato As Boolean = True
@@ -309,7 +309,7 @@ Partial Public Class MDIForm1
 
         Appo = AppUtilities.Findcontrol(C1Ribbon1, New Integer() {987})
         ' The lookup result is read at index 1. The list lookups below skip Nothing entries.
-        Appo(1).Enabled = FoundationAnalysis.Project.AppliedLoad > 0 And IsOK
+        Appo(1).Enabled = FoundationAnalysis.Project.bxf > 0 And IsOK
         Appo = AppUtilities.Findcontrol(C1Ribbon1, New Integer() {245})
         Appo(1).Enabled = IsOK
 
@@ -322,36 +322,36 @@ Partial Public Class MDIForm1
         Appo = AppUtilities.Findcontrol(C1Ribbon1, New Integer() {799})
         ' This check accepts any non-zero load, including a negative one, whereas item 987 needs a
         ' load above zero.
-        Appo(1).Enabled = IsOK And FoundationAnalysis.Project.AppliedLoad <> 0 And SoilData.General.Coefficient <> 0
+        Appo(1).Enabled = IsOK And FoundationAnalysis.Project.bxf <> 0 And SoilData.FoundationLayer.ElasticModulus <> 0
 
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {238, 302, 301, 238, 300, 1055, 1102, 282, 573, 283, 284, 268, 849, 453})
             If appItem IsNot Nothing Then appItem.Enabled = IsOK
         Next
         Dim asum As Single = 0
         ' Item 962 is enabled only when the cohesion summed over all layers is positive.
-        For i As Integer = 1 To SoilData.Layers.GetUpperBound(0)
-            asum += (SoilData.Layers(i).CohesionValue)
+        For i As Integer = 1 To SoilData.Layer.GetUpperBound(0)
+            asum += (SoilData.Layer(i).Cohesion)
         Next
         Appo = AppUtilities.Findcontrol(C1Ribbon1, New Integer() {962})
         Appo(1).Enabled = asum > 0
 
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {269, 270, 271, 272, 846, 1105})
-            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.InputMode = 1
+            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.bxt = 1
         Next
 
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {273, 274})
-            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.InputMode = 2
+            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.bxt = 2
         Next
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {244, 295, 446, 402, 298, 1072, 292, 545})
             If appItem IsNot Nothing Then appItem.Enabled = IsOK
         Next
         ' Exactly one toggle is pressed for FoundationType 1 to 5. Any other value leaves all of
         ' them released.
-        RibbonToggleButtonStatusBar2.Pressed = FoundationAnalysis.Project.FoundationType = 1
-        RibbonToggleButtonGrid2.Pressed = FoundationAnalysis.Project.FoundationType = 2
-        ToggleButton01.Pressed = FoundationAnalysis.Project.FoundationType = 3
-        RibbonToggleButtonRuler2.Pressed = FoundationAnalysis.Project.FoundationType = 4
-        RibbonToggleButtonLayers2.Pressed = FoundationAnalysis.Project.FoundationType = 5
+        RibbonToggleButtonStatusBar2.Pressed = FoundationAnalysis.Project.bxe = 1
+        RibbonToggleButtonGrid2.Pressed = FoundationAnalysis.Project.bxe = 2
+        ToggleButton01.Pressed = FoundationAnalysis.Project.bxe = 3
+        RibbonToggleButtonRuler2.Pressed = FoundationAnalysis.Project.bxe = 4
+        RibbonToggleButtonLayers2.Pressed = FoundationAnalysis.Project.bxe = 5
         Appo = Nothing
 
 
@@ -422,7 +422,7 @@ Partial Public Class MDIForm1
             If File.Exists(pathSource) Then File.Copy(pathSource, ItemStore.DatabasePath)
         End If
         ' If neither the local nor the shipped file exists, Items keeps a single default element.
-        ReDim ItemStore.Items(0)
+        ReDim ItemStore.tu(0)
         If File.Exists(ItemStore.DatabasePath) Then
             Dim Lun As Short = FreeFile()
             Dim dim1 As Short
@@ -430,8 +430,8 @@ Partial Public Class MDIForm1
             ' The file starts with a Short count. ReDim to that bound gives count plus one
             ' elements, and FileGet then reads that many records in one call.
             FileGet(Lun, dim1)
-            ReDim ItemStore.Items(dim1)
-            FileGet(Lun, ItemStore.Items)
+            ReDim ItemStore.tu(dim1)
+            FileGet(Lun, ItemStore.tu)
             FileClose(Lun)
         End If
     End Sub
@@ -545,7 +545,7 @@ Fine:
         Me.DockingTabMain2.Height = h
         Application.DoEvents()
     End Sub
-    Private Sub PaneHelp_Click(a As Object, b As EventArgs) Handles PaneHelp.Click
+    Private Sub PaneHelp_Click(a As Object, b As EventArgs) Handles PaneHelpButton2.Click
         Call My.Forms.HelpForm.ShowDialog()
         Call My.Forms.DrawingForm.Canvas_Paint_Refresh()
         ProjectState.CaricaHelp(ClassTranslate.Translate.CurrentLanguage)
@@ -563,7 +563,7 @@ Fine:
         My.Forms.DrawingForm.Engine.View3D(DrawingHelper.ViewCommand.Isometric)
     End Sub
 
-    Private Sub RibbonButton5_Click(a As Object, b As EventArgs) Handles RibbonButton5.Click
+    Private Sub RibbonButton5_Click(a As Object, b As EventArgs) Handles RibbonButtonWeb2.Click
         Dim url As String = StringTable.GetString(85685)
         ' .NET defaults UseShellExecute to False, and it must be True to open a URL in the default
         ' browser.
@@ -583,7 +583,7 @@ Fine:
         Await UpdaterFlow.CheckAndOfferAsync()
     End Sub
 
-    Private Sub RbStratigrafia_Click(a As Object, b As EventArgs) Handles RbStratigrafia.Click
+    Private Sub RbStratigrafia_Click(a As Object, b As EventArgs) Handles StratigraphyButton.Click
 
     End Sub
 

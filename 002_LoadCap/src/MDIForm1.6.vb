@@ -32,7 +32,7 @@ Partial Public Class MDIForm1
         Return myProgramPath
     End Function
 
-    Private Sub PaneInfoUM_Click(sender As Object, e As EventArgs) Handles gcw.Click
+    Private Sub PaneInfoUM_Click(sender As Object, e As EventArgs) Handles Button282.Click
         ' sender is late-bound, so this compiles only with Option Strict Off and fails at run time
         ' if the object has no settable ID.
         sender.ID = 304S

@@ -125,7 +125,7 @@ Module MapColorRenderer
 
         ' Sampling runs at half the ddr and dds spacing. Each sample is divided by ddc before the
         ' triangle lookup.
-        xpas = (ProjectState.GeneralParams.ddr / 2.0) : ypas = (ProjectState.GeneralParams.dds / 2.0)
+        xpas = (ProjectState.GeneralParams.Ratio / 2.0) : ypas = (ProjectState.GeneralParams.Damping / 2.0)
 
 
 

@@ -306,7 +306,7 @@ Module PileCalculator
             ' Thicknesses 3, 4, 5 with Hp 6 give Ida 2. Ida stays 0 when piles reach the last
             ' layer bottom, and then every layer keeps Eq.
             For I = 1 To FoundationAnalysis.LayerCount
-                Tv += SoilData.dkg(I).dky
+                Tv += SoilData.Layer(I).Thickness
                 If Hp < Tv Then
                     Ida = I
                     Exit For
@@ -317,17 +317,17 @@ Module PileCalculator
             For I = 1 To FoundationAnalysis.LayerCount
                 If I <= Ida Then
                     ' Sti adds dkg(I - 1).dky, so for I = 1 it includes entry 0.
-                    Sti += SoilData.dkg(I - 1).dky
-                    Tv += SoilData.dkg(I).dky
+                    Sti += SoilData.Layer(I - 1).Thickness
+                    Tv += SoilData.Layer(I).Thickness
                     If Hp > Tv Then
-                        S1 = SoilData.dkg(I).dky
+                        S1 = SoilData.Layer(I).Thickness
                     Else
                         ' In the tip layer only the embedded part counts. With thicknesses 3 and 4
                         ' and Hp 6, S1 is 6 - 3 = 3.
                         S1 = Hp - Sti
                     End If
                     A = Aps * S1 * Ap
-                    B = SoilData.dkg(I).dky * Osl * Len
+                    B = SoilData.Layer(I).Thickness * Osl * Len
                     Rs = B - A
                     ' This is a volume-weighted mean of soil and pile stiffness. B is the layer
                     ' volume and A is the pile volume inside it.

@@ -45,7 +45,7 @@ Partial Class PostSeismicSettlementForm
 
     Grid(0, 0) = LookupTranslation(324, "Strato")
     Grid(0, 1) = LookupTranslation(0, "Coefficiente") & Chr(13) & "kPa"
-    Grid(0, 2) = LookupTranslation(0, "Dr") & Chr(13) & ProjectState.UnitConversions(ProjectState.UserUnit).UnitLabel
+    Grid(0, 2) = LookupTranslation(0, "Dr") & Chr(13) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
     Grid(0, 3) = LookupTranslation(326, "Materiale")
     Grid(0, 4) = LookupTranslation(990, "Energia dissipata") & Chr(13) & "%"
     Grid(0, 5) = LookupTranslation(989, "Smorzamento") & Chr(13) & "%"
@@ -216,10 +216,10 @@ Partial Class PostSeismicSettlementForm
       Angl = 0
       Tipo = 0
 
-      If Len(SoilData.SoilLayers(i).CurveData) > 0 Then
+      If Len(SoilData.Layer(i).Description) > 0 Then
 
         ' Field order in CurveData is pp; sp; al; Pw; parpost; tdin; dr; Angl; Tipo.
-        cc = Split(SoilData.SoilLayers(i).CurveData, ";")
+        cc = Split(SoilData.Layer(i).Description, ";")
 
         UBound(cc)
         ' With fewer than nine fields, the indexing exception is swallowed. Fields read before it
@@ -250,16 +250,16 @@ Partial Class PostSeismicSettlementForm
         SeismicModule.Layers(i).Moisture = Angl / 100.0! * Math.Pow(100.0! / TensorOrizz(i), 1 / 2)
       End If
       SeismicModule.Layers(i).Category = Tipo
-      SeismicModule.Layers(i).Name = SoilData.SoilLayers(i).Description
+      SeismicModule.Layers(i).Name = SoilData.Layer(i).Description
 
-      If SoilData.SoilLayers(i).DynamicMode = 1 Then
+      If SoilData.Layer(i).dld = 1 Then
         SeismicModule.Layers(i).LayerIndex = 1
-      ElseIf SoilData.SoilLayers(i).DynamicMode = 2 Then
+      ElseIf SoilData.Layer(i).dld = 2 Then
         SeismicModule.Layers(i).LayerIndex = 0
       End If
 
-      SeismicModule.Layers(i).Pressure = SoilData.SoilLayers(i).ReferenceSize
-      SeismicModule.Layers(i).Weight = SoilData.SoilLayers(i).LayerThickness
+      SeismicModule.Layers(i).Pressure = SoilData.Layer(i).SptBlows
+      SeismicModule.Layers(i).Weight = SoilData.Layer(i).Thickness
 
       SeismicModule.Layers(i).Strain = al
       ' Stored as a fraction, and column 5 multiplies it back by 100 for display.
@@ -267,12 +267,12 @@ Partial Class PostSeismicSettlementForm
       SeismicModule.Layers(i).Height = parpost
       SeismicModule.Layers(i).Modulus = Pw
       SeismicModule.Layers(i).Ratio = pp
-      FS = FS + SoilData.SoilLayers(i).LayerThickness
+      FS = FS + SoilData.Layer(i).Thickness
       ' Depth is the midpoint of the layer. For example, thicknesses 2 and 3 give depths 1 and
       ' 3.5.
-      SeismicModule.Layers(i).Depth = FS - SoilData.SoilLayers(i).LayerThickness * 0.5
+      SeismicModule.Layers(i).Depth = FS - SoilData.Layer(i).Thickness * 0.5
       SeismicModule.Layers(i).Load = TensionVert(i)
-      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.SeismicAcceleration * 9.806
+      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.bxf * 9.806
       SeismicModule.Layers(i).Sigma = TensorOrizz(i)
       SeismicModule.Layers(i).Factor = tdin
 
@@ -293,20 +293,20 @@ Partial Class PostSeismicSettlementForm
 
   Private Sub PushButtonReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportButton.Click
 
-    ReportPrinter = New Dormeto.Report.ClassPrintReport
+    ReportHelpers.ReportPrinter = New Dormeto.Report.ClassPrintReport
 
-    ReportPrinter.BarraSegnalibriVisibile = True
-    ReportPrinter.SelectedLanguage() = ClassTranslate.Translate().CurrentLanguage
+    ReportHelpers.ReportPrinter.BarraSegnalibriVisibile = True
+    ReportHelpers.ReportPrinter.SelectedLanguage() = ClassTranslate.Translate().CurrentLanguage
 
     ' Azzero Punti report
-    ReportPrinter.IndiceClear()
+    ReportHelpers.ReportPrinter.IndiceClear()
 
     ' Visualizzo Maschera con anteprima di stampa
-    ReportPrinter.showForm(FormWindowState.Maximized)
+    ReportHelpers.ReportPrinter.showForm(FormWindowState.Maximized)
 
-    ReportPrinter.SelectedLanguage() = ClassTranslate.Translate().CurrentLanguage
+    ReportHelpers.ReportPrinter.SelectedLanguage() = ClassTranslate.Translate().CurrentLanguage
 
-    Dim objTextControl As TXTextControl.TextControl = ReportPrinter.getTxTextControl()
+    Dim objTextControl As TXTextControl.TextControl = ReportHelpers.ReportPrinter.getTxTextControl()
     objTextControl.EditMode = TXTextControl.EditMode.ReadAndSelect
 
     ' Inserisco la griglia
@@ -323,9 +323,9 @@ Partial Class PostSeismicSettlementForm
       ctot = ctot + SeismicModule.Layers(i).Correction
     Next
 
-    ReportPrinter.Write("Schema 2", Dormeto.Report.ClassPrintReport.EnumAlign.right, False, False, "", Nothing, 0)
+    ReportHelpers.ReportPrinter.Write("Schema 2", Dormeto.Report.ClassPrintReport.EnumAlign.right, False, False, "", Nothing, 0)
     ' Line breaks are stripped from the translation so the label sits on one line above the value.
-    ReportPrinter.Write(LookupTranslation(327, "Cedimento totale").Replace(vbCrLf, "") & vbCrLf & " = " & (ctot * 1000).ToString("F1"), Dormeto.Report.ClassPrintReport.EnumAlign.right, False, False, "", Nothing, 0)
+    ReportHelpers.ReportPrinter.Write(LookupTranslation(327, "Cedimento totale").Replace(vbCrLf, "") & vbCrLf & " = " & (ctot * 1000).ToString("F1"), Dormeto.Report.ClassPrintReport.EnumAlign.right, False, False, "", Nothing, 0)
 
   End Sub
 
@@ -352,7 +352,7 @@ Partial Class PostSeismicSettlementForm
 
       SeismicModule.Layers(i).Load = ValR(Grid(i, 6))
       SeismicModule.Layers(i).Sigma = ValR(Grid(i, 7))
-      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.SeismicAcceleration * 9.86
+      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.bxf * 9.86
       CalcoloDeformazionePostSismica(SeismicModule.Layers(i), i)
     Next i
     Me.LoadDatiOut()

@@ -41,7 +41,7 @@ Module ProjectState
     Public MinY As Single
     Public ActiveFile As String
     Public IsSeismic As Boolean
-    Public SoilData As SoilLayers
+    Public Accelerogram As SoilLayers
     Public FileFilter As String = StringTable.erp(29408)
     Public MathHelper As New LoadCap.Class_Math()
     Public BearingSoil As New LoadcapCore.BearingCapacitySoil()
@@ -73,7 +73,7 @@ Module ProjectState
             ' tags, only the counts written there, so adding, removing or reordering a field on
             ' one side shifts every later read.
             FileGet(nFile, FoundationAnalysis.Project)
-            FileGet(nFile, Global.SoilData.GroundLayer)
+            FileGet(nFile, Global.SoilData.FoundationLayer)
             FileGet(nFile, FoundationAnalysis.Eccentricity)
             FileGet(nFile, FoundationAnalysis.LayerCount)
             ' Layers are read one by one from index 1, so element 0 keeps its default value. A
@@ -108,9 +108,9 @@ Module ProjectState
             FileGet(nFile, FoundationAnalysis.Surcharges)
             FileGet(nFile, FoundationAnalysis.EffectiveWidth)
             FileGet(nFile, nRecords)
-            ReDim Global.SoilData.LayerGroups(nRecords)
-            FileGet(nFile, Global.SoilData.LayerGroups)
-            FileGet(nFile, Global.SoilData.GroupCount)
+            ReDim Global.SoilData.Stratigraphies(nRecords)
+            FileGet(nFile, Global.SoilData.Stratigraphies)
+            FileGet(nFile, Global.SoilData.CurrentIndex)
             FileGet(nFile, nMesh)
             ReDim MeshGeometry.CurrentState.UpperLayers(nMesh)
             For idx = 1 To nMesh
@@ -174,14 +174,14 @@ Module ProjectState
             FileGet(nFile, ModeCode)
             FileGet(nFile, ReinforcementModule.CurrentData)
             FileGet(nFile, FoundationAnalysis.SchmertmannMode)
-            FileGet(nFile, SoilData)
+            FileGet(nFile, Accelerogram)
             FileGet(nFile, FoundationAnalysis.CaseCode)
             ' A file that ends before this field throws here. The jump to 10 then skips every
             ' remaining read and only closes the file, so these fields and all later ones keep the
             ' values they held before the load. A new field belongs after the last of these, in
             ' its own Try block, and at the same place in Scrive_Dati.
             Try
-                FileGet(nFile, Global.SoilData.Header)
+                FileGet(nFile, Global.SoilData.dke)
             Catch ex As Exception
                 GoTo 10
             End Try
@@ -211,26 +211,26 @@ Module ProjectState
                 PileCalculator.CurrentSurvey = New PileCalculator.FoundationSurvey(18.0F, New PileCalculator.PileGroup(0.6F, 12.0F, 1.0F, 1.0F, CType(1, PileCalculator.PileKind), Color.Gray.ToArgb(), False, 1.0F, 1.0F, 1.0F, 1.0F, 0.0F, 200.0F), False, 45.0F, 0.0F, "", New PileCalculator.WaterFlow(0.1F, 0.001F))
             End Try
 10:         FileClose(nFile)
-            If SoilMaterials.Secondary.Name = StringTable.erp(29448) Or SoilMaterials.Secondary.Name = "" Then
-                SoilMaterials.Secondary.Name = StringTable.erp(29492)
+            If SoilMaterials.dbx.FontName = StringTable.erp(29448) Or SoilMaterials.dbx.FontName = "" Then
+                SoilMaterials.dbx.FontName = StringTable.erp(29492)
             End If
             ' nRecords here is the layer group count, the last value read into it. Zero or less
             ' means the file held no groups.
             If nRecords <= 0 Then
-                ReDim Global.SoilData.LayerGroups(1)
-                ReDim Preserve Global.SoilData.LayerGroups(1).Layers(FoundationAnalysis.LayerCount)
-                Array.Copy(Global.SoilData.Layer, Global.SoilData.LayerGroups(1).Layers, Global.SoilData.Layer.Length)
-                Global.SoilData.LayerGroups(1).FirstIndex = 1
-                Global.SoilData.LayerGroups(1).LastIndex = FoundationAnalysis.LayerCount
-                Global.SoilData.LayerGroups(1).Name = StringTable.erp(29651)
-                Global.SoilData.GroupCount = 1
+                ReDim Global.SoilData.Stratigraphies(1)
+                ReDim Preserve Global.SoilData.Stratigraphies(1).Layers(FoundationAnalysis.LayerCount)
+                Array.Copy(Global.SoilData.Layer, Global.SoilData.Stratigraphies(1).Layers, Global.SoilData.Layer.Length)
+                Global.SoilData.Stratigraphies(1).Number = 1
+                Global.SoilData.Stratigraphies(1).LayerCount = FoundationAnalysis.LayerCount
+                Global.SoilData.Stratigraphies(1).Name = StringTable.erp(29651)
+                Global.SoilData.CurrentIndex = 1
                 ReDim MeshGeometry.CurrentState.Vertices(0)
                 ReDim MeshGeometry.CurrentState.Curves(0)
                 ReDim MeshGeometry.CurrentState.Curves(0)
                 ReDim MeshGeometry.CurrentState.Distances(0)
                 ReDim MeshGeometry.CurrentState.LowerLayers(0)
-                ReDim Global.SoilData.LayerGroups(1)
-                ReDim Global.SoilData.LayerGroups(1).Layers(0)
+                ReDim Global.SoilData.Stratigraphies(1)
+                ReDim Global.SoilData.Stratigraphies(1).Layers(0)
                 ReDim MeshGeometry.CurrentState.Triangles(0)
             End If
             ' Range repairs: a left offset outside (0, 300] becomes 0, and slope lengths outside
@@ -246,11 +246,11 @@ Module ProjectState
             End If
             ' State.Depth must lie in [0, 1], otherwise it becomes 1. State.Nc must lie in [0, 1],
             ' otherwise it becomes 0.
-            If FoundationAnalysis.State.Depth < 0 Or FoundationAnalysis.State.Depth > 1 Then
-                FoundationAnalysis.State.Depth = 1
+            If FoundationAnalysis.State.bvl < 0 Or FoundationAnalysis.State.bvl > 1 Then
+                FoundationAnalysis.State.bvl = 1
             End If
-            If FoundationAnalysis.State.Nc < 0 Or FoundationAnalysis.State.Nc > 1 Then
-                FoundationAnalysis.State.Nc = 0
+            If FoundationAnalysis.State.bvw < 0 Or FoundationAnalysis.State.bvw > 1 Then
+                FoundationAnalysis.State.bvw = 0
             End If
             My.Forms.FoundationForm.AggioraStatusSisma()
             ' Defaults for values the file left empty or zero are applied after all reads and
@@ -277,8 +277,8 @@ Module ProjectState
                 .ProjectName = StringTable.erp(32497)
             End If
             ' Only combinations 1 and 2 exist; any other value becomes 1.
-            If Not (.LoadCombination = 1) And Not (.LoadCombination = 2) Then
-                .LoadCombination = 1
+            If Not (.bxt = 1) And Not (.bxt = 2) Then
+                .bxt = 1
             End If
         End With
         ' Only grades 1 and 2 are accepted; any other value becomes 2.
@@ -286,34 +286,34 @@ Module ProjectState
             FoundationAnalysis.ConsolidationGrade = 2
         End If
         With SoilMaterials
-            If Len(.Primary.Name) = 0 Then
-                .Primary.Density = 0.1F
-                .Primary.Name = StringTable.erp(32049)
+            If Len(.dbw.FontName) = 0 Then
+                .dbw.dbp = 0.1F
+                .dbw.FontName = StringTable.erp(32049)
             End If
-            If Len(.Tertiary.Name) = 0 Then
-                .Tertiary.Density = 0.1F
-                .Tertiary.Name = StringTable.erp(32049)
+            If Len(.Tertiary.FontName) = 0 Then
+                .Tertiary.dbp = 0.1F
+                .Tertiary.FontName = StringTable.erp(32049)
             End If
-            If Len(.Secondary.Name) = 0 Then
-                .Secondary.Density = 0.14F
-                .Secondary.Name = StringTable.erp(32049)
+            If Len(.dbx.FontName) = 0 Then
+                .dbx.dbp = 0.14F
+                .dbx.FontName = StringTable.erp(32049)
             End If
         End With
         With DisplayFlags
             ' A display set with all of these off or zero is taken as never saved and gets visible
             ' defaults.
-            If .ShowGrid = False And .ShowLabels = False And .ShowLoads = False And .DecimalPlaces = 0 And .PrecisionDigits = 0 Then
-                .ShowGrid = True
-                .ShowLabels = True
-                .ShowLoads = True
-                .DecimalPlaces = 1
-                .PrecisionDigits = 1
+            If .dcb = False And .dcd = False And .dce = False And .dcj = 0 And .dck = 0 Then
+                .dcb = True
+                .dcd = True
+                .dce = True
+                .dcj = 1
+                .dck = 1
             End If
         End With
         ' An all-off set of method flags for the active combination is treated as unset and
         ' switched on. A set with at least one flag on is left as saved. This only enables flags;
         ' SelectMetodX also turns off the other combination's flags.
-        If FoundationAnalysis.Project.LoadCombination = 1 Then
+        If FoundationAnalysis.Project.bxt = 1 Then
             If Not FoundationAnalysis.UseSlopeFlag And Not FoundationAnalysis.UseSurcharge And Not FoundationAnalysis.UseWaterTable And Not FoundationAnalysis.UseSeepage And Not FoundationAnalysis.UseInclination Then
                 FoundationAnalysis.UseSlopeFlag = True
                 FoundationAnalysis.UseSurcharge = True
@@ -321,7 +321,7 @@ Module ProjectState
                 FoundationAnalysis.UseSeepage = True
                 FoundationAnalysis.UseInclination = True
             End If
-        ElseIf FoundationAnalysis.Project.LoadCombination = 2 Then
+        ElseIf FoundationAnalysis.Project.bxt = 2 Then
             If Not FoundationAnalysis.UseDepthFactors And Not FoundationAnalysis.UseSoilLayers Then
                 FoundationAnalysis.UseDepthFactors = True
                 FoundationAnalysis.UseSoilLayers = True
@@ -331,22 +331,22 @@ Module ProjectState
         ' cases, foundation loads and liquefaction layers are then cleared to match.
         If UBound(Layers, 1) = 0 Then
             ReDim Layers(2)
-            ReDim Layers(1).Geometry.Widths(1)
-            ReDim Layers(1).Geometry.Depths(1)
-            ReDim Layers(2).Geometry.Widths(1)
-            ReDim Layers(2).Geometry.Depths(1)
+            ReDim Layers(1).Geometry.PsiMin(1)
+            ReDim Layers(1).Geometry.PsiMax(1)
+            ReDim Layers(2).Geometry.PsiMin(1)
+            ReDim Layers(2).Geometry.PsiMax(1)
             Layers(1).Parameters.Kind = 1
             Layers(1).Caption = StringTable.erp(31251)
-            Layers(1).Parameters.Flag = 0
-            Layers(1).Geometry.ScaleX = 1
-            Layers(1).Geometry.MaxDepth = 1
-            Layers(1).Geometry.Count = 2
-            Layers(1).Geometry.Widths(1) = 1.1F
-            Layers(1).Geometry.Depths(1) = 2.3F
+            Layers(1).Parameters.Kh = 0
+            Layers(1).Geometry.PermanentiStrutturali = 1
+            Layers(1).Geometry.Sisma = 1
+            Layers(1).Geometry.Cs = 2
+            Layers(1).Geometry.PsiMin(1) = 1.1F
+            Layers(1).Geometry.PsiMax(1) = 2.3F
             Layers(1).Color = ColorTranslator.ToOle(Color.Red)
             ' Shapes 1, 3 and 4 take only the ratio. Shape 2 also takes offset, slope and length.
             ' Any other shape leaves these parameters at zero.
-            Select Case FoundationAnalysis.Project.FoundationShape
+            Select Case FoundationAnalysis.Project.bxe
                 Case 1, 3, 4
                     Layers(1).Parameters.Ratio = FoundationAnalysis.State.Geometry.Ratio
                 Case 2
@@ -357,14 +357,14 @@ Module ProjectState
             End Select
             Layers(2).Parameters.Kind = 2
             Layers(2).Caption = StringTable.erp(31258)
-            Layers(2).Parameters.Flag = 1
-            Layers(2).Geometry.ScaleX = 1
-            Layers(2).Geometry.MaxDepth = 1
-            Layers(2).Geometry.Count = 2
-            Layers(2).Geometry.Widths(1) = 1.1F
-            Layers(2).Geometry.Depths(1) = 2.3F
+            Layers(2).Parameters.Kh = 1
+            Layers(2).Geometry.PermanentiStrutturali = 1
+            Layers(2).Geometry.Sisma = 1
+            Layers(2).Geometry.Cs = 2
+            Layers(2).Geometry.PsiMin(1) = 1.1F
+            Layers(2).Geometry.PsiMax(1) = 2.3F
             Layers(2).Color = ColorTranslator.ToOle(Color.Red)
-            Select Case FoundationAnalysis.Project.FoundationShape
+            Select Case FoundationAnalysis.Project.bxe
                 Case 1, 3, 4
                     Layers(2).Parameters.Ratio = FoundationAnalysis.State.GeometryAlt.Ratio
                 Case 2
@@ -378,9 +378,9 @@ Module ProjectState
             FoundationAnalysis.ShearTerms.CoefficientC = 1
             ReDim FoundationAnalysis.LoadCases(0)
             ReDim FoundationAnalysis.LoadCases(0).Strata(0)
-            ReDim Foundation.Loads(0)
+            ReDim Foundation.day(0)
             ReDim LiquefactionCalculator.Layers(0)
-            ReDim Foundation.Loads(0)
+            ReDim Foundation.day(0)
         End If
         Exit Sub
 ErrHandler:
@@ -404,7 +404,7 @@ ErrHandler:
             Dim nFile As Integer = FreeFile()
             FileOpen(nFile, filePath, OpenMode.Binary, OpenAccess.Write)
             FilePut(nFile, FoundationAnalysis.Project)
-            FilePut(nFile, Global.SoilData.GroundLayer)
+            FilePut(nFile, Global.SoilData.FoundationLayer)
             FilePut(nFile, FoundationAnalysis.Eccentricity)
             FilePut(nFile, FoundationAnalysis.LayerCount)
             For nLayer = 1 To FoundationAnalysis.LayerCount
@@ -435,10 +435,10 @@ ErrHandler:
             FilePut(nFile, FoundationAnalysis.State)
             FilePut(nFile, FoundationAnalysis.Surcharges)
             FilePut(nFile, FoundationAnalysis.EffectiveWidth)
-            nRecords = CShort(UBound(Global.SoilData.LayerGroups, 1))
+            nRecords = CShort(UBound(Global.SoilData.Stratigraphies, 1))
             FilePut(nFile, nRecords)
-            FilePut(nFile, Global.SoilData.LayerGroups)
-            FilePut(nFile, Global.SoilData.GroupCount)
+            FilePut(nFile, Global.SoilData.Stratigraphies)
+            FilePut(nFile, Global.SoilData.CurrentIndex)
             nMesh = CShort(UBound(MeshGeometry.CurrentState.UpperLayers, 1))
             FilePut(nFile, nMesh)
             ' The mesh arrays are written element by element from index 1, so element 0 never
@@ -503,9 +503,9 @@ ErrHandler:
             FilePut(nFile, ModeCode)
             FilePut(nFile, ReinforcementModule.CurrentData)
             FilePut(nFile, FoundationAnalysis.SchmertmannMode)
-            FilePut(nFile, SoilData)
+            FilePut(nFile, Accelerogram)
             FilePut(nFile, FoundationAnalysis.CaseCode)
-            FilePut(nFile, Global.SoilData.Header)
+            FilePut(nFile, Global.SoilData.dke)
             FilePut(nFile, Factors)
             FilePut(nFile, MeshGeometry.CurrentState.Input)
             FilePut(nFile, FoundationAnalysis.UseShapeFactors)
@@ -548,11 +548,11 @@ ErrHandler:
         sFile = sDir & lstFiles.Items(nIndex - 1)
         Legge_Dati(sFile)
         lstFiles.Refresh()
-        FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.Xs, FoundationAnalysis.Profile.Ys, FoundationAnalysis.Profile.PointCount)
+        FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
         ' The view is rebuilt from the loaded geometry. Zoom is reset to 0 before the bounds are
         ' computed and the view centred, and the centred zoom is then kept as PreviousZoom.
         ZoomLevel = 0
-        Maxmin(FoundationAnalysis.Profile.Xs, FoundationAnalysis.Profile.Ys, FoundationAnalysis.Profile.PointCount, MaxX, MaxY, MinX, MinY)
+        Maxmin(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, MaxX, MaxY, MinX, MinY)
         My.Forms.CanvasRefresher.CentraZoom(Nothing, MaxX, MinX, MaxY, MinY, ZoomLevel)
         PreviousZoom = ZoomLevel
         Init(True)
@@ -668,7 +668,7 @@ ErrHandler:
     ''' value leaves every flag unchanged.
     ''' </summary>
     Public Sub SelectMetodX()
-        Select Case FoundationAnalysis.Project.LoadCombination
+        Select Case FoundationAnalysis.Project.bxt
             Case 1
                 FoundationAnalysis.UseSlopeFlag = True
                 FoundationAnalysis.UseSurcharge = True
@@ -766,52 +766,52 @@ ErrHandler:
     ''' divided by Factor2 and shows as 1.
     ''' </summary>
     Public Sub SetConversione()
-        UnitConversions(1).Label3 = StringTable.erp(47954)
-        UnitConversions(1).Factor3 = 0.00980665F
-        UnitConversions(1).Label1 = StringTable.erp(47453)
-        UnitConversions(1).Factor1 = 0.00980665F
-        UnitConversions(1).Label2 = StringTable.erp(47430)
-        UnitConversions(1).Factor2 = 98.0665F
+        UnitConversions(1).dcv = StringTable.erp(47954)
+        UnitConversions(1).dcw = 0.00980665F
+        UnitConversions(1).dcr = StringTable.erp(47453)
+        UnitConversions(1).dcs = 0.00980665F
+        UnitConversions(1).dct = StringTable.erp(47430)
+        UnitConversions(1).dcu = 98.0665F
         UnitConversions(1).Label4 = StringTable.erp(47438)
         UnitConversions(1).Factor4 = 9806.65F
         UnitConversions(1).Label5 = StringTable.erp(47430)
         UnitConversions(1).Factor5 = 0.010197F
-        UnitConversions(1).Label6 = StringTable.erp(47478)
-        UnitConversions(1).Factor6 = 1
-        UnitConversions(1).Label7 = StringTable.erp(47466)
-        UnitConversions(1).Factor7 = 1
+        UnitConversions(1).ddb = StringTable.erp(47478)
+        UnitConversions(1).ddc = 1
+        UnitConversions(1).ddd = StringTable.erp(47466)
+        UnitConversions(1).dde = 1
         UnitConversions(1).Label8 = StringTable.erp(47471)
         UnitConversions(1).Factor8 = 1
-        UnitConversions(2).Label3 = StringTable.erp(47468)
-        UnitConversions(2).Factor3 = 1
-        UnitConversions(2).Label1 = StringTable.erp(47377)
-        UnitConversions(2).Factor1 = 1
-        UnitConversions(2).Label2 = StringTable.erp(47386)
-        UnitConversions(2).Factor2 = 1
+        UnitConversions(2).dcv = StringTable.erp(47468)
+        UnitConversions(2).dcw = 1
+        UnitConversions(2).dcr = StringTable.erp(47377)
+        UnitConversions(2).dcs = 1
+        UnitConversions(2).dct = StringTable.erp(47386)
+        UnitConversions(2).dcu = 1
         UnitConversions(2).Label4 = StringTable.erp(47377)
         UnitConversions(2).Factor4 = 1
         UnitConversions(2).Label5 = StringTable.erp(47363)
         UnitConversions(2).Factor5 = 1
-        UnitConversions(2).Label6 = StringTable.erp(47478)
-        UnitConversions(2).Factor6 = 1
-        UnitConversions(2).Label7 = StringTable.erp(47466)
-        UnitConversions(2).Factor7 = 1
+        UnitConversions(2).ddb = StringTable.erp(47478)
+        UnitConversions(2).ddc = 1
+        UnitConversions(2).ddd = StringTable.erp(47466)
+        UnitConversions(2).dde = 1
         UnitConversions(2).Label8 = StringTable.erp(47471)
         UnitConversions(2).Factor8 = 1
-        UnitConversions(3).Label3 = StringTable.erp(47367)
-        UnitConversions(3).Factor3 = 0.00444822F
-        UnitConversions(3).Label1 = StringTable.erp(47371)
-        UnitConversions(3).Factor1 = 0.1571F
-        UnitConversions(3).Label2 = StringTable.erp(47411)
-        UnitConversions(3).Factor2 = 0.04788026F
+        UnitConversions(3).dcv = StringTable.erp(47367)
+        UnitConversions(3).dcw = 0.00444822F
+        UnitConversions(3).dcr = StringTable.erp(47371)
+        UnitConversions(3).dcs = 0.1571F
+        UnitConversions(3).dct = StringTable.erp(47411)
+        UnitConversions(3).dcu = 0.04788026F
         UnitConversions(3).Label4 = StringTable.erp(47415)
         UnitConversions(3).Factor4 = 271.447F
         UnitConversions(3).Label5 = StringTable.erp(47578)
         UnitConversions(3).Factor5 = 0.00689476F
-        UnitConversions(3).Label6 = StringTable.erp(42606)
-        UnitConversions(3).Factor6 = 0.3048F
-        UnitConversions(3).Label7 = StringTable.erp(42515)
-        UnitConversions(3).Factor7 = 2.54F
+        UnitConversions(3).ddb = StringTable.erp(42606)
+        UnitConversions(3).ddc = 0.3048F
+        UnitConversions(3).ddd = StringTable.erp(42515)
+        UnitConversions(3).dde = 2.54F
         UnitConversions(3).Label8 = StringTable.erp(42515)
         UnitConversions(3).Factor8 = 25.4F
     End Sub
@@ -823,8 +823,8 @@ ErrHandler:
     Public Function Init(Optional ByRef bRefresh As Boolean = True) As Short
         On Error GoTo ErrHandler
         ReDim ProfileSlices(0)
-        If FoundationAnalysis.Project.FoundationShape = 0 Then
-            FoundationAnalysis.Project.FoundationShape = 1
+        If FoundationAnalysis.Project.bxe = 0 Then
+            FoundationAnalysis.Project.bxe = 1
         End If
         FoundationAnalysis.UseGroundwater = False
         FoundationAnalysis.UseSeismicLoad = False
@@ -832,11 +832,11 @@ ErrHandler:
         FoundationAnalysis.UseFriction = False
         ' Threshold and MinFactor are also reset when negative; the other settings only when
         ' exactly 0.
-        If GeneralParams.Threshold <= 0 Then
-            GeneralParams.Threshold = 50
+        If GeneralParams.FoundationPercent <= 0 Then
+            GeneralParams.FoundationPercent = 50
         End If
-        If GeneralParams.Iterations = 0 Then
-            GeneralParams.Iterations = 2
+        If GeneralParams.ddp = 0 Then
+            GeneralParams.ddp = 2
         End If
         If GeneralParams.Steps = 0 Then
             GeneralParams.Steps = 10
@@ -847,29 +847,29 @@ ErrHandler:
         If GeneralParams.Damping = 0 Then
             GeneralParams.Damping = 0.5F
         End If
-        If GeneralParams.Precision = 0 Then
-            GeneralParams.Precision = 0.1F
+        If GeneralParams.Distance = 0 Then
+            GeneralParams.Distance = 0.1F
         End If
         If GeneralParams.Mode = 0 Then
             GeneralParams.Mode = 10
         End If
-        If GeneralParams.Friction = 0 Then
-            GeneralParams.Friction = 4
+        If GeneralParams.WidthMax = 0 Then
+            GeneralParams.WidthMax = 4
         End If
-        If GeneralParams.MinFactor <= 0 Then
-            GeneralParams.MinFactor = 1
+        If GeneralParams.WidthStep <= 0 Then
+            GeneralParams.WidthStep = 1
         End If
         Dim k As Short
         ' Places a label for each layer at the middle of its thickness, counting down from the
         ' height of profile point 2. Example: Ys(2) = 10 and thicknesses 2 and 3 give Y = 9 and
         ' 6.5, both at the X of the last profile point.
-        Dim dY As Single = FoundationAnalysis.Profile.Ys(2)
+        Dim dY As Single = FoundationAnalysis.Profile.YCoordinates(2)
         ReDim PointCoords(FoundationAnalysis.LayerCount)
         Dim sText As String
         Dim dLoad As Single
         For k = 1 To FoundationAnalysis.LayerCount
             dY -= Global.SoilData.Layer(k).Thickness
-            PointCoords(k).X = FoundationAnalysis.Profile.Xs(FoundationAnalysis.Profile.PointCount)
+            PointCoords(k).X = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
             PointCoords(k).Y = dY + Global.SoilData.Layer(k).Thickness * 0.5
         Next
         If UBound(FoundationAnalysis.LoadCases, 1) > 0 Then
@@ -877,12 +877,12 @@ ErrHandler:
             ' within Strata.
             If FoundationAnalysis.LoadCases(0).Count > 0 And FoundationAnalysis.LoadCases(0).Count <= UBound(FoundationAnalysis.LoadCases(0).Strata, 1) Then
                 ' UserUnit must be 1 to 3, since row 0 of UnitConversions is never filled.
-                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).LimitState.Load / UnitConversions(UserUnit).Factor2
+                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).LimitState.Load / UnitConversions(UserUnit).dcu
                 If dLoad > 0 Then
                     sText = FoundationAnalysis.LoadCases(0).Name & StringTable.erp(42516)
                     sText = sText & HelpModule.LookupTranslation(945, StringTable.erp(42299)) & StringTable.erp(42453) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).Description & StringTable.erp(42516)
-                    sText = sText & HelpModule.LookupTranslation(128, StringTable.erp(42485)) & StringTable.erp(42375) & Format(dLoad, StringTable.erp(41289)) & StringTable.erp(42516) & UnitConversions(UserUnit).Label2
-                    My.Forms.FoundationForm.StatusLabel.Text = sText
+                    sText = sText & HelpModule.LookupTranslation(128, StringTable.erp(42485)) & StringTable.erp(42375) & Format(dLoad, StringTable.erp(41289)) & StringTable.erp(42516) & UnitConversions(UserUnit).dct
+                    My.Forms.MDIForm1.TextBox3.Text = sText
                 End If
             End If
         End If
@@ -901,11 +901,11 @@ ErrHandler:
     ''' set.
     ''' </summary>
     Public Structure FactorSet
-        Public Combinations() As LoadPair
+        Public cwx() As LoadPair
         Public StepFactors() As StepFactor
         Public Extra() As ExtraFactors
-        Public Label As String
-        Public SelectedIndex As Integer
+        Public cwz As String
+        Public cxa As Integer
 
         ''' <summary>
         ''' Defaults for a project without a factor set. Step 1 is all 1s, and step 2 has 1.25, 1.25
@@ -913,8 +913,8 @@ ErrHandler:
         ''' nothing is selected.
         ''' </summary>
         Public Sub Inizialized()
-            Label = ""
-            SelectedIndex = -1
+            cwz = ""
+            cxa = -1
             ReDim StepFactors(2)
             StepFactors(1).Ground = 1
             StepFactors(1).Water = 1
@@ -926,18 +926,18 @@ ErrHandler:
             StepFactors(2).Seismic = 1.25F
             StepFactors(2).Cohesion = 1.25F
             StepFactors(2).Load = 1.4F
-            ReDim Combinations(4)
+            ReDim cwx(4)
             Dim k As Integer
             For k = 1 To 4
-                Combinations(k).First.X = 1
-                Combinations(k).First.Y = 1
-                Combinations(k).Second.X = 1
-                Combinations(k).Second.Y = 1
+                cwx(k).First.cwj = 1
+                cwx(k).First.cwk = 1
+                cwx(k).Second.cwj = 1
+                cwx(k).Second.cwk = 1
             Next
-            Combinations(3).First.X = 2.3F
-            Combinations(3).First.Y = 1.8F
-            Combinations(3).Second.X = 1.1F
-            Combinations(3).Second.Y = 1.1F
+            cwx(3).First.cwj = 2.3F
+            cwx(3).First.cwk = 1.8F
+            cwx(3).Second.cwj = 1.1F
+            cwx(3).Second.cwk = 1.1F
             ReDim Extra(2)
             For k = 1 To 2
                 Extra(k).Alpha = 1
@@ -951,22 +951,22 @@ ErrHandler:
     End Structure
 
     Public Structure LayerGeometry
-        Public MinDepth As Single
-        Public MaxDepth As Single
-        Public ScaleX As Single
-        Public ScaleY As Single
-        Public Offset As Single
+        Public PesoProprioStrutturale As Single
+        Public Sisma As Single
+        Public PermanentiStrutturali As Single
+        Public PermanentiNonStrutturali_G2 As Single
+        Public Accidentale As Single
         ''' <summary>
         ''' The fixed-array attribute gives these arrays four elements (0 to 3) in binary files.
         ''' Initialize allocates that size.
         ''' </summary>
-        <VBFixedArray(3)> Public Depths() As Single
-        <VBFixedArray(3)> Public Widths() As Single
-        Public Count As Short
+        <VBFixedArray(3)> Public PsiMax() As Single
+        <VBFixedArray(3)> Public PsiMin() As Single
+        Public Cs As Short
 
         Public Sub Initialize()
-            ReDim Depths(3)
-            ReDim Widths(3)
+            ReDim PsiMax(3)
+            ReDim PsiMin(3)
         End Sub
     End Structure
 
@@ -980,8 +980,8 @@ ErrHandler:
     End Enum
 
     Public Structure Point2
-        Public X As Single
-        Public Y As Single
+        Public cwj As Single
+        Public cwk As Single
     End Structure
 
     Public Structure LoadPair
@@ -1033,12 +1033,12 @@ ErrHandler:
     End Structure
 
     Public Structure Settings
-        Public Name As String
-        Public Code As String
-        Public Standard As String
-        Public Unit As String
-        Public Data As Object
-        Public Level As Short
+        Public cxs As String
+        Public cxt As String
+        Public cxu As String
+        Public cxv As String
+        Public cxw As Object
+        Public cxx As Short
         Public Reference As String
         Public Region As String
         Public Country As String
@@ -1050,11 +1050,11 @@ ErrHandler:
         Public Kind As Short
         Public Ratio As Single
         Public Length As Single
-        Public Width As Single
-        Public Height As Single
+        Public EccX As Single
+        Public EccY As Single
         Public OffsetValue As Single
         Public Slope As Single
-        Public Flag As Short
+        Public Kh As Short
     End Structure
 
     ''' <summary>
@@ -1131,8 +1131,8 @@ ErrHandler:
         Public Shear As Single
         Public Stress As Single
         Public Safety As Single
-        Public Loads() As LoadItem
-        Public Geometry As FootingGeometry
+        Public day() As LoadItem
+        Public Footing As FootingGeometry
         Public Friction As Single
         Public Density As Single
         Public Height As Single
@@ -1163,9 +1163,9 @@ ErrHandler:
         Public IsEnabled As Boolean
         Public IsLocked As Boolean
         Public IsDefault As Boolean
-        Public Density As Single
-        Public Name As String
-        Public Id As Integer
+        Public dbp As Single
+        Public FontName As String
+        Public dbr As Integer
         Public Cohesion As Single
         Public Kind As Short
         Public Note As String
@@ -1173,25 +1173,25 @@ ErrHandler:
     End Structure
 
     Public Structure MaterialSet
-        Public Primary As MaterialProps
-        Public Secondary As MaterialProps
+        Public dbw As MaterialProps
+        Public dbx As MaterialProps
         Public Tertiary As MaterialProps
         Public Extra As MaterialProps
         Public Fallback As MaterialProps
     End Structure
 
     Public Structure DisplayOptions
-        Public ShowGrid As Boolean
-        Public ShowAxes As Boolean
-        Public ShowLabels As Boolean
-        Public ShowLoads As Boolean
-        Public ShowWater As Boolean
-        Public ShowSoil As Boolean
-        Public ShowFoundation As Boolean
-        Public ShowDimensions As Boolean
-        Public DecimalPlaces As Byte
-        Public PrecisionDigits As Byte
-        Public ShowTitle As Boolean
+        Public dcb As Boolean
+        Public dcc As Boolean
+        Public dcd As Boolean
+        Public dce As Boolean
+        Public dcf As Boolean
+        Public dcg As Boolean
+        Public dch As Boolean
+        Public dci As Boolean
+        Public dcj As Byte
+        Public dck As Byte
+        Public dcl As Boolean
         Public ShowLegend As Boolean
         Public ShowNotes As Boolean
         Public LineWidth As Byte
@@ -1200,20 +1200,20 @@ ErrHandler:
     End Structure
 
     Public Structure UnitConversion
-        Public Label1 As String
-        Public Factor1 As Single
-        Public Label2 As String
-        Public Factor2 As Single
-        Public Label3 As String
-        Public Factor3 As Single
+        Public dcr As String
+        Public dcs As Single
+        Public dct As String
+        Public dcu As Single
+        Public dcv As String
+        Public dcw As Single
         Public Label4 As String
         Public Factor4 As Single
         Public Label5 As String
         Public Factor5 As Single
-        Public Label6 As String
-        Public Factor6 As Single
-        Public Label7 As String
-        Public Factor7 As Single
+        Public ddb As String
+        Public ddc As Single
+        Public ddd As String
+        Public dde As Single
         Public Label8 As String
         Public Factor8 As Single
     End Structure
@@ -1223,27 +1223,27 @@ ErrHandler:
     ''' zero values with defaults.
     ''' </summary>
     Public Structure GeneralParameters
-        Public Spacing As Single
-        Public Depth As Single
-        Public Radius As Single
-        Public Angle As Single
-        Public Friction As Single
-        Public MinFactor As Single
-        Public Tolerance As Single
-        Public Threshold As Single
-        Public Iterations As Short
+        Public ddh As Single
+        Public ddi As Single
+        Public ddj As Single
+        Public WidthMin As Single
+        Public WidthMax As Single
+        Public WidthStep As Single
+        Public TotalLoad As Single
+        Public FoundationPercent As Single
+        Public ddp As Short
         Public Steps As Short
         Public Ratio As Single
         Public Damping As Single
-        Public Precision As Single
+        Public Distance As Single
         Public Mode As Byte
-        Public Level As Byte
+        Public FlagEnabled As Byte
     End Structure
 
     Public Structure Limits2
-        Public MinX As Single
-        Public MaxX As Single
-        Public Scale As Single
+        Public ScaleStart As Single
+        Public ScaleEnd As Single
+        Public ScaleStep As Single
     End Structure
 
     Public Structure LevelBlock
@@ -1253,7 +1253,7 @@ ErrHandler:
     Public Structure ProfilePoint
         Public X As Single
         Public Y As Single
-        Public Name As String
+        Public dec As String
         Public Weight As Single
         Public Load As Single
         Public Unit As String
@@ -1274,7 +1274,7 @@ ErrHandler:
     ''' </summary>
     Public Structure SoilLayers
         Public Count As Short
-        Public Depths() As Single
+        Public del() As Single
         Public Thicknesses() As Single
         Public Gamma As Single
         Public GammaSat As Single

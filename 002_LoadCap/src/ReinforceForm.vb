@@ -201,7 +201,7 @@ Friend Class ReinforceForm
     ''' 10.
     ''' </summary>
     Public Sub CaricaDati()
-        AreaTextBox.Text = F2(ProjectState.Foundation.dao / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+        AreaTextBox.Text = F2(ProjectState.Foundation.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
         DescriptionTextBox.Text = ReinforcementModule.CurrentData.dhk
 
         Value1TextBox.Text = F2(ReinforcementModule.CurrentData.dhl / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
@@ -250,7 +250,7 @@ Friend Class ReinforceForm
 
         ReinforcementModule.CurrentData.dhu = FlagCheckBox.CheckState = CheckState.Checked
 
-        ProjectState.Foundation.dao = AppUtilities.ValR(AreaTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+        ProjectState.Foundation.Length = AppUtilities.ValR(AreaTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
 
     End Sub
 
@@ -286,7 +286,7 @@ Friend Class ReinforceForm
         lines(7) = HelpModule.LookupTranslation(1087, "") & " " & Format(ReinforcementModule.CurrentData.dhs, "###,###,##0") & ""
         lines(8) = HelpModule.LookupTranslation(1077, "") & " " & CStr(ReinforcementModule.CurrentData.dhq) & ""
         lines(9) = HelpModule.LookupTranslation(1078, "") & " " & CStr(ReinforcementModule.CurrentData.dhr) & ""
-        lines(10) = HelpModule.LookupTranslation(863, "") & "" & CStr(ProjectState.Foundation.dao) & ""
+        lines(10) = HelpModule.LookupTranslation(863, "") & "" & CStr(ProjectState.Foundation.Length) & ""
 
         For idx = 1 To UBound(lines, 1)
             ReportHelpers.StampaF(tx, lines(idx) & " ", False, False, 0, 0)

@@ -30,18 +30,18 @@ Module ReinforcementModule
         Dim strainSum As Single
 
         ' After this notice the run still continues.
-        If ProjectState.Foundation.DesignPressure = 0 Then
+        If ProjectState.Foundation.Length = 0 Then
             MessageBox.Show(HelpModule.LookupTranslation(759, StringTable.GetString(31539)), StringTable.GetString(31732), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         ' Load shape 0 is replaced by 1 before the Boussinesq stresses are computed.
-        If FoundationAnalysis.Project.LoadShape = 0 Then
-            FoundationAnalysis.Project.LoadShape = 1
+        If FoundationAnalysis.Project.bxu = 0 Then
+            FoundationAnalysis.Project.bxu = 1
         End If
         wedgeX = Nothing
         wedgeY = Nothing
-        profileStartX = FoundationAnalysis.Profile.PointX(1) * ProjectState.UnitConversions(ProjectState.UserUnit).Factor
-        wedgeBaseX = FoundationAnalysis.Profile.PointX(3) * ProjectState.UnitConversions(ProjectState.UserUnit).Factor
-        wedgeBaseY = FoundationAnalysis.Profile.PointY(4) * ProjectState.UnitConversions(ProjectState.UserUnit).Factor
+        profileStartX = FoundationAnalysis.Profile.bwl(1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        wedgeBaseX = FoundationAnalysis.Profile.bwl(3) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        wedgeBaseY = FoundationAnalysis.Profile.YCoordinates(4) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         SectionDrawer.Cunei_Coordinate(FoundationAnalysis.Project.B, wedgeBaseX, wedgeBaseY, wedgeX, wedgeY)
         ' The default extent is twice the wedge width. It is cut so its half does not pass the
         ' profile start. For example, width 3 gives 6, but a limit of 2 lowers it to 2.
@@ -72,7 +72,7 @@ Module ReinforcementModule
             rowOffset = startOffset + (k - 1) * spacing
             ' Depth is passed from the ground surface (row offset plus D). Settlement subtracts D
             ' again before the Boussinesq call.
-            Settlement(ProjectState.Foundation.DesignPressure, rowOffset + FoundationAnalysis.Project.D, FoundationAnalysis.Project.B, FoundationAnalysis.Project.D, FoundationAnalysis.Project.l, deltaSigma, centerX, centerY, pointX, pointY, geostaticStress, settleValue, strainSum)
+            Settlement(ProjectState.Foundation.Length, rowOffset + FoundationAnalysis.Project.D, FoundationAnalysis.Project.B, FoundationAnalysis.Project.D, FoundationAnalysis.Project.l, deltaSigma, centerX, centerY, pointX, pointY, geostaticStress, settleValue, strainSum)
             ' The row sags by settleValue at mid-span, and each slanted leg spans half the row
             ' offset.
             diagonal = Math.Sqrt(settleValue ^ 2 + (rowOffset / 2) ^ 2)
@@ -124,14 +124,14 @@ Module ReinforcementModule
         With CurrentData
             ' Values are divided by the unit factor to return to drawing units. Row i then sits at
             ' StartOffset + (i-1)·Spacing below yy, matching the calculation.
-            Dim LineStepZ As Single = .StartOffset / ProjectState.UnitConversions(ProjectState.UserUnit).Factor
-            Dim LineStepX As Single = .Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).Factor
+            Dim LineStepZ As Single = .StartOffset / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Dim LineStepX As Single = .Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             Dim PassoVMax As Single
-            PassoVMax = .Extent * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).Factor
+            PassoVMax = .Extent * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             Dim xplinto As Single
-            xplinto = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).Factor
+            xplinto = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             ' A zero extent falls back to half the footing width.
-            If PassoVMax = 0 Then PassoVMax = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).Factor
+            If PassoVMax = 0 Then PassoVMax = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             Dim xI As Single
             Dim yI As Single
             For i As Short = 1 To .RowCount
@@ -158,7 +158,7 @@ Module ReinforcementModule
                 ' The left end is moved to where the row crosses a profile segment inside both
                 ' segments. If it crosses more than one, the last crossing wins.
                 For ic = 1 To FoundationAnalysis.Profile.PointCount - 1
-                    ProjectState.MathHelper.Intersezionirette(FoundationAnalysis.Profile.PointX(ic), FoundationAnalysis.Profile.PointY(ic), FoundationAnalysis.Profile.PointX(ic + 1), FoundationAnalysis.Profile.PointY(ic + 1), XC1, YC1, XC2, YC2, xI, yI, d1, d2)
+                    ProjectState.MathHelper.Intersezionirette(FoundationAnalysis.Profile.bwl(ic), FoundationAnalysis.Profile.YCoordinates(ic), FoundationAnalysis.Profile.bwl(ic + 1), FoundationAnalysis.Profile.YCoordinates(ic + 1), XC1, YC1, XC2, YC2, xI, yI, d1, d2)
                     If (d1 >= 0) And (d1 <= 1) And (d2 >= 0 And d2 <= 1) Then
                         xa = xI
                         ycubettoCa = yI
@@ -173,14 +173,14 @@ Module ReinforcementModule
 
                 ' The right end is clipped the same way from the footing centre line.
                 For ic = 1 To FoundationAnalysis.Profile.PointCount - 1
-                    ProjectState.MathHelper.Intersezionirette(FoundationAnalysis.Profile.PointX(ic), FoundationAnalysis.Profile.PointY(ic), FoundationAnalysis.Profile.PointX(ic + 1), FoundationAnalysis.Profile.PointY(ic + 1), XC1, YC1, XC2, YC2, xI, yI, d1, d2)
+                    ProjectState.MathHelper.Intersezionirette(FoundationAnalysis.Profile.bwl(ic), FoundationAnalysis.Profile.YCoordinates(ic), FoundationAnalysis.Profile.bwl(ic + 1), FoundationAnalysis.Profile.YCoordinates(ic + 1), XC1, YC1, XC2, YC2, xI, yI, d1, d2)
                     If (d1 >= 0) And (d1 <= 1) And (d2 >= 0 And d2 <= 1) Then
                         xaa = xI
                     End If
                 Next
 
                 ' This is the drawn bar thickness, 0.04 in calculation units.
-                Dim cd As Single = 0.04 / ProjectState.UnitConversions(ProjectState.UserUnit).Factor
+                Dim cd As Single = 0.04 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
                 With StructDisegno
                     Dim arrx() As Double = {xa, xaa, xaa, xa}
                     Dim arry() As Double = {ycubettoCa, ycubettoCa, ycubettoCa - cd, ycubettoCa - cd}
@@ -219,7 +219,7 @@ Module ReinforcementModule
         Next
 
         With FoundationAnalysis.Project
-            overburden = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, .D, SoilData.Site.Surcharge, MsgBoxResult.Yes, 0)
+            overburden = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, .D, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
         End With
         ' The net pressure is the applied pressure minus the overburden at depth D, floored at
         ' zero.
@@ -236,10 +236,10 @@ Module ReinforcementModule
             Else
                 icom = (q(i) + qs(i)) * 0.5
             End If
-            poisson = CSng(IIf(SoilData.Layer(i).Poisson > 0, SoilData.Layer(i).Poisson, 0.3))
-            geostaticStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, icom, SoilData.Site.Surcharge, MsgBoxResult.Yes, 0)
+            poisson = CSng(IIf(SoilData.Layer(i).PoissonRatio > 0, SoilData.Layer(i).PoissonRatio, 0.3))
+            geostaticStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, icom, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
             ' The Boussinesq depth is measured below the footing base.
-            zf = ProjectState.FootingStress.VerticalPressureBoussinesq(B, l, pointX, pointY, icom - FoundationAnalysis.Project.D, centerX, centerY, FoundationAnalysis.Project.LoadShape, poisson)
+            zf = ProjectState.FootingStress.VerticalPressureBoussinesq(B, l, pointX, pointY, icom - FoundationAnalysis.Project.D, centerX, centerY, FoundationAnalysis.Project.bxu, poisson)
             deltaSigma = netPressure * zf
             If i = m Then
                 Dm = icom - q(m)
@@ -248,7 +248,7 @@ Module ReinforcementModule
             End If
             ' The oedometric modulus is preferred, with Young's modulus as the fallback. A layer
             ' where both are zero adds nothing.
-            caps = CSng(IIf(SoilData.Layer(i).OedometricModulus > 0, SoilData.Layer(i).OedometricModulus, SoilData.Layer(i).YoungModulus))
+            caps = CSng(IIf(SoilData.Layer(i).dko > 0, SoilData.Layer(i).dko, SoilData.Layer(i).ElasticModulus))
             If caps > 0 Then
                 settleValue = settleValue + deltaSigma * Dm / caps
                 strainSum = strainSum + deltaSigma / caps

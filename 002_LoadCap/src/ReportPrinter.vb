@@ -105,22 +105,22 @@ Module ReportPrinter
         Dim lines(10) As String
         Dim index As Short
         ' The Burland block prints only for a positive W.
-        If FoundationAnalysis.State.bvj.W > 0 Then
+        If FoundationAnalysis.State.BurlandResults.AppliedStress > 0 Then
             StampaF(tx, vbNewLine, False, False, 0, 0)
             text = UCase(Replace(LookupTranslation(293, ""), StringTable.erp(30437), StringTable.erp(30365))) & vbNewLine
             StampaF(tx, text, False, False, 0, 0)
             StampaF(tx, StringTable.erp(30343), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(762, StringTable.erp(30538)) & Formatta(ProjectState.Foundation.daz.Thickness / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(30585), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(762, StringTable.erp(30538)) & Formatta(ProjectState.Foundation.Footing.Thickness / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(30585), False, False, 0, 0)
             StampaF(tx, LookupTranslation(330, StringTable.erp(30607)) & StringTable.erp(29826) & Trasf(FoundationAnalysis.Project.bxb) & StringTable.erp(30585), False, False, 0, 0)
-            lines(1) = LookupTranslation(829, "") & StringTable.erp(29256) & FoundationAnalysis.State.bvj.bvd & StringTable.erp(30585)
-            lines(2) = LookupTranslation(830, "") & StringTable.erp(29256) & FoundationAnalysis.State.bvj.bve & StringTable.erp(30585)
-            lines(3) = LookupTranslation(833, "") & StringTable.erp(29256) & FoundationAnalysis.State.bvj.bvg & StringTable.erp(30585)
-            lines(4) = LookupTranslation(834, "") & StringTable.erp(29256) & FoundationAnalysis.State.bvj.bvf & StringTable.erp(30585)
-            lines(5) = LookupTranslation(835, "") & StringTable.erp(29256) & FoundationAnalysis.State.bvj.bvh & StringTable.erp(30585)
-            lines(6) = LookupTranslation(836, "") & StringTable.erp(29256) & FoundationAnalysis.State.bvj.bvi & StringTable.erp(30585)
+            lines(1) = LookupTranslation(829, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.MeanValue & StringTable.erp(30585)
+            lines(2) = LookupTranslation(830, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.ReductionFactor & StringTable.erp(30585)
+            lines(3) = LookupTranslation(833, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.DepthFactor & StringTable.erp(30585)
+            lines(4) = LookupTranslation(834, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.ShapeFactor & StringTable.erp(30585)
+            lines(5) = LookupTranslation(835, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.CorrectionFactor & StringTable.erp(30585)
+            lines(6) = LookupTranslation(836, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.SettlementTotal & StringTable.erp(30585)
             ' W is the only value here converted, using ddg, and labelled with ddf; the others
             ' print as stored.
-            lines(7) = LookupTranslation(837, "") & StringTable.erp(29256) & FoundationAnalysis.State.bvj.W / UnitConversions(UserUnit).ddg & StringTable.erp(29256) & UnitConversions(UserUnit).ddf & StringTable.erp(30585)
+            lines(7) = LookupTranslation(837, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.AppliedStress / UnitConversions(UserUnit).Factor8 & StringTable.erp(29256) & UnitConversions(UserUnit).Label8 & StringTable.erp(30585)
             For index = 1 To UBound(lines)
                 StampaF(tx, lines(index), False, False, 0, 0)
             Next
@@ -153,18 +153,18 @@ Module ReportPrinter
 
         For layer = 1 To FoundationAnalysis.LayerCount
             row = layer + 1
-            tab(row, 1) = TrasfNm(SoilData.dkg(layer).dky / UnitConversions(UserUnit).ddc)
-            tab(row, 2) = Format$(SoilData.dkg(layer).dkt / UnitConversions(UserUnit).dcs, StringTable.erp(30829))
-            tab(row, 3) = Format$(SoilData.dkg(layer).dku / UnitConversions(UserUnit).dcs, StringTable.erp(30829))
-            tab(row, 4) = TrasfNm(SoilData.dkg(layer).dks)
-            tab(row, 5) = TrasfNm(SoilData.dkg(layer).dkv / UnitConversions(UserUnit).dcu)
-            tab(row, 6) = TrasfNm(SoilData.dkg(layer).dkw / UnitConversions(UserUnit).dcu)
-            tab(row, 7) = Format$(SoilData.dkg(layer).e / UnitConversions(UserUnit).dcu, StringTable.erp(30829))
-            tab(row, 8) = Format$(SoilData.dkg(layer).dko / UnitConversions(UserUnit).dcu, StringTable.erp(30829))
-            tab(row, 9) = TrasfNm(SoilData.dkg(layer).dli)
-            tab(row, 10) = Format$(SoilData.dkg(layer).dle, StringTable.erp(30732))
-            tab(row, 11) = TrasfNm(SoilData.dkg(layer).dkp)
-            tab(row, 12) = SoilData.dkg(layer).dlb
+            tab(row, 1) = TrasfNm(SoilData.Layer(layer).Thickness / UnitConversions(UserUnit).ddc)
+            tab(row, 2) = Format$(SoilData.Layer(layer).UnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(30829))
+            tab(row, 3) = Format$(SoilData.Layer(layer).SaturatedUnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(30829))
+            tab(row, 4) = TrasfNm(SoilData.Layer(layer).FrictionAngle)
+            tab(row, 5) = TrasfNm(SoilData.Layer(layer).Cohesion / UnitConversions(UserUnit).dcu)
+            tab(row, 6) = TrasfNm(SoilData.Layer(layer).UndrainedCohesion / UnitConversions(UserUnit).dcu)
+            tab(row, 7) = Format$(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).dcu, StringTable.erp(30829))
+            tab(row, 8) = Format$(SoilData.Layer(layer).dko / UnitConversions(UserUnit).dcu, StringTable.erp(30829))
+            tab(row, 9) = TrasfNm(SoilData.Layer(layer).PoissonRatio)
+            tab(row, 10) = Format$(SoilData.Layer(layer).dle, StringTable.erp(30732))
+            tab(row, 11) = TrasfNm(SoilData.Layer(layer).dkp)
+            tab(row, 12) = SoilData.Layer(layer).dlb
         Next
         ' The table colour is the module-level tableColor set in Stampa_Relazione, so this must
         ' run after it.
@@ -187,15 +187,15 @@ Module ReportPrinter
         tab(1, 10) = StringTable.erp(25070)
         For layer = 1 To FoundationAnalysis.LayerCount
             row = layer + 1
-            tab(row, 1) = TrasfNm(SoilData.dkg(layer).dky / UnitConversions(UserUnit).ddc)
-            tab(row, 2) = TrasfNm(SoilData.dkg(layer).dkt / UnitConversions(UserUnit).dcs)
-            tab(row, 3) = TrasfNm(SoilData.dkg(layer).dku / UnitConversions(UserUnit).dcs)
-            tab(row, 4) = TrasfNm(SoilData.dkg(layer).dks)
-            tab(row, 5) = TrasfNm(SoilData.dkg(layer).dkv / UnitConversions(UserUnit).dcu)
-            tab(row, 6) = TrasfNm(SoilData.dkg(layer).e / UnitConversions(UserUnit).dcu)
-            tab(row, 7) = TrasfNm(SoilData.dkg(layer).dlf)
-            tab(row, 8) = TrasfNm(SoilData.dkg(layer).dli)
-            tab(row, 10) = SoilData.dkg(layer).dlb
+            tab(row, 1) = TrasfNm(SoilData.Layer(layer).Thickness / UnitConversions(UserUnit).ddc)
+            tab(row, 2) = TrasfNm(SoilData.Layer(layer).UnitWeight / UnitConversions(UserUnit).dcs)
+            tab(row, 3) = TrasfNm(SoilData.Layer(layer).SaturatedUnitWeight / UnitConversions(UserUnit).dcs)
+            tab(row, 4) = TrasfNm(SoilData.Layer(layer).FrictionAngle)
+            tab(row, 5) = TrasfNm(SoilData.Layer(layer).Cohesion / UnitConversions(UserUnit).dcu)
+            tab(row, 6) = TrasfNm(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).dcu)
+            tab(row, 7) = TrasfNm(SoilData.Layer(layer).AdhesionFactor)
+            tab(row, 8) = TrasfNm(SoilData.Layer(layer).PoissonRatio)
+            tab(row, 10) = SoilData.Layer(layer).dlb
         Next
         TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
     End Sub
@@ -231,18 +231,18 @@ Module ReportPrinter
         For index = 1 To UBound(ProjectState.Layers)
             row = index + 1
             tab(row, 1) = index
-            tab(row, 2) = ProjectState.Layers(index).cyu
-            tab(row, 3) = Format$(ProjectState.Layers(index).cyw.cye / UnitConversions(UserUnit).dcu, StringTable.erp(28134))
-            tab(row, 4) = Format$(ProjectState.Layers(index).cyw.cyf / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
-            tab(row, 5) = Format$(ProjectState.Layers(index).cyw.cyg / factor, StringTable.erp(28134))
-            tab(row, 6) = Format$(ProjectState.Layers(index).cyw.cyh / factor, StringTable.erp(28134))
-            tab(row, 7) = Format$(ProjectState.Layers(index).cyw.cyi / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
-            tab(row, 8) = Format$(ProjectState.Layers(index).cyw.cyj / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
+            tab(row, 2) = ProjectState.Layers(index).Caption
+            tab(row, 3) = Format$(ProjectState.Layers(index).Parameters.Ratio / UnitConversions(UserUnit).dcu, StringTable.erp(28134))
+            tab(row, 4) = Format$(ProjectState.Layers(index).Parameters.Length / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
+            tab(row, 5) = Format$(ProjectState.Layers(index).Parameters.EccX / factor, StringTable.erp(28134))
+            tab(row, 6) = Format$(ProjectState.Layers(index).Parameters.EccY / factor, StringTable.erp(28134))
+            tab(row, 7) = Format$(ProjectState.Layers(index).Parameters.OffsetValue / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
+            tab(row, 8) = Format$(ProjectState.Layers(index).Parameters.Slope / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
             ' cyk values 0 and 1 have translated labels; any other value shows a fixed fallback
             ' string.
-            If ProjectState.Layers(index).cyw.cyk = 0 Then
+            If ProjectState.Layers(index).Parameters.Kh = 0 Then
                 tab(row, 9) = LookupTranslation(918, StringTable.erp(28053))
-            ElseIf ProjectState.Layers(index).cyw.cyk = 1 Then
+            ElseIf ProjectState.Layers(index).Parameters.Kh = 1 Then
                 tab(row, 9) = LookupTranslation(919, StringTable.erp(28060))
             Else
                 tab(row, 9) = StringTable.erp(26761)
@@ -271,21 +271,21 @@ Module ReportPrinter
             tab(row, 1) = index
             ' Same scheme for cys: 1 and 2 are translated, and anything else falls back to the
             ' fixed string.
-            If ProjectState.Layers(index).cyx.cys = 1 Then
+            If ProjectState.Layers(index).Geometry.Cs = 1 Then
                 tab(row, 2) = LookupTranslation(509, StringTable.erp(38148))
-            ElseIf ProjectState.Layers(index).cyx.cys = 2 Then
+            ElseIf ProjectState.Layers(index).Geometry.Cs = 2 Then
                 tab(row, 2) = LookupTranslation(510, StringTable.erp(38295))
             Else
                 tab(row, 2) = StringTable.erp(26761)
             End If
-            tab(row, 3) = ProjectState.Layers(index).cyx.cyl
-            tab(row, 4) = ProjectState.Layers(index).cyx.cym
-            tab(row, 5) = ProjectState.Layers(index).cyx.cyn
-            tab(row, 6) = ProjectState.Layers(index).cyx.cyo
-            tab(row, 7) = ProjectState.Layers(index).cyx.cyp
+            tab(row, 3) = ProjectState.Layers(index).Geometry.PesoProprioStrutturale
+            tab(row, 4) = ProjectState.Layers(index).Geometry.Sisma
+            tab(row, 5) = ProjectState.Layers(index).Geometry.PermanentiStrutturali
+            tab(row, 6) = ProjectState.Layers(index).Geometry.PermanentiNonStrutturali_G2
+            tab(row, 7) = ProjectState.Layers(index).Geometry.Accidentale
             ' Only the first element of cyq and cyr is shown.
-            tab(row, 8) = ProjectState.Layers(index).cyx.cyq(1)
-            tab(row, 9) = ProjectState.Layers(index).cyx.cyr(1)
+            tab(row, 8) = ProjectState.Layers(index).Geometry.PsiMax(1)
+            tab(row, 9) = ProjectState.Layers(index).Geometry.PsiMin(1)
         Next
         TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
     End Sub
@@ -332,7 +332,7 @@ Module ReportPrinter
         InsertBookMark(tx, LookupTranslation(946, StringTable.erp(33447)), 0)
         If FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw <> 0 Then
             text = LookupTranslation(151, StringTable.erp(33653)) & StringTable.erp(37391)
-            text = text & StringTable.erp(33543) & Trasf(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw / UnitConversions(UserUnit).dcy) & StringTable.erp(37305) & UnitConversions(UserUnit).dcx & StringTable.erp(37391)
+            text = text & StringTable.erp(33543) & Trasf(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw / UnitConversions(UserUnit).Factor4) & StringTable.erp(37305) & UnitConversions(UserUnit).Label4 & StringTable.erp(37391)
             StampaF(tx, text, False, False, 0, 0)
         End If
         StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
@@ -370,10 +370,10 @@ Module ReportPrinter
             For point = 1 To 10
                 ' Xs values are used as Booleans: any nonzero point marks the strip as having a
                 ' time curve worth printing.
-                If ProjectState.Foundation.day(index).czr.Xs(point) Then found = True
+                If ProjectState.Foundation.day(index).LoadStrip.Xs(point) Then found = True
             Next
             If found = True Then
-                With ProjectState.Foundation.day(index).czr
+                With ProjectState.Foundation.day(index).LoadStrip
                     StampaF(tx, StringTable.erp(33686), False, False, 0, 0)
                     text = LookupTranslation(328, StringTable.erp(33668)) & index & StringTable.erp(32847) & Format$(.StripWidth / UnitConversions(UserUnit).dde, StringTable.erp(32888)) & StringTable.erp(32875) & UnitConversions(UserUnit).ddd & StringTable.erp(33686)
                     StampaF(tx, text, False, False, 0, 0)
@@ -400,7 +400,7 @@ Module ReportPrinter
         ' This section prints only when Depth is positive or Eccentricity is nonzero.
         On Error Resume Next
         Dim text As String
-        With ProjectState.Foundation.daz
+        With ProjectState.Foundation.Footing
             If (.Depth > 0) Or (.Eccentricity <> 0) Then
                 StampaF(tx, StringTable.erp(32782), False, False, 0, 0)
                 text = LookupTranslation(145, StringTable.erp(32979))
@@ -413,13 +413,13 @@ Module ReportPrinter
                 StampaF(tx, LookupTranslation(147, StringTable.erp(35347)) & Trasf(.Friction) & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(148, StringTable.erp(35806)) & Trasf(.Density) & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, StringTable.erp(32960), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(149, StringTable.erp(47051)) & Trasf(.Depth / UnitConversions(UserUnit).ddg) & StringTable.erp(47086) & UnitConversions(UserUnit).ddf & StringTable.erp(32782), False, False, 0, 0)
+                StampaF(tx, LookupTranslation(149, StringTable.erp(47051)) & Trasf(.Depth / UnitConversions(UserUnit).Factor8) & StringTable.erp(47086) & UnitConversions(UserUnit).Label8 & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, StringTable.erp(32960), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(146, StringTable.erp(36590)) & Trasf(.WaterLevel) & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(147, StringTable.erp(35347)) & Trasf(.Surcharge) & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(148, StringTable.erp(35806)) & Trasf(.Moment) & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, StringTable.erp(32960), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(150, StringTable.erp(46987)) & Trasf(.Eccentricity / UnitConversions(UserUnit).ddg) & StringTable.erp(47086) & UnitConversions(UserUnit).ddf & StringTable.erp(32782), False, False, 0, 0)
+                StampaF(tx, LookupTranslation(150, StringTable.erp(46987)) & Trasf(.Eccentricity / UnitConversions(UserUnit).Factor8) & StringTable.erp(47086) & UnitConversions(UserUnit).Label8 & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, StringTable.erp(32960), False, False, 0, 0)
             End If
         End With
@@ -445,13 +445,13 @@ Module ReportPrinter
 
             StampaF(tx, StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, StringTable.erp(47013), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(762, StringTable.erp(46253)) & Formatta(ProjectState.Foundation.dao / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(47013), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(762, StringTable.erp(46253)) & Formatta(ProjectState.Foundation.Length / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(47013), False, False, 0, 0)
             If FoundationAnalysis.Project.bxb > 0 Then
                 StampaF(tx, LookupTranslation(114, StringTable.erp(46400)) & Trasf(FoundationAnalysis.Project.bxb) & StringTable.erp(47013), False, False, 0, 0)
             End If
-            StampaF(tx, LookupTranslation(959, StringTable.erp(46458)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.daq / UnitConversions(UserUnit).ddc, StringTable.erp(45523)) & StringTable.erp(46437) & UnitConversions(UserUnit).ddb & StringTable.erp(47013), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(958, StringTable.erp(49005)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.dar, StringTable.erp(45523)) & StringTable.erp(46437) & Chr(176) & StringTable.erp(47013), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(611, StringTable.erp(48356)) & StringTable.erp(46437) & Math.Round(ProjectState.Foundation.dax / UnitConversions(UserUnit).dde, 3) & StringTable.erp(46437) & UnitConversions(UserUnit).ddd & StringTable.erp(47013) & StringTable.erp(47013), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(959, StringTable.erp(46458)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.Depth / UnitConversions(UserUnit).ddc, StringTable.erp(45523)) & StringTable.erp(46437) & UnitConversions(UserUnit).ddb & StringTable.erp(47013), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(958, StringTable.erp(49005)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.Thickness, StringTable.erp(45523)) & StringTable.erp(46437) & Chr(176) & StringTable.erp(47013), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(611, StringTable.erp(48356)) & StringTable.erp(46437) & Math.Round(ProjectState.Foundation.Safety / UnitConversions(UserUnit).dde, 3) & StringTable.erp(46437) & UnitConversions(UserUnit).ddd & StringTable.erp(47013) & StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, StringTable.erp(48258) & LookupTranslation(643, "") & StringTable.erp(48307) & LookupTranslation(646, "") & StringTable.erp(48308) & LookupTranslation(644, "") & StringTable.erp(47881) & LookupTranslation(645, "") & StringTable.erp(47923) & LookupTranslation(611, "") & StringTable.erp(47924), False, False, 0, 0)
 
             Dim tab(count + 1, 8) As String
@@ -465,20 +465,20 @@ Module ReportPrinter
             tab(1, 7) = StringTable.erp(42680) & UnitConversions(UserUnit).ddd & StringTable.erp(48081)
             tab(1, 8) = StringTable.erp(42658) & UnitConversions(UserUnit).ddd & StringTable.erp(48081)
             For index = 1 To count
-                tab(index + 1, 1) = ProjectState.Foundation.day(index).czj
-                tab(index + 1, 2) = TrasfNm(ProjectState.Foundation.day(index).czk / UnitConversions(UserUnit).ddc)
+                tab(index + 1, 1) = ProjectState.Foundation.day(index).Direction
+                tab(index + 1, 2) = TrasfNm(ProjectState.Foundation.day(index).Magnitude / UnitConversions(UserUnit).ddc)
                 ' Rounded to 3 places. The settlement columns 6 to 8 use 5 places.
-                tab(index + 1, 3) = Math.Round(ProjectState.Foundation.day(index).czt / UnitConversions(UserUnit).dcu, 3)
-                tab(index + 1, 4) = Math.Round(ProjectState.Foundation.day(index).czs / UnitConversions(UserUnit).dcu, 3)
-                tab(index + 1, 5) = ProjectState.Foundation.day(index).czn
-                tab(index + 1, 6) = Math.Round(ProjectState.Foundation.day(index).czo / UnitConversions(UserUnit).dde, 5)
+                tab(index + 1, 3) = Math.Round(ProjectState.Foundation.day(index).OffsetLoad / UnitConversions(UserUnit).dcu, 3)
+                tab(index + 1, 4) = Math.Round(ProjectState.Foundation.day(index).Spacing / UnitConversions(UserUnit).dcu, 3)
+                tab(index + 1, 5) = ProjectState.Foundation.day(index).Label
+                tab(index + 1, 6) = Math.Round(ProjectState.Foundation.day(index).Area / UnitConversions(UserUnit).dde, 5)
                 ' A czp of 0 prints a fixed placeholder string instead of a rounded value.
-                If ProjectState.Foundation.day(index).czp = 0 Then
+                If ProjectState.Foundation.day(index).Ordinate = 0 Then
                     tab(index + 1, 7) = StringTable.erp(42343)
                 Else
-                    tab(index + 1, 7) = Math.Round(ProjectState.Foundation.day(index).czp / UnitConversions(UserUnit).dde, 5)
+                    tab(index + 1, 7) = Math.Round(ProjectState.Foundation.day(index).Ordinate / UnitConversions(UserUnit).dde, 5)
                 End If
-                tab(index + 1, 8) = Math.Round(ProjectState.Foundation.day(index).czq / UnitConversions(UserUnit).dde, 5)
+                tab(index + 1, 8) = Math.Round(ProjectState.Foundation.day(index).SlopeValue / UnitConversions(UserUnit).dde, 5)
             Next
             TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
         End If
@@ -517,16 +517,16 @@ Module ReportPrinter
             StampaF(tx, text & StringTable.erp(61244), False, False, 0, 0)
             InsertBookMark(tx, .Description & StringTable.erp(61239) & Parentesi(caseName), 0)
             StampaF(tx, StringTable.erp(61217), False, False, 0, 0)
-            If .Stratum.dkt > 0 Then
+            If .Stratum.UnitWeight > 0 Then
                 text = StringTable.erp(61244) & UCase(LookupTranslation(1119, StringTable.erp(61418))) & StringTable.erp(61244)
-                text &= StringTable.erp(61217) & LookupTranslation(491, StringTable.erp(59555)) & StringTable.erp(59736) & Format$(.Stratum.dkt / UnitConversions(UserUnit).dcs, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).dcr & StringTable.erp(61244)
+                text &= StringTable.erp(61217) & LookupTranslation(491, StringTable.erp(59555)) & StringTable.erp(59736) & Format$(.Stratum.UnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).dcr & StringTable.erp(61244)
                 ' The second value is shown only when it is positive and differs from dkt, so an
                 ' equal pair prints once.
-                If (.Stratum.dku > 0) AndAlso (.Stratum.dku <> .Stratum.dkt) Then
-                    text &= LookupTranslation(492, StringTable.erp(71528)) & StringTable.erp(59736) & Format$(.Stratum.dku / UnitConversions(UserUnit).dcs, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).dcr & StringTable.erp(61244)
+                If (.Stratum.SaturatedUnitWeight > 0) AndAlso (.Stratum.SaturatedUnitWeight <> .Stratum.UnitWeight) Then
+                    text &= LookupTranslation(492, StringTable.erp(71528)) & StringTable.erp(59736) & Format$(.Stratum.SaturatedUnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).dcr & StringTable.erp(61244)
                 End If
-                text &= LookupTranslation(493, StringTable.erp(71645)) & StringTable.erp(59736) & TrasfNm(.Stratum.dks) & StringTable.erp(59736) & Chr(176) & StringTable.erp(61244)
-                text &= LookupTranslation(560, StringTable.erp(71137)) & StringTable.erp(59736) & TrasfNm(.Stratum.dkv / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244)
+                text &= LookupTranslation(493, StringTable.erp(71645)) & StringTable.erp(59736) & TrasfNm(.Stratum.FrictionAngle) & StringTable.erp(59736) & Chr(176) & StringTable.erp(61244)
+                text &= LookupTranslation(560, StringTable.erp(71137)) & StringTable.erp(59736) & TrasfNm(.Stratum.Cohesion / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244)
                 StampaF(tx, text, False, False, 0, 0)
                 StampaF(tx, StringTable.erp(61217), False, False, 0, 0)
             End If
@@ -702,7 +702,7 @@ Module ReportPrinter
 
         On Error Resume Next
         ' Skipped when bxf or dkx is 0, and skipped again below when no layer has a positive bid.
-        If (FoundationAnalysis.Project.bxf = 0) Or (SoilData.dkf.dkx = 0) Then Exit Sub
+        If (FoundationAnalysis.Project.bxf = 0) Or (SoilData.FoundationLayer.WaterDepth = 0) Then Exit Sub
         Dim txt As String
         Dim row, layer As Short
         Dim liquefiableCount As Single = 0
@@ -891,7 +891,7 @@ Module ReportPrinter
             ' when several combinations have cys = 1.
             If ProjectState.Factors.cwz.Contains(StringTable.erp(77626)) Then
                 For index = 1 To UBound(ProjectState.Layers)
-                    If ProjectState.Layers(index).cyx.cys = 1 Then
+                    If ProjectState.Layers(index).Geometry.Cs = 1 Then
                         InsertBookMark(tx, StringTable.erp(77703), 0)
                         SeismicParameters.Stampa_CoefficientiSismici_NTC(ReportControl, tableColor, tableStyle, True)
                         Exit For
@@ -1012,8 +1012,8 @@ Module ReportPrinter
                 StampaF(tx, LookupTranslation(729, StringTable.erp(77069)) & text, False, False, 0, 0)
 
             End If
-            If SoilData.dkf.dkx > 0 Then
-                StampaF(tx, LookupTranslation(115, "") & Trasf(SoilData.dkf.dkx) & StringTable.erp(77047), False, False, 0, 0)
+            If SoilData.FoundationLayer.WaterDepth > 0 Then
+                StampaF(tx, LookupTranslation(115, "") & Trasf(SoilData.FoundationLayer.WaterDepth) & StringTable.erp(77047), False, False, 0, 0)
             End If
             If FoundationAnalysis.Parameters.bwn Then
                 ' CInt requires this table string to parse as an integer, which is then used as a

@@ -21,7 +21,7 @@ Partial Friend Class ReportQamForm
         If Len(StepCombo.Text) Then
 
             ' Val returns 0 for text that does not start with a number, and that value sets Lnull.
-            Comboli1 = Val(Replace(StepCombo.Text, StringTable.erp(21048), StringTable.erp(21222))) * ProjectState.UnitConversions(ProjectState.UserUnit).Fatt_coeff_L
+            Comboli1 = Val(Replace(StepCombo.Text, StringTable.erp(21048), StringTable.erp(21222))) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             If Comboli1 = 0 Then Lnull = True Else Lnull = False
 
 
@@ -41,7 +41,7 @@ Partial Friend Class ReportQamForm
 
         ' This mapping must match the item order added in Load. Mode 1 gives Piano 0 to 3 and mode
         ' 2 gives Piano 4 and 5. Any other mode keeps the previous Piano.
-        If FoundationAnalysis.Project.Strut_CT_Utilizzata = 1 Then
+        If FoundationAnalysis.Project.bxt = 1 Then
 
             Select Case ViewModeCombo.SelectedIndex
                 Case 0
@@ -54,7 +54,7 @@ Partial Friend Class ReportQamForm
                     Piano = 3
 
             End Select
-        ElseIf FoundationAnalysis.Project.Strut_CT_Utilizzata = 2 Then
+        ElseIf FoundationAnalysis.Project.bxt = 2 Then
             Select Case ViewModeCombo.SelectedIndex
 
                 Case 0
@@ -83,12 +83,12 @@ Partial Friend Class ReportQamForm
         If FoundationAnalysis.Project.AppArrotondimento = 0 Then FoundationAnalysis.Project.AppArrotondimento = 2
         ' The row loop overwrites Forza_CT_Editata with each depth, so the value the user entered
         ' is saved here and written back after the loop.
-        T = FoundationAnalysis.Project.Forza_CT_Editata
+        T = FoundationAnalysis.Project.D
         With flexgrid
 
             ' Column count is (Passoli2 - Passoli1) / Passoli3 + 1. For example, 1 to 3 by 0.5
             ' gives 5. The grid grows by three spare columns when it is too narrow.
-            C = CShort(CInt((ProjectState.GeneralParams.Passoli2 - ProjectState.GeneralParams.Passoli1) / ProjectState.GeneralParams.Passoli3 + 1))
+            C = CShort(CInt((ProjectState.GeneralParams.WidthMax - ProjectState.GeneralParams.WidthMin) / ProjectState.GeneralParams.WidthStep + 1))
             If C > .Cols Then .Cols = C + 3
             Application.DoEvents()
 
@@ -97,59 +97,59 @@ Partial Friend Class ReportQamForm
                 .ColWidth(C) = 100
             Next
 
-            .TextMatrix(0, 0) = StringTable.erp(21220) & ProjectState.UnitConversions(ProjectState.UserUnit).NomeComune & StringTable.erp(21139)
+            .TextMatrix(0, 0) = StringTable.erp(21220) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.erp(21139)
             If Lnull Then
                 str = StringTable.erp(20779)
             Else
                 str = StringTable.erp(20949)
             End If
-            For C = 1 To CShort(CInt((ProjectState.GeneralParams.Passoli2 - ProjectState.GeneralParams.Passoli1) / ProjectState.GeneralParams.Passoli3 + 1))
-                TT = ProjectState.GeneralParams.Passoli1 + ProjectState.GeneralParams.Passoli3 * (C - 1)
+            For C = 1 To CShort(CInt((ProjectState.GeneralParams.WidthMax - ProjectState.GeneralParams.WidthMin) / ProjectState.GeneralParams.WidthStep + 1))
+                TT = ProjectState.GeneralParams.WidthMin + ProjectState.GeneralParams.WidthStep * (C - 1)
 
-                .TextMatrix(0, C) = str & Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).Fatt_coeff_L, StringTable.erp(24010))
+                .TextMatrix(0, C) = str & Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(24010))
 
             Next
 
             'E'ncessaria per la visualizzazione con select
             Select Case Piano
                 Case 0
-                    Me.Text = StringTable.erp(23283) & ProjectState.UnitConversions(ProjectState.UserUnit).NomeClasse
+                    Me.Text = StringTable.erp(23283) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Case 1
-                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).NomeClasse
+                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
 
                 Case 2
-                    Me.Text = StringTable.erp(23277) & ProjectState.UnitConversions(ProjectState.UserUnit).NomeClasse
+                    Me.Text = StringTable.erp(23277) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Case 3
-                    Me.Text = StringTable.erp(23168) & ProjectState.UnitConversions(ProjectState.UserUnit).NomeClasse
+                    Me.Text = StringTable.erp(23168) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Case 4
-                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).NomeClasse
+                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Case 5
-                    Me.Text = StringTable.erp(23180) & ProjectState.UnitConversions(ProjectState.UserUnit).NomeClasse
+                    Me.Text = StringTable.erp(23180) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
             End Select
             Progv = 0
             t2 = 0
             For C = 1 To FoundationAnalysis.LayerCount
-                t2 = t2 + SoilData.Strati(C).Spessore
+                t2 = t2 + SoilData.Layer(C).Thickness
             Next
             ' The deepest row stays two depth steps above the total layer thickness. For example,
             ' layers totalling 10 with passov 0.5 end the table at 9.
-            If ProjectState.GeneralParams.passorinteract >= t2 Then ProjectState.GeneralParams.passorinteract = t2 - 2 * ProjectState.GeneralParams.passov
+            If ProjectState.GeneralParams.ddi >= t2 Then ProjectState.GeneralParams.ddi = t2 - 2 * ProjectState.GeneralParams.ddj
             ' The 0.000001 margin keeps the last depth. Single steps drift, so 0.5 plus five steps
             ' of 0.1 can land just above 1.0 and drop that row.
-            For TT = ProjectState.GeneralParams.passom To ProjectState.GeneralParams.passorinteract + 0.000001 Step ProjectState.GeneralParams.passov
+            For TT = ProjectState.GeneralParams.ddh To ProjectState.GeneralParams.ddi + 0.000001 Step ProjectState.GeneralParams.ddj
                 Progv = Progv + 1
                 ' Each row's depth is written into the project before CaricolimiteV runs for that
                 ' row.
-                FoundationAnalysis.Project.Forza_CT_Editata = TT
-                .TextMatrix(Progv, 0) = Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).Fatt_coeff_L, StringTable.erp(23202))
+                FoundationAnalysis.Project.D = TT
+                .TextMatrix(Progv, 0) = Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(23202))
 
                 FoundationAnalysis.CaricolimiteV(Piano, Valori_Vert, comboli, Pass, 0, Lnull)
 
                 ' Index 0 of Valori_Vert is skipped, so result C lands in grid column C under the
                 ' width header with the same index.
                 For C = 1 To UBound(Valori_Vert)
-                    t2 = Valori_Vert(C) / ProjectState.UnitConversions(ProjectState.UserUnit).Fatt_qval
-                    .TextMatrix(Progv, C) = Format(t2 / ProjectState.UnitConversions(ProjectState.UserUnit).Fatt_coeff_L, StringTable.erp(23373))
+                    t2 = Valori_Vert(C) / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                    .TextMatrix(Progv, C) = Format(t2 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(23373))
                 Next
             Next
             .Redraw = True
@@ -157,11 +157,11 @@ Partial Friend Class ReportQamForm
 
         End With
 
-        FoundationAnalysis.Project.Forza_CT_Editata = T
+        FoundationAnalysis.Project.D = T
         Exit Sub
 ext:
         If T > 0 Then
-            FoundationAnalysis.Project.Forza_CT_Editata = T
+            FoundationAnalysis.Project.D = T
         End If
 
 
@@ -209,13 +209,13 @@ ext:
 
         Me.ViewModeCombo.Items.Clear()
         ttip.SetToolTip(Me.StepCombo, HelpModule.LookupTranslation(103, ""))
-        If FoundationAnalysis.Project.Strut_CT_Utilizzata = 1 Then
+        If FoundationAnalysis.Project.bxt = 1 Then
             ViewModeCombo.Items.Add(StringTable.erp(22635))
             ViewModeCombo.Items.Add(StringTable.erp(22636))
 
             ViewModeCombo.Items.Add(StringTable.erp(22555))
             ViewModeCombo.Items.Add(StringTable.erp(22530))
-        ElseIf FoundationAnalysis.Project.Strut_CT_Utilizzata = 2 Then
+        ElseIf FoundationAnalysis.Project.bxt = 2 Then
             ViewModeCombo.Items.Add(StringTable.erp(22636))
             ViewModeCombo.Items.Add(StringTable.erp(22588))
         Else
@@ -227,44 +227,44 @@ ext:
         ' Invalid step limits are corrected in order: first an empty range, then a small
         ' increment, then a start or end below 0.3. With the defaults of 1 to 6 by 0.4 there are
         ' 13 entries.
-        If ProjectState.Limits.passorinmax2 >= ProjectState.Limits.passorinmax3 Then
-            ProjectState.Limits.passorinmax3 = 6
-            ProjectState.Limits.passorinmax2 = 1
+        If ProjectState.Limits.ScaleStart >= ProjectState.Limits.ScaleEnd Then
+            ProjectState.Limits.ScaleEnd = 6
+            ProjectState.Limits.ScaleStart = 1
         End If
-        If ProjectState.Limits.passorinmax1 <= 0.1 Then
-            ProjectState.Limits.passorinmax1 = 0.4
+        If ProjectState.Limits.ScaleStep <= 0.1 Then
+            ProjectState.Limits.ScaleStep = 0.4
         End If
 
-        If ProjectState.Limits.passorinmax2 > ProjectState.Limits.passorinmax3 Or ProjectState.Limits.passorinmax2 < 0.3 Or ProjectState.Limits.passorinmax3 < 0.3 Then
-            ProjectState.Limits.passorinmax2 = 0.3
-            ProjectState.Limits.passorinmax3 = 1
-            ProjectState.Limits.passorinmax1 = 0.1
+        If ProjectState.Limits.ScaleStart > ProjectState.Limits.ScaleEnd Or ProjectState.Limits.ScaleStart < 0.3 Or ProjectState.Limits.ScaleEnd < 0.3 Then
+            ProjectState.Limits.ScaleStart = 0.3
+            ProjectState.Limits.ScaleEnd = 1
+            ProjectState.Limits.ScaleStep = 0.1
         End If
-        For Comboi = ProjectState.Limits.passorinmax2 To ProjectState.Limits.passorinmax3 Step ProjectState.Limits.passorinmax1
-            Me.StepCombo.Items.Add(Format(Comboi / ProjectState.UnitConversions(ProjectState.UserUnit).Fatt_coeff_L, StringTable.erp(22747)))
+        For Comboi = ProjectState.Limits.ScaleStart To ProjectState.Limits.ScaleEnd Step ProjectState.Limits.ScaleStep
+            Me.StepCombo.Items.Add(Format(Comboi / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(22747)))
         Next
         Me.StepCombo.Items.Add(StringTable.erp(22748))
 
-        If FoundationAnalysis.Project.F_Mode <> 0 Then
+        If FoundationAnalysis.Project.bxe <> 0 Then
             changed = False
 
             FoundationAnalysis.CalcStrat()
             ' A zero step would divide by zero in the count checks below and in View_report.
-            If ProjectState.GeneralParams.Passoli3 = 0 Or ProjectState.GeneralParams.passov = 0 Then
-                ProjectState.GeneralParams.Passoli3 = 0.1
-                ProjectState.GeneralParams.passov = 0.1
+            If ProjectState.GeneralParams.WidthStep = 0 Or ProjectState.GeneralParams.ddj = 0 Then
+                ProjectState.GeneralParams.WidthStep = 0.1
+                ProjectState.GeneralParams.ddj = 0.1
 
             End If
 
             ' A count of zero or less means the end width lies below the start width.
-            If CShort((ProjectState.GeneralParams.Passoli2 - ProjectState.GeneralParams.Passoli1) / ProjectState.GeneralParams.Passoli3 + 1) <= 0 Then
+            If CShort((ProjectState.GeneralParams.WidthMax - ProjectState.GeneralParams.WidthMin) / ProjectState.GeneralParams.WidthStep + 1) <= 0 Then
                 MessageBox.Show(HelpModule.LookupTranslation(658, ""), StringTable.erp(22568), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 changed = True
                 Exit Sub
             End If
 
 
-            If CShort((ProjectState.GeneralParams.passorinteract - ProjectState.GeneralParams.passom) / ProjectState.GeneralParams.passov + 1) <= 0 Then
+            If CShort((ProjectState.GeneralParams.ddi - ProjectState.GeneralParams.ddh) / ProjectState.GeneralParams.ddj + 1) <= 0 Then
                 MessageBox.Show(HelpModule.LookupTranslation(659, ""), StringTable.erp(22568), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 changed = True
                 Exit Sub
@@ -273,7 +273,7 @@ ext:
             Piano = 0
             ' Comboli1 is set in advance because selecting the view mode below renders the table
             ' while StepCombo still has no selection.
-            Comboli1 = ProjectState.Limits.passorinmax2
+            Comboli1 = ProjectState.Limits.ScaleStart
 
 
             Application.DoEvents()

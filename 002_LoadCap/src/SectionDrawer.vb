@@ -93,15 +93,15 @@ Module SectionDrawer
         Dim np As Short
         Dim prevZ As Single
         ' Work copies of the profile, 1-based like bwl and bwm; slot 0 stays zero.
-        Dim puntx(FoundationAnalysis.Profile.bwk) As Single, punty(FoundationAnalysis.Profile.bwk) As Single
+        Dim puntx(FoundationAnalysis.Profile.PointCount) As Single, punty(FoundationAnalysis.Profile.PointCount) As Single
 
-        If FoundationAnalysis.Profile.bwk <= 0 Then
+        If FoundationAnalysis.Profile.PointCount <= 0 Then
             Exit Sub
         End If
         ' salvataggio temporaneo dei valori delle ascisse e delle ordinate dei punti del profilo
-        For k1 As Int16 = 1 To FoundationAnalysis.Profile.bwk
+        For k1 As Int16 = 1 To FoundationAnalysis.Profile.PointCount
             puntx(k1) = FoundationAnalysis.Profile.bwl(k1)
-            punty(k1) = FoundationAnalysis.Profile.bwm(k1)
+            punty(k1) = FoundationAnalysis.Profile.YCoordinates(k1)
         Next k1
 
         Dim ysuol!, quot!
@@ -117,12 +117,12 @@ Module SectionDrawer
         'calcolo coordinate terreno -fondazione e disegno dello strato
         CreaMatemp(puntx, punty, scale)
         '
-        For k = 1 To UBound(SoilData.dkg)
-            m = SoilData.dkg(k).dkr
+        For k = 1 To UBound(SoilData.Layer)
+            m = SoilData.Layer(k).dkr
             ' These two stored values are not used as colours. A pale shade that varies with the
             ' layer replaces them: layer 10 gets RGB(190, 255, 10). k < 199 keeps the red part at
             ' least 2.
-            If (SoilData.dkg(k).dkr = -2147483643 Or SoilData.dkg(k).dkr = 0) AndAlso k < 199 Then
+            If (SoilData.Layer(k).dkr = -2147483643 Or SoilData.Layer(k).dkr = 0) AndAlso k < 199 Then
                 m = RGB(200 - k, 255, k)
             End If
             RiempiStrato(drawing, k, m)
@@ -168,8 +168,8 @@ Module SectionDrawer
             If np > 14 Then np = 1
             color = QBColor(np)
             prevZ = max_z
-            max_z = max_z - SoilData.dkg(k).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            w = AppUtilities.vb6_Format(SoilData.dkg(k).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(16870), "")
+            max_z = max_z - SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            w = AppUtilities.vb6_Format(SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(16870), "")
 
             If ConfigFile.Settings.brt Then
                 'disegna quote da quotare
@@ -196,7 +196,7 @@ Module SectionDrawer
         Dim ss As String
         ' Plan level for the triangle and curve lines is ddo percent of l: ddo = 50 and l = 2 give
         ' 1.
-        dz1 = ProjectState.GeneralParams.ddo / 100 * FoundationAnalysis.Project.l
+        dz1 = ProjectState.GeneralParams.FoundationPercent / 100 * FoundationAnalysis.Project.l
         'disegna travi di fondazione
         If FoundationAnalysis.UseCohesion = True Then
             ' Triangles start at 1; slot 0 is skipped.
@@ -218,7 +218,7 @@ Module SectionDrawer
                 x1 = CSng(ProjectState.Curves(n).p(CInt(UBound(ProjectState.Curves(n).p) * 0.5)).x)
                 y1 = CSng(ProjectState.Curves(n).p(CInt(UBound(ProjectState.Curves(n).p) * 0.5)).y)
                 quot = ProjectState.Curves(n).q / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                If ProjectState.GeneralParams.ddv = 1 Then
+                If ProjectState.GeneralParams.FlagEnabled = 1 Then
                     If quot > 0 Then
                         ss = Format(quot, StringTable.erp(20258)) + ProjectState.UnitConversions(ProjectState.UserUnit).dct
                         DrawingHelpers.DrawPrint(drawing, ss, CDbl(x1), CDbl(y1), dz1, CDbl(ProjectState.SoilMaterials.dbx.dbp), 0)
@@ -243,7 +243,7 @@ Module SectionDrawer
             ' redraw.
             If MapColorRenderer.LegendX = 0 And MapColorRenderer.LegendY = 0 Then
                 MapColorRenderer.LegendX = ProjectState.MaxX + lar0
-                MapColorRenderer.LegendY = FoundationAnalysis.Profile.bwm(1) + 0.1
+                MapColorRenderer.LegendY = FoundationAnalysis.Profile.YCoordinates(1) + 0.1
             End If
             MapColorRenderer.Draw_Map_Color(drawing, scale)
             MapColorRenderer.DraWLegColor(drawing, ProjectState.SoilMaterials.dbx.dbp, scale)
@@ -260,7 +260,7 @@ Module SectionDrawer
         Draw_Testi(drawing, scale)
         '----------------------------------------------------
         'disegna simboli nodi
-        If FoundationAnalysis.Profile.bwk > 0 And FoundationAnalysis.btn Then Draw_Node(drawing)
+        If FoundationAnalysis.Profile.PointCount > 0 And FoundationAnalysis.btn Then Draw_Node(drawing)
         Dim ptx(4) As Double, pty(4) As Double
         Dim px1!, py1!, px2!, py2!
         drawing.TextHeightValue = ProjectState.SoilMaterials.dbx.dbp
@@ -270,7 +270,7 @@ Module SectionDrawer
         If FoundationAnalysis.buf(1).LayerThickness > 0 And FoundationAnalysis.buf(1).Load <> 0 Then
             'disegna simbolo 1
             px1! = FoundationAnalysis.Profile.bwl(2) - (FoundationAnalysis.buf(1).Weight + FoundationAnalysis.buf(1).Breadth) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            py1! = FoundationAnalysis.Profile.bwm(2) - FoundationAnalysis.buf(1).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            py1! = FoundationAnalysis.Profile.YCoordinates(2) - FoundationAnalysis.buf(1).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             px2! = FoundationAnalysis.Profile.bwl(2) - FoundationAnalysis.buf(1).Weight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             py2! = py1! + FoundationAnalysis.buf(1).LayerThickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             ptx(1) = px1!
@@ -294,9 +294,9 @@ Module SectionDrawer
         If FoundationAnalysis.buf(2).LayerThickness > 0 And FoundationAnalysis.buf(2).Load <> 0 Then
             ' disegna simbolo 2
             px1! = FoundationAnalysis.Profile.bwl(5) + FoundationAnalysis.buf(2).Weight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            py1! = FoundationAnalysis.Profile.bwm(2) - FoundationAnalysis.buf(2).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            py1! = FoundationAnalysis.Profile.YCoordinates(2) - FoundationAnalysis.buf(2).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             px2! = FoundationAnalysis.Profile.bwl(5) + (FoundationAnalysis.buf(2).Weight + FoundationAnalysis.buf(2).Breadth) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            py2! = FoundationAnalysis.Profile.bwm(2) + FoundationAnalysis.buf(2).LayerThickness
+            py2! = FoundationAnalysis.Profile.YCoordinates(2) + FoundationAnalysis.buf(2).LayerThickness
             ptx(1) = px1!
             pty(1) = py1!
             ptx(2) = px1!
@@ -336,7 +336,7 @@ Module SectionDrawer
         Dim ptx() As Double, pty() As Double
 
         ' A zero water level draws nothing and leaves SeismicPoints as they were.
-        If SoilData.dkf.dkx = 0 Then Exit Sub
+        If SoilData.FoundationLayer.WaterDepth = 0 Then Exit Sub
         colo = Color.Blue.ToArgb
 
         j = 1
@@ -344,10 +344,10 @@ Module SectionDrawer
         If k < 0 Then Exit Sub
         k3 = FoundationAnalysis.ProfileIndex + 2
         'Calcola la quota della falda con la correzione inserita dall'utente
-        x2 = punty(k) - SoilData.dkf.dkx / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        x2 = punty(k) - SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         ' When the water is above that point, shade from the level down to the ground profile.
         ' Polygon slot 0 is the left end of the level, followed by every profile point.
-        If SoilData.dkf.dkx < 0 Then
+        If SoilData.FoundationLayer.WaterDepth < 0 Then
             ReDim ptx(UBound(puntx) + 1), pty(UBound(puntx) + 1)
             ptx(0) = puntx(1)
             pty(0) = x2
@@ -365,7 +365,7 @@ Module SectionDrawer
         ' Without bxm the level is one straight line across the whole section, and the symbol sits
         ' at x = puntx(4) / 2.
         If FoundationAnalysis.Project.bxm = 0 Then
-            DrawingHelpers.DrawLine(drawing, puntx(1), x2, puntx(FoundationAnalysis.Profile.bwk), x2, colo, "", 1)
+            DrawingHelpers.DrawLine(drawing, puntx(1), x2, puntx(FoundationAnalysis.Profile.PointCount), x2, colo, "", 1)
             quota = puntx(4) * 0.5
         Else
             ' Level below point ProfileIndex + 2: find the first profile segment crossed by a
@@ -374,7 +374,7 @@ Module SectionDrawer
             If x2 < punty(k3) Then
                 lineX1 = puntx(k3) + 0.001
                 lineY1 = x2
-                lineX2 = puntx(FoundationAnalysis.Profile.bwk)
+                lineX2 = puntx(FoundationAnalysis.Profile.PointCount)
                 lineY2 = x2
                 ' cerco l'intersezione
                 For n = 1 To UBound(puntx) - 1
@@ -392,9 +392,9 @@ Module SectionDrawer
                 ' the last profile point. Without a crossing it is one full straight line.
                 If kk > 0 Then
                     DrawingHelpers.DrawLine(drawing, puntx(1), x2, xint, yint, colo, "", 1)
-                    DrawingHelpers.DrawLine(drawing, xint, yint, puntx(FoundationAnalysis.Profile.bwk), punty(FoundationAnalysis.Profile.bwk), colo, "", 1)
+                    DrawingHelpers.DrawLine(drawing, xint, yint, puntx(FoundationAnalysis.Profile.PointCount), punty(FoundationAnalysis.Profile.PointCount), colo, "", 1)
                 Else
-                    DrawingHelpers.DrawLine(drawing, puntx(1), x2, puntx(FoundationAnalysis.Profile.bwk), x2, colo, "", 1)
+                    DrawingHelpers.DrawLine(drawing, puntx(1), x2, puntx(FoundationAnalysis.Profile.PointCount), x2, colo, "", 1)
                 End If
             Else
                 ' Otherwise only the segment from point ProfileIndex - 1 to ProfileIndex + 2 is
@@ -402,7 +402,7 @@ Module SectionDrawer
                 kk = 0
                 lineX1 = puntx(1)
                 lineY1 = x2
-                lineX2 = puntx(FoundationAnalysis.Profile.bwk)
+                lineX2 = puntx(FoundationAnalysis.Profile.PointCount)
                 lineY2 = x2
                 segX1 = puntx(k)
                 segY1 = punty(k)
@@ -414,7 +414,7 @@ Module SectionDrawer
                 End If
                 If kk > 0 Then
                     DrawingHelpers.DrawLine(drawing, puntx(1), x2, xint, yint, colo, "", 1)
-                    DrawingHelpers.DrawLine(drawing, xint, yint, puntx(FoundationAnalysis.Profile.bwk), punty(FoundationAnalysis.Profile.bwk), colo, "", 1)
+                    DrawingHelpers.DrawLine(drawing, xint, yint, puntx(FoundationAnalysis.Profile.PointCount), punty(FoundationAnalysis.Profile.PointCount), colo, "", 1)
                 End If
             End If
             ' The symbol's x is halfway between the first profile point and point ProfileIndex -
@@ -424,13 +424,13 @@ Module SectionDrawer
         End If
         coc = x2
         'disegno triangolo falda
-        w = Format(SoilData.dkf.dkx / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(19851))
+        w = Format(SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(19851))
         Call Draw_Triangolo(drawing, quota, coc, w, CSng(ProjectState.SoilMaterials.dbx.dbp), colo)
 
         ' memorizzo la posizione della quota
         ProjectState.SeismicPoints(1).X = CSng(puntx(1))
         ProjectState.SeismicPoints(1).Y = CSng(x2)
-        ProjectState.SeismicPoints(2).X = CSng(puntx(FoundationAnalysis.Profile.bwk))
+        ProjectState.SeismicPoints(2).X = CSng(puntx(FoundationAnalysis.Profile.PointCount))
         ProjectState.SeismicPoints(2).Y = CSng(x2)
     End Sub
 
@@ -458,13 +458,13 @@ Module SectionDrawer
         ' Same layer choice as Draw_Cunei: the first layer whose running thickness exceeds D at
         ' two decimals.
         For k2 = 1 To FoundationAnalysis.LayerCount
-            somma += SoilData.dkg(k2).dky
+            somma += SoilData.Layer(k2).Thickness
             If Math.Round(somma, 2) > Math.Round(FoundationAnalysis.Project.D, 2) Then Exit For
         Next
         If k2 = 0 Then
-            x1 = SoilData.dkf.dks
+            x1 = SoilData.FoundationLayer.FrictionAngle
         Else
-            x1 = SoilData.dkg(k2).dks
+            x1 = SoilData.Layer(k2).FrictionAngle
         End If
         q1 = (45 - x1 * 0.5) * 0.017453292519943295
         q2 = (45 + x1 * 0.5) * 0.017453292519943295
@@ -502,14 +502,14 @@ Module SectionDrawer
         ' 1.00 select layer 2.
         For k = 1 To FoundationAnalysis.LayerCount
 
-            Somma += SoilData.dkg(k).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Somma += SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
             If Math.Round(Somma, 2) > Math.Round(FoundationAnalysis.Project.D, 2) Then Exit For
         Next
         If k = 0 Then
-            phi = SoilData.dkf.dks
+            phi = SoilData.FoundationLayer.FrictionAngle
         Else
-            phi = SoilData.dkg(k).dks
+            phi = SoilData.Layer(k).FrictionAngle
         End If
 
         ' Wedge angles in radians: q1 = 45° - phi/2, q2 = 45° + phi/2, q4 = phi.
@@ -715,7 +715,7 @@ Module SectionDrawer
         DrawingHelpers.DrawPoly(drawing, ptx, pty, FoundationAnalysis.Project.bww, 0, DrawingHelpers.PolyFillStyle.Solid, "", 0, True, -1, 1)
         If PileCalculator.CurrentSurvey.adz.adj Then Call PileCalculator.Draw_Pali(drawing, CSng(ptx(0)), pty(0))
         ' disegnare una linea per coprire la zona interna tra il quadrato ed il plinto di fondazione
-        If FoundationAnalysis.Parameters.bwq = 1 And angle = 0 Then
+        If FoundationAnalysis.Parameters.elast = 1 And angle = 0 Then
             DrawingHelpers.DrawLine(drawing, ptx(1) - FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, CSng(pty(1)),
                                     ptx(2) + FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc,
                                     pty(2) - FoundationAnalysis.Parameters.bwo / ProjectState.UnitConversions(ProjectState.UserUnit).ddc,
@@ -871,8 +871,8 @@ Module SectionDrawer
         Dim streng As String = ""
         ' The pattern file is used only when its path is set and the file exists; otherwise the
         ' layer gets a solid fill in color.
-        If Len(SoilData.dkg(layer).dla) > 0 And IO.File.Exists(SoilData.dkg(layer).dla) Then
-            streng = SoilData.dkg(layer).dla
+        If Len(SoilData.Layer(layer).dla) > 0 And IO.File.Exists(SoilData.Layer(layer).dla) Then
+            streng = SoilData.Layer(layer).dla
             DrawingHelpers.DrawPoly(drawing, ptx, pty, color, 0, DrawingHelpers.PolyFillStyle.DefaultPattern, streng, 0, True, kindex, SoilData.dke.dkl)
             Exit Sub
         End If
@@ -902,9 +902,9 @@ Module SectionDrawer
         ' Level 0 is always the ground profile itself. It is written even when the early exit
         ' below leaves no layers.
         ReDim Preserve ProjectState.LevelBlocks(0)
-        ReDim Preserve ProjectState.LevelBlocks(0).Levels(FoundationAnalysis.Profile.bwk)
+        ReDim Preserve ProjectState.LevelBlocks(0).Levels(FoundationAnalysis.Profile.PointCount)
         'riempi strato
-        For k = 1 To FoundationAnalysis.Profile.bwk
+        For k = 1 To FoundationAnalysis.Profile.PointCount
             ProjectState.LevelBlocks(0).Levels(k).X = puntx(k)
             ProjectState.LevelBlocks(0).Levels(k).Y = punty(k)
         Next
@@ -913,13 +913,13 @@ Module SectionDrawer
         ' point, edw(2) to edw(bwk+1) copy the profile, and edw(bwk+2) drops 1000 below the last
         ' point. Segment i2 joins edw(i2) and edw(i2+1), so segment 1 is the left drop, 2 to bwk
         ' are profile segments and bwk+1 is the right drop.
-        Dim edw(FoundationAnalysis.Profile.bwk + 2) As ProjectState.PointCoord
+        Dim edw(FoundationAnalysis.Profile.PointCount + 2) As ProjectState.PointCoord
         ' creo il terreno da usarsi per il confronto
         edw(1).X = puntx(1) : edw(1).Y = punty(1) - 1000
-        For k = 1 To FoundationAnalysis.Profile.bwk
+        For k = 1 To FoundationAnalysis.Profile.PointCount
             edw(k + 1).X = puntx(k) : edw(k + 1).Y = punty(k)
         Next
-        edw(FoundationAnalysis.Profile.bwk + 2).X = puntx(FoundationAnalysis.Profile.bwk) : edw(FoundationAnalysis.Profile.bwk + 2).Y = edw(1).Y
+        edw(FoundationAnalysis.Profile.PointCount + 2).X = puntx(FoundationAnalysis.Profile.PointCount) : edw(FoundationAnalysis.Profile.PointCount + 2).Y = edw(1).Y
 
         If FoundationAnalysis.LayerCount = 0 Then Exit Sub
         '              disegno gli strati
@@ -930,14 +930,14 @@ Module SectionDrawer
         ' pz2 is the mid x of the section. When the profile starts at x = 0, the layer line passes
         ' through (pz2, pz1) with slope tan(pend). For example, x from 0 to 20 with tan(pend) =
         ' 0.1 puts the ends at pz1 - 1 and pz1 + 1.
-        pz2 = (puntx(1) + puntx(FoundationAnalysis.Profile.bwk)) * 0.5
+        pz2 = (puntx(1) + puntx(FoundationAnalysis.Profile.PointCount)) * 0.5
         For i1 = 1 To FoundationAnalysis.LayerCount
-            pend = ProjectState.MathHelper.Rad(SoilData.dkg(i1).dkx)
+            pend = ProjectState.MathHelper.Rad(SoilData.Layer(i1).WaterDepth)
             ' pz1 moves down one layer thickness per pass, converted by ddc, so it is the bottom
             ' level of layer i1. Starting at 10 with dky = 250 and ddc = 100 it becomes 7.5.
-            pz1 -= SoilData.dkg(i1).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            pz1 -= SoilData.Layer(i1).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             px1 = puntx(1) : py1 = pz1 - pz2 * Math.Tan(pend)
-            px2 = puntx(FoundationAnalysis.Profile.bwk) : py2 = pz1 + pz2 * Math.Tan(pend)
+            px2 = puntx(FoundationAnalysis.Profile.PointCount) : py2 = pz1 + pz2 * Math.Tan(pend)
             ' Slot 0 of zx, zy and sn is never filled; crossings start at index 1.
             ReDim Preserve zx(0), zy(0), sn(0)
             'in teoria devo verificare all'inizio e alla fine del rettangolo che contiene il grafico
@@ -953,7 +953,7 @@ Module SectionDrawer
                 End If
             Next
             'escludi il caso della falda profonda nello strato
-            If i1 = 1 And SoilData.dkg(1).dkx <> 0 Then
+            If i1 = 1 And SoilData.Layer(1).WaterDepth <> 0 Then
                 p = edw(3).X
                 ' The -4e7 to 5e7 span makes the vertical test line longer than any section
                 ' height.
@@ -993,7 +993,7 @@ Module SectionDrawer
                 ElseIf sn(i3) = 8 Then
                     pk = UBound(zx) + 1
                     ReDim Preserve zx(pk), zy(pk)
-                    zx(pk) = puntx(FoundationAnalysis.Profile.bwk) : zy(pk) = punty(FoundationAnalysis.Profile.bwk)
+                    zx(pk) = puntx(FoundationAnalysis.Profile.PointCount) : zy(pk) = punty(FoundationAnalysis.Profile.PointCount)
 
                 ElseIf sn(i3) = 4 Then
                     pk = UBound(zx) + 1
@@ -1064,7 +1064,7 @@ errore_malfunzionamento:
             Next
         Next
         ' Water-level nodes are marked only for a level below the reference point (dkx > 0).
-        If SoilData.dkf.dkx > 0 Then
+        If SoilData.FoundationLayer.WaterDepth > 0 Then
             For k = 1 To UBound(ProjectState.SeismicPoints)
                 With ProjectState.SeismicPoints(k)
                     px = .X - a1 : py = .Y + a1 : px2 = .X + a1 : py2 = .Y - a1
@@ -1079,13 +1079,13 @@ errore_malfunzionamento:
     Public Sub Draw_Legenda(ByRef drawing As Object, ByVal textHeight As Single, Optional ByRef scale As Single = 1 / 1)
         'disegna  legenda
         If textHeight <= 0 Or textHeight > 20 Then textHeight = 0.25
-        Dim x As Single = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.bwk)
+        Dim x As Single = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
         If ProjectState.DisplayFlags.dck = 1 Then
-            x = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.bwk)
+            x = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
         ElseIf ProjectState.DisplayFlags.dck = 2 Then
-            x = (FoundationAnalysis.Profile.bwl(1) + (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.bwk))) / 2
+            x = (FoundationAnalysis.Profile.bwl(1) + (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount))) / 2
         End If
-        Dim y As Single = FoundationAnalysis.Profile.bwm(2), t As Single = textHeight
+        Dim y As Single = FoundationAnalysis.Profile.YCoordinates(2), t As Single = textHeight
         Dim ccc As String
         ' i1 sets the line pitch: each property line sits 1.5 text heights below the previous one,
         ' so lines are 0.375 apart for height 0.25.
@@ -1093,13 +1093,13 @@ errore_malfunzionamento:
         Dim cndx As Int16, riga As Int16 = 0
         For cndx = 1 To FoundationAnalysis.LayerCount
             riga = 0
-            somma += SoilData.dkg(cndx).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            somma += SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             ' dcj picks the vertical anchor. Modes 0 and 1 step down by the previous layer's
             ' thickness (layer top; the first pass reads dkg(0)). Mode 2 centres the block in the
             ' layer, and mode 3 steps by the current thickness (layer bottom).
             Select Case ProjectState.DisplayFlags.dcj
                 Case 0, 1
-                    y -= SoilData.dkg(cndx - 1).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                    y -= SoilData.Layer(cndx - 1).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
                 Case 2
                     ' Each True flag negates to 1, so ct counts how many of these seven flags are
                     ' on; dcc and dcl are not among them.
@@ -1109,60 +1109,60 @@ errore_malfunzionamento:
                     ' Layer centre plus half the block height. For a 2 m layer under a 1 m layer,
                     ' somma = 3 and the anchor is top - 2. Three lines of height 0.25 then raise
                     ' it by 0.375.
-                    y = FoundationAnalysis.Profile.bwm(2) - somma + 0.5 * SoilData.dkg(cndx).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc + ct * t * 0.5
+                    y = FoundationAnalysis.Profile.YCoordinates(2) - somma + 0.5 * SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc + ct * t * 0.5
                 Case 3
-                    y -= SoilData.dkg(cndx).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                    y -= SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             End Select
             ' The first printed line sits at y. riga counts the lines already printed for this
             ' layer and restarts for each layer.
             If ProjectState.DisplayFlags.dcb = True Then
-                ccc = StringTable.erp(29945) + Format(SoilData.dkg(cndx).dkt / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(29932)) +
+                ccc = StringTable.erp(29945) + Format(SoilData.Layer(cndx).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(29932)) +
                       ProjectState.UnitConversions(ProjectState.UserUnit).dcr
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcc And SoilData.dkg(cndx).dku > 0 Then
-                ccc = StringTable.erp(29855) + Format(SoilData.dkg(cndx).dku / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(29932)) +
+            If ProjectState.DisplayFlags.dcc And SoilData.Layer(cndx).SaturatedUnitWeight > 0 Then
+                ccc = StringTable.erp(29855) + Format(SoilData.Layer(cndx).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(29932)) +
                       ProjectState.UnitConversions(ProjectState.UserUnit).dcr
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcd And SoilData.dkg(cndx).dks > 0 Then
-                ccc = StringTable.erp(29836) + CStr(SoilData.dkg(cndx).dks) + StringTable.erp(30180)
+            If ProjectState.DisplayFlags.dcd And SoilData.Layer(cndx).FrictionAngle > 0 Then
+                ccc = StringTable.erp(29836) + CStr(SoilData.Layer(cndx).FrictionAngle) + StringTable.erp(30180)
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
             If ProjectState.DisplayFlags.dce Then
-                ccc = StringTable.erp(30188) + Format(SoilData.dkg(cndx).dkv / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
+                ccc = StringTable.erp(30188) + Format(SoilData.Layer(cndx).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
                       ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
             If ProjectState.DisplayFlags.dcl Then
-                ccc = StringTable.erp(28998) + Format(SoilData.dkg(cndx).dkw / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
+                ccc = StringTable.erp(28998) + Format(SoilData.Layer(cndx).UndrainedCohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
                       ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcf And SoilData.dkg(cndx).e > 0 Then
-                ccc = StringTable.erp(24795) + Format(SoilData.dkg(cndx).e / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
+            If ProjectState.DisplayFlags.dcf And SoilData.Layer(cndx).ElasticModulus > 0 Then
+                ccc = StringTable.erp(24795) + Format(SoilData.Layer(cndx).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
                       ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcg And SoilData.dkg(cndx).dko > 0 Then
-                ccc = StringTable.erp(24798) + Format(SoilData.dkg(cndx).dko / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
+            If ProjectState.DisplayFlags.dcg And SoilData.Layer(cndx).dko > 0 Then
+                ccc = StringTable.erp(24798) + Format(SoilData.Layer(cndx).dko / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
                       ProjectState.UnitConversions(ProjectState.UserUnit).dct
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dch And SoilData.dkg(cndx).dli > 0 Then
-                ccc = StringTable.erp(28527) + Format(SoilData.dkg(cndx).dli, StringTable.erp(29017))
+            If ProjectState.DisplayFlags.dch And SoilData.Layer(cndx).PoissonRatio > 0 Then
+                ccc = StringTable.erp(28527) + Format(SoilData.Layer(cndx).PoissonRatio, StringTable.erp(29017))
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, (textHeight), ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dci And Len(SoilData.dkg(cndx).dlb) > 0 Then
-                ccc = StringTable.erp(28447) + SoilData.dkg(cndx).dlb
+            If ProjectState.DisplayFlags.dci And Len(SoilData.Layer(cndx).dlb) > 0 Then
+                ccc = StringTable.erp(28447) + SoilData.Layer(cndx).dlb
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
                 riga += 1
             End If

@@ -5,7 +5,7 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
         Dim i As Short
         i = Val(Mid$(CombinationComboBox.Text, 4, 6))
         If i <= UBound(ProjectState.Layers) Then
-            PressureTextBox.Text = ProjectState.Layers(i).Result.Pressure / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionCostant
+            PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
         End If
     End Sub
 
@@ -17,13 +17,13 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
 
         HeaderLabel.Text = HelpModule.LookupTranslation(944, "Pressione al piano di posa")
 
-        UpperUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Pressure
-        DepthUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Pressure
+        UpperUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        DepthUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
 
-        LoadUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Distance
-        ModulusUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Distance
-        TopUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Lunghezza
-        BottomUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Lunghezza
+        LoadUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        ModulusUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        TopUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        BottomUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
         Call HelpModule.Translate_TranslateForm(Me)
 
         ' This runs before the list is built, because the list reads each layer's Result.
@@ -32,11 +32,11 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
         With CombinationComboBox
             .Items.Clear()
             For i = 1 To UBound(ProjectState.Layers)
-                If ProjectState.Layers(i).Result.Status = 1 Then
+                If ProjectState.Layers(i).Parameters.Kh = 1 Then
                     Dim s As String
                     ' Only layers with Status 1 are listed, so an item's position can differ from
                     ' its layer number once any layer is skipped.
-                    s = "NV" & i & "; " & ProjectState.Layers(i).Caption & "; " & HelpModule.LookupTranslation(768, "P=") & " " & Format(ProjectState.Layers(i).Result.Pressure / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionCostant, "0.00") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).Pressure
+                    s = "NV" & i & "; " & ProjectState.Layers(i).Caption & "; " & HelpModule.LookupTranslation(768, "P=") & " " & Format(ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.00") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
                     .Items.Add(s)
                 End If
             Next i
@@ -44,11 +44,11 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
             If .Items.Count > 0 Then
                 ' A stored index outside the list falls back to the first item. For example, with
                 ' 3 items a stored 3 becomes 0.
-                If ProjectState.Foundation.CombinationIndex <= 0 Or ProjectState.Foundation.CombinationIndex >= .Items.Count Then ProjectState.Foundation.CombinationIndex = 0
-                .SelectedIndex = ProjectState.Foundation.CombinationIndex
+                If ProjectState.Foundation.Count <= 0 Or ProjectState.Foundation.Count >= .Items.Count Then ProjectState.Foundation.Count = 0
+                .SelectedIndex = ProjectState.Foundation.Count
                 i = Val(Mid$(.Text, 4, 6))
                 If i <= UBound(ProjectState.Layers) Then
-                    PressureTextBox.Text = ProjectState.Layers(i).Result.Pressure / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionCostant
+                    PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                 End If
             End If
 
@@ -68,27 +68,27 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
         End With
 
         With ProjectState.Foundation.Footing
-            If .Width = 0 Then .Width = SoilData.General.Drainage_l
+            If .Width = 0 Then .Width = SoilData.FoundationLayer.ElasticModulus
             ' Values below 0.00001 count as unset, not only an exact zero.
-            If .Stress < 0.00001 Then .Stress = SoilData.General.Layer_Poisson
+            If .Stress < 0.00001 Then .Stress = SoilData.FoundationLayer.PoissonRatio
             If .Shear = 0 Then .Shear = FoundationAnalysis.State.EModulus
             If .Length = 0 Then .Length = 0
             ' A saved nonzero Length replaces the pressure just filled from the selected
             ' combination.
-            If .Length Then Me.PressureTextBox.Text = .Length / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionCostant
+            If .Length Then Me.PressureTextBox.Text = .Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
 
 
-            Me.ModulusTextBox.Text = .Width / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionCostant
+            Me.ModulusTextBox.Text = .Width / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
 
             ' This is the last fallback when the soil default is also not positive.
             If .Stress <= 0 Then .Stress = 0.25
             Me.RatioComboBox.Text = .Stress
 
 
-            Me.DepthTextBox.Text = AppUtilities.ValR(CStr(.Shear)) / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionPressure
-            Me.LoadTextBox.Text = AppUtilities.ValR(CStr(.Safety)) / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionPressure
-            Me._resultUpperTextBox2.Text = Format(.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionLenght, "0.00")
-            Me._resultLowerTextBox2.Text = Format(.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionLenght, "0.00")
+            Me.DepthTextBox.Text = AppUtilities.ValR(CStr(.Shear)) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Me.LoadTextBox.Text = AppUtilities.ValR(CStr(.Safety)) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Me._resultUpperTextBox2.Text = Format(.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
+            Me._resultLowerTextBox2.Text = Format(.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
 
         End With
         'End Primo cedimento
@@ -106,8 +106,8 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
 
         ' The footing side is widened by the base depth on both sides. For example, B = 2 and
         ' BaseDepth = 1 give 4.
-        vL1 = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BaseDepth
-        vL2 = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BaseDepth
+        vL1 = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
+        vL2 = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
 
 
         Dim dn As String = HelpModule.LookupTranslation(755, "D.Piano d'imposta")
@@ -116,26 +116,26 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
             ' Without a positive width and length, nothing is calculated and the result boxes keep
             ' their text.
             If .Width > 0 And .Length > 0 Then
-                ClassSettl.Cedimenti_Immediati(SoilData.Strata(1).Thickness, FoundationAnalysis.Project.D, dn, ProjectState.Foundation.Footing.Length, .Safety, ProjectState.Foundation.Footing.Width, vL1, .Shear, FoundationAnalysis.Project.D, vL2, .Stress, .Depth, .Eccentricity, .Cohesion, .Friction, .Density, .WaterLevel, .Surcharge, .Moment)
-                Me._resultUpperTextBox2.Text = Format(ProjectState.Foundation.Footing.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionLenght, "0.00")
-                Me._resultLowerTextBox2.Text = Format(ProjectState.Foundation.Footing.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ConversionLenght, "0.00")
+                ClassSettl.Cedimenti_Immediati(SoilData.Layer(1).Thickness, FoundationAnalysis.Project.D, dn, ProjectState.Foundation.Footing.Length, .Safety, ProjectState.Foundation.Footing.Width, vL1, .Shear, FoundationAnalysis.Project.D, vL2, .Stress, .Depth, .Eccentricity, .Cohesion, .Friction, .Density, .WaterLevel, .Surcharge, .Moment)
+                Me._resultUpperTextBox2.Text = Format(ProjectState.Foundation.Footing.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
+                Me._resultLowerTextBox2.Text = Format(ProjectState.Foundation.Footing.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
             End If
         End With
 
     End Sub
 
     Sub SalvaDati()
-        ProjectState.Foundation.CombinationIndex = CombinationComboBox.SelectedIndex
+        ProjectState.Foundation.Count = CombinationComboBox.SelectedIndex
         With ProjectState.Foundation.Footing
             ' Values are stored in internal units. Display divides by the conversion factor and
             ' saving multiplies by it, so a factor of 10 shows a stored 100 as 10.
-            .Length = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ConversionCostant
-            .Width = AppUtilities.ValR(Me.ModulusTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ConversionCostant
+            .Length = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            .Width = AppUtilities.ValR(Me.ModulusTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             .Stress = AppUtilities.ValR(Me.RatioComboBox.Text)
             ' CDbl raises on empty or non-numeric text, so these two boxes must hold a number
             ' before saving.
-            .Shear = AppUtilities.ValR(CStr(CDbl(Me.DepthTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ConversionPressure))
-            .Safety = AppUtilities.ValR(CStr(CDbl(Me.LoadTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ConversionPressure))
+            .Shear = AppUtilities.ValR(CStr(CDbl(Me.DepthTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc))
+            .Safety = AppUtilities.ValR(CStr(CDbl(Me.LoadTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc))
 
         End With
     End Sub
@@ -151,8 +151,8 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
         SalvaDati()
 
         ' The stored results come from the two-decimal display text, so they carry that rounding.
-        ProjectState.Foundation.Footing.Eccentricity = AppUtilities.ValR(Me._resultUpperTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ConversionLenght
-        ProjectState.Foundation.Footing.Depth = AppUtilities.ValR(Me._resultLowerTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ConversionLenght
+        ProjectState.Foundation.Footing.Eccentricity = AppUtilities.ValR(Me._resultUpperTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        ProjectState.Foundation.Footing.Depth = AppUtilities.ValR(Me._resultLowerTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
         Me.Close()
     End Sub

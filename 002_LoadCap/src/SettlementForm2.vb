@@ -248,8 +248,8 @@ ResumeErrore:
             For n = 1 To UBound(ProjectState.Layers)
                 ' Only layers with cyw.cyk = 1 are offered. Each entry's text starts with its
                 ' index in brackets.
-                If ProjectState.Layers(n).cyw.cyk = 1 Then
-                    s = "[" & n & "] " & ProjectState.Layers(n).cyu & " " & HelpModule.LookupTranslation(768) & " " & Format(ProjectState.Layers(n).cyw.cye / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.000") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                If ProjectState.Layers(n).Parameters.Kh = 1 Then
+                    s = "[" & n & "] " & ProjectState.Layers(n).Caption & " " & HelpModule.LookupTranslation(768) & " " & Format(ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.000") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
                     .Items.Add(s)
                 End If
             Next n
@@ -260,7 +260,7 @@ ResumeErrore:
                 If ProjectState.Foundation.Count <= 0 Or ProjectState.Foundation.Count >= Me.CombinationCombo.Items.Count Then ProjectState.Foundation.Count = 0
                 Me.CombinationCombo.SelectedIndex = ProjectState.Foundation.Count
                 n = CShort(Val(Mid(Me.CombinationCombo.Text, 4, 6)))
-                Me.PressureTextBox.Text = ProjectState.Layers(n).cyw.cye / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                Me.PressureTextBox.Text = ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
         End With
         Me.Text = HelpModule.LookupTranslation(639)
@@ -299,7 +299,7 @@ ResumeErrore:
         ' The mode combo is enabled only when some layer qualifies. DoEvents lets the parent's
         ' label repaint at once.
         If TEST_SCHMERTMANN() Then
-            FoundationForm.LblModoCalcolo.Text = " " & UCase(HelpModule.LookupTranslation(1091))
+            MDIForm1.Label1.Text = " " & UCase(HelpModule.LookupTranslation(1091))
             System.Windows.Forms.Application.DoEvents()
             Me.SchmertmannCombo.Enabled = True
         Else
@@ -328,10 +328,10 @@ ResumeErrore:
         Dim Zm As Single
         sum = 0
         For n = 1 To FoundationAnalysis.LayerCount
-            sum += SoilData.Layer(n).dky
-            Zm = sum - SoilData.Layer(n).dky * 0.5
-            If Zm + SoilData.Layer(n).dky * 0.5 > FoundationAnalysis.Project.D And Zm < 4 * FoundationAnalysis.Project.B Then
-                If SoilData.Layer(n).e > 0 Then
+            sum += SoilData.Layer(n).Thickness
+            Zm = sum - SoilData.Layer(n).Thickness * 0.5
+            If Zm + SoilData.Layer(n).Thickness * 0.5 > FoundationAnalysis.Project.D And Zm < 4 * FoundationAnalysis.Project.B Then
+                If SoilData.Layer(n).ElasticModulus > 0 Then
                     TEST_SCHMERTMANN = True
                     Exit Function
                 End If
@@ -491,7 +491,7 @@ ResumeErrore:
         If FoundationAnalysis.Project.bxe <> 5 Then
             ' The whole profile from bwl(1) to bwl(bwk) is drawn as a white background before the
             ' section.
-            Drawer.DwRect((FoundationAnalysis.Profile.bwl(1)), 0, (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.bwk)), HeightV, 0, System.Drawing.Color.White.ToArgb, "", 0)
+            Drawer.DwRect((FoundationAnalysis.Profile.bwl(1)), 0, (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)), HeightV, 0, System.Drawing.Color.White.ToArgb, "", 0)
         End If
 
         If FoundationAnalysis.Project.bxe = 5 Then
@@ -592,12 +592,12 @@ ResumeErrore:
         ' remain.
         StrataGrid.Rows.Count = FoundationAnalysis.LayerCount + 2
         For J = 1 To FoundationAnalysis.LayerCount
-            ScP2 = ScP2 + SoilData.Layer(J).dky
-            ScCXm = ScP2 - SoilData.Layer(J).dky * 0.5
+            ScP2 = ScP2 + SoilData.Layer(J).Thickness
+            ScCXm = ScP2 - SoilData.Layer(J).Thickness * 0.5
             ' Only layers whose base lies more than 0.1 below D are listed. For layers 1.0 and 2.0
             ' thick with D = 1.5, the first ends at 1.0 and is skipped. The second ends at 3.0,
             ' has mid-depth ScCXm = 2.0 and is listed.
-            If ScCXm + SoilData.Layer(J).dky * 0.5 > FoundationAnalysis.Project.D + 0.1 Then
+            If ScCXm + SoilData.Layer(J).Thickness * 0.5 > FoundationAnalysis.Project.D + 0.1 Then
 
                 ' c1 counts listed rows only, so the grid row differs from the layer number when
                 ' upper layers are skipped. Column 1 keeps the layer number.
@@ -617,7 +617,7 @@ ResumeErrore:
                         Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
                         Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
                     End With
-                ElseIf SoilData.Layer(J).e > 0 Then
+                ElseIf SoilData.Layer(J).ElasticModulus > 0 Then
                     Call FoundationAnalysis.Cedimenti_Schmertmann(d, FoundationAnalysis.Project.bxb, Me.ScPosYmin, ds, ScCXm, FoundationAnalysis.Settlement)
                     With Me.StrataGrid
                         Me.StrataGrid(c1, 1) = CStr(J)
@@ -688,7 +688,7 @@ errore:
         Vari(10) = 100 : ValP(10) = 1
         ReDim Cedim(10)
         ReDim TempoC(10)
-        StratoC = SoilData.Layer(ii).dky
+        StratoC = SoilData.Layer(ii).Thickness
         StratoK = SoilData.Layer(ii).dle
         If StratoK > 0 Then
             For i = 1 To 10
@@ -777,11 +777,11 @@ errore:
         Me.cvgs_MouseX = CSng(p1.x)
         Me.cvgs_MouseY = CSng(p1.y)
 
-        FoundationForm.LblCoordXY.Text = CStr(Math.Round(FlPositX, 2)) & "" & CStr(Math.Round(FlPositY, 2))
+        MDIForm1.TextBox2.Text = CStr(Math.Round(FlPositX, 2)) & "" & CStr(Math.Round(FlPositY, 2))
 
         ProjectState.Foundation.Length = AppUtilities.ValR((Me.PressureTextBox.Text)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
         FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
-        FoundationForm.LblModoCalcolo.Text = "" & CStr(ProjectState.Foundation.Length) & "" & CStr(FoundationAnalysis.Project.bxb)
+        MDIForm1.Label1.Text = "" & CStr(ProjectState.Foundation.Length) & "" & CStr(FoundationAnalysis.Project.bxb)
 
         ' Outside a drag only the coordinate labels change and no calculation runs.
         If Not cvgs_Disegnamento OrElse cvgs_Line1 Is Nothing Then
@@ -860,7 +860,7 @@ errore:
     Private Sub ControlComboCombinazioni_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CombinationCombo.SelectedIndexChanged
         Dim n As Integer = CInt(Val(Mid(Me.CombinationCombo.Text, 4, 6)))
         ' The guard keeps an index read from the text within Layers.
-        If n <= UBound(ProjectState.Layers) Then Me.PressureTextBox.Text = CStr(Math.Round(ProjectState.Layers(n).cyw.cye / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 3))
+        If n <= UBound(ProjectState.Layers) Then Me.PressureTextBox.Text = CStr(Math.Round(ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 3))
     End Sub
 
     Private Sub RicalcolaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecalculateMenuItem.Click

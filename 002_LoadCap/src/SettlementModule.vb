@@ -30,7 +30,7 @@ Module SettlementModule
 
         For k = 1 To FoundationAnalysis.LayerCount
             layerTop(k) = layerBottom(k - 1)
-            layerBottom(k) = layerTop(k) + SoilData.dkg(k).dky
+            layerBottom(k) = layerTop(k) + SoilData.Layer(k).Thickness
             ' Picks the layer with top < depth <= bottom. A depth of 0, or one below the last
             ' layer, leaves layerIndex 0, and slot 0 of SoilData.dkg is then used.
             If depth > layerTop(k) And depth <= layerBottom(k) Then
@@ -39,9 +39,9 @@ Module SettlementModule
             End If
         Next k
         ' spessore strato di riferimento
-        thickness = SoilData.dkg(layerIndex).dky
+        thickness = SoilData.Layer(layerIndex).Thickness
         If layerIndex > 0 Then
-            poisson = SoilData.dkg(layerIndex).dli
+            poisson = SoilData.Layer(layerIndex).PoissonRatio
         End If
         ' se il piano di posa cade nello strato si considera solo la parte sottostante
         If foundationDepth > layerTop(layerIndex) And foundationDepth < layerBottom(layerIndex) Then
@@ -52,10 +52,10 @@ Module SettlementModule
             depth = foundationDepth + thickness * 0.5
 
         End If
-        creepCoeff = SoilData.dkg(layerIndex).dkp
-        verticalStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, depth, SoilData.dkf.dkx, MsgBoxResult.Yes, 0)
+        creepCoeff = SoilData.Layer(layerIndex).dkp
+        verticalStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, depth, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
         depthBelowBase = depth - FoundationAnalysis.Project.D
-        baseStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.D, SoilData.dkf.dkx, MsgBoxResult.Yes, 0)
+        baseStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.D, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
         netPressure = netLoad - baseStress
 
         Dim embankmentA, embankmentLoad, embankmentC, embankmentD As Single
@@ -105,7 +105,7 @@ Module SettlementModule
         ' Any other grade falls back to 2, the elastic method.
         If FoundationAnalysis.ConsolidationGrade <> 1 And FoundationAnalysis.ConsolidationGrade <> 2 Then FoundationAnalysis.ConsolidationGrade = 2
         Dim elasticModuli() As Single
-        ReDim elasticModuli(UBound(SoilData.dkg))
+        ReDim elasticModuli(UBound(SoilData.Layer))
         Select Case FoundationAnalysis.ConsolidationGrade
             Case 1
                 'determinazione del tipo di terreno
@@ -113,24 +113,24 @@ Module SettlementModule
                 soilKind = StringTable.erp(18152)
                 ' Val reads the leading number of dlj; text that starts with no number counts as
                 ' 0.
-                If Val(SoilData.dkg(layerIndex).dlj) > 1 Then '1<n<9
+                If Val(SoilData.Layer(layerIndex).Description) > 1 Then '1<n<9
                     soilKind = StringTable.erp(18065)
                 End If
                 'calcolo del modulo edometrico
                 Dim compressionRatio As Single
-                If SoilData.dkg(layerIndex).dlh = 1 Then
-                    compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.dkg(layerIndex).dko)
-                ElseIf SoilData.dkg(layerIndex).dlh = 2 Then
+                If SoilData.Layer(layerIndex).dlh = 1 Then
+                    compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).dko)
+                ElseIf SoilData.Layer(layerIndex).dlh = 2 Then
                     If soilKind = StringTable.erp(18152) Then ' 0<n<1
-                        compressionRatio = SoilData.dkg(layerIndex).dlg
+                        compressionRatio = SoilData.Layer(layerIndex).dlg
                     ElseIf soilKind = StringTable.erp(18065) Then '1<n<9
-                        compressionRatio = SoilData.dkg(layerIndex).dkz
+                        compressionRatio = SoilData.Layer(layerIndex).dkz
                     Else
-                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.dkg(layerIndex).dko)
+                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).dko)
                     End If
                 Else
-                    If SoilData.dkg(layerIndex).dko > 0 Then
-                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.dkg(layerIndex).dko)
+                    If SoilData.Layer(layerIndex).dko > 0 Then
+                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).dko)
                     Else
                         compressionRatio = 0
                     End If
@@ -153,14 +153,14 @@ Module SettlementModule
                 End If
             Case 2
                 'calcolo del modulo elastico equivalente
-                For k = 1 To UBound(SoilData.dkg)
-                    elasticModuli(k) = SoilData.dkg(k).dko
+                For k = 1 To UBound(SoilData.Layer)
+                    elasticModuli(k) = SoilData.Layer(k).dko
                 Next
                 If PileCalculator.CurrentSurvey.adz.adj = True Then
                     elasticModuli = PileCalculator.CalcoloElasticitaEquivale(elasticModuli)
                 End If
                 'calcolo cedimenti
-                If SoilData.dkg(layerIndex).dko > 0 Then
+                If SoilData.Layer(layerIndex).dko > 0 Then
                     ' Example: increment 50, thickness 2 and modulus 10000 give 0.01, shown as 1
                     ' after scaling.
                     FoundationAnalysis.Settlement.bwg = stressIncrement * thickness / elasticModuli(layerIndex)

@@ -163,15 +163,15 @@ Partial Class SismicaForm
             caseIndex = caseType2
             elem = CShort(elemType2)
 
-            If FoundationAnalysis.LoadCases(caseIndex).bzz(elem).byy.dku <= 0 Then FoundationAnalysis.LoadCases(caseIndex).bzz(elem).byy.dku = SoilData.dkf.dkt
-            GridWrapper.TextMatrix(row, 4) = CStr(SoilData.dkf.dku)
+            If FoundationAnalysis.LoadCases(caseIndex).bzz(elem).byy.SaturatedUnitWeight <= 0 Then FoundationAnalysis.LoadCases(caseIndex).bzz(elem).byy.SaturatedUnitWeight = SoilData.FoundationLayer.UnitWeight
+            GridWrapper.TextMatrix(row, 4) = CStr(SoilData.FoundationLayer.SaturatedUnitWeight)
             If loadType = 2 Then
-                GridWrapper.TextMatrix(row, 6) = CStr(SoilData.dkf.dkv)
+                GridWrapper.TextMatrix(row, 6) = CStr(SoilData.FoundationLayer.Cohesion)
             ElseIf loadType = 1 Then
-                GridWrapper.TextMatrix(row, 5) = CStr(SoilData.dkf.dkv)
+                GridWrapper.TextMatrix(row, 5) = CStr(SoilData.FoundationLayer.Cohesion)
             End If
 
-            GridWrapper.TextMatrix(row, 7) = CStr(SoilData.dkf.dks) 'numero elementi per griglia
+            GridWrapper.TextMatrix(row, 7) = CStr(SoilData.FoundationLayer.FrictionAngle) 'numero elementi per griglia
 
             GridWrapper.TextMatrix(row, 8) = CStr(FoundationAnalysis.State.bvp) 'ast 
             GridWrapper.TextMatrix(row, 9) = Format(valueType2, StringTable.erp(30932))

@@ -17,9 +17,9 @@ Partial Class CombinationForm
 
             ' "S" is tested before "U" and "T", so a Tipo holding both "S" and "U" gets the set
             ' for 9. memo_corr ends as 9, 8 or 0.
-            If ProjectState.Factors.Tipo.Contains("S") Then
+            If ProjectState.Factors.cwz.Contains("S") Then
                 memo_corr = 9
-            ElseIf ProjectState.Factors.Tipo.Contains("U") Or ProjectState.Factors.Tipo.Contains("T") Then
+            ElseIf ProjectState.Factors.cwz.Contains("U") Or ProjectState.Factors.cwz.Contains("T") Then
                 memo_corr = 8
             Else
                 memo_corr = 0
@@ -73,7 +73,7 @@ Partial Class CombinationForm
 
                     ' Only a value above zero adds the third combination; zero or a negative value
                     ' keeps two. Its factors are the same as those of SLU A1.
-                    If FoundationAnalysis.State.PressioneVentoFalda > 0 Then
+                    If FoundationAnalysis.State.PressioneFalda > 0 Then
                         ReDim Preserve ProjectState.Layers(3)
 
                         ReDim Preserve ProjectState.Layers(3).Geometry.PsiMin(1)
@@ -296,8 +296,8 @@ Partial Class CombinationForm
                     ProjectState.Layers(icont).Geometry.Cs = 2
 
                     'coeff molt parziale acqua in questo caso
-                    ProjectState.Layers(icont).Parameters.PartSolleBasalePositivo = NRTot
-                    ProjectState.Layers(icont).Parameters.PartSolleBasaleNegativo = NRAggiunte
+                    ProjectState.Layers(icont).Parameters.OffsetValue = NRTot
+                    ProjectState.Layers(icont).Parameters.Slope = NRAggiunte
 
                     icont = 3
 
@@ -376,8 +376,8 @@ Partial Class CombinationForm
                     ProjectState.Layers(icont).Geometry.Cs = 2
 
                     'coeff molt parziale acqua in questo caso
-                    ProjectState.Layers(icont).Parameters.PartSolleBasalePositivo = NRTot
-                    ProjectState.Layers(icont).Parameters.PartSolleBasaleNegativo = NRAggiunte
+                    ProjectState.Layers(icont).Parameters.OffsetValue = NRTot
+                    ProjectState.Layers(icont).Parameters.Slope = NRAggiunte
 
 
                     icont = 2

@@ -34,7 +34,7 @@ Partial Friend Class StratigraphyAdditionalForm
 
 		Dim message, value7, value3 As String
 
-		With SoilData.dki(profileIndex).dln(layerIndex)
+		With SoilData.Stratigraphies(profileIndex).Layers(layerIndex)
 
 			.dkp = Valr(txtRef1.Text)
 			.dle = Valr(txtRef2.Text)
@@ -58,7 +58,7 @@ Partial Friend Class StratigraphyAdditionalForm
 			value7 = Valr(txtValue7.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
 			' Field order here must match the indices CaricaDati reads back: values 0 to 7, then
 			' the author index.
-			.dlj = txtValue0.Text & StringTable.erp(50415) & txtValue1.Text & StringTable.erp(50415) & txtValue2.Text & StringTable.erp(50415) & value3 & StringTable.erp(50415) & txtValue4.Text & StringTable.erp(50415) & txtValue5.Text & StringTable.erp(50415) & txtValue6.Text & StringTable.erp(50415) & value7 & StringTable.erp(50415) & cmbAutore.SelectedIndex
+			.Description = txtValue0.Text & StringTable.erp(50415) & txtValue1.Text & StringTable.erp(50415) & txtValue2.Text & StringTable.erp(50415) & value3 & StringTable.erp(50415) & txtValue4.Text & StringTable.erp(50415) & txtValue5.Text & StringTable.erp(50415) & txtValue6.Text & StringTable.erp(50415) & value7 & StringTable.erp(50415) & cmbAutore.SelectedIndex
 
 			Select Case cmbAutore.SelectedIndex
 				Case 0
@@ -124,7 +124,7 @@ Partial Friend Class StratigraphyAdditionalForm
 	Sub CaricaDati()
 
 		Dim parts() As String
-		With SoilData.dki(profileIndex).dln(layerIndex)
+		With SoilData.Stratigraphies(profileIndex).Layers(layerIndex)
 			txtRef1.Text = .dkp
 			txtRef2.Text = .dle
 			txtRef3.Text = .dkz
@@ -138,7 +138,7 @@ Partial Friend Class StratigraphyAdditionalForm
 				cmbRif.SelectedIndex = 0
 			End If
 
-			parts = Split(.dlj, StringTable.erp(52016))
+			parts = Split(.Description, StringTable.erp(52016))
 			' Fewer than seven fields are padded to nine, so the reads below up to index 8 find an
 			' element.
 			If UBound(parts) < 6 Then ReDim Preserve parts(8)
@@ -151,7 +151,7 @@ Partial Friend Class StratigraphyAdditionalForm
 				txtValue4.Text = parts(4)
 				txtValue5.Text = parts(5)
 				' A zero or missing value 6 falls back to the layer's dlc.
-				parts(6) = IIf(Valr(parts(6)) = 0, SoilData.dki(profileIndex).dln(layerIndex).dlc, parts(6))
+				parts(6) = IIf(Valr(parts(6)) = 0, SoilData.Stratigraphies(profileIndex).Layers(layerIndex).SptBlows, parts(6))
 				txtValue6.Text = parts(6)
 				txtValue7.Text = Valr(parts(7)) / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
 				cmbAutore.SelectedIndex = Val(parts(8))
@@ -186,7 +186,7 @@ Partial Friend Class StratigraphyAdditionalForm
 		If layerIndex <= 0 Then Exit Sub
 
 		' Overwrites this layer's entry with the previous one, then reloads the fields.
-		SoilData.dki(profileIndex).dln(layerIndex) = SoilData.dki(profileIndex).dln(layerIndex - 1)
+		SoilData.Stratigraphies(profileIndex).Layers(layerIndex) = SoilData.Stratigraphies(profileIndex).Layers(layerIndex - 1)
 		Call CaricaDati()
 
 	End Sub

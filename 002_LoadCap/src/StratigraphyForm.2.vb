@@ -44,9 +44,9 @@ Partial Friend Class StratigraphyForm
 
         LoadGrid_FG3(aa)
 
-        UnitLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).UnitName
-        SourceLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).UnitName
-        SampleLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).UnitName
+        UnitLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        SourceLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        SampleLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
 
         Dim myCap() As XmlConfigReader.Stratum = Nothing
 
@@ -62,20 +62,20 @@ Partial Friend Class StratigraphyForm
 
         With SoilData.Stratigraphies(i)
             For j = 1 To .LayerCount
-                .Layers(j).AuxValue1 = AppUtilities.ValR(Grid3(j, 2))
-                .Layers(j).AuxValue2 = AppUtilities.ValR(Grid3(j, 3))
+                .Layers(j).WaterDepth = AppUtilities.ValR(Grid3(j, 2))
+                .Layers(j).AdhesionFactor = AppUtilities.ValR(Grid3(j, 3))
                 ' CShort throws when the value is outside the Short range.
-                .Layers(j).AuxCode = CShort(AppUtilities.ValR(Grid3(j, 4)))
+                .Layers(j).SptBlows = CShort(AppUtilities.ValR(Grid3(j, 4)))
 
                 ' AuxType changes only when column 5 matches one of the two translated texts.
                 ' Otherwise it keeps its previous value.
                 If Grid3(j, 5) = HelpModule.LookupTranslation(597, "") Then
-                    .Layers(j).AuxType = 1
+                    .Layers(j).dld = 1
                 ElseIf Grid3(j, 5) = HelpModule.LookupTranslation(598, "") Then
-                    .Layers(j).AuxType = 2
+                    .Layers(j).dld = 2
                 End If
 
-                .Layers(j).AuxValue3 = AppUtilities.ValR(Grid3(j, 6))
+                .Layers(j).PoissonRatio = AppUtilities.ValR(Grid3(j, 6))
             Next
         End With
     End Sub
@@ -105,38 +105,38 @@ Partial Friend Class StratigraphyForm
             ' The legend colour array is rebuilt without Preserve and starts empty.
             ReDim Preserve .Layers(.LayerCount)
 
-            ReDim SoilData.Legend.Colors(.LayerCount)
+            ReDim SoilData.dke.dkj(.LayerCount)
 
             For j = 1 To .LayerCount
                 ' Grid values are in the user's units, and the factor converts them for storage.
                 ' For example, 2 entered with a factor of 1000 is stored as 2000. Friction angle
                 ' is stored unconverted.
-                .Layers(j).Thickness = AppUtilities.ValR(Grid2(j, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+                .Layers(j).Thickness = AppUtilities.ValR(Grid2(j, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
                 ' A blank, zero or negative thickness is stored as 3.
                 If .Layers(j).Thickness <= 0 Then .Layers(j).Thickness = 3
 
-                .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).WeightFactor
-                .Layers(j).SaturatedWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).WeightFactor
+                .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                .Layers(j).SaturatedUnitWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
                 .Layers(j).FrictionAngle = AppUtilities.ValR(Grid2(j, 6))
-                .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                .Layers(j).UndrainedCohesion = AppUtilities.ValR(Grid2(j, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                .Layers(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                .Layers(j).OedometricModulus = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .Layers(j).UndrainedCohesion = AppUtilities.ValR(Grid2(j, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .Layers(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                 ' The grid description is used only when the layer has none, so an existing
                 ' description is never overwritten.
                 If .Layers(j).Description Is Nothing Then .Layers(j).Description = CStr(Grid2(j, 11))
-                .Layers(j).FillColor = GridHelpers.Flex_Get_Colore(Grid2, j, 12).ToArgb
-                .Layers(j).Notes = Grid2(j, 14)
+                .Layers(j).dkr = GridHelpers.Flex_Get_Colore(Grid2, j, 12).ToArgb
+                .Layers(j).dlb = Grid2(j, 14)
                 ' The hatch path is kept only if the file exists at save time. Otherwise it is
                 ' cleared.
                 If File.Exists(Grid2(j, 15)) Then
-                    .Layers(j).HatchFile = Trim(Grid2(j, 15))
+                    .Layers(j).dla = Trim(Grid2(j, 15))
                 Else
-                    .Layers(j).HatchFile = ""
+                    .Layers(j).dla = ""
                 End If
-                SoilData.Legend.Colors(j) = GridHelpers.Flex_Get_Colore(Grid2, j, 13).ToArgb
+                SoilData.dke.dkj(j) = GridHelpers.Flex_Get_Colore(Grid2, j, 13).ToArgb
                 ' A colour of -1 is replaced by a random colour in OLE form.
-                If SoilData.Legend.Colors(j) = -1 Then SoilData.Legend.Colors(j) = ColorTranslator.ToOle(AppUtilities.RandomColor())
+                If SoilData.dke.dkj(j) = -1 Then SoilData.dke.dkj(j) = ColorTranslator.ToOle(AppUtilities.RandomColor())
             Next
 
             If _isDirty Then
@@ -152,10 +152,10 @@ Partial Friend Class StratigraphyForm
                         Grid2(j, 4) = 2000
                         Grid2(j, 5) = 2150
                     End If
-                    .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).WeightFactor
-                    .Layers(j).SaturatedWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).WeightFactor
+                    .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                    .Layers(j).SaturatedUnitWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
                     Grid2(j, 7) = 0
-                    .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                    .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                     SoilData.Layer(j).FrictionAngle = 32
                     If ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits Then
                         Grid2(j, 9) = 25000
@@ -164,8 +164,8 @@ Partial Friend Class StratigraphyForm
                         Grid2(j, 9) = 400
                         Grid2(j, 10) = 400
                     End If
-                    SoilData.Layer(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                    .Layers(j).OedometricModulus = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                    SoilData.Layer(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                    .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                 Next
             End If
 
@@ -173,8 +173,8 @@ Partial Friend Class StratigraphyForm
                 ' When a hatch file has one extension, the file with the same path but the other
                 ' extension is loaded into the drawing. A load error puts that path on the
                 ' clipboard instead of being raised.
-                If Path.GetExtension(.Layers(j).HatchFile) = StringTable.GetString(50676) Then
-                    Mess = .Layers(j).HatchFile.Replace(StringTable.GetString(50676), StringTable.GetString(50661))
+                If Path.GetExtension(.Layers(j).dla) = StringTable.GetString(50676) Then
+                    Mess = .Layers(j).dla.Replace(StringTable.GetString(50676), StringTable.GetString(50661))
                     If File.Exists(Mess) Then
                         Try
                             My.Forms.CanvasRefresher.VectorCanvas.ActiveDocument.HatchPatterns.Load(Mess, True)
@@ -191,7 +191,7 @@ Partial Friend Class StratigraphyForm
 
     End Sub
 
-    Private Sub CmdNrStratigrafie_Click(sender As System.Object, e As System.EventArgs) Handles CmdNrStratigrafie.Click
+    Private Sub CmdNrStratigrafie_Click(sender As System.Object, e As System.EventArgs) Handles StratigraphyNumberButton.Click
         Dim i, n As Short
         Dim mStra As String
 
@@ -224,7 +224,7 @@ Partial Friend Class StratigraphyForm
 
     End Sub
 
-    Private Sub CmdSalvaStratigrafia_Click(sender As System.Object, e As System.EventArgs) Handles CmdSalvaStratigrafia.Click
+    Private Sub CmdSalvaStratigrafia_Click(sender As System.Object, e As System.EventArgs) Handles SaveStratigraphyButton.Click
         Dim i As Short
 
         i = StratigraphyComboBox.SelectedIndex + 1

@@ -150,7 +150,7 @@ Partial Friend Class StratigraphyForm
         Exit Sub
     End Sub
 
-    Private Sub fg2_DragDrop(ByRef a As Control, ByRef b As Single, ByRef c As Single) Handles Grid2.DragDrop
+    Private Sub fg2_DragDrop(ByRef a As Control, ByRef b As Single, ByRef c As Single)
 
         On Error Resume Next
 
@@ -199,11 +199,11 @@ Partial Friend Class StratigraphyForm
         _toolTip = New ToolTip
 
         ' The offset is kept at least 1 before it is shown.
-        If SoilData.Options.Offset <= 0 Then
-            SoilData.Options.Offset = 1
+        If SoilData.dke.dkl <= 0 Then
+            SoilData.dke.dkl = 1
         End If
 
-        NotesBox.Text = SoilData.Options.Offset
+        NotesBox.Text = SoilData.dke.dkl
 
         Dim infoTip As New ToolTip()
         infoTip.SetToolTip(InfoLabel, HelpModule.LookupTranslation(896, StringTable.GetString(49166)))
@@ -256,15 +256,15 @@ Partial Friend Class StratigraphyForm
         If FoundationAnalysis.LayerCount = 0 Then
             FoundationAnalysis.LayerCount = 1
             SoilData.Layer = New SoilData.SoilLayer(1) {}
-            SoilData.Layer(1).Angle = 30
-            SoilData.Layer(1).Color = ColorTranslator.ToOle(Color.Yellow)
+            SoilData.Layer(1).FrictionAngle = 30
+            SoilData.Layer(1).dkr = ColorTranslator.ToOle(Color.Yellow)
             SoilData.Layer(1).UnitWeight = 19
-            SoilData.Layer(1).Modulus = 10000
-            SoilData.Layer(1).SaturatedWeight = 21
+            SoilData.Layer(1).ElasticModulus = 10000
+            SoilData.Layer(1).SaturatedUnitWeight = 21
             SoilData.Layer(1).Description = ""
-            SoilData.Layer(1).Kind = 1
-            SoilData.Layer(1).Depth = 6
-            SoilData.Layer(1).PatternIndex = 20
+            SoilData.Layer(1).dld = 1
+            SoilData.Layer(1).Thickness = 6
+            SoilData.Layer(1).dkq = 20
         End If
 
         SoilData.Stratigraphies(SoilData.CurrentIndex).LayerCount = FoundationAnalysis.LayerCount
@@ -286,14 +286,14 @@ Partial Friend Class StratigraphyForm
 
             Grid2.Item(0, 2) = StringTable.GetString(49345)
 
-            Grid2.Item(0, 3) = HelpModule.LookupTranslation(490, StringTable.GetString(51405)) & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthLabel & StringTable.GetString(51436)
-            Grid2.Item(0, 4) = StringTable.GetString(62333) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureLabel & StringTable.GetString(51436)
-            Grid2.Item(0, 5) = StringTable.GetString(62378) & HelpModule.LookupTranslation(586, "") & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureLabel & StringTable.GetString(51436)
+            Grid2.Item(0, 3) = HelpModule.LookupTranslation(490, StringTable.GetString(51405)) & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.GetString(51436)
+            Grid2.Item(0, 4) = StringTable.GetString(62333) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.GetString(51436)
+            Grid2.Item(0, 5) = StringTable.GetString(62378) & HelpModule.LookupTranslation(586, "") & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.GetString(51436)
             Grid2.Item(0, 6) = StringTable.GetString(61523)
-            Grid2.Item(0, 7) = StringTable.GetString(64520) & ProjectState.UnitConversions(ProjectState.UserUnit).WeightLabel & StringTable.GetString(51436)
-            Grid2.Item(0, 8) = StringTable.GetString(63798) & ProjectState.UnitConversions(ProjectState.UserUnit).WeightLabel & StringTable.GetString(51436)
-            Grid2.Item(0, 9) = StringTable.GetString(63954) & ProjectState.UnitConversions(ProjectState.UserUnit).WeightLabel & StringTable.GetString(51436)
-            Grid2.Item(0, 10) = StringTable.GetString(63967) & ProjectState.UnitConversions(ProjectState.UserUnit).WeightLabel & StringTable.GetString(51436)
+            Grid2.Item(0, 7) = StringTable.GetString(64520) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
+            Grid2.Item(0, 8) = StringTable.GetString(63798) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
+            Grid2.Item(0, 9) = StringTable.GetString(63954) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
+            Grid2.Item(0, 10) = StringTable.GetString(63967) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
             Grid2.Item(0, 11) = HelpModule.LookupTranslation(504, StringTable.GetString(63940))
             Grid2.Item(0, 12) = HelpModule.LookupTranslation(680, StringTable.GetString(63992))
             Grid2.Item(0, 13) = HelpModule.LookupTranslation(1146, StringTable.GetString(63978))
@@ -302,8 +302,8 @@ Partial Friend Class StratigraphyForm
             ' The map is cleared before it is refilled, because ListDictionary.Add throws on a key
             ' that is already present; keys are the item indices from 1.
             _columnDataMap.Clear()
-            For i = 1 To UBound(ItemStore.Items)
-                Key = ItemStore.Items(i).Title & StringTable.GetString(63895) & ItemStore.Items(i).CoordX.ToString & StringTable.GetString(63895) & ItemStore.Items(i).CoordY.ToString
+            For i = 1 To UBound(ItemStore.tu)
+                Key = ItemStore.tu(i).ty & StringTable.GetString(63895) & ItemStore.tu(i).ub.ToString & StringTable.GetString(63895) & ItemStore.tu(i).ud.ToString
                 _columnDataMap.Add(i, Key)
             Next
 
@@ -344,14 +344,14 @@ Partial Friend Class StratigraphyForm
 
         End With
 
-        NoteLabel.Text = NoteLabel.Text & StringTable.GetString(58887) & ProjectState.UnitConversions(ProjectState.UserUnit).WeightLabel & StringTable.GetString(51436)
+        NoteLabel.Text = NoteLabel.Text & StringTable.GetString(58887) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
 
         ' Values are stored in base units and divided by the unit factor only for display.
-        ValueTextBox.Text = FoundationAnalysis.State.Value / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+        ValueTextBox.Text = FoundationAnalysis.State.bvo / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
 
-        DescriptionTextBox.Text = FoundationAnalysis.State.Description
+        DescriptionTextBox.Text = FoundationAnalysis.State.bvp
 
-        NameTextBox.Text = FoundationAnalysis.State.Name
+        NameTextBox.Text = FoundationAnalysis.State.bvq
 
         StratigraphyTabs.SelectedIndex = 0
 
@@ -366,10 +366,10 @@ Partial Friend Class StratigraphyForm
             ' Blank titles get a translated prefix plus their index, and combo entry k - 1 stands
             ' for stratigraphy k.
             For Indice = 1 To UBound(SoilData.Stratigraphies)
-                If Len(SoilData.Stratigraphies(Indice).Title) = 0 Then
-                    SoilData.Stratigraphies(Indice).Title = key_imm & CStr(Indice)
+                If Len(SoilData.Stratigraphies(Indice).Name) = 0 Then
+                    SoilData.Stratigraphies(Indice).Name = key_imm & CStr(Indice)
                 End If
-                .Items.Add(SoilData.Stratigraphies(Indice).Title)
+                .Items.Add(SoilData.Stratigraphies(Indice).Name)
             Next Indice
             ' An index is only selected when at least one stratigraphy exists.
             If UBound(SoilData.Stratigraphies) > 0 Then .SelectedIndex = SoilData.CurrentIndex - 1
@@ -377,18 +377,18 @@ Partial Friend Class StratigraphyForm
         End With
 
         ' The 4 by 4 default is applied only when both sizes are zero or negative.
-        If FoundationAnalysis.SlopeGeometry.Width <= 0 And FoundationAnalysis.SlopeGeometry.Length <= 0 Then
-            FoundationAnalysis.SlopeGeometry.Length = 4
-            FoundationAnalysis.SlopeGeometry.Width = 4
+        If FoundationAnalysis.SlopeGeometry.SlopeLengthRight <= 0 And FoundationAnalysis.SlopeGeometry.SlopeLengthLeft <= 0 Then
+            FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = 4
+            FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 4
         End If
 
-        CodeBox.Text = FoundationAnalysis.SlopeGeometry.Width / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-        DescriptionBox.Text = FoundationAnalysis.SlopeGeometry.Length / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-        NameBox.Text = SoilData.Survey.Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        CodeBox.Text = FoundationAnalysis.SlopeGeometry.SlopeLengthRight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        DescriptionBox.Text = FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        NameBox.Text = SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
     End Sub
 
-    Public Sub mnucolor_Click(ByVal a As Object, ByVal b As EventArgs) Handles LayerColorMenuItem.Click
+    Public Sub mnucolor_Click(ByVal a As Object, ByVal b As EventArgs) Handles ColorSchemeMenuItem.Click
 
         mnucolore_Click(ColorMenuItem, New EventArgs)
 
@@ -491,7 +491,7 @@ Partial Friend Class StratigraphyForm
 
     End Sub
 
-    Public Sub mnucopiastrato_Click(ByVal a As Object, ByVal b As EventArgs) Handles CopyLayerMenuItem.Click
+    Public Sub mnucopiastrato_Click(ByVal a As Object, ByVal b As EventArgs) Handles CopyStratumMenuItem.Click
 
         ' A selection inside a single column is refused and the remembered row is reset to 0, so a
         ' later paste has no source row.

@@ -5,7 +5,7 @@ Imports Dormeto.Translation
 Partial Friend Class StratigraphyForm
     Inherits Form
 
-    Sub mnuOpenstandarmodel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gkp.Click
+    Sub mnuOpenstandarmodel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenTemplateMenuItem.Click
 
         On Error Resume Next
 
@@ -67,7 +67,7 @@ Partial Friend Class StratigraphyForm
     End Sub
 
 
-    Sub mnuricopiacolonna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gkm.Click
+    Sub mnuricopiacolonna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyColumnMenuItem.Click
 
         On Error Resume Next
 
@@ -90,14 +90,14 @@ Partial Friend Class StratigraphyForm
             iStrato = Me.StratigraphyComboBox.SelectedIndex + 1
 
             For irow = 1 To FoundationAnalysis.LayerCount
-                SoilData.dki(iStrato).dln(irow).dlj = strElem
+                SoilData.Stratigraphies(iStrato).Layers(irow).Description = strElem
             Next
         End If
 
 
     End Sub
 
-    Sub mnusavestandarmodel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gko.Click
+    Sub mnusavestandarmodel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveTemplateMenuItem.Click
 
         On Error Resume Next
 
@@ -113,13 +113,13 @@ Partial Friend Class StratigraphyForm
             End If
         Next
 
-        DataExchangeModule.CurrentData.elq = SoilData.dkf.dkx
+        DataExchangeModule.CurrentData.elq = SoilData.FoundationLayer.WaterDepth
 
         DataExchangeModule.CurrentData.B = FoundationAnalysis.Project.B
         DataExchangeModule.CurrentData.D = FoundationAnalysis.Project.D
 
-        DataExchangeModule.CurrentData.elr = FoundationAnalysis.SlopeGeometry.bwb
-        DataExchangeModule.CurrentData.els = FoundationAnalysis.SlopeGeometry.bwc
+        DataExchangeModule.CurrentData.elr = FoundationAnalysis.SlopeGeometry.SlopeLengthLeft
+        DataExchangeModule.CurrentData.els = FoundationAnalysis.SlopeGeometry.SlopeLengthRight
 
         ' elt is resized to the layer count, and element 0 stays unused.
         ReDim Preserve DataExchangeModule.CurrentData.elt(intLastRow)
@@ -175,7 +175,7 @@ Partial Friend Class StratigraphyForm
 
     End Sub
 
-    Sub mnuselezionatutto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gka.Click
+    Sub mnuselezionatutto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllMenuItem.Click
 
         ' Selects all non-fixed cells.
         Me.Grid2.Row = 1
@@ -185,7 +185,7 @@ Partial Friend Class StratigraphyForm
 
     End Sub
 
-    Sub mnustampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gkh.Click
+    Sub mnustampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintMenuItem.Click
 
     End Sub
 
@@ -195,12 +195,12 @@ Partial Friend Class StratigraphyForm
     End Sub
 
     Private Sub PushButtonConfigureTextures_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-    Handles gkv.Click
+    Handles ConfigureTexturesButton.Click
 
     End Sub
 
     Private Sub PushButtonDownloadTextures_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-    Handles gkw.Click
+    Handles DownloadTexturesButton.Click
 
     End Sub
 
@@ -232,7 +232,7 @@ Partial Friend Class StratigraphyForm
 
     End Sub
 
-    Sub mnuincolla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gkj.Click
+    Sub mnuincolla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteMenuItem.Click
 
         Dim pRowSel As Short
         Dim irow, icol As Short
@@ -396,25 +396,25 @@ Partial Friend Class StratigraphyForm
 
         Dim i As Short
 
-        With SoilData.dki(iIndexGeotec)
+        With SoilData.Stratigraphies(iIndexGeotec)
 
-            For i = 1 To .dlm
+            For i = 1 To .LayerCount
 
 
                 Grid3.Item(i, 1) = CStr(i)
-                Grid3.Item(i, 2) = .dln(i).dkx
-                Grid3.Item(i, 3) = .dln(i).dlf
+                Grid3.Item(i, 2) = .Layers(i).WaterDepth
+                Grid3.Item(i, 3) = .Layers(i).AdhesionFactor
 
-                Grid3.Item(i, 4) = .dln(i).dlc
+                Grid3.Item(i, 4) = .Layers(i).SptBlows
 
                 ' A dld value other than 1 or 2 leaves column 5 blank.
-                If .dln(i).dld = 1 Then
+                If .Layers(i).dld = 1 Then
                     Grid3.Item(i, 5) = HelpModule.LookupTranslation(597, "")
-                ElseIf .dln(i).dld = 2 Then
+                ElseIf .Layers(i).dld = 2 Then
                     Grid3.Item(i, 5) = HelpModule.LookupTranslation(598, "")
                 End If
 
-                Grid3.Item(i, 6) = .dln(i).dli
+                Grid3.Item(i, 6) = .Layers(i).PoissonRatio
 
             Next
 
@@ -431,9 +431,9 @@ Partial Friend Class StratigraphyForm
         ' remain.
         cr.Data = ""
 
-        With SoilData.dki(iGeo)
+        With SoilData.Stratigraphies(iGeo)
 
-            For irow = 1 To .dlm
+            For irow = 1 To .LayerCount
 
                 For icol = 1 To Grid2.Cols.Count
                     Select Case icol
@@ -442,27 +442,27 @@ Partial Friend Class StratigraphyForm
                         Case 3
                             ' Stored values are divided by the current unit's factors, so the grid
                             ' shows values in user units.
-                            Grid2.Item(irow, icol) = Format(.dln(irow).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(59572))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(59572))
                         Case 4
-                            Grid2.Item(irow, icol) = Format(.dln(irow).dkt / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(59660))
                         Case 5
-                            Grid2.Item(irow, icol) = Format(.dln(irow).dku / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(59660))
                         Case 6
-                            Grid2.Item(irow, icol) = .dln(irow).dks
+                            Grid2.Item(irow, icol) = .Layers(irow).FrictionAngle
                         Case 7
-                            Grid2.Item(irow, icol) = Format(.dln(irow).dkv / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
                         Case 8
-                            Grid2.Item(irow, icol) = Format(.dln(irow).dkw / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).UndrainedCohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
                         Case 9
-                            Grid2.Item(irow, icol) = Format(.dln(irow).e / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
                         Case 10
-                            Grid2.Item(irow, icol) = Format(.dln(irow).dko / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).dko / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
                         Case 11
-                            Grid2.Item(irow, icol) = .dln(irow).dlj
+                            Grid2.Item(irow, icol) = .Layers(irow).Description
                         Case 12
                             ' A dkr of 0 means no colour, so the cell keeps its default look.
-                            If SoilData.dki(iGeo).dln(irow).dkr <> 0 Then
-                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 12, Drawing.Color.FromArgb(.dln(irow).dkr), "")
+                            If SoilData.Stratigraphies(iGeo).Layers(irow).dkr <> 0 Then
+                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 12, Drawing.Color.FromArgb(.Layers(irow).dkr), "")
                             End If
 
                         Case 13
@@ -478,13 +478,13 @@ Partial Friend Class StratigraphyForm
 
                             ' A texture is shown only if its file exists, and its path is also
                             ' kept in column 15.
-                            If File.Exists(.dln(irow).dla) Then
-                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 13, Drawing.Color.FromArgb(IndexColore), .dln(irow).dla)
-                                Grid2.Item(irow, 15) = .dln(irow).dla
+                            If File.Exists(.Layers(irow).dla) Then
+                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 13, Drawing.Color.FromArgb(IndexColore), .Layers(irow).dla)
+                                Grid2.Item(irow, 15) = .Layers(irow).dla
                             End If
 
                         Case 14
-                            Grid2.Item(irow, icol) = .dln(irow).dlb
+                            Grid2.Item(irow, icol) = .Layers(irow).dlb
                     End Select
                 Next
 
@@ -511,7 +511,7 @@ Partial Friend Class StratigraphyForm
         IntegerToColor = Drawing.Color.FromArgb(alpha, red, green, blue)
 
     End Function
-    Sub MnuImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gkk.Click
+    Sub MnuImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportMenuItem.Click
 
         Dim fName As String
         Dim intFile As Short, irecord As Short
@@ -553,28 +553,28 @@ Partial Friend Class StratigraphyForm
 
             ' dkg grows one record at a time from index 1. LayerCount is set to the number of
             ' records read.
-            ReDim Preserve SoilData.dkg(irecord)
+            ReDim Preserve SoilData.Layer(irecord)
 
             ' Example: 250 becomes 2.5.
-            SoilData.dkg(irecord).dky = pst6 / 100.0! 'ao
+            SoilData.Layer(irecord).Thickness = pst6 / 100.0! 'ao
             ' Example: 1800 becomes about 17.65.
-            SoilData.dkg(irecord).dkt = spt6 * 0.00980665 'Y
-            SoilData.dkg(irecord).dku = ptg6 * 0.00980665 'Ysat
-            SoilData.dkg(irecord).dks = pt6  'Phi
+            SoilData.Layer(irecord).UnitWeight = spt6 * 0.00980665 'Y
+            SoilData.Layer(irecord).SaturatedUnitWeight = ptg6 * 0.00980665 'Ysat
+            SoilData.Layer(irecord).FrictionAngle = pt6  'Phi
 
             ' When bxp is 1 the cu field is stored in dkv; otherwise the psiu field is stored
             ' there.
             If FoundationAnalysis.Project.bxp = 1 Then
-                SoilData.dkg(irecord).dkv = cu * 98.0665 'cu
+                SoilData.Layer(irecord).Cohesion = cu * 98.0665 'cu
             Else
-                SoilData.dkg(irecord).dkv = psiu * 98.0665 'cu
+                SoilData.Layer(irecord).Cohesion = psiu * 98.0665 'cu
             End If
 
             ' Example: 0.5 becomes about 49.03.
-            SoilData.dkg(irecord).e = el * 98.0665 'E
-            SoilData.dkg(irecord).dko = coes * 98.0665 'c
-            SoilData.dkg(irecord).dla = descrizione
-            SoilData.dkg(irecord).dkr = presenzafalda
+            SoilData.Layer(irecord).ElasticModulus = el * 98.0665 'E
+            SoilData.Layer(irecord).dko = coes * 98.0665 'c
+            SoilData.Layer(irecord).dla = descrizione
+            SoilData.Layer(irecord).dkr = presenzafalda
 
         Loop
         FileClose(intFile)

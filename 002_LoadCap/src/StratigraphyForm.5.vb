@@ -78,38 +78,38 @@ Partial Friend Class StratigraphyForm
 
     End Sub
 
-    Private Sub CmdOk_Click(sender As Object, e As EventArgs) Handles CmdOk.Click
+    Private Sub CmdOk_Click(sender As Object, e As EventArgs) Handles OkButton.Click
         ' Any statement that throws is skipped and the next one runs, so a bad entry leaves only
         ' its own target unchanged.
         On Error Resume Next
         ProjectState.IsSeismic = True
-        SoilData.Options.Factor = AppUtilities.ValR(NotesBox.Text)
+        SoilData.dke.dkl = AppUtilities.ValR(NotesBox.Text)
         ' A zero, negative or unreadable factor falls back to 1.
-        If SoilData.Options.Factor <= 0 Then SoilData.Options.Factor = 1
-        FoundationAnalysis.State.Altitude = AppUtilities.ValR(ValueTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).AltitudeFactor
-        FoundationAnalysis.State.Inclination = AppUtilities.ValR(DescriptionTextBox.Text)
-        FoundationAnalysis.State.Offset = AppUtilities.ValR(NameTextBox.Text)
+        If SoilData.dke.dkl <= 0 Then SoilData.dke.dkl = 1
+        FoundationAnalysis.State.bvo = AppUtilities.ValR(ValueTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        FoundationAnalysis.State.bvp = AppUtilities.ValR(DescriptionTextBox.Text)
+        FoundationAnalysis.State.bvq = AppUtilities.ValR(NameTextBox.Text)
         Dim iPeriodoselezionato As Short
         iPeriodoselezionato = StratigraphyComboBox.SelectedIndex + 1
         FoundationAnalysis.LayerCount = SoilData.Stratigraphies(iPeriodoselezionato).LayerCount 'Sposa l'elemento di stratigrafia all'oggetto stratigrafia di loadcap
-        SoilData.CurrentPeriod = iPeriodoselezionato
+        SoilData.CurrentIndex = iPeriodoselezionato
         ' The working layer array is sized to the selected stratigraphy's upper bound so that
         ' Array.Copy fills it exactly.
         ReDim SoilData.Layer(SoilData.Stratigraphies(iPeriodoselezionato).Layers.GetUpperBound(0))
         Array.Copy(SoilData.Stratigraphies(iPeriodoselezionato).Layers, SoilData.Layer, SoilData.Layer.Length)
 
-        FoundationAnalysis.SlopeGeometry.Length = AppUtilities.ValR(CodeBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-        FoundationAnalysis.SlopeGeometry.Width = AppUtilities.ValR(DescriptionBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(CodeBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(DescriptionBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
 
         ' The 4 by 4 default applies only when both dimensions are zero or less; if one is
         ' positive, the other is kept as entered.
-        If FoundationAnalysis.SlopeGeometry.Length <= 0 And FoundationAnalysis.SlopeGeometry.Width <= 0 Then FoundationAnalysis.SlopeGeometry.Width = 4 : FoundationAnalysis.SlopeGeometry.Length = 4
+        If FoundationAnalysis.SlopeGeometry.SlopeLengthLeft <= 0 And FoundationAnalysis.SlopeGeometry.SlopeLengthRight <= 0 Then FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 4 : FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = 4
 
-        SoilData.Site.Depth = AppUtilities.ValR(NameBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(NameBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
         Me.Close()
     End Sub
 
-    Private Sub CmdCancel_Click(sender As Object, e As EventArgs) Handles CmdCancel.Click
+    Private Sub CmdCancel_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
         Me.Close()
 
     End Sub
@@ -120,7 +120,7 @@ Partial Friend Class StratigraphyForm
         CmdSalvaStratigrafia_Click(SaveStratigraphyButton, New System.EventArgs)
     End Sub
 
-    Private Sub LV_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles HatchListView.ItemDrag
+    Private Sub LV_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles StratigraphyListView.ItemDrag
         DoDragDrop(e.Item, DragDropEffects.Copy)
 
     End Sub
@@ -199,38 +199,38 @@ Partial Friend Class StratigraphyForm
             lastIndex = SoilData.Stratigraphies(period).Layers.GetUpperBound(0)
             ' The layer array grows and keeps its contents when the row lies past its current end.
             If row > lastIndex Then ReDim Preserve SoilData.Stratigraphies(period).Layers(row)
-            SoilData.Stratigraphies(period).Layers(row).SoilCode = ItemStore.SoilTypes(soilType).SoilCode
-            SoilData.Stratigraphies(period).Layers(row).SoilName = ItemStore.SoilTypes(soilType).SoilName
-            SoilData.Stratigraphies(period).Layers(row).Origin = ItemStore.SoilTypes(soilType).Origin
-            SoilData.Stratigraphies(period).Layers(row).Consistency = ItemStore.SoilTypes(soilType).Consistency
-            SoilData.Stratigraphies(period).Layers(row).Grading = ItemStore.SoilTypes(soilType).Grading
-            SoilData.Stratigraphies(period).Layers(row).Description = ItemStore.SoilTypes(soilType).Label & StringTable.erp(70136) & ItemStore.SoilTypes(soilType).GravelPercent & StringTable.erp(70136) & ItemStore.SoilTypes(soilType).SandPercent & StringTable.erp(70136) & ItemStore.SoilTypes(soilType).FinesPercent & StringTable.erp(70136) & ItemStore.SoilTypes(soilType).ColorName & StringTable.erp(70136) & ItemStore.SoilTypes(soilType).Notes
+            SoilData.Stratigraphies(period).Layers(row).dkq = ItemStore.tu(soilType).tw
+            SoilData.Stratigraphies(period).Layers(row).dlb = ItemStore.tu(soilType).ua
+            SoilData.Stratigraphies(period).Layers(row).dkp = ItemStore.tu(soilType).un
+            SoilData.Stratigraphies(period).Layers(row).dkz = ItemStore.tu(soilType).ui
+            SoilData.Stratigraphies(period).Layers(row).dlg = ItemStore.tu(soilType).uj
+            SoilData.Stratigraphies(period).Layers(row).Description = ItemStore.tu(soilType).Ocr & StringTable.erp(70136) & ItemStore.tu(soilType).us & StringTable.erp(70136) & ItemStore.tu(soilType).Ipl & StringTable.erp(70136) & ItemStore.tu(soilType).uu & StringTable.erp(70136) & ItemStore.tu(soilType).Cc & StringTable.erp(70136) & ItemStore.tu(soilType).vb
             If ProjectState.UserUnit = ProjectState.UnitUserE.S_TECNICO Then
                 ' For S_TECNICO, unit weights are multiplied by 101.9716 and the other values by
                 ' 0.01019716, then rounded to 2 decimals; 18 becomes 1835.49.
-                grid(row, 4) = Math.Round(ItemStore.SoilTypes(soilType).UnitWeight * 101.9716, 2)
-                grid(row, 5) = Math.Round(ItemStore.SoilTypes(soilType).SaturatedUnitWeight * 101.9716, 2)
-                grid(row, 7) = Math.Round(ItemStore.SoilTypes(soilType).Cohesion * 0.01019716, 2)
-                grid(row, 8) = Math.Round(ItemStore.SoilTypes(soilType).UndrainedCohesion * 0.01019716, 2)
-                grid(row, 9) = Math.Round(ItemStore.SoilTypes(soilType).ElasticModulus * 0.01019716, 2)
-                grid(row, 10) = Math.Round(ItemStore.SoilTypes(soilType).OedometricModulus * 0.01019716, 2)
+                grid(row, 4) = Math.Round(ItemStore.tu(soilType).ub * 101.9716, 2)
+                grid(row, 5) = Math.Round(ItemStore.tu(soilType).uc * 101.9716, 2)
+                grid(row, 7) = Math.Round(ItemStore.tu(soilType).ue * 0.01019716, 2)
+                grid(row, 8) = Math.Round(ItemStore.tu(soilType).uf * 0.01019716, 2)
+                grid(row, 9) = Math.Round(ItemStore.tu(soilType).ug * 0.01019716, 2)
+                grid(row, 10) = Math.Round(ItemStore.tu(soilType).uh * 0.01019716, 2)
             ElseIf ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits Then
-                grid(row, 4) = Math.Round(ItemStore.SoilTypes(soilType).UnitWeight, 2)
-                grid(row, 5) = Math.Round(ItemStore.SoilTypes(soilType).SaturatedUnitWeight, 2)
-                grid(row, 7) = Math.Round(ItemStore.SoilTypes(soilType).Cohesion, 2)
-                grid(row, 8) = Math.Round(ItemStore.SoilTypes(soilType).UndrainedCohesion, 2)
-                grid(row, 9) = Math.Round(ItemStore.SoilTypes(soilType).ElasticModulus, 2)
-                grid(row, 10) = Math.Round(ItemStore.SoilTypes(soilType).OedometricModulus, 2)
+                grid(row, 4) = Math.Round(ItemStore.tu(soilType).ub, 2)
+                grid(row, 5) = Math.Round(ItemStore.tu(soilType).uc, 2)
+                grid(row, 7) = Math.Round(ItemStore.tu(soilType).ue, 2)
+                grid(row, 8) = Math.Round(ItemStore.tu(soilType).uf, 2)
+                grid(row, 9) = Math.Round(ItemStore.tu(soilType).ug, 2)
+                grid(row, 10) = Math.Round(ItemStore.tu(soilType).uh, 2)
             End If
             ' The friction angle is written in every unit system and is not rounded; columns 4, 5
             ' and 7 to 10 are left as they were for any other unit system.
-            grid(row, 6) = ItemStore.SoilTypes(soilType).FrictionAngle
+            grid(row, 6) = ItemStore.tu(soilType).ud
             ' A texture that exists goes on a white background; otherwise the row gets a random
             ' colour and no texture.
-            If IO.File.Exists(ItemStore.SoilTypes(soilType).TexturePath) Then
-                grid(row, 13) = ItemStore.SoilTypes(soilType).TextureName
-                grid(row, 14) = ItemStore.SoilTypes(soilType).TexturePath
-                GridHelpers.Flex_Set_RetinoColore(grid, row, 12, Color.White, ItemStore.SoilTypes(soilType).TexturePath)
+            If IO.File.Exists(ItemStore.tu(soilType).uq) Then
+                grid(row, 13) = ItemStore.tu(soilType).ty
+                grid(row, 14) = ItemStore.tu(soilType).uq
+                GridHelpers.Flex_Set_RetinoColore(grid, row, 12, Color.White, ItemStore.tu(soilType).uq)
             Else
                 GridHelpers.Flex_Set_RetinoColore(grid, row, 12, AppUtilities.RandomColor, "")
             End If
@@ -268,11 +268,11 @@ Partial Friend Class StratigraphyForm
 
             ' The modulus headers are rebuilt after every edit so that they always show the
             ' current unit.
-            Grid2(0, 9) = StringTable.erp(73371) & ProjectState.UnitConversions(ProjectState.UserUnit).ModulusUnit & StringTable.erp(73349)
-            Grid2(0, 10) = StringTable.erp(73395) & ProjectState.UnitConversions(ProjectState.UserUnit).ModulusUnit & StringTable.erp(73349)
+            Grid2(0, 9) = StringTable.erp(73371) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.erp(73349)
+            Grid2(0, 10) = StringTable.erp(73395) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.erp(73349)
         Catch ex As Exception
             ' Errors are shown on the main form's status label and not raised again.
-            My.Forms.FoundationForm.StatusLabel.Text = ex.Message
+            My.Forms.MDIForm1.TextBox3.Text = ex.Message
         End Try
 
     End Sub
@@ -341,7 +341,7 @@ Partial Friend Class StratigraphyForm
         GridHelpers.Flex_Set_RetinoColore(Grid2, Grid2.RowSel, 13, s, Grid2(Grid2.Row, 15))
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles GeologLink.LinkClicked
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles HelpLink.LinkClicked
         Dim path As String = GetSetting("LOADCAP", "GEOlog", "Path", "")
         If IO.File.Exists(path) Then
             ' UseShellExecute lets the shell open the configured path; the link does nothing if
@@ -353,7 +353,7 @@ Partial Friend Class StratigraphyForm
     Private Sub fg2_Click(sender As Object, e As EventArgs) Handles Grid2.Click
     End Sub
 
-    Private Sub MainMenu1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MainMenu.ItemClicked
+    Private Sub MainMenu1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MainMenuStrip.ItemClicked
 
     End Sub
 

@@ -20,10 +20,10 @@ Inherits System.Windows.Forms.Form
     Private Sub Check1_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EnableCheckBox.CheckStateChanged
         If Me.EnableCheckBox.CheckState = System.Windows.Forms.CheckState.Checked Then
             Me.ValueTextBox.Enabled = True
-            FoundationAnalysis.Project.bwv = 1
+            FoundationAnalysis.Project.CalcMethod = 1
         Else
             Me.ValueTextBox.Enabled = False
-            FoundationAnalysis.Project.bwv = 0
+            FoundationAnalysis.Project.CalcMethod = 0
         End If
     End Sub
     Private Sub Command1_Click()
@@ -368,19 +368,19 @@ Inherits System.Windows.Forms.Form
             ReDim Preserve SoilData.Layer(NLayer)
             ' Type is divided by 100, so 250 becomes 2.5. The weights are scaled by 0.00980665, so
             ' 1800 becomes about 17.652.
-            SoilData.Layer(NLayer).dky = Type / 100
-            SoilData.Layer(NLayer).dkt = Peso * 0.00980665
-            SoilData.Layer(NLayer).dku = gam * 0.00980665
-            SoilData.Layer(NLayer).dks = Delphi
+            SoilData.Layer(NLayer).Thickness = Type / 100
+            SoilData.Layer(NLayer).UnitWeight = Peso * 0.00980665
+            SoilData.Layer(NLayer).SaturatedUnitWeight = gam * 0.00980665
+            SoilData.Layer(NLayer).FrictionAngle = Delphi
             ' With bxp = 1 the c field feeds dkv. Otherwise the coefficiente field does, and the
             ' unused one is ignored.
             If FoundationAnalysis.Project.bxp = 1 Then
-                SoilData.Layer(NLayer).dkv = c * 98.0665
+                SoilData.Layer(NLayer).Cohesion = c * 98.0665
             Else
-                SoilData.Layer(NLayer).dkv = coefficiente * 98.0665
+                SoilData.Layer(NLayer).Cohesion = coefficiente * 98.0665
             End If
 
-            SoilData.Layer(NLayer).e = k * 98.0665
+            SoilData.Layer(NLayer).ElasticModulus = k * 98.0665
             SoilData.Layer(NLayer).dko = gamsat * 98.0665
             SoilData.Layer(NLayer).dla = tpe
             SoilData.Layer(NLayer).dkr = ft
@@ -406,14 +406,14 @@ Inherits System.Windows.Forms.Form
                         ' Values are stored in base units and divided by the UnitConversions
                         ' factors for display. CmdOk_Click multiplies by the same factors (ddc,
                         ' dcs, dcu), so each pair must stay inverse.
-                        Case 3 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).dky / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(47911))
-                        Case 4 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).dkt / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(47911))
-                        Case 5 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).dku / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(47911))
-                        Case 6 : .Item(Rig, riga) = SoilData.Layer(Rig).dks
-                        Case 7 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).dkv / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(47911))
-                        Case 8 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).e / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(47911))
-                        Case 9 : .Item(Rig, riga) = SoilData.Layer(Rig).dlf
-                        Case 10 : .Item(Rig, riga) = SoilData.Layer(Rig).dli
+                        Case 3 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(47911))
+                        Case 4 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(47911))
+                        Case 5 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(47911))
+                        Case 6 : .Item(Rig, riga) = SoilData.Layer(Rig).FrictionAngle
+                        Case 7 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(47911))
+                        Case 8 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(47911))
+                        Case 9 : .Item(Rig, riga) = SoilData.Layer(Rig).AdhesionFactor
+                        Case 10 : .Item(Rig, riga) = SoilData.Layer(Rig).PoissonRatio
                         Case 11 : Grid.Col = riga : Grid.Row = Rig
 
                             ' A texture path in dla takes precedence over the plain colour. A dkr
@@ -436,7 +436,7 @@ Inherits System.Windows.Forms.Form
         End With
 
         ' Setting CheckState raises CheckStateChanged, which writes the same 1 or 0 back to bwv.
-        If FoundationAnalysis.Project.bwv = 1 Then
+        If FoundationAnalysis.Project.CalcMethod = 1 Then
             Me.ValueTextBox.Enabled = True
             Me.EnableCheckBox.CheckState = System.Windows.Forms.CheckState.Checked
         Else
@@ -494,21 +494,21 @@ Inherits System.Windows.Forms.Form
 
                     Select Case Colonna
                         Case 3
-                            SoilData.Layer(Rig).dky = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                            SoilData.Layer(Rig).Thickness = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
                         Case 4
-                            SoilData.Layer(Rig).dkt = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                            SoilData.Layer(Rig).UnitWeight = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
                         Case 5
-                            SoilData.Layer(Rig).dku = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                            SoilData.Layer(Rig).SaturatedUnitWeight = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
                         Case 6
-                            SoilData.Layer(Rig).dks = ValR(Grid.Item(Rig, Colonna))
+                            SoilData.Layer(Rig).FrictionAngle = ValR(Grid.Item(Rig, Colonna))
                         Case 7
-                            SoilData.Layer(Rig).dkv = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                            SoilData.Layer(Rig).Cohesion = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                         Case 8
-                            SoilData.Layer(Rig).e = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                            SoilData.Layer(Rig).ElasticModulus = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                         Case 9
-                            SoilData.Layer(Rig).dlf = ValR(Grid.Item(Rig, Colonna))
+                            SoilData.Layer(Rig).AdhesionFactor = ValR(Grid.Item(Rig, Colonna))
                         Case 10
-                            SoilData.Layer(Rig).dli = ValR(Grid.Item(Rig, Colonna))
+                            SoilData.Layer(Rig).PoissonRatio = ValR(Grid.Item(Rig, Colonna))
                         Case 11
                             .Row = Rig : .Col = Colonna
                             ' A non-empty column 13 means the row uses a texture file. Otherwise
@@ -533,19 +533,19 @@ Inherits System.Windows.Forms.Form
         FoundationAnalysis.UseCohesion = False
         FoundationAnalysis.UseFriction = False
 
-        Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.bwm, FoundationAnalysis.Profile.bwk)
+        Call FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
 
         ' Elevations run downward from bwm(2). Each layer's label point sits mid-thickness: with a
         ' top of 10 and thicknesses 2 and 3, layer 1 gets Y = 9 and layer 2 gets Y = 6.5. Every
         ' layer shares the X taken from bwl(bwk).
-        Spr1 = FoundationAnalysis.Profile.bwm(2)
+        Spr1 = FoundationAnalysis.Profile.YCoordinates(2)
 
         ReDim ProjectState.PointCoords(FoundationAnalysis.LayerCount)
 
         For Rig = 1 To FoundationAnalysis.LayerCount
-            Spr1 = Spr1 - SoilData.Layer(Rig).dky
-            ProjectState.PointCoords(Rig).X = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.bwk)
-            ProjectState.PointCoords(Rig).Y = Spr1 + SoilData.Layer(Rig).dky * 0.5
+            Spr1 = Spr1 - SoilData.Layer(Rig).Thickness
+            ProjectState.PointCoords(Rig).X = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
+            ProjectState.PointCoords(Rig).Y = Spr1 + SoilData.Layer(Rig).Thickness * 0.5
         Next Rig
 
         Call My.Forms.CanvasRefresher.Canvas_Paint_Refresh()

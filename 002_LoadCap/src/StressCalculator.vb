@@ -42,18 +42,18 @@ Module StressCalculator
         ' Unset margins are defaulted and written back for later calls. For example, B = 2 gives
         ' ddp = 2 and ddq = 10.
         If (ProjectState.GeneralParams.ddp <= 0) Then ProjectState.GeneralParams.ddp = FoundationAnalysis.Project.B
-        If (ProjectState.GeneralParams.ddq <= 0) Then ProjectState.GeneralParams.ddq = 5 * FoundationAnalysis.Project.B
+        If (ProjectState.GeneralParams.Steps <= 0) Then ProjectState.GeneralParams.Steps = 5 * FoundationAnalysis.Project.B
 
         ' Steps are held at 0.1 or more to bound the point count. With ddq = 10 and dds = 0.1
         ' there are about 100 depth rows.
-        If (ProjectState.GeneralParams.ddr <= 0.1) Then ProjectState.GeneralParams.ddr = 0.1
-        If (ProjectState.GeneralParams.dds <= 0.1) Then ProjectState.GeneralParams.dds = 0.1
-        stepp = ProjectState.GeneralParams.ddr 'DeltaB
-        stepz = ProjectState.GeneralParams.dds 'DeltaZ
+        If (ProjectState.GeneralParams.Ratio <= 0.1) Then ProjectState.GeneralParams.Ratio = 0.1
+        If (ProjectState.GeneralParams.Damping <= 0.1) Then ProjectState.GeneralParams.Damping = 0.1
+        stepp = ProjectState.GeneralParams.Ratio 'DeltaB
+        stepz = ProjectState.GeneralParams.Damping 'DeltaZ
 
         ' Depth starts at 0.05, so no grid row lies on the loaded surface.
         Zmin = 0.05F
-        Zmax = ProjectState.GeneralParams.ddq 'zmax
+        Zmax = ProjectState.GeneralParams.Steps 'zmax
         ' For example, with xPuntoCarico = 0, ddp = 2, B = 2 and bwn = 0 the range is -2 to 4.
         ' With bwn = 0.5 it is -2.5 to 5.
         PuntoDistanzaMin = xPuntoCarico - ProjectState.GeneralParams.ddp - FoundationAnalysis.Parameters.bwn
@@ -70,7 +70,7 @@ Module StressCalculator
             ' PzStrato returns 0 outside all layers. Gsoil then keeps the previous row's value, or
             ' 0 before any layer is found.
             KPcorrente = PzStrato(FoundationAnalysis.LayerCount, z + FoundationAnalysis.Project.D)
-            If (KPcorrente > 0) Then Gsoil = SoilData.Layer(KPcorrente).dli
+            If (KPcorrente > 0) Then Gsoil = SoilData.Layer(KPcorrente).PoissonRatio
             For y = PuntoDistanzaMin To PuntoDistanzaMax Step stepp
                 i = UBound(ProjectState.Points) + 1
                 ReDim Preserve ProjectState.Points(i)
@@ -97,7 +97,7 @@ Module StressCalculator
                 For z = Zmin To Zmax Step stepz
                     KPcorrente = PzStrato(FoundationAnalysis.LayerCount, z + FoundationAnalysis.Project.D)
                     If (KPcorrente > 0) Then
-                        Gsoil = SoilData.Layer(KPcorrente).dli
+                        Gsoil = SoilData.Layer(KPcorrente).PoissonRatio
                     End If
                     For y = PuntoDistanzaMin To PuntoDistanzaMax Step stepp
                         i = i + 1
@@ -119,7 +119,7 @@ Module StressCalculator
                 For z = Zmin To Zmax Step stepz
                     KPcorrente = PzStrato(FoundationAnalysis.LayerCount, z + FoundationAnalysis.Project.D)
                     If (KPcorrente > 0) Then
-                        Gsoil = SoilData.Layer(KPcorrente).dli
+                        Gsoil = SoilData.Layer(KPcorrente).PoissonRatio
                     End If
                     For y = PuntoDistanzaMin To PuntoDistanzaMax Step stepp
                         i = i + 1
@@ -158,7 +158,7 @@ Tensioni_B_err:
         Strato = 0
         For i = 1 To NumStrati
             Ztop(i) = Zbot(i - 1)
-            Zbot(i) = Ztop(i) + SoilData.Layer(i).dky
+            Zbot(i) = Ztop(i) + SoilData.Layer(i).Thickness
             If Profondita > Ztop(i) And Profondita <= Zbot(i) Then
                 Strato = i
                 Exit For
@@ -188,7 +188,7 @@ Tensioni_B_err:
         VisualLx = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
 
         K0 = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        K1 = FoundationAnalysis.Profile.bwm(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        K1 = FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         ' Both branches narrow the width by 2|Z0|. With VisualBx = 3 and Z0 = -0.5, the width is 2
         ' at K0 + 1. At goes in as ni and p as alfa.
         If (Z0 < 0) Then

@@ -37,7 +37,7 @@ Partial Class TensionForm
         Dim Rp As Single
 
         Rp = 1
-        Dmed = ProjectState.GeneralParams.AppliedLoad
+        Dmed = ProjectState.GeneralParams.TotalLoad
         ' The depth limit uses Project.B, not the B argument.
         limite = 2 * FoundationAnalysis.Project.B
         If limite < 7 Then limite = 7 'lunghezza minima del grafico
@@ -63,11 +63,11 @@ Partial Class TensionForm
             Xx = StressCalculator.PzStrato(FoundationAnalysis.LayerCount, Depth + FoundationAnalysis.Project.D)
             ' When no layer is found, Tension1 keeps the previous layer's Gamma.
             If Xx > 0 Then
-                Tension1 = SoilData.Layers(Xx).Gamma
+                Tension1 = SoilData.Layer(Xx).PoissonRatio
             End If
 
             If Depth > 0 Then
-                N = ProjectState.FootingStress.ComputeInfluenceValue(io, Ay, Depth, FoundationAnalysis.Project.IntEuler, Tension1)
+                N = ProjectState.FootingStress.ComputeInfluenceValue(io, Ay, Depth, FoundationAnalysis.Project.bxu, Tension1)
             End If
             IncY = Rp * N * Dmed
 
@@ -174,17 +174,17 @@ Partial Class TensionForm
 
         ' This writes back to the shared project state, so a zero load stays 10 after this window
         ' closes.
-        If ProjectState.GeneralParams.AppliedLoad = 0 Then
-            ProjectState.GeneralParams.AppliedLoad = 10
+        If ProjectState.GeneralParams.TotalLoad = 0 Then
+            ProjectState.GeneralParams.TotalLoad = 10
         End If
         Dim labelx As String
         Dim k, Iq, Ip As Short
         'intervallo di integrazione
-        Select Case FoundationAnalysis.Project.IntEuler
+        Select Case FoundationAnalysis.Project.bxu
             Case 1 : labelx = "m"
             Case 2 : labelx = "Cm"
             ' Any other IntEuler value is reset to 1 in the project as well.
-            Case Else : FoundationAnalysis.Project.IntEuler = 1 : labelx = "m"
+            Case Else : FoundationAnalysis.Project.bxu = 1 : labelx = "m"
         End Select
         GraphTension(FoundationAnalysis.Project.B, FoundationAnalysis.Project.L, FoundationAnalysis.Eccentricity.Qsicc, 0.5, True, mTensione)
 
@@ -200,10 +200,10 @@ Partial Class TensionForm
         End If
 
         For Ip = 1 To k
-            pntBack(Ip, 1) = mTensione(Ip).Tension / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            pntBack(Ip, 1) = mTensione(Ip).Tension / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             ' Depth is negated so the chart draws it downward, then converted to the user's length
             ' unit.
-            pntBack(Ip, 2) = -mTensione(Ip).Position * Iq / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            pntBack(Ip, 2) = -mTensione(Ip).Position * Iq / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         Next Ip
         ' GraphTension fills from index 1 and leaves row 0 at zero, so row 0 copies row 1;
         ' otherwise the plotted area would start at the origin, as AddSeries reads every row from
@@ -211,7 +211,7 @@ Partial Class TensionForm
         pntBack(0, 1) = pntBack(1, 1)
         pntBack(0, 2) = pntBack(1, 2)
 
-        TitoloGlobale = Space(6) & HelpModule.LookupTranslation(616, "") & " " & labelx & " " & HelpModule.LookupTranslation(762, "su") & " " & ProjectState.GeneralParams.AppliedLoad / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor & " " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        TitoloGlobale = Space(6) & HelpModule.LookupTranslation(616, "") & " " & labelx & " " & HelpModule.LookupTranslation(762, "su") & " " & ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcu & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
 
         FlexChart.Series.Clear()
         FlexChart.ChartType = C1.Chart.ChartType.Area
@@ -222,8 +222,8 @@ Partial Class TensionForm
         'Configure axis X
         FlexChart.AxisX.Min = 0.01
         FlexChart.Header.Content = TitoloGlobale
-        FlexChart.AxisX.Title = "Pressione " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & "760_2"
-        FlexChart.AxisY.Title = "Profondità " & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & "760_2"
+        FlexChart.AxisX.Title = "Pressione " & ProjectState.UnitConversions(ProjectState.UserUnit).dct & "760_2"
+        FlexChart.AxisY.Title = "Profondità " & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & "760_2"
         FlexChart.ToolTip.Content = "823"
 
         Call ChartHelpers.CorreggiDesign(FlexChart)

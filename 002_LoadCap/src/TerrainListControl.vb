@@ -72,24 +72,24 @@ Partial Friend Class TerrainListControl
                     With SoilData.Layer(Indice)
                         .dkq = ItemStore.tu(z).tw
                         .dlb = ItemStore.tu(z).ua
-                        .dkt = ItemStore.tu(z).ub
-                        .dku = ItemStore.tu(z).uc
-                        .dks = ItemStore.tu(z).ud
-                        .dkv = ItemStore.tu(z).ue
-                        .dkw = ItemStore.tu(z).uf
-                        .e = ItemStore.tu(z).ug
+                        .UnitWeight = ItemStore.tu(z).ub
+                        .SaturatedUnitWeight = ItemStore.tu(z).uc
+                        .FrictionAngle = ItemStore.tu(z).ud
+                        .Cohesion = ItemStore.tu(z).ue
+                        .UndrainedCohesion = ItemStore.tu(z).uf
+                        .ElasticModulus = ItemStore.tu(z).ug
                         .dko = ItemStore.tu(z).uh
-                        .dli = ItemStore.tu(z).ul
+                        .PoissonRatio = ItemStore.tu(z).ul
                         .dkr = ItemStore.tu(z).ur
                         .dkp = ItemStore.tu(z).un
                         .dla = ItemStore.tu(z).uq
                         ' Divided by 100, so 35 is stored as 0.35.
-                        .dlf = ItemStore.tu(z).um / 100
+                        .AdhesionFactor = ItemStore.tu(z).um / 100
                         .dkz = ItemStore.tu(z).ui
                         .dlg = ItemStore.tu(z).uj
                         .dlh = ItemStore.tu(z).up
                         ' Six fields tab-joined in the order vc, us, ut, uu, va, vb.
-                        .dlj = ItemStore.tu(z).vc + vbTab + CStr(ItemStore.tu(z).us) + vbTab + CStr(ItemStore.tu(z).ut) + vbTab + CStr(ItemStore.tu(z).uu) + vbTab + ItemStore.tu(z).va + vbTab + ItemStore.tu(z).vb
+                        .Description = ItemStore.tu(z).Ocr + vbTab + CStr(ItemStore.tu(z).us) + vbTab + CStr(ItemStore.tu(z).Ipl) + vbTab + CStr(ItemStore.tu(z).uu) + vbTab + ItemStore.tu(z).Cc + vbTab + ItemStore.tu(z).vb
                         .dle = ItemStore.tu(z).uo
 
                     End With

@@ -104,7 +104,7 @@ Partial Public Class USC_PREFER
         End If
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles gnf.LinkClicked
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles InfoLink.LinkClicked
         If File.Exists(Me.TextBox1.Text) Then
             Dim processo As String = Me.TextBox1.Text
             Process.Start(New ProcessStartInfo(processo) With {.UseShellExecute = True})

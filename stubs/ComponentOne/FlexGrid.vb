@@ -180,14 +180,14 @@ Namespace C1.Win.FlexGrid
             End Set
         End Property
 
-        ''' <summary>The cursor's row (-1 for none). Setting it also sets RowSel and brings the row into view.</summary>
+        ''' <summary>The cursor's row (-1 for none). Setting it also sets RowSel; it does not scroll (Select does).</summary>
         <Browsable(False)>
         Public Property Row As Integer
             Get
                 Return _row
             End Get
             Set(value As Integer)
-                [Select](value, _col)
+                SetCursor(value, _col, value, _col, False)
             End Set
         End Property
 
@@ -197,7 +197,7 @@ Namespace C1.Win.FlexGrid
                 Return _col
             End Get
             Set(value As Integer)
-                [Select](_row, value)
+                SetCursor(_row, value, _row, value, False)
             End Set
         End Property
 
@@ -394,17 +394,23 @@ Namespace C1.Win.FlexGrid
         End Sub
 
         Public Overloads Sub [Select](row As Integer, col As Integer, rowSel As Integer, colSel As Integer)
-            CheckIndex(row, col, True)
-            CheckIndex(rowSel, colSel, True)
-            If _editor IsNot Nothing AndAlso (row <> _editRow OrElse col <> _editCol) Then EndEdit(True)
-            _row = row : _col = col : _rowSel = rowSel : _colSel = colSel
-            ShowCell(rowSel, colSel)
-            ShowCell(row, col)
-            Invalidate()
+            SetCursor(row, col, rowSel, colSel, True)
         End Sub
 
         Public Overloads Sub [Select](range As CellRange)
             [Select](range.r1, range.c1, range.r2, range.c2)
+        End Sub
+
+        Private Sub SetCursor(row As Integer, col As Integer, rowSel As Integer, colSel As Integer, show As Boolean)
+            CheckIndex(row, col, True)
+            CheckIndex(rowSel, colSel, True)
+            If _editor IsNot Nothing AndAlso (row <> _editRow OrElse col <> _editCol) Then EndEdit(True)
+            _row = row : _col = col : _rowSel = rowSel : _colSel = colSel
+            If show Then
+                ShowCell(rowSel, colSel)
+                ShowCell(row, col)
+            End If
+            Invalidate()
         End Sub
 
         ''' <summary>Copies the selection's text to the clipboard and empties its cells.</summary>
@@ -902,8 +908,10 @@ Namespace C1.Win.FlexGrid
             End If
             If cell IsNot Nothing AndAlso cell.Check <> CheckEnum.None Then
                 Dim box As New Rectangle(content.X, content.Y + (content.Height - 13) \ 2, 13, 13)
-                Dim ticked As Boolean = cell.Check = CheckEnum.Checked OrElse cell.Check = CheckEnum.TSChecked
-                ControlPaint.DrawCheckBox(g, box, If(ticked, ButtonState.Checked, ButtonState.Normal) Or ButtonState.Flat)
+                Dim state As ButtonState = ButtonState.Flat
+                If cell.Check = CheckEnum.Checked OrElse cell.Check = CheckEnum.TSChecked Then state = state Or ButtonState.Checked
+                If cell.Check = CheckEnum.Grayed OrElse cell.Check = CheckEnum.TSGrayed Then state = state Or ButtonState.Checked Or ButtonState.Inactive
+                ControlPaint.DrawCheckBox(g, box, state)
                 content.X += 16 : content.Width -= 16
             End If
             If cell IsNot Nothing AndAlso cell.Image IsNot Nothing AndAlso content.Height > 0 Then
@@ -987,7 +995,7 @@ Namespace C1.Win.FlexGrid
                     _selecting = True
                     Dim check As CheckEnum = GetCellCheck(r, c)
                     If check <> CheckEnum.None AndAlso AllowEditing Then
-                        SetCellCheck(r, c, If(check = CheckEnum.Checked OrElse check = CheckEnum.TSChecked, CheckEnum.Unchecked, CheckEnum.Checked))
+                        SetCellCheck(r, c, NextCheck(check))
                         RaiseEvent AfterEdit(Me, New RowColEventArgs(r, c))
                     ElseIf onButton AndAlso ButtonKind(c) = 2 Then
                         RaiseEvent CellButtonClick(Me, New RowColEventArgs(r, c))
@@ -1002,6 +1010,17 @@ Namespace C1.Win.FlexGrid
             End If
             MyBase.OnMouseDown(e)
         End Sub
+
+        ''' <summary>A click cycles Checked/Unchecked, and TSChecked, TSGrayed, TSUnchecked.</summary>
+        Private Shared Function NextCheck(check As CheckEnum) As CheckEnum
+            Select Case check
+                Case CheckEnum.Checked : Return CheckEnum.Unchecked
+                Case CheckEnum.TSChecked : Return CheckEnum.TSGrayed
+                Case CheckEnum.TSGrayed : Return CheckEnum.TSUnchecked
+                Case CheckEnum.TSUnchecked : Return CheckEnum.TSChecked
+                Case Else : Return CheckEnum.Checked
+            End Select
+        End Function
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             Dim r, c As Integer

@@ -48,6 +48,7 @@ Namespace C1.Win.FlexGrid
         TSChecked = 3
         TSUnchecked = 4
         TSGrayed = 5
+        Grayed = 6
     End Enum
 
     Public Enum DropModeEnum
