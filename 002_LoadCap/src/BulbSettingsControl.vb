@@ -216,7 +216,7 @@ Friend Class BulbSettingsControl
 		' 3D starts disabled and is enabled after the first computation.
 		Btn3D.Enabled = True
 
-		My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+		My.Forms.DrawingForm.Canvas_Paint_Refresh()
 
 	End Sub
 
@@ -226,7 +226,7 @@ Friend Class BulbSettingsControl
 	End Sub
 
 	Private Sub Push3D_Click(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Btn3D.Click
-		My.Forms.CanvasRefresher.DrawingView.View3D(DrawingHelper.ViewCommand.Isometric)
+		My.Forms.DrawingForm.Engine.View3D(DrawingHelper.ViewCommand.Isometric)
 	End Sub
 
 	Private Sub ChKBulbiTensione_CheckedChanged(ByVal a As System.Object, ByVal b As System.EventArgs) Handles ChkBulbVoltage.CheckedChanged
@@ -234,8 +234,8 @@ Friend Class BulbSettingsControl
 	End Sub
 
 	Private Sub Push2D_Click(ByVal a As System.Object, ByVal b As System.EventArgs) Handles Btn2D.Click
-		My.Forms.CanvasRefresher.DrawingView.View3D(DrawingHelper.ViewCommand.Top)
+		My.Forms.DrawingForm.Engine.View3D(DrawingHelper.ViewCommand.Top)
 		' After switching to the top view, the drawing is zoomed to fit.
-		My.Forms.CanvasRefresher.DrawingView.View3D(DrawingHelper.ViewCommand.ZoomExtents)
+		My.Forms.DrawingForm.Engine.View3D(DrawingHelper.ViewCommand.ZoomExtents)
 	End Sub
 End Class

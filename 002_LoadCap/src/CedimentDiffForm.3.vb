@@ -283,16 +283,16 @@ Partial Friend Class CedimentDiffForm
             If UBound(KAree) = 2 Or UBound(KAree) = 3 Or UBound(KAree) = 4 Then
                 MeshGeometry.CurrentState.Aree(n).FrictionAngle = AppUtilities.ValR(KAree(0))
                 MeshGeometry.CurrentState.Aree(n).Depth = AppUtilities.ValR(KAree(1))
-                MeshGeometry.CurrentState.Aree(n).Piano = AppUtilities.ValR(KAree(2))
+                MeshGeometry.CurrentState.Aree(n).Altezza = AppUtilities.ValR(KAree(2))
             ElseIf UBound(KAree) = 1 Then
                 MeshGeometry.CurrentState.Aree(n).FrictionAngle = AppUtilities.ValR(KAree(0))
                 MeshGeometry.CurrentState.Aree(n).Depth = AppUtilities.ValR(KAree(1))
             End If
 
             MeshGeometry.CurrentState.Aree(n).Modulus = GridHelpers.Flex_Get_Colore(AreeGrid, n, 4).ToArgb
-            MeshGeometry.CurrentState.Aree(n).SinSez = Val(AreeGrid(n, 5))
+            MeshGeometry.CurrentState.Aree(n).StratigraphyIndex = Val(AreeGrid(n, 5))
             ' A blank or non-positive section reads as 0 through Val and becomes 1.
-            If MeshGeometry.CurrentState.Aree(n).SinSez <= 0 Then MeshGeometry.CurrentState.Aree(n).SinSez = 1
+            If MeshGeometry.CurrentState.Aree(n).StratigraphyIndex <= 0 Then MeshGeometry.CurrentState.Aree(n).StratigraphyIndex = 1
         Next
     End Sub
 

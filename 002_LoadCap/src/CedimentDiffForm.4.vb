@@ -82,23 +82,23 @@ Partial Friend Class CedimentDiffForm
 
         ComputeProgressBar2.Value = 10
 
-        For i = 1 To UBound(MeshGeometry.CurrentState.OtherLayers, 1)
-            ReDim Preserve MeshGeometry.CurrentState.OtherLayers(i).ExtraValues(3)
-            Dim Xsx As Object = MeshGeometry.CurrentState.OtherLayers(i).UnitWeight
-            Dim Ysx As Object = MeshGeometry.CurrentState.OtherLayers(i).SaturatedUnitWeight
+        For i = 1 To UBound(MeshGeometry.CurrentState.Impronte, 1)
+            ReDim Preserve MeshGeometry.CurrentState.Impronte(i).ExtraValues(3)
+            Dim Xsx As Object = MeshGeometry.CurrentState.Impronte(i).UnitWeight
+            Dim Ysx As Object = MeshGeometry.CurrentState.Impronte(i).SaturatedUnitWeight
 
             ' Footprint centre: start coordinate plus half of the extent in each direction.
             ' ExtraValues(1..3) keep the centre and the settlement computed there.
-            Xcent = MeshGeometry.CurrentState.OtherLayers(i).UnitWeight + MeshGeometry.CurrentState.OtherLayers(i).FrictionAngle * 0.5
-            Ycent = MeshGeometry.CurrentState.OtherLayers(i).SaturatedUnitWeight + MeshGeometry.CurrentState.OtherLayers(i).Depth * 0.5
-            MeshGeometry.CurrentState.OtherLayers(i).ExtraValues(1) = Xcent
-            MeshGeometry.CurrentState.OtherLayers(i).ExtraValues(2) = Ycent
+            Xcent = MeshGeometry.CurrentState.Impronte(i).UnitWeight + MeshGeometry.CurrentState.Impronte(i).FrictionAngle * 0.5
+            Ycent = MeshGeometry.CurrentState.Impronte(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Impronte(i).Depth * 0.5
+            MeshGeometry.CurrentState.Impronte(i).ExtraValues(1) = Xcent
+            MeshGeometry.CurrentState.Impronte(i).ExtraValues(2) = Ycent
 
             'calcolo valori
-            MeshGeometry.CurrentState.OtherLayers(i).ExtraValues(3) = Cedimento_3d(Xcent, Ycent)
+            MeshGeometry.CurrentState.Impronte(i).ExtraValues(3) = Cedimento_3d(Xcent, Ycent)
 
-            Dim xdx As Object = MeshGeometry.CurrentState.OtherLayers(i).UnitWeight + MeshGeometry.CurrentState.OtherLayers(i).FrictionAngle
-            Dim Ydx As Object = MeshGeometry.CurrentState.OtherLayers(i).SaturatedUnitWeight + MeshGeometry.CurrentState.OtherLayers(i).Depth
+            Dim xdx As Object = MeshGeometry.CurrentState.Impronte(i).UnitWeight + MeshGeometry.CurrentState.Impronte(i).FrictionAngle
+            Dim Ydx As Object = MeshGeometry.CurrentState.Impronte(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Impronte(i).Depth
 
             If Xsx < xmineap Then
                 xmineap = Xsx
@@ -188,7 +188,7 @@ Partial Friend Class CedimentDiffForm
 
         ComputeProgressBar2.Value = 90
 
-        ProjectState.Triangulator.Triangoli(Me, MeshGeometry.CurrentState.Coordinates, MinZ, MaxZ, Z, MeshGeometry.CurrentState.Triangles, MeshGeometry.CurrentState.Curves, nomefilecoordinate, DormetoTriangulate.Delaunay.TipoInterpolazioneCurve.LINEARE, 0, StringTable.GetString(41230))
+        ProjectState.Triangulator.Triangoli(Me, MeshGeometry.CurrentState.Coordinates, MinZ, MaxZ, Z, MeshGeometry.CurrentState.Quota_Limiti, MeshGeometry.CurrentState.Curves, nomefilecoordinate, DormetoTriangulate.Delaunay.TipoInterpolazioneCurve.LINEARE, 0, StringTable.GetString(41230))
 
         ComputeProgressBar2.Value = 100
 
@@ -205,11 +205,11 @@ Partial Friend Class CedimentDiffForm
         Dim Zmedia As Single
         Dim Cedtoto As Single
 
-        For i = 1 To UBound(MeshGeometry.CurrentState.Layers, 1)
+        For i = 1 To UBound(MeshGeometry.CurrentState.Aree, 1)
             ' X uses an open lower bound and a closed upper bound, and Y the reverse, so a point
             ' on a shared edge is assigned to only one area. If no area contains the point,
             ' IndicePunto stays 0 and the stratigraphy of entry 0 is used.
-            If X <= MeshGeometry.CurrentState.Layers(i).UnitWeight + MeshGeometry.CurrentState.Layers(i).FrictionAngle And X > MeshGeometry.CurrentState.Layers(i).UnitWeight And Y >= MeshGeometry.CurrentState.Layers(i).SaturatedUnitWeight And Y < MeshGeometry.CurrentState.Layers(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Layers(i).Depth Then
+            If X <= MeshGeometry.CurrentState.Aree(i).UnitWeight + MeshGeometry.CurrentState.Aree(i).FrictionAngle And X > MeshGeometry.CurrentState.Aree(i).UnitWeight And Y >= MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight And Y < MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Aree(i).Depth Then
                 IndicePunto = i
                 Exit For
             End If
@@ -217,7 +217,7 @@ Partial Friend Class CedimentDiffForm
         ' The layer arrays below are rebuilt for every mesh point, because each point may lie
         ' under a different stratigraphy. Cedimento_Edometrico_XYZ reads them, so they must be
         ' filled before the loop at the end.
-        IndiceStrato = MeshGeometry.CurrentState.Layers(IndicePunto).StratigraphyIndex
+        IndiceStrato = MeshGeometry.CurrentState.Aree(IndicePunto).StratigraphyIndex
         _layerCount = SoilData.Stratigraphies(IndiceStrato).LayerCount
         ReDim _layerTopPressure(_layerCount)
         ReDim _layerBottomPressure(_layerCount)
@@ -377,10 +377,10 @@ Partial Friend Class CedimentDiffForm
         ' Only computed results are cleared. Areas, footprints and settings are kept.
         ReDim _gridValues(0, 0, 0)
 
-        ReDim MeshGeometry.CurrentState.Triangles(0)
+        ReDim MeshGeometry.CurrentState.Quota_Limiti(0)
         ReDim MeshGeometry.CurrentState.Curves(0)
         ReDim MeshGeometry.CurrentState.Curves(0)
-        ReDim MeshGeometry.CurrentState.Distances(0)
+        ReDim MeshGeometry.CurrentState.Fondo(0)
 
         Mnu2D_Click()
 
@@ -411,31 +411,31 @@ Partial Friend Class CedimentDiffForm
         ImpronteGrid.Item(0, 5) = HelpModule.LookupTranslation(885, "") + StringTable.GetString(44276) 'strato"
 
         ImpronteGrid.Cols(4).ComboList = StringTable.GetString(44284)
-        For i = 1 To UBound(MeshGeometry.CurrentState.OtherLayers, 1)
-            ImpronteGrid.Item(i, 1) = MeshGeometry.CurrentState.OtherLayers(i).SoilName
+        For i = 1 To UBound(MeshGeometry.CurrentState.Impronte, 1)
+            ImpronteGrid.Item(i, 1) = MeshGeometry.CurrentState.Impronte(i).SoilName
 
-            ImpronteGrid.Item(i, 2) = MeshGeometry.CurrentState.OtherLayers(i).UnitWeight & StringTable.GetString(44256) & MeshGeometry.CurrentState.OtherLayers(i).SaturatedUnitWeight & StringTable.GetString(44256) & MeshGeometry.CurrentState.OtherLayers(i).Cohesion
+            ImpronteGrid.Item(i, 2) = MeshGeometry.CurrentState.Impronte(i).UnitWeight & StringTable.GetString(44256) & MeshGeometry.CurrentState.Impronte(i).SaturatedUnitWeight & StringTable.GetString(44256) & MeshGeometry.CurrentState.Impronte(i).Cohesion
 
-            ImpronteGrid.Item(i, 3) = MeshGeometry.CurrentState.OtherLayers(i).FrictionAngle & StringTable.GetString(44256) & MeshGeometry.CurrentState.OtherLayers(i).Depth & StringTable.GetString(44256) & MeshGeometry.CurrentState.OtherLayers(i).Weight
+            ImpronteGrid.Item(i, 3) = MeshGeometry.CurrentState.Impronte(i).FrictionAngle & StringTable.GetString(44256) & MeshGeometry.CurrentState.Impronte(i).Depth & StringTable.GetString(44256) & MeshGeometry.CurrentState.Impronte(i).Altezza
 
             ' Same packed colour as for areas: full alpha is forced onto the stored RGB value.
-            GridHelpers.Flex_Set_RetinoColore(ImpronteGrid, i, 4, Color.FromArgb(MeshGeometry.CurrentState.OtherLayers(i).Modulus Or &HFF000000), "")
-            ImpronteGrid.Item(i, 5) = MeshGeometry.CurrentState.OtherLayers(i).Porosity
+            GridHelpers.Flex_Set_RetinoColore(ImpronteGrid, i, 4, Color.FromArgb(MeshGeometry.CurrentState.Impronte(i).Modulus Or &HFF000000), "")
+            ImpronteGrid.Item(i, 5) = MeshGeometry.CurrentState.Impronte(i).Porosity
         Next i
     End Sub
 
     Public Sub CreateNewProject()
         ' ReDim to 1 leaves one blank area and one blank footprint at index 1, so each grid shows
         ' a single empty row.
-        ReDim MeshGeometry.CurrentState.Layers(1)
+        ReDim MeshGeometry.CurrentState.Aree(1)
 
-        ReDim MeshGeometry.CurrentState.OtherLayers(1)
+        ReDim MeshGeometry.CurrentState.Impronte(1)
 
         ReDim _gridValues(0, 0, 0)
-        ReDim MeshGeometry.CurrentState.Triangles(0)
+        ReDim MeshGeometry.CurrentState.Quota_Limiti(0)
         ReDim MeshGeometry.CurrentState.Curves(0)
         ReDim MeshGeometry.CurrentState.Curves(0)
-        ReDim MeshGeometry.CurrentState.Distances(0)
+        ReDim MeshGeometry.CurrentState.Fondo(0)
 
         ' The ranges start at row 1 and column 1, so headers and fixed columns are not blanked.
         Dim rg As CellRange = AreeGrid.GetCellRange(1, 1, AreeGrid.Rows.Count - 1, AreeGrid.Cols.Count - 1)
@@ -485,19 +485,19 @@ Partial Friend Class CedimentDiffForm
 
         AreeGrid.Cols(5).DataMap = _areaMap
 
-        For I = 1 To UBound(MeshGeometry.CurrentState.Layers, 1)
+        For I = 1 To UBound(MeshGeometry.CurrentState.Aree, 1)
 
-            AreeGrid.Item(I, 1) = MeshGeometry.CurrentState.Layers(I).SoilName
-            AreeGrid.Item(I, 2) = MeshGeometry.CurrentState.Layers(I).UnitWeight & StringTable.GetString(44197) & MeshGeometry.CurrentState.Layers(I).SaturatedUnitWeight & StringTable.GetString(44197) & MeshGeometry.CurrentState.Layers(I).Cohesion
+            AreeGrid.Item(I, 1) = MeshGeometry.CurrentState.Aree(I).SoilName
+            AreeGrid.Item(I, 2) = MeshGeometry.CurrentState.Aree(I).UnitWeight & StringTable.GetString(44197) & MeshGeometry.CurrentState.Aree(I).SaturatedUnitWeight & StringTable.GetString(44197) & MeshGeometry.CurrentState.Aree(I).Cohesion
 
-            AreeGrid.Item(I, 3) = MeshGeometry.CurrentState.Layers(I).FrictionAngle & StringTable.GetString(44197) & MeshGeometry.CurrentState.Layers(I).Depth
+            AreeGrid.Item(I, 3) = MeshGeometry.CurrentState.Aree(I).FrictionAngle & StringTable.GetString(44197) & MeshGeometry.CurrentState.Aree(I).Depth
 
             ' Modulus holds the colour as packed RGB. OR-ing in FF000000 forces full opacity.
-            GridHelpers.Flex_Set_RetinoColore(AreeGrid, I, 4, Color.FromArgb(MeshGeometry.CurrentState.Layers(I).Modulus Or &HFF000000), "")
+            GridHelpers.Flex_Set_RetinoColore(AreeGrid, I, 4, Color.FromArgb(MeshGeometry.CurrentState.Aree(I).Modulus Or &HFF000000), "")
             ' An area with no stratigraphy is bound to stratigraphy 1, so Cedimento_3d does not
             ' read stratigraphy 0 for it.
-            If MeshGeometry.CurrentState.Layers(I).StratigraphyIndex <= 0 Then MeshGeometry.CurrentState.Layers(I).StratigraphyIndex = 1
-            AreeGrid.SetData(I, 5, MeshGeometry.CurrentState.Layers(I).StratigraphyIndex)
+            If MeshGeometry.CurrentState.Aree(I).StratigraphyIndex <= 0 Then MeshGeometry.CurrentState.Aree(I).StratigraphyIndex = 1
+            AreeGrid.SetData(I, 5, MeshGeometry.CurrentState.Aree(I).StratigraphyIndex)
         Next I
 
     End Sub

@@ -75,9 +75,9 @@ Partial Friend Class CedimentDiffForm
                     .BaseDepth = FoundationAnalysis.Project.D + FoundationAnalysis.Project.bxc
                     ' Uses Areas(1), so the area block above must run first. The value is half the
                     ' gap between the two sizes: B = 2 gives an area of 8, so (8 - 2) * 0.5 = 3.
-                    .UnitWeight = (MeshGeometry.CurrentState.Areas(1).FrictionAngle - FoundationAnalysis.Project.B) * 0.5
+                    .UnitWeight = (MeshGeometry.CurrentState.Aree(1).FrictionAngle - FoundationAnalysis.Project.B) * 0.5
                     ' Same rule on the other axis: Length = 3 gives 12, so (12 - 3) * 0.5 = 4.5.
-                    .SaturatedUnitWeight = (MeshGeometry.CurrentState.Areas(1).Depth - FoundationAnalysis.Project.l) * 0.5
+                    .SaturatedUnitWeight = (MeshGeometry.CurrentState.Aree(1).Depth - FoundationAnalysis.Project.l) * 0.5
                     .Porosity = FoundationAnalysis.PressioneFondazione()
                     .Modulus = ColorTranslator.ToOle(Color.Blue)
                     .SoilName = erp(53733)
@@ -377,14 +377,14 @@ Partial Friend Class CedimentDiffForm
         Dim z As Single
         Dim I As Short
         ' An upper bound of 0 means no triangles yet, so no elevation is shown.
-        If UBound(MeshGeometry.CurrentState.SettlementSurface) > 0 Then
+        If UBound(MeshGeometry.CurrentState.Quota_Limiti) > 0 Then
 
-            Call Dentro(CDbl(mX), CDbl(mYPos), MeshGeometry.CurrentState.SettlementSurface, I)
+            Call Dentro(CDbl(mX), CDbl(mYPos), MeshGeometry.CurrentState.Quota_Limiti, I)
             If I > 0 Then
                 z = ProjectState.Triangulator.Zp(mX, mYPos,
-                MeshGeometry.CurrentState.SettlementSurface(I).a.x, MeshGeometry.CurrentState.SettlementSurface(I).a.y, MeshGeometry.CurrentState.SettlementSurface(I).a.z,
-                MeshGeometry.CurrentState.SettlementSurface(I).b.x, MeshGeometry.CurrentState.SettlementSurface(I).b.y, MeshGeometry.CurrentState.SettlementSurface(I).b.z,
-                MeshGeometry.CurrentState.SettlementSurface(I).c.x, MeshGeometry.CurrentState.SettlementSurface(I).c.y, MeshGeometry.CurrentState.SettlementSurface(I).c.z)
+                MeshGeometry.CurrentState.Quota_Limiti(I).a.x, MeshGeometry.CurrentState.Quota_Limiti(I).a.y, MeshGeometry.CurrentState.Quota_Limiti(I).a.z,
+                MeshGeometry.CurrentState.Quota_Limiti(I).b.x, MeshGeometry.CurrentState.Quota_Limiti(I).b.y, MeshGeometry.CurrentState.Quota_Limiti(I).b.z,
+                MeshGeometry.CurrentState.Quota_Limiti(I).c.x, MeshGeometry.CurrentState.Quota_Limiti(I).c.y, MeshGeometry.CurrentState.Quota_Limiti(I).c.z)
 
                 DeformataLabel.Text = LookupTranslation(329, "Quota: ") & erp(56468) & Math.Round(z, 2) & erp(56473)
             End If
@@ -393,7 +393,7 @@ Partial Friend Class CedimentDiffForm
     End Sub
 
     Sub SalvaDatiSezione()
-        With MeshGeometry.CurrentState.SectionData
+        With MeshGeometry.CurrentState.Input
             .Name = SectionHeightTextBox.Text
             .Length = AppUtilities.ValR(SectionDepthTextBox.Text)
             .WallHeight = AppUtilities.ValR(SectionOffsetTextBox.Text)
@@ -415,15 +415,15 @@ Partial Friend Class CedimentDiffForm
         SalvaDatiSezione()
 
 
-        With MeshGeometry.CurrentState.SectionData
+        With MeshGeometry.CurrentState.Input
             ' Nothing is built when Length and Area differ by less than 0.2 (5 and 5.1 exit here),
             ' or when the surface has only slot 0.
-            If Math.Abs(.Length - .Area) < 0.2 Or UBound(MeshGeometry.CurrentState.SettlementSurface) = 0 Then Exit Sub
+            If Math.Abs(.Length - .Area) < 0.2 Or UBound(MeshGeometry.CurrentState.Quota_Limiti) = 0 Then Exit Sub
 
             ' origine
-            Call Sezioni(MeshGeometry.CurrentState.SettlementSurface, .Length, .WallHeight, .Area, .Load, _layers)
+            Call Sezioni(MeshGeometry.CurrentState.Quota_Limiti, .Length, .WallHeight, .Area, .Load, _layers)
             ' The count passed is the upper bound of _layers, as filled by Sezioni just above.
-            Call Dist(.Length, .WallHeight, UBound(_layers), _layers, MeshGeometry.CurrentState.VerticalSection)
+            Call Dist(.Length, .WallHeight, UBound(_layers), _layers, MeshGeometry.CurrentState.Fondo)
 
 
             ' Start values of plus and minus 10,000,000 let the first point set both bounds.
@@ -431,13 +431,13 @@ Partial Friend Class CedimentDiffForm
             maxY = -10000000
             minX = 10000000
             minY = 10000000
-            For I = 1 To UBound(MeshGeometry.CurrentState.VerticalSection)
+            For I = 1 To UBound(MeshGeometry.CurrentState.Fondo)
                 ' Every height is negated before the bounds are taken, so minY and maxY describe
                 ' the negated values.
-                MeshGeometry.CurrentState.VerticalSection(I).Height = -MeshGeometry.CurrentState.VerticalSection(I).Height
+                MeshGeometry.CurrentState.Fondo(I).Height = -MeshGeometry.CurrentState.Fondo(I).Height
 
 
-                With MeshGeometry.CurrentState.VerticalSection(I)
+                With MeshGeometry.CurrentState.Fondo(I)
                     If .Distance > maxX Then maxX = .Distance
                     If .Height > maxY Then maxY = .Height
                     If .Distance < minX Then minX = .Distance

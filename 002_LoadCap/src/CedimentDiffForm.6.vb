@@ -166,7 +166,7 @@ Partial Friend Class CedimentDiffForm
 
 
         ' ReDim without Preserve discards every section point and keeps one empty slot.
-        ReDim MeshGeometry.CurrentState.SectionPoints(0)
+        ReDim MeshGeometry.CurrentState.Fondo(0)
 
         Redraw()
 

@@ -112,14 +112,14 @@ Partial Friend Class CedimentDiffForm
         ' Setting MdiParent requires FoundationForm to be an MDI container, or Windows Forms
         ' throws an ArgumentException. Reading My.Forms.FoundationForm creates its default
         ' instance if none exists yet.
-        Me.MdiParent = My.Forms.FoundationForm
+        Me.MdiParent = My.Forms.MDIForm1
         Me.Left = 0
         Me.Top = 0
         ' The size is copied once from the parent's client area, so a later resize of the main
         ' window does not resize this form.
-        Me.Size = My.Forms.FoundationForm.ClientSize
+        Me.Size = My.Forms.MDIForm1.ClientSize
         ' This shows the parent after the child is attached and placed.
-        My.Forms.FoundationForm.Show()
+        My.Forms.MDIForm1.Show()
     End Sub
 
     'Component sovrascrive il metodo Dispose per pulire l'elenco dei componenti.

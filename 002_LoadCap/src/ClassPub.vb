@@ -244,29 +244,29 @@ Public NotInheritable Class ClassPub
    ''' <remarks></remarks>
    Public Shared Sub showSplash(Optional ByVal Application_ProductName As String = "")
 
-       My.Forms.vsp.ShowInTaskbar = False
-       My.Forms.vsp.TopMost = True
-       My.Forms.vsp.StartPosition = FormStartPosition.CenterScreen
+       My.Forms.FormSplsh.ShowInTaskbar = False
+       My.Forms.FormSplsh.TopMost = True
+       My.Forms.FormSplsh.StartPosition = FormStartPosition.CenterScreen
 
        Dim text As String = ClassAPPEng.COSTANTE("147") & Environment.NewLine
        text &= ClassAPPEng.COSTANTE("104") & Application.ProductName & ClassAPPEng.COSTANTE("633") & Application.ProductVersion & Environment.NewLine
-       My.Forms.vsp.lblLegal.Text = text
+       My.Forms.FormSplsh.LabelAuthor.Text = text
 
        If Application_ProductName.Length > 0 Then
-           My.Forms.vsp.lblTitolo.Text = Application_ProductName
+           My.Forms.FormSplsh.LabelTitle.Text = Application_ProductName
        Else
-           My.Forms.vsp.lblTitolo.Text = Application.ProductName
+           My.Forms.FormSplsh.LabelTitle.Text = Application.ProductName
        End If
 
        ' Aggiornamenti must be assigned before this call, or reading ProductID raises
        ' NullReferenceException.
-       My.Forms.vsp.lblNumSerialeSistema.Text = ClassAPPEng.COSTANTE("139") & Aggiornamenti.ProductID & ClassAPPEng.COSTANTE("632") & Application.ProductVersion
+       My.Forms.FormSplsh.LabelFootnote.Text = ClassAPPEng.COSTANTE("139") & Aggiornamenti.ProductID & ClassAPPEng.COSTANTE("632") & Application.ProductVersion
 
        ' Shows the first four characters of the version, so "2016.1.7.0" shows "2016". A shorter
        ' version raises ArgumentOutOfRangeException.
-       My.Forms.vsp.lblBuild.Text = Application.ProductVersion.Substring(0, 4)
+       My.Forms.FormSplsh.LabelStatus.Text = Application.ProductVersion.Substring(0, 4)
 
-       My.Forms.vsp.Show()
+       My.Forms.FormSplsh.Show()
 
    End Sub
 
@@ -470,7 +470,7 @@ Public NotInheritable Class ClassPub
            message.Subject = mailSubject
            message.Body = mailBody
            If FileName.Length > 0 Then
-               message.Attachments.Add(New Mail.Attachment(FileName))
+               message.Attachments.Add(New Net.Mail.Attachment(FileName))
            End If
 
            mailClient.Send(message)

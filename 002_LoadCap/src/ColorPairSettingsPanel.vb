@@ -40,7 +40,7 @@ Partial Friend Class ColorPairSettingsPanel
         End With
         ' The redraw comes after both records are written, so the drawing shows both new loads
         ' together.
-        MyServices.EventModule.CanvasRefresher.Canvas_Paint_Refresh()
+        My.Forms.DrawingForm.Canvas_Paint_Refresh()
     End Sub
 
     Public Sub LoadDati()

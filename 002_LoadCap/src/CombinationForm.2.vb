@@ -291,7 +291,7 @@ Partial Friend Class CombinationForm
                             cdrSlittamentoGeom = ProjectState.Layers(indexispz).Parameters.OffsetValue
                             Slittamento = ProjectState.Layers(indexispz).Parameters.Slope
                         End If
-                        CollassoSlittamento(PunzonamentoGeom, lcdrPunzVerific, lcdrPunzVerifiPunzonamento, lcdrPunzVerifiRiaffioramento, cdrSlittamentoGeom, Slittamento, qtmy, qtmx, SoilData.Layer(1).FrictionAngle, FoundationAnalysis.State.SlidingShear, SoilData.Layer(1).UnitWeight, FoundationAnalysis.State.SlidingNormal, FoundationAnalysis.State.ResistancePercent, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientX, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientY, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientZ, FoundationAnalysis.LoadCases(indexArrayLimite).Details.IsValid, co, BL, LL, FoundationAnalysis.Project.bxp, areaEff, baseFriction, baseAdhesion)
+                        CollassoSlittamento(PunzonamentoGeom, lcdrPunzVerific, lcdrPunzVerifiPunzonamento, lcdrPunzVerifiRiaffioramento, cdrSlittamentoGeom, Slittamento, qtmy, qtmx, SoilData.Layer(1).FrictionAngle, FoundationAnalysis.State.SlidingShear, SoilData.Layer(1).UnitWeight, FoundationAnalysis.State.SlidingNormal, FoundationAnalysis.State.ResistancePercent, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientX, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientY, FoundationAnalysis.LoadCases(indexArrayLimite).Details.SafetyFactor, FoundationAnalysis.LoadCases(indexArrayLimite).Details.IsValid, co, BL, LL, FoundationAnalysis.Project.bxp, areaEff, baseFriction, baseAdhesion)
                         ' Height receives the friction angle and Slope the unit weight of layer 1.
                         ' Readers of Details must take these fields with those meanings.
                         FoundationAnalysis.LoadCases(indexArrayLimite).Details.Height = SoilData.Layer(1).FrictionAngle
@@ -303,14 +303,14 @@ Partial Friend Class CombinationForm
                         FoundationAnalysis.LoadCases(indexArrayLimite).Details.Caption = HelpModule.LookupTranslation(761, StringTable.GetString(32465))
                         ' The sliding caption starts as the fail text and turns to pass when
                         ' CoefficientZ reaches SlidingFactors(1); equality passes.
-                        If FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientZ >= ProjectState.Layers(indexispz).Geometry.PsiMin(1) Then FoundationAnalysis.LoadCases(indexArrayLimite).Details.Caption = HelpModule.LookupTranslation(760, StringTable.GetString(32152))
+                        If FoundationAnalysis.LoadCases(indexArrayLimite).Details.SafetyFactor >= ProjectState.Layers(indexispz).Geometry.PsiMin(1) Then FoundationAnalysis.LoadCases(indexArrayLimite).Details.Caption = HelpModule.LookupTranslation(760, StringTable.GetString(32152))
 
                         ' Strata is cut back to the single slot 0 before any method appends, so
                         ' strata from an earlier run of the same case do not survive. Slot 0
                         ' itself is never filled here.
                         ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(0)
 
-                        FoundationAnalysis.LoadCases(indexArrayLimite).Name = ProjectState.Layers(indexispz).Caption
+                        FoundationAnalysis.LoadCases(indexArrayLimite).bzu = ProjectState.Layers(indexispz).Caption
 
                         ' GroundType 1 runs the soil methods and 2 the rock methods. Any other
                         ' value adds no strata beyond slot 0.

@@ -155,21 +155,21 @@ Partial Class CombinationForm
 
             For i As Integer = 1 To FoundationAnalysis.LoadCases.GetUpperBound(0)
 
-                MainGrid.Item(i, 1) = FoundationAnalysis.LoadCases(i).Name
+                MainGrid.Item(i, 1) = FoundationAnalysis.LoadCases(i).bzu
 
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.HorizontalLimit / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.Normal / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 2)
 
                 MainGrid.Item(i, 2) = ValS
 
-                ValS = FoundationAnalysis.LoadCases(i).Details.Ratio
+                ValS = FoundationAnalysis.LoadCases(i).Details.Span
                 MainGrid.Item(i, 3) = ValS
-                ValS = FoundationAnalysis.LoadCases(i).Details.Angle
+                ValS = FoundationAnalysis.LoadCases(i).Details.Shear
                 MainGrid.Item(i, 4) = ValS
 
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.MomentX / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.CoefficientX / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
 
                 MainGrid.Item(i, 5) = ValS
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.MomentY / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.CoefficientY / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
 
                 MainGrid.Item(i, 6) = ValS
                 If FoundationAnalysis.LoadCases(i).Details.SafetyFactor <> 0 Then
@@ -184,7 +184,7 @@ Partial Class CombinationForm
                         MainGrid.Item(i, 7) = ValS
                     End If
 
-                    MainGrid.Item(i, 8) = FoundationAnalysis.LoadCases(i).Details.Outcome
+                    MainGrid.Item(i, 8) = FoundationAnalysis.LoadCases(i).Details.Caption
                 Else
                     MainGrid.Item(i, 7) = StringTable.GetString(39403)
                     MainGrid.Item(i, 8) = StringTable.GetString(39403)
@@ -230,22 +230,22 @@ Partial Class CombinationForm
 
                 k += 1
 
-                QlimOutGrid.Item(k, 1) = FoundationAnalysis.LoadCases(i).Name
+                QlimOutGrid.Item(k, 1) = FoundationAnalysis.LoadCases(i).bzu
 
                 For n = 1 To FoundationAnalysis.LoadCases(i).Strata.GetUpperBound(0)
                     k += 1
 
-                    QlimOutGrid.Item(k, 2) = FoundationAnalysis.LoadCases(i).Strata(n).Label
+                    QlimOutGrid.Item(k, 2) = FoundationAnalysis.LoadCases(i).Strata(n).Description
 
-                    QlimOutGrid.Item(k, 3) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 3) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
 
-                    QlimOutGrid.Item(k, 4) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.DesignPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 4) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.AdmissibleLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
 
-                    QlimOutGrid.Item(k, 5) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.BasePressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 5) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.UltimateLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
 
-                    QlimOutGrid.Item(k, 6) = FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor
+                    QlimOutGrid.Item(k, 6) = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor
 
-                    QlimOutGrid.Item(k, 7) = FoundationAnalysis.LoadCases(i).Strata(n).Result.Outcome
+                    QlimOutGrid.Item(k, 7) = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.VerificationText
 
                     StringCalc = New StringBuilder("")
 
@@ -263,22 +263,22 @@ Partial Class CombinationForm
 
                     QlimOutGrid.Item(k, 8) = StringCalc.ToString()
 
-                    QlimOutGrid.Item(k, 9) = Format(FoundationAnalysis.LoadCases(i).Strata(n).Result.Settlement / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 9) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SettlementMax / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.GetString(34392))
 
                     ' Tecnico mode picks the row with the lowest limit pressure and Imperiale mode
                     ' picks the lowest safety factor. In any other mode aa and RifS stay 0, so no
                     ' row is highlighted and slot 0 is assigned to itself.
                     If ProjectState.ModeCode = ProjectState.UnitUserE.S_TECNICO Then
-                        If (FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure < _footingWidth) Then
-                            _footingWidth = FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure
+                        If (FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure < _footingWidth) Then
+                            _footingWidth = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure
                             RifS = i
                             kb = n
                             aa = k
                         End If
                     ElseIf ProjectState.ModeCode = ProjectState.UnitUserE.S_IMPERIALE Then
-                        If (AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor) < rul) Then
-                            If AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor) <> 0 Then
-                                rul = FoundationAnalysis.LoadCases(i).Strata(n).Result.SafetyFactor
+                        If (AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor) < rul) Then
+                            If AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor) <> 0 Then
+                                rul = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor
                             End If
                             RifS = i
                             kb = n
@@ -289,12 +289,12 @@ Partial Class CombinationForm
                     ' Only strata of cases with Index 1 or 2 feed the group minima. A group with
                     ' no strata keeps 300000.
                     If FoundationAnalysis.LoadCases(i).Index = 2 Then
-                        If FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure < _minLoadGroupTwo Then
-                            _minLoadGroupTwo = FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure
+                        If FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure < _minLoadGroupTwo Then
+                            _minLoadGroupTwo = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure
                         End If
                     ElseIf FoundationAnalysis.LoadCases(i).Index = 1 Then
-                        If FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure < _minLoadGroupOne Then
-                            _minLoadGroupOne = FoundationAnalysis.LoadCases(i).Strata(n).Result.LimitPressure
+                        If FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure < _minLoadGroupOne Then
+                            _minLoadGroupOne = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure
                         End If
                     End If
                 Next
@@ -303,7 +303,7 @@ Partial Class CombinationForm
             ' Slot 0 is set to the governing case, and its Count is set to the governing stratum
             ' index. The summary below reads both.
             FoundationAnalysis.LoadCases(0) = FoundationAnalysis.LoadCases(RifS)
-            FoundationAnalysis.LoadCases(0).Count = kb
+            FoundationAnalysis.LoadCases(0).bzt = kb
 
             ' All cells are reset to white first so a highlight from an earlier fill does not
             ' remain.
@@ -326,11 +326,11 @@ Partial Class CombinationForm
             If (FoundationAnalysis.LoadCases.GetUpperBound(0) > 0) Then
                 ' Count must fall between 1 and the stratum upper bound before it is used as an
                 ' index. The status text is written only for a positive limit pressure.
-                If FoundationAnalysis.LoadCases(0).Count > 0 And FoundationAnalysis.LoadCases(0).Count <= FoundationAnalysis.LoadCases(0).Strata.GetUpperBound(0) Then
-                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).Result.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                If FoundationAnalysis.LoadCases(0).bzt > 0 And FoundationAnalysis.LoadCases(0).bzt <= FoundationAnalysis.LoadCases(0).Strata.GetUpperBound(0) Then
+                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                     If L21 > 0 Then
-                        StringCalc = New StringBuilder(FoundationAnalysis.LoadCases(0).Name & StringTable.GetString(33149))
-                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(945, StringTable.GetString(33050)) & StringTable.GetString(33027) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).Label & StringTable.GetString(33149))
+                        StringCalc = New StringBuilder(FoundationAnalysis.LoadCases(0).bzu & StringTable.GetString(33149))
+                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(945, StringTable.GetString(33050)) & StringTable.GetString(33027) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.GetString(33149))
                         StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(128, StringTable.GetString(36453)) & StringTable.GetString(36390) & Format(L21, StringTable.GetString(34392)) & StringTable.GetString(33149) & ProjectState.UnitConversions(ProjectState.UserUnit).dct)
                         My.Forms.MDIForm1.TextBox3.Text = StringCalc.ToString
                     End If

@@ -161,7 +161,7 @@ Partial Friend Class CombinationForm
       If MessageBox.Show("Se confermi sarà sovrascritto il layout esistente", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then
         Exit Sub
       End If
-      ProjectState.Put_FileTemp(MyServices.Forms.FoundationForm.File1)
+      ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
 
       Dim n As Integer
       Dim I As Integer

@@ -85,7 +85,7 @@ Partial Friend Class CombinationForm
         ' The loop starts at index 1, so element 0 is never checked. The weight table is printed
         ' only if some load case has a non-zero weight.
         For intI = 1 To FoundationAnalysis.LoadCases.GetUpperBound(0)
-            If FoundationAnalysis.LoadCases(intI).Load.Weight <> 0 Then flgPeso = True
+            If FoundationAnalysis.LoadCases(intI).Details.Slope <> 0 Then flgPeso = True
         Next intI
 
         If flgPeso = True Then

@@ -72,7 +72,7 @@ Partial Class CedimentDiffForm
             ' Modulus stores the colour of the column 4 cell as ARGB, and Redraw uses it as the
             ' footing colour.
             MeshGeometry.CurrentState.Impronte(i).Modulus = GridHelpers.Flex_Get_Colore(ImpronteGrid, i, 4).ToArgb
-            MeshGeometry.CurrentState.Impronte(i).Tipo_Avm = CShort(AppUtilities.ValR(ImpronteGrid.Item(i, 5)))
+            MeshGeometry.CurrentState.Impronte(i).StratigraphyIndex = CShort(AppUtilities.ValR(ImpronteGrid.Item(i, 5)))
             MeshGeometry.CurrentState.Impronte(i).Porosity = AppUtilities.ValR(ImpronteGrid.Item(i, 5))
         Next
 
@@ -109,15 +109,15 @@ Partial Class CedimentDiffForm
 
         ' Nothing is drawn without at least one dimensioned block that has nonzero FrictionAngle
         ' and Depth.
-        If UBound(MeshGeometry.CurrentState.Quotatura) = 0 Then Exit Sub
-        If MeshGeometry.CurrentState.Quotatura(1).FrictionAngle = 0 Or MeshGeometry.CurrentState.Quotatura(1).Depth = 0 Then Exit Sub
+        If UBound(MeshGeometry.CurrentState.Aree) = 0 Then Exit Sub
+        If MeshGeometry.CurrentState.Aree(1).FrictionAngle = 0 Or MeshGeometry.CurrentState.Aree(1).Depth = 0 Then Exit Sub
 
         If SoloDeformataCheckBox.CheckState = CheckState.Unchecked Then
-            For i = 1 To UBound(MeshGeometry.CurrentState.Quotatura)
+            For i = 1 To UBound(MeshGeometry.CurrentState.Aree)
                 sopra = 0.0
 
                 Dim k As Short
-                k = MeshGeometry.CurrentState.Quotatura(i).Tipo_Avm
+                k = MeshGeometry.CurrentState.Aree(i).StratigraphyIndex
                 ' Layers stack downward from Cohesion. Each rectangle starts at Cohesion minus the
                 ' running thickness. Thicknesses 2 and 3 under Cohesion 10 give layers starting at
                 ' 8 and 5.
@@ -125,7 +125,7 @@ Partial Class CedimentDiffForm
 
                     sopra = sopra + SoilData.Stratigraphies(k).Layers(j).Thickness
 
-                    _viewer.DwRect(MeshGeometry.CurrentState.Quotatura(i).UnitWeight, MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Quotatura(i).Cohesion - sopra, MeshGeometry.CurrentState.Quotatura(i).FrictionAngle, MeshGeometry.CurrentState.Quotatura(i).Depth, SoilData.Stratigraphies(k).Layers(j).Thickness, SoilData.Stratigraphies(k).Layers(j).dkr, SoilData.Stratigraphies(k).Layers(j).dla, 0)
+                    _viewer.DwRect(MeshGeometry.CurrentState.Aree(i).UnitWeight, MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Aree(i).Cohesion - sopra, MeshGeometry.CurrentState.Aree(i).FrictionAngle, MeshGeometry.CurrentState.Aree(i).Depth, SoilData.Stratigraphies(k).Layers(j).Thickness, SoilData.Stratigraphies(k).Layers(j).dkr, SoilData.Stratigraphies(k).Layers(j).dla, 0)
                 Next
             Next
         End If
@@ -134,27 +134,27 @@ Partial Class CedimentDiffForm
         ' lifted by z above Cohesion.
         Dim bx(3), by(3), bz(3) As Double
         If SoloDeformataCheckBox.CheckState = CheckState.Unchecked Then
-            For i = 1 To UBound(MeshGeometry.CurrentState.Quotatura)
-                bx(0) = MeshGeometry.CurrentState.Quotatura(i).UnitWeight
-                by(0) = MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight
-                bz(0) = MeshGeometry.CurrentState.Quotatura(i).Cohesion + z
-                bx(1) = MeshGeometry.CurrentState.Quotatura(i).UnitWeight + MeshGeometry.CurrentState.Quotatura(i).FrictionAngle
-                by(1) = MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight
-                bz(1) = MeshGeometry.CurrentState.Quotatura(i).Cohesion + z
-                bx(2) = MeshGeometry.CurrentState.Quotatura(i).UnitWeight + MeshGeometry.CurrentState.Quotatura(i).FrictionAngle
-                by(2) = MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Quotatura(i).Depth
-                bz(2) = MeshGeometry.CurrentState.Quotatura(i).Cohesion + z
-                bx(3) = MeshGeometry.CurrentState.Quotatura(i).UnitWeight
-                by(3) = MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Quotatura(i).Depth
-                bz(3) = MeshGeometry.CurrentState.Quotatura(i).Cohesion + z
-                _viewer.dwPolyGon(bx, by, bz, 0.0, 0, MeshGeometry.CurrentState.Quotatura(i).Modulus, "", "", 1.0#, -1)
+            For i = 1 To UBound(MeshGeometry.CurrentState.Aree)
+                bx(0) = MeshGeometry.CurrentState.Aree(i).UnitWeight
+                by(0) = MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight
+                bz(0) = MeshGeometry.CurrentState.Aree(i).Cohesion + z
+                bx(1) = MeshGeometry.CurrentState.Aree(i).UnitWeight + MeshGeometry.CurrentState.Aree(i).FrictionAngle
+                by(1) = MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight
+                bz(1) = MeshGeometry.CurrentState.Aree(i).Cohesion + z
+                bx(2) = MeshGeometry.CurrentState.Aree(i).UnitWeight + MeshGeometry.CurrentState.Aree(i).FrictionAngle
+                by(2) = MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Aree(i).Depth
+                bz(2) = MeshGeometry.CurrentState.Aree(i).Cohesion + z
+                bx(3) = MeshGeometry.CurrentState.Aree(i).UnitWeight
+                by(3) = MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Aree(i).Depth
+                bz(3) = MeshGeometry.CurrentState.Aree(i).Cohesion + z
+                _viewer.dwPolyGon(bx, by, bz, 0.0, 0, MeshGeometry.CurrentState.Aree(i).Modulus, "", "", 1.0#, -1)
 
 
-                x = MeshGeometry.CurrentState.Quotatura(i).UnitWeight + MeshGeometry.CurrentState.Quotatura(i).FrictionAngle
-                y = MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Quotatura(i).Depth
-                _viewer.PrintVD(MeshGeometry.CurrentState.Quotatura(i).SoilName, x, y, scala_testo, 0.0#, 0, VectorDraw.Professional.Constants.VdConstVerJust.VdTextVerBaseLine, VectorDraw.Professional.Constants.VdConstHorJust.VdTextHorLeft)
-                _viewer.DwDimension(MeshGeometry.CurrentState.Quotatura(i).UnitWeight, MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Quotatura(i).Cohesion, MeshGeometry.CurrentState.Quotatura(i).UnitWeight + MeshGeometry.CurrentState.Quotatura(i).FrictionAngle, MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Quotatura(i).Cohesion, 0, scala_testo, scala_testo, 0, 2)
-                _viewer.DwDimension(MeshGeometry.CurrentState.Quotatura(i).UnitWeight, MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Quotatura(i).Cohesion, MeshGeometry.CurrentState.Quotatura(i).UnitWeight, MeshGeometry.CurrentState.Quotatura(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Quotatura(i).Depth, MeshGeometry.CurrentState.Quotatura(i).Cohesion, 0, scala_testo, scala_testo, 0, 2)
+                x = MeshGeometry.CurrentState.Aree(i).UnitWeight + MeshGeometry.CurrentState.Aree(i).FrictionAngle
+                y = MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Aree(i).Depth
+                _viewer.PrintVD(MeshGeometry.CurrentState.Aree(i).SoilName, x, y, scala_testo, 0.0#, 0, VectorDraw.Professional.Constants.VdConstVerJust.VdTextVerBaseLine, VectorDraw.Professional.Constants.VdConstHorJust.VdTextHorLeft)
+                _viewer.DwDimension(MeshGeometry.CurrentState.Aree(i).UnitWeight, MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Aree(i).Cohesion, MeshGeometry.CurrentState.Aree(i).UnitWeight + MeshGeometry.CurrentState.Aree(i).FrictionAngle, MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Aree(i).Cohesion, 0, scala_testo, scala_testo, 0, 2)
+                _viewer.DwDimension(MeshGeometry.CurrentState.Aree(i).UnitWeight, MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Aree(i).Cohesion, MeshGeometry.CurrentState.Aree(i).UnitWeight, MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight + MeshGeometry.CurrentState.Aree(i).Depth, MeshGeometry.CurrentState.Aree(i).Cohesion, 0, scala_testo, scala_testo, 0, 2)
             Next
         End If
         Dim testo As String
@@ -190,8 +190,8 @@ Partial Class CedimentDiffForm
 
 
         Dim zs As Double
-        If MeshGeometry.CurrentState.Disegno.Radiale = 1 Then
-            col = MeshGeometry.CurrentState.Disegno.Colore_Grigliato
+        If MeshGeometry.CurrentState.Settings.Iterations = 1 Then
+            col = MeshGeometry.CurrentState.Settings.SampleCount
             For i = 1 To UBound(MeshGeometry.CurrentState.Quota_Limiti)
                 zs = MeshGeometry.CurrentState.Quota_Limiti(i).a.z * ss
                 Dim aaa(2), bbb(2) As Double
@@ -211,22 +211,22 @@ Partial Class CedimentDiffForm
         End If
         ' Geology lines need more than three entries (UBound above 2). Inside each line, points
         ' start at index 1.
-        If ShowIsoCedimentoCheckBox.CheckState = CheckState.Checked And UBound(MeshGeometry.CurrentState.Geologie) > 2 Then
-            col1 = MeshGeometry.CurrentState.Disegno.Colore_Geologie
-            For j = 0 To UBound(MeshGeometry.CurrentState.Geologie)
+        If ShowIsoCedimentoCheckBox.CheckState = CheckState.Checked And UBound(MeshGeometry.CurrentState.Curves) > 2 Then
+            col1 = MeshGeometry.CurrentState.Settings.Seed
+            For j = 0 To UBound(MeshGeometry.CurrentState.Curves)
                 ' Elevations are negated and multiplied by the scale, so Quota 2 with scale 5 is
                 ' drawn at -10.
-                zs = -MeshGeometry.CurrentState.Geologie(j).Quota * ss
-                For i = 1 To UBound(MeshGeometry.CurrentState.Geologie(j).P) - 1
-                    _viewer.DwLine(MeshGeometry.CurrentState.Geologie(j).P(i).x, MeshGeometry.CurrentState.Geologie(j).P(i).y, zs, MeshGeometry.CurrentState.Geologie(j).P(i + 1).x, MeshGeometry.CurrentState.Geologie(j).P(i + 1).y, zs, col1)
+                zs = -MeshGeometry.CurrentState.Curves(j).Quota * ss
+                For i = 1 To UBound(MeshGeometry.CurrentState.Curves(j).P) - 1
+                    _viewer.DwLine(MeshGeometry.CurrentState.Curves(j).P(i).x, MeshGeometry.CurrentState.Curves(j).P(i).y, zs, MeshGeometry.CurrentState.Curves(j).P(i + 1).x, MeshGeometry.CurrentState.Curves(j).P(i + 1).y, zs, col1)
                 Next
             Next
         End If
 
-        If UBound(MeshGeometry.CurrentState.Quotatura) > 0 Then
+        If UBound(MeshGeometry.CurrentState.Aree) > 0 Then
             ' The profile runs between the PuntoScavo start and end points at the Cohesion of the
             ' first block. Grips let it be moved in the view.
-            _profileLine = _viewer.DwLine(MeshGeometry.CurrentState.PuntoScavo.Ascissa, MeshGeometry.CurrentState.PuntoScavo.Ordinata, MeshGeometry.CurrentState.Quotatura(1).Cohesion, MeshGeometry.CurrentState.PuntoScavo.Ascissa_Fine, MeshGeometry.CurrentState.PuntoScavo.Ordinata_Fine, MeshGeometry.CurrentState.Quotatura(1).Cohesion, 0)
+            _profileLine = _viewer.DwLine(MeshGeometry.CurrentState.Input.Length, MeshGeometry.CurrentState.Input.WallHeight, MeshGeometry.CurrentState.Aree(1).Cohesion, MeshGeometry.CurrentState.Input.Area, MeshGeometry.CurrentState.Input.Load, MeshGeometry.CurrentState.Aree(1).Cohesion, 0)
             _profileLine.ShowGrips = True
             _profileLine.LineType = _viewer.CurrentDocument.LineTypes.DPIDash
         End If
@@ -239,13 +239,13 @@ Partial Class CedimentDiffForm
 
         If UBound(MeshGeometry.CurrentState.Fondo) > 0 Then
             nfondo = UBound(MeshGeometry.CurrentState.Fondo)
-            fondo_min = MeshGeometry.CurrentState.Fondo(1).Ordinata
+            fondo_min = MeshGeometry.CurrentState.Fondo(1).Height
 
             ReDim ff(nfondo), fffq(nfondo)
             For j = 1 To nfondo
-                ff(j) = MeshGeometry.CurrentState.Fondo(j).Ascissa
-                fffq(j) = MeshGeometry.CurrentState.Fondo(j).Ordinata
-                If MeshGeometry.CurrentState.Fondo(j).Ordinata < fondo_min Then fondo_min = MeshGeometry.CurrentState.Fondo(j).Ordinata
+                ff(j) = MeshGeometry.CurrentState.Fondo(j).Distance
+                fffq(j) = MeshGeometry.CurrentState.Fondo(j).Height
+                If MeshGeometry.CurrentState.Fondo(j).Height < fondo_min Then fondo_min = MeshGeometry.CurrentState.Fondo(j).Height
             Next
             ' The table top sits 0.5 below the lowest bottom ordinate, so the point lines reach
             ' down into it.
@@ -277,17 +277,17 @@ Partial Class CedimentDiffForm
                 bx = New Double(conta2) {}
                 by = New Double(conta2) {}
                 For i = 1 To UBound(MeshGeometry.CurrentState.Fondo)
-                    bx(i) = MeshGeometry.CurrentState.Fondo(i).Ascissa
-                    by(i) = MeshGeometry.CurrentState.Fondo(i).Ordinata
+                    bx(i) = MeshGeometry.CurrentState.Fondo(i).Distance
+                    by(i) = MeshGeometry.CurrentState.Fondo(i).Height
                 Next
 
-                If MeshGeometry.CurrentState.PuntoScavo.Tabella = 1 Then Crea_Tabella(_selectedBlock, bx, by, MeshGeometry.CurrentState.PuntoScavo.Spessore_Tabella, 0.0, fondo_min, "00.00 ")
+                If MeshGeometry.CurrentState.Input.Category = 1 Then Crea_Tabella(_selectedBlock, bx, by, MeshGeometry.CurrentState.Input.Factor, 0.0, fondo_min, "00.00 ")
 
             End If
 
 
             ' The block is inserted at the first block's origin, 4 units lower in y.
-            _viewer.BlockInsert(MeshGeometry.CurrentState.Quotatura(1).UnitWeight, MeshGeometry.CurrentState.Quotatura(1).SaturatedUnitWeight - 4, "tabella", Nothing)
+            _viewer.BlockInsert(MeshGeometry.CurrentState.Aree(1).UnitWeight, MeshGeometry.CurrentState.Aree(1).SaturatedUnitWeight - 4, "tabella", Nothing)
 
         End If
 

@@ -82,11 +82,11 @@ Friend Class DrawingForm
     Public Sub New()
         InitializeComponent()
         ' The form fills the parent's client area from its origin and is shown inside it.
-        Me.MdiParent = My.Forms.FoundationForm
+        Me.MdiParent = My.Forms.MDIForm1
         Me.Left = 0
         Me.Top = 0
-        Me.Size = My.Forms.FoundationForm.ClientSize
-        My.Forms.FoundationForm.Show()
+        Me.Size = My.Forms.MDIForm1.ClientSize
+        My.Forms.MDIForm1.Show()
     End Sub
 
     Public Sub SetMouseIcon(ByRef iconIndex As Integer)
@@ -146,7 +146,7 @@ Friend Class DrawingForm
             FoundationAnalysis.Project.bxf = 0
             ProjectState.ScaleFactor = 0
             FoundationAnalysis.SlopeAngle = 0
-            My.Forms.FoundationForm.AggioraStatusSisma()
+            My.Forms.MDIForm1.AggioraStatusSisma()
             ReDim SeismicModule.Layers(0)
             ReDim XmlConfigReader.Characteristics(0)
             ReDim ProjectState.ProfileSlices(0)
@@ -163,23 +163,23 @@ Friend Class DrawingForm
             ReDim ProjectState.Captions(5)
             ReDim GraphRenderer.SeriesList(0)
             ReDim ProjectState.Profiles(0)
-            ReDim MeshGeometry.CurrentState.cce(0)
-            ReDim MeshGeometry.CurrentState.ccg(0)
-            ReDim MeshGeometry.CurrentState.ccg(0)
-            ReDim MeshGeometry.CurrentState.ccd(0)
-            ReDim MeshGeometry.CurrentState.cca(0)
-            MeshGeometry.CurrentState.cca(0).Initialize()
-            ReDim MeshGeometry.CurrentState.ccb(0)
-            MeshGeometry.CurrentState.ccb(0).Initialize()
+            ReDim MeshGeometry.CurrentState.Coordinates(0)
+            ReDim MeshGeometry.CurrentState.Curves(0)
+            ReDim MeshGeometry.CurrentState.Curves(0)
+            ReDim MeshGeometry.CurrentState.Fondo(0)
+            ReDim MeshGeometry.CurrentState.Aree(0)
+            MeshGeometry.CurrentState.Aree(0).Initialize()
+            ReDim MeshGeometry.CurrentState.Impronte(0)
+            MeshGeometry.CurrentState.Impronte(0).Initialize()
             ReDim SoilData.Stratigraphies(1)
             ReDim SoilData.Stratigraphies(1).Layers(0)
-            ReDim MeshGeometry.CurrentState.ccf(0)
+            ReDim MeshGeometry.CurrentState.Quota_Limiti(0)
             SoilData.CurrentIndex = 1
             MapColorRenderer.LegendY = 0
-            MeshGeometry.CurrentState.ccc.cat = 0
-            MeshGeometry.CurrentState.ccc.cau = 0
-            MeshGeometry.CurrentState.ccc.caw = 0
-            MeshGeometry.CurrentState.ccc.cax = 0
+            MeshGeometry.CurrentState.Input.Length = 0
+            MeshGeometry.CurrentState.Input.WallHeight = 0
+            MeshGeometry.CurrentState.Input.Area = 0
+            MeshGeometry.CurrentState.Input.Load = 0
             Array.Clear(FoundationAnalysis.buf, 0, FoundationAnalysis.buf.Length)
             FoundationAnalysis.LayerCount = 0
             MapColorRenderer.LegendY = 0
@@ -206,7 +206,7 @@ Friend Class DrawingForm
             ReDim ProjectState.LevelBlocks(1)
             ReDim ProjectState.LevelBlocks(1).Levels(0)
             ReDim SoilData.Layer(0)
-            My.Forms.FoundationForm.Updatecontrol(My.Forms.MDIForm1.MainRibbon)
+            My.Forms.MDIForm1.Updatecontrol(My.Forms.MDIForm1.MainRibbon)
         End With
     End Sub
 
@@ -333,7 +333,7 @@ Friend Class DrawingForm
         Me.Text = HelpModule.LookupTranslation(1124, StringTable.erp(2482))
 
         DrawingCanvas.AllowDrop = True
-        My.Forms.FoundationForm.Inizializza_FileList()
+        My.Forms.MDIForm1.Inizializza_FileList()
     End Sub
 
     ''' <summary>
@@ -471,7 +471,7 @@ Friend Class DrawingForm
 
     Public Function CreateContextMenu() As ContextMenuStrip
         ' Every item goes to FoundationForm.CommandBars_Excute.
-        Dim EventClick As EventHandler = AddressOf My.Forms.FoundationForm.CommandBars_Excute
+        Dim EventClick As EventHandler = AddressOf My.Forms.MDIForm1.CommandBars_Excute
         Dim contextMenu_1 As New ContextMenuStrip()
         Addcontrol(contextMenu_1, 453, EventClick, False)
         Addcontrol(contextMenu_1, 841, EventClick, True)
@@ -1007,7 +1007,7 @@ err_Open_Prova_Penetrometrica:
 
     Public Sub databaseterreni()
         If UBound(ItemStore.tu) > 0 Then
-            My.Forms.ewg.ShowDialog()
+            My.Forms.ImageDropForm.ShowDialog()
             Mostra_Pane(588)
         Else
             MessageBox.Show(HelpModule.LookupTranslation(263, StringTable.erp(15681)) + StringTable.erp(15713), My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -1018,9 +1018,9 @@ err_Open_Prova_Penetrometrica:
     Public Sub Mnu_modifica_copia()
         ' The lower-cased name of the active MDI child picks the action: chart windows copy each
         ' FlexChart, and the drawing window clears the clipboard, then copies the drawing.
-        Select Case My.Forms.FoundationForm.ActiveMdiChild.Name.ToLower
+        Select Case My.Forms.MDIForm1.ActiveMdiChild.Name.ToLower
             Case StringTable.erp(15726), StringTable.erp(15679), StringTable.erp(15658)
-                For Each ch As Control In My.Forms.FoundationForm.ActiveMdiChild.Controls
+                For Each ch As Control In My.Forms.MDIForm1.ActiveMdiChild.Controls
                     If ch.GetType Is GetType(FlexChart) Then ChartHelpers.ChartCopy(CType(ch, FlexChart))
                 Next
             Case StringTable.erp(15829)
@@ -1033,9 +1033,9 @@ err_Open_Prova_Penetrometrica:
     End Sub
 
     Public Sub MnuPrintPreview()
-        Select Case My.Forms.FoundationForm.ActiveMdiChild.Name.ToLower
+        Select Case My.Forms.MDIForm1.ActiveMdiChild.Name.ToLower
             Case StringTable.erp(15314), StringTable.erp(15358), StringTable.erp(15337)
-                For Each ch As Control In My.Forms.FoundationForm.ActiveMdiChild.Controls
+                For Each ch As Control In My.Forms.MDIForm1.ActiveMdiChild.Controls
                     If ch.GetType Is GetType(FlexChart) Then ChartHelpers.ChartPrintPreview(CType(ch, FlexChart))
                 Next
             Case StringTable.erp(15252)
@@ -1054,9 +1054,9 @@ err_Open_Prova_Penetrometrica:
     End Sub
 
     Public Sub Esporta_bmp()
-        Select Case My.Forms.FoundationForm.ActiveMdiChild.Name.ToLower
+        Select Case My.Forms.MDIForm1.ActiveMdiChild.Name.ToLower
             Case StringTable.erp(15273), StringTable.erp(14455), StringTable.erp(14434)
-                For Each ch As Control In My.Forms.FoundationForm.ActiveMdiChild.Controls
+                For Each ch As Control In My.Forms.MDIForm1.ActiveMdiChild.Controls
                     If ch.GetType Is GetType(FlexChart) Then ChartHelpers.ChartSaveImageAs(CType(ch, FlexChart))
                 Next
             Case StringTable.erp(14339)
@@ -1412,7 +1412,7 @@ err_Open_Prova_Penetrometrica:
             CentraZoom((TargetObject), ProjectState.MaxX, ProjectState.MinX, ProjectState.MaxY, ProjectState.MinY, ProjectState.ZoomLevel)
             ProjectState.PreviousZoom = ProjectState.ZoomLevel
             ProjectState.Init(True)
-            ProjectState.Put_FileTemp(My.Forms.FoundationForm.File1)
+            ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
         End If
     End Sub
 
@@ -1507,7 +1507,7 @@ err_Open_Prova_Penetrometrica:
         Dim PX(0) As Double
         Dim PY(0) As Double
 
-        With My.Forms.FoundationForm
+        With My.Forms.MDIForm1
             ' The status bar shows the cursor coordinates, then the offset from profile point 3.
             .TextBox2.Text = CStr(Math.Round(PtX, 2)) & " " & CStr(Math.Round(PtY, 2)) & StringTable.erp(22019) & CStr(Math.Round(PtX - FoundationAnalysis.Profile.bwl(3), 2)) & " " & CStr(Math.Round(PtY - FoundationAnalysis.Profile.YCoordinates(3), 2))
         End With
@@ -1775,7 +1775,7 @@ exMisura:
                         WaterTableMoved = False
                         Variabilex_1 = 0
                     End If
-                    ProjectState.Put_FileTemp(My.Forms.FoundationForm.File1)
+                    ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
                 End If
                 If BaseMoved Then
                     ' The drag offset is subtracted only to form the prompt default; the answer
@@ -1824,7 +1824,7 @@ exMisura:
 
                 End If
                 TextDragging = False
-                ProjectState.Put_FileTemp(My.Forms.FoundationForm.File1)
+                ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
 
             Case 18 ' DIGITARE IL FILE CHE CONTIENE LE PROVE PENETROMETRICHE
                 Dim openDialog As New OpenFileDialog()
@@ -1874,11 +1874,11 @@ exMisura:
                 If Not X_insert_new_row > 0 Then Exit Sub
                 PtY = FoundationAnalysis.Profile.YCoordinates(2) - X_insert_new_row
                 IntroduciStrato(PtY)
-                ProjectState.Put_FileTemp(My.Forms.FoundationForm.File1)
+                ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
 
             Case 21
                 DeleteStrato(PtY)
-                ProjectState.Put_FileTemp(My.Forms.FoundationForm.File1)
+                ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
                 Canvas_Paint_Refresh()
 
             Case 22
@@ -1892,13 +1892,13 @@ exMisura:
                     Mostra_Pane(283)
                     TerrainList.CurrentIndex = iprova_anomala
                 End If
-                ProjectState.Put_FileTemp(My.Forms.FoundationForm.File1)
+                ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
 
                 Canvas_Paint_Refresh()
             Case 23
                 StratoModificaSpessore(PtY)
 
-                ProjectState.Put_FileTemp(My.Forms.FoundationForm.File1)
+                ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
 
                 Canvas_Paint_Refresh()
             Case 10, 11, 12, 15
@@ -1937,7 +1937,7 @@ exMisura:
                 ' stored OLE colour and the .NET colour.
                 If SoilData.FoundationLayer.WaterDepth > 0 Then
                     With FoundationAnalysis.Profile
-                        If PtX > .XCoordinates(2) And PtX < .XCoordinates(4) Then
+                        If PtX > .bwl(2) And PtX < .bwl(4) Then
                             If PtY > .YCoordinates(4) And PtY < .YCoordinates(2) - SoilData.FoundationLayer.WaterDepth Then
                                 colorDialog1.Color = System.Drawing.ColorTranslator.FromOle(ConfigFile.Settings.bss)
                                 colorDialog1.ShowDialog()

@@ -1,4 +1,4 @@
-Imports ClassPub
+Imports LoadCap.ClassPub
 Imports Dormeto.Translation
 
 Public Class FRM_PREFERENZE

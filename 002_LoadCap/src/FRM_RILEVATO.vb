@@ -55,7 +55,7 @@ Partial Public Class FRM_RILEVATO
         Me.ResultLabel.Visible = True
         ResultLabel.Text = st
         ' This runs last so the foundation system is applied with the newly stored data.
-        MyServices.Forms.FoundationForm.Mnu_applica_sistema_fondazione()
+        My.Forms.MDIForm1.Mnu_applica_sistema_fondazione()
     End Sub
     ''' <summary>
     ''' Reads every field, converts lengths, weights, pressures and forces into internal units

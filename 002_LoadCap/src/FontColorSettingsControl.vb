@@ -21,7 +21,7 @@ Partial Class FontColorSettingsControl
         End With
         ' The redraw runs after all nine values are stored, so the drawing never mixes old and new
         ' settings.
-        My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+        My.Forms.DrawingForm.Canvas_Paint_Refresh()
     End Sub
 
     Public Sub LoadDati()

@@ -21,7 +21,7 @@ Module FoundationAnalysis
     Public UseSeismicLoad As Boolean
     Public UseCohesion As Boolean
     Public UseFriction As Boolean
-    Public UseExtraOption As Boolean
+    Public btn As Boolean
 
     Public State As FoundationState
     Public SlopeGeometry As SlopeInput
@@ -34,7 +34,7 @@ Module FoundationAnalysis
     Public Project As ProjectData2 'Dati principali
     Public MinOffsetRight As Single, MinOffsetLeft As Single, SlopeAngle As Single, EffectiveWidth As Single
     Public ProfileIndex As Short
-    Public Surcharges(2) As SurchargeLayer 'Sovraccarichi di dimensioni finite
+    Public buf(2) As SurchargeLayer 'Sovraccarichi di dimensioni finite
     Public Eccentricity As EccentricityData 'Eccentricita e dimensioni soletta
     Public EccentricityAux As EccentricityData
     Public LimitResult As LimitStateResult 'Carico limite
@@ -47,26 +47,26 @@ Module FoundationAnalysis
     Public AllowableStress As Single
     Public LoadCases() As LoadCase 'Dati Combinazioni
     Public LoadCaseBuffer(0) As LoadCase 'Dati Combinazioni
-    Public CombinationData As StratumContext
+    Public bus As StratumContext
     Public CaseCode As Short
 
     Public Structure LimitStateResult
         Dim LimitPressure As Single 'carico limite
         Dim AdmissibleLoad As Single
         Dim UltimateLoad As Single
-        Dim Nq, Nc, Ng As Single
+        Dim byq, byr, bys As Single
         Dim SafetyFactor As String 'Fs
         Dim SettlementMax As Single 'Smax
         Dim VerificationText As String 'Verifica
-        Dim FoundationStiffness As Single 'Kfondazione
+        Dim byw As Single 'Kfondazione
     End Structure
 
     Function LimiteConvert(ByRef result As LoadcapCore.BearingCapacitySoil.RisultatiStructure) As LimitStateResult
         LimiteConvert.SafetyFactor = result.SafetyFactor
-        LimiteConvert.FoundationStiffness = result.Kfondazione
-        LimiteConvert.Nc = result.BearingFactorNc
-        LimiteConvert.Ng = result.BearingFactorNg
-        LimiteConvert.Nq = result.BearingFactorNq
+        LimiteConvert.byw = result.Kfondazione
+        LimiteConvert.byr = result.BearingFactorNc
+        LimiteConvert.bys = result.BearingFactorNg
+        LimiteConvert.byq = result.BearingFactorNq
         ' Only the limit pressure includes the pile increment. Admissible and ultimate loads are
         ' copied unchanged.
         LimiteConvert.LimitPressure = result.Plim + PileCalculator.IncrementoCaricoLimitePali()
@@ -272,24 +272,24 @@ Module FoundationAnalysis
 
         ' A surcharge counts only with positive thickness and load and when it sits above the
         ' foundation base. Element 0 of Surcharges is never read.
-        If Surcharges(1).LayerThickness > 0.0! And Surcharges(1).Load > 0.0! Then
-            If Project.D - Surcharges(1).LayerDepth > 0.0! Then
+        If buf(1).LayerThickness > 0.0! And buf(1).Load > 0.0! Then
+            If Project.D - buf(1).LayerDepth > 0.0! Then
                 ' Height appears in both the load and the area, so it cancels out. Each increment
                 ' is Breadth·Load divided by the breadth widened by 2·Δz·tan of the spread angle.
-                Dim totalLoad As Single = Surcharges(1).Breadth * Surcharges(1).Height * Surcharges(1).Load
+                Dim totalLoad As Single = buf(1).Breadth * buf(1).Height * buf(1).Load
                 'Base alla profondita' di appoggio del piano di posa
-                Dim area As Single = (Surcharges(1).Breadth + 2 * (Project.D - Surcharges(1).LayerDepth) * Math.Tan(0.4707933740191805)) * Surcharges(1).Height
+                Dim area As Single = (buf(1).Breadth + 2 * (Project.D - buf(1).LayerDepth) * Math.Tan(0.4707933740191805)) * buf(1).Height
                 If area > 0 Then
                     increment1 = totalLoad / area
                 End If
             End If
         End If
 
-        If Surcharges(2).LayerThickness > 0.0! And Surcharges(2).Load > 0.0! Then
-            If Project.D - Surcharges(2).LayerDepth > 0.0! Then
-                Dim totalLoad As Single = Surcharges(2).Breadth * Surcharges(2).Height * Surcharges(2).Load
+        If buf(2).LayerThickness > 0.0! And buf(2).Load > 0.0! Then
+            If Project.D - buf(2).LayerDepth > 0.0! Then
+                Dim totalLoad As Single = buf(2).Breadth * buf(2).Height * buf(2).Load
                 'Base alla profondita' di appoggio del piano di posa
-                Dim area As Single = (Surcharges(2).Breadth + 2 * (Project.D - Surcharges(2).LayerDepth) * Math.Tan(0.4707933740191805)) * Surcharges(2).Height
+                Dim area As Single = (buf(2).Breadth + 2 * (Project.D - buf(2).LayerDepth) * Math.Tan(0.4707933740191805)) * buf(2).Height
                 If area > 0 Then
                     increment2 = totalLoad / area
                 End If
@@ -946,12 +946,12 @@ Module FoundationAnalysis
         ' A single strain factor at one depth times the thickness of one layer. Values are then
         ' ×100 and rounded to two decimals.
         result.SettlementElastic = embedmentFactor * netPressure * strain * thick / layerModulus
-        result.SettlementTotal = result.SettlementElastic * creep
-        result.SettlementDifference = result.SettlementTotal - result.SettlementElastic
+        result.bwi = result.SettlementElastic * creep
+        result.bwj = result.bwi - result.SettlementElastic
 
         result.SettlementElastic = System.Math.Round(result.SettlementElastic * 100.0!, 2)
-        result.SettlementTotal = System.Math.Round(result.SettlementTotal * 100.0!, 2)
-        result.SettlementDifference = System.Math.Round(result.SettlementDifference * 100.0!, 2)
+        result.bwi = System.Math.Round(result.bwi * 100.0!, 2)
+        result.bwj = System.Math.Round(result.bwj * 100.0!, 2)
 
     End Sub
 
@@ -1362,7 +1362,7 @@ L0:
 
     Public Structure SettlementValues
         Public bwg As Single
-        Public bwh As Single
+        Public SettlementElastic As Single
         Public bwi As Single
         Public bwj As Single
     End Structure
@@ -1454,7 +1454,7 @@ L0:
     Public Structure PileDetails
         Public CoefficientX As Single
         Public CoefficientY As Single
-        Public CoefficientZ As Single
+        Public SafetyFactor As Single
         Public IsValid As Boolean
         Public Shear As Single
         Public Normal As Single
@@ -1466,8 +1466,8 @@ L0:
 
     Public Structure LoadCase
         Public Index As Short
-        Public Count As Short
-        Public Name As String
+        Public bzt As Short
+        Public bzu As String
         Public IsActive As Boolean
         Public Factor As Single
         Public Factor2 As Single

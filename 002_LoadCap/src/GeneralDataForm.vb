@@ -370,7 +370,7 @@ Partial Friend Class GeneralDataForm
         ReDim ProjectState.Accelerogram.del(0)
         ReDim ProjectState.Accelerogram.Thicknesses(0)
         ProjectState.Accelerogram.Count = 0
-        My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+        My.Forms.DrawingForm.Canvas_Paint_Refresh()
 
     End Sub
 

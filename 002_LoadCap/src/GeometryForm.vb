@@ -321,7 +321,7 @@ Partial Friend Class GeometryForm
         ' Saving comes before the apply call, so the dialog stays open with the values already
         ' stored.
         Salvadati()
-        FoundationForm.Mnu_applica_sistema_fondazione()
+        MDIForm1.Mnu_applica_sistema_fondazione()
 
     End Sub
 

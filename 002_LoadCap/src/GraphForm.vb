@@ -39,8 +39,8 @@ Friend Class GraphForm
         InitializeComponent()
 
         ' Aggiungere le eventuali istruzioni di inizializzazione dopo la chiamata a InitializeComponent()
-        Me.MdiParent = My.Forms.FoundationForm
-        My.Forms.FoundationForm.Show()
+        Me.MdiParent = My.Forms.MDIForm1
+        My.Forms.MDIForm1.Show()
 
         AddHandler BaseCombo2.KeyDown, AddressOf Cmbbase_KeyDown
     End Sub

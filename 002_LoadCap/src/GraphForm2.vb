@@ -31,8 +31,8 @@ Friend Class GraphForm2
     ''' </summary>
     Public Sub New()
         InitializeComponent()
-        Me.MdiParent = My.Forms.FoundationForm
-        CType(My.Forms.FoundationForm, Form).Show()
+        Me.MdiParent = My.Forms.MDIForm1
+        CType(My.Forms.MDIForm1, Form).Show()
         AddHandler ScaleBox.KeyDown, AddressOf CmbL_KeyDown
     End Sub
 

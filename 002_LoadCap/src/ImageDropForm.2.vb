@@ -476,7 +476,7 @@ Partial Friend Class ImageDropForm
 
         ' The canvas is repainted after the layers change so it shows the new soil data before the
         ' form closes.
-        My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+        My.Forms.DrawingForm.Canvas_Paint_Refresh()
 
         Me.Close()
 

@@ -40,7 +40,7 @@ Partial Public Class MDIForm1
 
             Select Case l_index
                 Case 1135 : Localizzazione()
-                Case 1102 : My.Forms.InfoForm.ShowDialog()
+                Case 1102 : My.Forms.PersonalDataForm.ShowDialog()
                 Case 1101 : AppUtilities.ShellExecuteEntryGPA_WP(Me.Handle.ToInt32, StringTable.GetString(82486))
                 ' Select Case takes the first matching case from the top. Every fixed Id here is
                 ' below 1000000, so anything above that goes to the plugin launcher. New fixed Ids
@@ -309,7 +309,7 @@ Partial Public Class MDIForm1
                 Case 263
                     My.Forms.DrawingForm.databaseterreni()
                 Case 264
-                    My.Forms.SoilParametersForm.ShowDialog()
+                    My.Forms.GeneralDataForm.ShowDialog()
                     Updatecontrol(MainRibbon)
 
                 Case 400
@@ -394,49 +394,49 @@ Partial Public Class MDIForm1
                 Case 289
                     My.Forms.DrawingForm.Mostra_Pane(SectionDrawer.ElementCode.Impostazioni)
 
-                Case 292 : My.Forms.ResultsForm.Show()
-                Case 545 : My.Forms.UnitsForm.ShowDialog()
-                Case 962 : My.Forms.ToolsForm.Show()
-                Case 987 : My.Forms.OptionsDialog.ShowDialog()
-                Case 799 : My.Forms.ChartForm.Show()
-                Case 295 : My.Forms.SummaryForm.Show()
+                Case 292 : My.Forms.PostSeismicSettlementForm.Show()
+                Case 545 : My.Forms.ReinforceForm.ShowDialog()
+                Case 962 : My.Forms.SettlementForm2.Show()
+                Case 987 : My.Forms.SettlementForm.ShowDialog()
+                Case 799 : My.Forms.LiquefactionForm.Show()
+                Case 295 : My.Forms.ReportQamForm.Show()
                 Case 985
                     ' Only one of the footing, layer and profile views stays open. Each of these
                     ' commands closes the other two before showing its own.
-                    My.Forms.FootingForm.Close()
-                    My.Forms.LayersViewForm.Close()
-                    My.Forms.ProfileViewForm.Close()
+                    My.Forms.TensionForm.Close()
+                    My.Forms.GraphForm.Close()
+                    My.Forms.GraphForm2.Close()
                     My.Forms.DrawingForm.Mostra_Pane(SectionDrawer.ElementCode.TipologiaDimensionedelPlinto)
                 Case 446
-                    My.Forms.FootingForm.Close()
-                    My.Forms.ProfileViewForm.Close()
+                    My.Forms.TensionForm.Close()
+                    My.Forms.GraphForm2.Close()
                     ' CalcStrat runs before the view is shown, so the layer and profile views open
                     ' on strata recomputed from the current settings.
                     FoundationAnalysis.CalcStrat()
-                    My.Forms.LayersViewForm.Show()
-                    My.Forms.LayersViewForm.BringToFront()
+                    My.Forms.GraphForm.Show()
+                    My.Forms.GraphForm.BringToFront()
 
                 Case 402
-                    My.Forms.FootingForm.Close()
-                    My.Forms.LayersViewForm.Close()
+                    My.Forms.TensionForm.Close()
+                    My.Forms.GraphForm.Close()
                     FoundationAnalysis.CalcStrat()
-                    My.Forms.ProfileViewForm.Show()
-                    My.Forms.ProfileViewForm.BringToFront()
+                    My.Forms.GraphForm2.Show()
+                    My.Forms.GraphForm2.BringToFront()
 
 
                 Case 298
                     ' Both dimensions must be non-zero. If either B or l is 0, the command does
                     ' nothing.
                     If FoundationAnalysis.Project.B <> 0 And FoundationAnalysis.Project.l <> 0 Then
-                        My.Forms.FootingForm.Show()
-                        My.Forms.FootingForm.BringToFront()
+                        My.Forms.TensionForm.Show()
+                        My.Forms.TensionForm.BringToFront()
                     End If
                 Case 688
                     Modulorilevati()
 
 
                 Case 1072
-                    My.Forms.SeismicForm.ShowDialog()
+                    My.Forms.SismicaForm.ShowDialog()
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                     Updatecontrol(MainRibbon)
 
@@ -447,7 +447,7 @@ Partial Public Class MDIForm1
                     If ClassRegistrazione.VersioneDiprovaGPA_WP("") = False Then
                         Tab03.Selected = True
                         RibbonToggleButtonCalc2.Enabled = True
-                        My.Forms.AdvancedCalcForm.Show()
+                        My.Forms.CedimentDiffForm.Show()
                     End If
                 Case 1067
                     ' The margin and header cases read sender.Text late-bound. A sender without
@@ -528,7 +528,7 @@ Partial Public Class MDIForm1
                 Case 1055
                     My.Forms.DrawingForm.SaveToSlope()
                 Case 304
-                    My.Forms.SettingsForm.ShowDialog()
+                    My.Forms.FRM_PREFERENZE.ShowDialog()
                     Mnu_applica_sistema_fondazione()
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                     My.Forms.DrawingForm.C1DockingTab1_Click(Me, EventArgs.Empty)

@@ -226,7 +226,7 @@ Partial Public Class MDIForm1
     End Function
 
     Private Sub dsCmDlg_CancelDialog()
-        CanvasRefresher.Canvas_Paint_Refresh()
+        DrawingForm.Canvas_Paint_Refresh()
     End Sub
 
     Friend Shared Sub CreaFilePlugin(s As String)
@@ -265,6 +265,10 @@ errgefsp:
         Next Npt
         File1.Refresh()
     End Sub
+
+    ' The preview windows closed at shutdown. No code in the program opens one, so they stay
+    ' Nothing and their Close calls are skipped by On Error Resume Next.
+    Private CurrDocPreview, SezPrev, GpaPrev, CdAPrev As Form
 
     Private Sub MDIForm1_FormClosed(sender As System.Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Each failing statement is skipped, so a missing file or an unset preview still lets the

@@ -152,7 +152,7 @@ Partial Public Class MDIForm1
         AddHandler TextBox3.KeyPress, AddressOf TXTINFO_KeyPress
         ' Title Application 
         Me.Text = ActiveFile
-        My.Forms.FormSplash.Close()
+        My.Forms.FormSplsh.Close()
 
         ' Versione programma
         Me.Button302.Text = (Application.ProductName & " VERSION " & Application.ProductVersion.Split("+"c)(0) & " VERSION " & ClassRegistrazione.LicenzaGPA_WP.Email).ToUpper
@@ -286,9 +286,9 @@ Partial Public Class MDIForm1
 
         ' Shape 5 uses its own construction dialog.
         If Project.bxe = 5 Then
-            My.Forms.FormCostruzioneABS.ShowDialog()
+            My.Forms.FRM_RILEVATO.ShowDialog()
         Else
-            My.Forms.FormCostruzione.ShowDialog()
+            My.Forms.GeometryForm.ShowDialog()
         End If
 
         Mnu_applica_sistema_fondazione()
@@ -343,13 +343,13 @@ ERR1:
         ' 1 shows the layers dialog and 2 the help form. Any other value is reset to 1 before the
         ' layers dialog opens.
         If Project.bxt = 1 Then
-            My.Forms.FormStrati.ShowDialog()
+            My.Forms.StratigraphyForm.ShowDialog()
         ElseIf Project.bxt = 2 Then
-            My.Forms.FormHelp.ShowDialog()
-            My.Forms.FormHelp.Dispose()
+            My.Forms.StratumForm.ShowDialog()
+            My.Forms.StratumForm.Dispose()
         Else
             Project.bxt = 1
-            My.Forms.FormStrati.ShowDialog()
+            My.Forms.StratigraphyForm.ShowDialog()
         End If
 
         Updatecontrol(Me.MainRibbon)
@@ -625,7 +625,7 @@ ERR1:
         ' Both coordinates at zero is taken as no location set, so the location form opens instead
         ' of the map.
         If SeismicParameters.WorkingRecord.Latitude = 0.0 And SeismicParameters.WorkingRecord.Longitude = 0.0 Then
-            My.Forms.FormLocalizzazione.Show()
+            My.Forms.GeneralDataForm.Show()
         Else
             ' In the trial version nothing is shown here.
             If Not ClassRegistrazione.VersioneDiprovaGPA_WP("") Then

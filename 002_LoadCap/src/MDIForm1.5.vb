@@ -20,7 +20,7 @@ Partial Public Class MDIForm1
         End If
     End Sub
     Public Sub TemplateNuovo()
-        My.Forms.NewProjectForm.ShowDialog()
+        My.Forms.GeneralDataForm.ShowDialog()
         ' Defaults apply only when both B and l are non-positive. TotalWidth then becomes 0.4 +
         ' 0.4 + 0.1 = 0.9.
         If FoundationAnalysis.Project.B <= 0 And FoundationAnalysis.Project.l <= 0 Then
@@ -72,9 +72,9 @@ Partial Public Class MDIForm1
     Public Sub Chiudi_Finestre()
         ' Errors from closing are ignored, so every remaining window is still attempted.
         On Error Resume Next
-        My.Forms.ResultsForm.Close()
-        My.Forms.ChartForm.Close()
-        My.Forms.ReportForm.Close()
+        My.Forms.PostSeismicSettlementForm.Close()
+        My.Forms.LiquefactionForm.Close()
+        My.Forms.ReportQamForm.Close()
 
         For Each frm As Form In Me.MdiChildren
             ' The name is upper-cased before the comparison, and the matching child stays open.
@@ -546,7 +546,7 @@ Fine:
         Application.DoEvents()
     End Sub
     Private Sub PaneHelp_Click(a As Object, b As EventArgs) Handles PaneHelpButton2.Click
-        Call My.Forms.HelpForm.ShowDialog()
+        Call My.Forms.FRM_PREFERENZE.ShowDialog()
         Call My.Forms.DrawingForm.Canvas_Paint_Refresh()
         ProjectState.CaricaHelp(ClassTranslate.Translate.CurrentLanguage)
 

@@ -76,7 +76,7 @@ Module MapColorRenderer
             X2 = X1 + stepi
             Y2 = Y1 - 1.5 * k * stepi
 
-            DrawingHelpers.DrawLine(VarObjDest, X2, Y2, X2 - stepi, Y2 + stepi, LevelColors(k), 1)
+            DrawingHelpers.DrawLine(VarObjDest, X2, Y2, X2 - stepi, Y2 + stepi, LevelColors(k), Width:=1)
 
             posx = X2 + stepi * 1.5 : posy = Y2
             ' Colour k covers LevelBounds(k-1) to LevelBounds(k), so the label shows the upper
@@ -152,7 +152,7 @@ Module MapColorRenderer
                         X2 = (x + xpas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
                         Y2 = (y - ypas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
-                        DrawingHelpers.DrawLine(VarObjDest, X1, Y1, X2, Y2, LevelColors(ct), 1)
+                        DrawingHelpers.DrawLine(VarObjDest, X1, Y1, X2, Y2, LevelColors(ct), Width:=1)
                     End If
 
                 End If

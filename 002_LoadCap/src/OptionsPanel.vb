@@ -55,6 +55,6 @@ Friend Class OptionsPanel
         If StyleRadio3.Checked Then ProjectState.DisplayFlags.dck = 3
 
         ' Runs last so the repaint reads the flags just written.
-        CanvasRefresher.Canvas_Paint_Refresh()
+        DrawingForm.Canvas_Paint_Refresh()
     End Sub
 End Class

@@ -105,36 +105,36 @@ Module ProjectState
             FileGet(nFile, FoundationAnalysis.AllowableStress)
             FileGet(nFile, FoundationAnalysis.SlopeGeometry)
             FileGet(nFile, FoundationAnalysis.State)
-            FileGet(nFile, FoundationAnalysis.Surcharges)
+            FileGet(nFile, FoundationAnalysis.buf)
             FileGet(nFile, FoundationAnalysis.EffectiveWidth)
             FileGet(nFile, nRecords)
             ReDim Global.SoilData.Stratigraphies(nRecords)
             FileGet(nFile, Global.SoilData.Stratigraphies)
             FileGet(nFile, Global.SoilData.CurrentIndex)
             FileGet(nFile, nMesh)
-            ReDim MeshGeometry.CurrentState.UpperLayers(nMesh)
+            ReDim MeshGeometry.CurrentState.Aree(nMesh)
             For idx = 1 To nMesh
-                FileGet(nFile, MeshGeometry.CurrentState.UpperLayers(idx))
+                FileGet(nFile, MeshGeometry.CurrentState.Aree(idx))
             Next
             FileGet(nFile, nMesh)
-            ReDim MeshGeometry.CurrentState.LowerLayers(nMesh)
+            ReDim MeshGeometry.CurrentState.Impronte(nMesh)
             For idx = 1 To nMesh
-                FileGet(nFile, MeshGeometry.CurrentState.LowerLayers(idx))
+                FileGet(nFile, MeshGeometry.CurrentState.Impronte(idx))
             Next
             FileGet(nFile, nMesh)
-            ReDim MeshGeometry.CurrentState.Triangles(nMesh)
+            ReDim MeshGeometry.CurrentState.Quota_Limiti(nMesh)
             For idx = 1 To nMesh
-                FileGet(nFile, MeshGeometry.CurrentState.Triangles(idx))
+                FileGet(nFile, MeshGeometry.CurrentState.Quota_Limiti(idx))
             Next
             FileGet(nFile, nMesh)
-            ReDim MeshGeometry.CurrentState.Vertices(nMesh)
+            ReDim MeshGeometry.CurrentState.Coordinates(nMesh)
             For idx = 1 To nMesh
-                FileGet(nFile, MeshGeometry.CurrentState.Vertices(idx))
+                FileGet(nFile, MeshGeometry.CurrentState.Coordinates(idx))
             Next
             FileGet(nFile, nMesh)
-            ReDim MeshGeometry.CurrentState.Distances(nMesh)
+            ReDim MeshGeometry.CurrentState.Fondo(nMesh)
             For idx = 1 To nMesh
-                FileGet(nFile, MeshGeometry.CurrentState.Distances(idx))
+                FileGet(nFile, MeshGeometry.CurrentState.Fondo(idx))
             Next
             FileGet(nFile, MeshGeometry.CurrentState.MeshFlag)
             FileGet(nFile, MeshGeometry.CurrentState.Settings)
@@ -224,14 +224,14 @@ Module ProjectState
                 Global.SoilData.Stratigraphies(1).LayerCount = FoundationAnalysis.LayerCount
                 Global.SoilData.Stratigraphies(1).Name = StringTable.erp(29651)
                 Global.SoilData.CurrentIndex = 1
-                ReDim MeshGeometry.CurrentState.Vertices(0)
+                ReDim MeshGeometry.CurrentState.Coordinates(0)
                 ReDim MeshGeometry.CurrentState.Curves(0)
                 ReDim MeshGeometry.CurrentState.Curves(0)
-                ReDim MeshGeometry.CurrentState.Distances(0)
-                ReDim MeshGeometry.CurrentState.LowerLayers(0)
+                ReDim MeshGeometry.CurrentState.Fondo(0)
+                ReDim MeshGeometry.CurrentState.Impronte(0)
                 ReDim Global.SoilData.Stratigraphies(1)
                 ReDim Global.SoilData.Stratigraphies(1).Layers(0)
-                ReDim MeshGeometry.CurrentState.Triangles(0)
+                ReDim MeshGeometry.CurrentState.Quota_Limiti(0)
             End If
             ' Range repairs: a left offset outside (0, 300] becomes 0, and slope lengths outside
             ' (0, 300] become 6.
@@ -252,7 +252,7 @@ Module ProjectState
             If FoundationAnalysis.State.bvw < 0 Or FoundationAnalysis.State.bvw > 1 Then
                 FoundationAnalysis.State.bvw = 0
             End If
-            My.Forms.FoundationForm.AggioraStatusSisma()
+            My.Forms.MDIForm1.AggioraStatusSisma()
             ' Defaults for values the file left empty or zero are applied after all reads and
             ' range repairs.
             CompatibilitaVersioni()
@@ -433,39 +433,39 @@ ErrHandler:
             FilePut(nFile, FoundationAnalysis.AllowableStress)
             FilePut(nFile, FoundationAnalysis.SlopeGeometry)
             FilePut(nFile, FoundationAnalysis.State)
-            FilePut(nFile, FoundationAnalysis.Surcharges)
+            FilePut(nFile, FoundationAnalysis.buf)
             FilePut(nFile, FoundationAnalysis.EffectiveWidth)
             nRecords = CShort(UBound(Global.SoilData.Stratigraphies, 1))
             FilePut(nFile, nRecords)
             FilePut(nFile, Global.SoilData.Stratigraphies)
             FilePut(nFile, Global.SoilData.CurrentIndex)
-            nMesh = CShort(UBound(MeshGeometry.CurrentState.UpperLayers, 1))
+            nMesh = CShort(UBound(MeshGeometry.CurrentState.Aree, 1))
             FilePut(nFile, nMesh)
             ' The mesh arrays are written element by element from index 1, so element 0 never
             ' reaches the file and comes back empty.
             For k = 1 To nMesh
-                FilePut(nFile, MeshGeometry.CurrentState.UpperLayers(k))
+                FilePut(nFile, MeshGeometry.CurrentState.Aree(k))
             Next
-            nMesh = CShort(UBound(MeshGeometry.CurrentState.LowerLayers, 1))
+            nMesh = CShort(UBound(MeshGeometry.CurrentState.Impronte, 1))
             FilePut(nFile, nMesh)
             For k = 1 To nMesh
-                FilePut(nFile, MeshGeometry.CurrentState.LowerLayers(k))
+                FilePut(nFile, MeshGeometry.CurrentState.Impronte(k))
             Next
-            nMesh = CShort(UBound(MeshGeometry.CurrentState.Triangles, 1))
+            nMesh = CShort(UBound(MeshGeometry.CurrentState.Quota_Limiti, 1))
             FilePut(nFile, nMesh)
             For k = 1 To nMesh
-                FilePut(nFile, MeshGeometry.CurrentState.Triangles(k))
+                FilePut(nFile, MeshGeometry.CurrentState.Quota_Limiti(k))
             Next
-            nMesh = CShort(UBound(MeshGeometry.CurrentState.Vertices, 1))
+            nMesh = CShort(UBound(MeshGeometry.CurrentState.Coordinates, 1))
             FilePut(nFile, nMesh)
             For k = 1 To nMesh
-                FilePut(nFile, MeshGeometry.CurrentState.Vertices(k))
+                FilePut(nFile, MeshGeometry.CurrentState.Coordinates(k))
             Next
-            nMesh = CShort(UBound(MeshGeometry.CurrentState.Distances, 1))
+            nMesh = CShort(UBound(MeshGeometry.CurrentState.Fondo, 1))
             FilePut(nFile, nMesh)
-            ReDim MeshGeometry.CurrentState.Distances(nMesh)
+            ReDim MeshGeometry.CurrentState.Fondo(nMesh)
             For k = 1 To nMesh
-                FilePut(nFile, MeshGeometry.CurrentState.Distances(k))
+                FilePut(nFile, MeshGeometry.CurrentState.Fondo(k))
             Next
             FilePut(nFile, MeshGeometry.CurrentState.MeshFlag)
             FilePut(nFile, MeshGeometry.CurrentState.Settings)
@@ -553,7 +553,7 @@ ErrHandler:
         ' computed and the view centred, and the centred zoom is then kept as PreviousZoom.
         ZoomLevel = 0
         Maxmin(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount, MaxX, MaxY, MinX, MinY)
-        My.Forms.CanvasRefresher.CentraZoom(Nothing, MaxX, MinX, MaxY, MinY, ZoomLevel)
+        My.Forms.DrawingForm.CentraZoom(Nothing, MaxX, MinX, MaxY, MinY, ZoomLevel)
         PreviousZoom = ZoomLevel
         Init(True)
     End Sub
@@ -706,8 +706,8 @@ ErrHandler:
             ' passed to a program in the system folder. The process then ends without opening the
             ' main form.
             For Each sArg In Environment.GetCommandLineArgs()
-                If sArg.Split(StringTable.erp(40370), StringSplitOptions.None)(0).ToLower() = StringTable.erp(40358) Then
-                    sFile = sArg.Split(StringTable.erp(40370), StringSplitOptions.None)(1)
+                If sArg.Split({StringTable.erp(40370)}, StringSplitOptions.None)(0).ToLower() = StringTable.erp(40358) Then
+                    sFile = sArg.Split({StringTable.erp(40370)}, StringSplitOptions.None)(1)
                     sSysDir = Environment.GetFolderPath(Environment.SpecialFolder.System)
                     Process.Start(New ProcessStartInfo(sSysDir & StringTable.erp(39777), StringTable.erp(34318) & sFile))
                     Application.Exit()
@@ -727,7 +727,7 @@ ErrHandler:
             LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
             LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, sLanguage, LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
             ' Anything after '+' in ProductVersion is dropped, so 1.2.3+abc is passed as 1.2.3.
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP.version = Application.ProductVersion.Split("+"c, StringSplitOptions.None)(0)
+            LoadCap.ClassRegistrazione.LicenzaGPA_WP.version = Application.ProductVersion.Split({"+"c}, StringSplitOptions.None)(0)
             LoadCap.ClassRegistrazione.LicenzaGPA_WP.KeyRegSoft_DTR = 15
             LoadCap.ClassRegistrazione.LicenzaGPA_WP.keysoft = LoadCap.ClassPub.Aggiornamenti.KeyReg
             LoadCap.ClassPub.showSplash("")
@@ -741,7 +741,7 @@ ErrHandler:
             Threading.Thread.CurrentThread.CurrentCulture = oCulture
             ' Conversion factors must exist before the main form runs, since Init divides by them.
             SetConversione()
-            Application.Run(My.Forms.FoundationForm)
+            Application.Run(My.Forms.MDIForm1)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -875,12 +875,12 @@ ErrHandler:
         If UBound(FoundationAnalysis.LoadCases, 1) > 0 Then
             ' The status line uses only load case 0 and its stratum at index Count, which must lie
             ' within Strata.
-            If FoundationAnalysis.LoadCases(0).Count > 0 And FoundationAnalysis.LoadCases(0).Count <= UBound(FoundationAnalysis.LoadCases(0).Strata, 1) Then
+            If FoundationAnalysis.LoadCases(0).bzt > 0 And FoundationAnalysis.LoadCases(0).bzt <= UBound(FoundationAnalysis.LoadCases(0).Strata, 1) Then
                 ' UserUnit must be 1 to 3, since row 0 of UnitConversions is never filled.
-                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).LimitState.Load / UnitConversions(UserUnit).dcu
+                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).dcu
                 If dLoad > 0 Then
-                    sText = FoundationAnalysis.LoadCases(0).Name & StringTable.erp(42516)
-                    sText = sText & HelpModule.LookupTranslation(945, StringTable.erp(42299)) & StringTable.erp(42453) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).Count).Description & StringTable.erp(42516)
+                    sText = FoundationAnalysis.LoadCases(0).bzu & StringTable.erp(42516)
+                    sText = sText & HelpModule.LookupTranslation(945, StringTable.erp(42299)) & StringTable.erp(42453) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.erp(42516)
                     sText = sText & HelpModule.LookupTranslation(128, StringTable.erp(42485)) & StringTable.erp(42375) & Format(dLoad, StringTable.erp(41289)) & StringTable.erp(42516) & UnitConversions(UserUnit).dct
                     My.Forms.MDIForm1.TextBox3.Text = sText
                 End If
@@ -888,7 +888,7 @@ ErrHandler:
         End If
         ' Passing False leaves the canvas unrepainted.
         If bRefresh Then
-            My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+            My.Forms.DrawingForm.Canvas_Paint_Refresh()
         End If
         Exit Function
 ErrHandler:

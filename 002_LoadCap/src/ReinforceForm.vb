@@ -95,7 +95,7 @@ Friend Class ReinforceForm
             ErrorProvider1.Clear()
         End If
         ' The drawing is refreshed after the calculation so it matches the new results.
-        My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+        My.Forms.DrawingForm.Canvas_Paint_Refresh()
 
     End Sub
 
@@ -116,7 +116,7 @@ Friend Class ReinforceForm
 
         SalvaDati()
 
-        My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+        My.Forms.DrawingForm.Canvas_Paint_Refresh()
     End Sub
 
     Private Sub FRM_REINFORCED_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

@@ -83,12 +83,12 @@ Module ReportPrinter
         settingPath = GetSetting(LoadCap.ClassPub.Aggiornamenti.KeyReg, StringTable.erp(30246), StringTable.erp(30253), "")
         language = Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage
         baseName = System.IO.Path.GetFileNameWithoutExtension(settingPath)
-        docPath = MyServices.Application.Info.DirectoryPath & StringTable.erp(30416) & baseName & StringTable.erp(30431) & language & StringTable.erp(30429)
+        docPath = My.Application.Info.DirectoryPath & StringTable.erp(30416) & baseName & StringTable.erp(30431) & language & StringTable.erp(30429)
         Dim altPath = ""
         ' For one language an alternative file name is tried first, and it is used only if the
         ' file exists.
         If language = StringTable.erp(30400) Then
-            altPath = MyServices.Application.Info.DirectoryPath & StringTable.erp(30416) & baseName & StringTable.erp(30431) & language & StringTable.erp(30405)
+            altPath = My.Application.Info.DirectoryPath & StringTable.erp(30416) & baseName & StringTable.erp(30431) & language & StringTable.erp(30405)
             If System.IO.File.Exists(altPath) Then
                 docPath = altPath
             End If
@@ -311,28 +311,28 @@ Module ReportPrinter
         ' Entry 0 of LoadCases feeds only this summary header, and the per-case loop below starts
         ' at 1. bzt selects which entry of bzz the summary reports.
         text = LookupTranslation(952, StringTable.erp(37388)) & FoundationAnalysis.LoadCases(0).bzu & StringTable.erp(37391)
-        text = text & LookupTranslation(945, StringTable.erp(37595)) & StringTable.erp(37348) & FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.erp(37391)
+        text = text & LookupTranslation(945, StringTable.erp(37595)) & StringTable.erp(37348) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.erp(37391)
         text &= StringTable.erp(37391)
-        text = text & LookupTranslation(453, StringTable.erp(37353)) & StringTable.erp(37250) & Trasf(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byn / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
-        text = text & LookupTranslation(955, StringTable.erp(37311)) & StringTable.erp(40218) & Trasf(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byo / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
+        text = text & LookupTranslation(453, StringTable.erp(37353)) & StringTable.erp(37250) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
+        text = text & LookupTranslation(955, StringTable.erp(37311)) & StringTable.erp(40218) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.AdmissibleLoad / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
         ' Printed only when nonzero. byt is printed only when non-empty, and byv only when it is
         ' longer than 3 characters after trimming.
-        If FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byu <> 0 Then
-            text = text & LookupTranslation(635, StringTable.erp(39667)) & StringTable.erp(34091) & Trasf(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byu / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
+        If FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SettlementMax <> 0 Then
+            text = text & LookupTranslation(635, StringTable.erp(39667)) & StringTable.erp(34091) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SettlementMax / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
         End If
-        If Len(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byt) <> 0 Then
-            text = text & LookupTranslation(947, StringTable.erp(34093)) & StringTable.erp(33313) & FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byt & StringTable.erp(37391)
+        If Len(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SafetyFactor) <> 0 Then
+            text = text & LookupTranslation(947, StringTable.erp(34093)) & StringTable.erp(33313) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SafetyFactor & StringTable.erp(37391)
         End If
         StampaF(tx, text, False, False, 0, 0)
-        If Len(Trim(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byv)) > 3 Then
-            text = LookupTranslation(948, StringTable.erp(33426)) & StringTable.erp(33419) & FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byv
+        If Len(Trim(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.VerificationText)) > 3 Then
+            text = LookupTranslation(948, StringTable.erp(33426)) & StringTable.erp(33419) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.VerificationText
             StampaF(tx, text & StringTable.erp(37391), False, False, 0, 0)
         End If
         StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
         InsertBookMark(tx, LookupTranslation(946, StringTable.erp(33447)), 0)
-        If FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw <> 0 Then
+        If FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw <> 0 Then
             text = LookupTranslation(151, StringTable.erp(33653)) & StringTable.erp(37391)
-            text = text & StringTable.erp(33543) & Trasf(FoundationAnalysis.LoadCases(0).bzz(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw / UnitConversions(UserUnit).Factor4) & StringTable.erp(37305) & UnitConversions(UserUnit).Label4 & StringTable.erp(37391)
+            text = text & StringTable.erp(33543) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw / UnitConversions(UserUnit).Factor4) & StringTable.erp(37305) & UnitConversions(UserUnit).Label4 & StringTable.erp(37391)
             StampaF(tx, text, False, False, 0, 0)
         End If
         StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
@@ -342,11 +342,11 @@ Module ReportPrinter
             StampaF(tx, text & StringTable.erp(37391), True, True, 0, 0)
             StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
             InsertBookMark(tx, LookupTranslation(946, StringTable.erp(33447)) & StringTable.erp(33757) & FoundationAnalysis.LoadCases(caseIndex).bzu, 0)
-            For layerIndex = 1 To UBound(FoundationAnalysis.LoadCases(caseIndex).bzz)
+            For layerIndex = 1 To UBound(FoundationAnalysis.LoadCases(caseIndex).Strata)
                 ' Stampa_Qlimite_Autore reads its entry from the shared FoundationAnalysis.bus,
                 ' not from a parameter, so the field must be set before each call. After the loop
                 ' it still holds the last entry of the last load case.
-                FoundationAnalysis.bus = FoundationAnalysis.LoadCases(caseIndex).bzz(layerIndex)
+                FoundationAnalysis.bus = FoundationAnalysis.LoadCases(caseIndex).Strata(layerIndex)
                 caseName = FoundationAnalysis.LoadCases(caseIndex).bzu
                 Stampa_Qlimite_Autore(tx, criterion, caseName)
             Next
@@ -485,10 +485,10 @@ Module ReportPrinter
     End Sub
     Public Sub Stampa_VerificaScorrimento(ByVal tx As TXTextControl.TextControl, ByRef caseIndex As Short)
         Dim text As String
-        With FoundationAnalysis.LoadCases(caseIndex).bzy
+        With FoundationAnalysis.LoadCases(caseIndex).Details
             ' And evaluates both operands. The block is skipped when the coefficient is zero or
             ' the check is not valid.
-            If (.CoefficientZ <> 0) And .IsValid Then
+            If (.SafetyFactor <> 0) And .IsValid Then
                 text = UCase(LookupTranslation(957, StringTable.erp(42300))) & StringTable.erp(41052) & Parentesi(FoundationAnalysis.LoadCases(caseIndex).bzu) & StringTable.erp(43583)
                 StampaF(tx, text & StringTable.erp(43555), True, False, 0, 0)
                 InsertBookMark(tx, LookupTranslation(957, StringTable.erp(42300)) & StringTable.erp(43552) & FoundationAnalysis.LoadCases(caseIndex).bzu, 0)
@@ -689,10 +689,10 @@ Module ReportPrinter
                 StampaF(tx, LookupTranslation(1112, StringTable.erp(80309)) & StringTable.erp(75345) & Trasf(.Profile(32)) & StringTable.erp(61244), False, False, 0, 0)
             End If
             StampaF(tx, StringTable.erp(61217), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(453, StringTable.erp(75342)) & Trasf(.LimitState.byn / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(955, StringTable.erp(75474)) & Trasf(.LimitState.byo / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
-            If Len(Trim(.LimitState.byv)) > 3 Then
-                StampaF(tx, StringTable.erp(61244) & LookupTranslation(948, StringTable.erp(75535)) & StringTable.erp(74823) & .LimitState.byv & StringTable.erp(61244), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(453, StringTable.erp(75342)) & Trasf(.LimitState.LimitPressure / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(955, StringTable.erp(75474)) & Trasf(.LimitState.AdmissibleLoad / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
+            If Len(Trim(.LimitState.VerificationText)) > 3 Then
+                StampaF(tx, StringTable.erp(61244) & LookupTranslation(948, StringTable.erp(75535)) & StringTable.erp(74823) & .LimitState.VerificationText & StringTable.erp(61244), False, False, 0, 0)
             End If
             StampaF(tx, StringTable.erp(74928), False, False, 0, 0)
         End With

@@ -13,8 +13,8 @@ Partial Friend Class ReportQamForm
         MyBase.New()
         InitializeComponent()
 
-        MdiParent = My.Forms.FoundationForm
-        My.Forms.FoundationForm.Show()
+        MdiParent = My.Forms.MDIForm1
+        My.Forms.MDIForm1.Show()
     End Sub
 
     Private Sub CmbL_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles StepCombo.SelectedIndexChanged

@@ -27,7 +27,7 @@ Module SectionDrawer
         Set(ByVal value As DrawStyle)
             activeStyleValue = value
             ' The value is stored before the form is told, so Statocontrolli sees the new style.
-            MyServices.Forms.FoundationForm.Statocontrolli()
+            My.Forms.MDIForm1.Statocontrolli()
         End Set
     End Property
     Public Enum DrawStyle
@@ -719,7 +719,7 @@ Module SectionDrawer
             DrawingHelpers.DrawLine(drawing, ptx(1) - FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, CSng(pty(1)),
                                     ptx(2) + FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc,
                                     pty(2) - FoundationAnalysis.Parameters.bwo / ProjectState.UnitConversions(ProjectState.UserUnit).ddc,
-                                    FoundationAnalysis.Parameters.bwp, StringTable.erp(19179), 1)
+                                    FoundationAnalysis.Parameters.bwp, StringTable.erp(19179), Width:=1)
         End If
         'disegna le quotature della fondazione
         x2 = -x2
@@ -802,9 +802,9 @@ Module SectionDrawer
         Dim latr As Single = size * 1.2
         '
         'triangolo falda
-        DrawingHelpers.DrawLine(drawing, x0, y0, x0 - lard * 0.5, y0 + lard, colo, "", 1)
-        DrawingHelpers.DrawLine(drawing, x0, y0, x0 + lard * 0.5, y0 + lard, colo, "", 1)
-        DrawingHelpers.DrawLine(drawing, x0 - lard * 0.5, y0 + lard, x0 + lard * 0.5 + latr, y0 + lard, colo, "", 1)
+        DrawingHelpers.DrawLine(drawing, x0, y0, x0 - lard * 0.5, y0 + lard, colo, "", Width:=1)
+        DrawingHelpers.DrawLine(drawing, x0, y0, x0 + lard * 0.5, y0 + lard, colo, "", Width:=1)
+        DrawingHelpers.DrawLine(drawing, x0 - lard * 0.5, y0 + lard, x0 + lard * 0.5 + latr, y0 + lard, colo, "", Width:=1)
         DrawingHelpers.DrawPrint(drawing, label, CSng(x0 + lard * 0.5), y0 + 2 * lard, size, 0)
     End Sub
 #End Region

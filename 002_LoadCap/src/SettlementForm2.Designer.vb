@@ -5,8 +5,8 @@ Partial Class SettlementForm2
 		MyBase.New()
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
-		Me.MdiParent = FoundationForm
-		FoundationForm.Show()
+		Me.MdiParent = MDIForm1
+		MDIForm1.Show()
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)

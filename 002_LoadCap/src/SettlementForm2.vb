@@ -625,7 +625,7 @@ ResumeErrore:
                         Me.StrataGrid(c1, 3) = ""
                         Me.StrataGrid(c1, 4) = ""
                         Me.StrataGrid(c1, 5) = HelpModule.LookupTranslation(1093)
-                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.bwh / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
+                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.SettlementElastic / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
                         Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
                         Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
                     End With

@@ -108,19 +108,19 @@ Partial Class SismicaForm
         minType2 = 300000
 
         For loadCase = 1 To UBound(FoundationAnalysis.LoadCases)
-            For elem = 1 To UBound(FoundationAnalysis.LoadCases(loadCase).bzz)
-                If FoundationAnalysis.LoadCases(loadCase).bzs = 2 Then
+            For elem = 1 To UBound(FoundationAnalysis.LoadCases(loadCase).Strata)
+                If FoundationAnalysis.LoadCases(loadCase).Index = 2 Then
                     ' Strict less-than keeps the first element met on a tie, so the lowest load
                     ' case wins, then the lowest element.
-                    If FoundationAnalysis.LoadCases(loadCase).bzz(elem).bza.byn < minType2 Then
-                        minType2 = FoundationAnalysis.LoadCases(loadCase).bzz(elem).bza.byn
+                    If FoundationAnalysis.LoadCases(loadCase).Strata(elem).LimitState.LimitPressure < minType2 Then
+                        minType2 = FoundationAnalysis.LoadCases(loadCase).Strata(elem).LimitState.LimitPressure
                         caseType2 = loadCase
                         elemType2 = elem
                     End If
 
-                ElseIf FoundationAnalysis.LoadCases(loadCase).bzs = 1 Then
-                    If FoundationAnalysis.LoadCases(loadCase).bzz(elem).bza.byn < minType1 Then
-                        minType1 = CInt(FoundationAnalysis.LoadCases(loadCase).bzz(elem).bza.byn)
+                ElseIf FoundationAnalysis.LoadCases(loadCase).Index = 1 Then
+                    If FoundationAnalysis.LoadCases(loadCase).Strata(elem).LimitState.LimitPressure < minType1 Then
+                        minType1 = CInt(FoundationAnalysis.LoadCases(loadCase).Strata(elem).LimitState.LimitPressure)
                         caseType1 = loadCase
                         elemType1 = elem
 
@@ -129,14 +129,14 @@ Partial Class SismicaForm
             Next
         Next
         If caseType2 <= 1000 Then
-            valueType2 = FoundationAnalysis.LoadCases(caseType2).bzz(elemType2).bza.byn
+            valueType2 = FoundationAnalysis.LoadCases(caseType2).Strata(elemType2).LimitState.LimitPressure
             ' If the arrays don't hold the chosen case or element, the value falls back to 0
             ' instead of aborting the load.
             Try
                 If caseType1 = 3000 Then
                     valueType1 = 0
                 Else
-                    valueType1 = FoundationAnalysis.LoadCases(caseType1).bzz(elemType1).bza.byn
+                    valueType1 = FoundationAnalysis.LoadCases(caseType1).Strata(elemType1).LimitState.LimitPressure
                 End If
             Catch ex As Exception
                 valueType1 = 0
@@ -146,7 +146,7 @@ Partial Class SismicaForm
                     ratioType1 = 0
                 Else
                     ' For example, byw = 2500000 gives 100 * 2500000 / 1000000 = 250.
-                    ratioType1 = 100 * FoundationAnalysis.LoadCases(caseType1).bzz(elemType1).bza.byw / 1000000
+                    ratioType1 = 100 * FoundationAnalysis.LoadCases(caseType1).Strata(elemType1).LimitState.byw / 1000000
                 End If
             Catch ex As Exception
                 ratioType1 = 0
@@ -163,7 +163,7 @@ Partial Class SismicaForm
             caseIndex = caseType2
             elem = CShort(elemType2)
 
-            If FoundationAnalysis.LoadCases(caseIndex).bzz(elem).byy.SaturatedUnitWeight <= 0 Then FoundationAnalysis.LoadCases(caseIndex).bzz(elem).byy.SaturatedUnitWeight = SoilData.FoundationLayer.UnitWeight
+            If FoundationAnalysis.LoadCases(caseIndex).Strata(elem).Stratum.SaturatedUnitWeight <= 0 Then FoundationAnalysis.LoadCases(caseIndex).Strata(elem).Stratum.SaturatedUnitWeight = SoilData.FoundationLayer.UnitWeight
             GridWrapper.TextMatrix(row, 4) = CStr(SoilData.FoundationLayer.SaturatedUnitWeight)
             If loadType = 2 Then
                 GridWrapper.TextMatrix(row, 6) = CStr(SoilData.FoundationLayer.Cohesion)

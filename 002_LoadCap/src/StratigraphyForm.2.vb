@@ -177,7 +177,7 @@ Partial Friend Class StratigraphyForm
                     Mess = .Layers(j).dla.Replace(StringTable.GetString(50676), StringTable.GetString(50661))
                     If File.Exists(Mess) Then
                         Try
-                            My.Forms.CanvasRefresher.VectorCanvas.ActiveDocument.HatchPatterns.Load(Mess, True)
+                            My.Forms.DrawingForm.DrawingCanvas.ActiveDocument.HatchPatterns.Load(Mess, True)
                         Catch ex As Exception
                             System.Windows.Forms.Clipboard.Clear()
                             System.Windows.Forms.Clipboard.SetText(Mess)

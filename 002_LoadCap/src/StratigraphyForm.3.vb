@@ -167,7 +167,7 @@ Partial Friend Class StratigraphyForm
         GridHelpers.Flex_Set_RetinoColore(Grid2, Grid2.MouseRow, 12, Color.White, varcolor)
 
         Grid2.Col = 13
-        Grid2.Text = Replace(StratigraphyListView.FocusedItem.Text, StringTable.GetString(50148), "")
+        Grid2.Text = Strings.Replace(StratigraphyListView.FocusedItem.Text, StringTable.GetString(50148), "")
 
         Grid2.Col = 14
 

@@ -38,9 +38,9 @@ Partial Friend Class StratigraphyForm
                 End If
                 ' The combo index starts at 0 and stratigraphies start at 1, hence the + 1.
                 idpsave = StratigraphyComboBox.SelectedIndex + 1
-                My.Forms.LegendForm.SelectedPeriod = idpsave 'iPeriodoselezionato
-                My.Forms.LegendForm.LayerRow = e.Row 'Riga strato da costruire la legenda cromatica
-                My.Forms.LegendForm.ShowDialog()
+                My.Forms.StratigraphyAdditionalForm.SelectedProfile = idpsave 'iPeriodoselezionato
+                My.Forms.StratigraphyAdditionalForm.SelectedLayer = e.Row 'Riga strato da costruire la legenda cromatica
+                My.Forms.StratigraphyAdditionalForm.ShowDialog()
                 ' The legend dialog works on the stored layer, so the cell is refreshed from it
                 ' after the dialog closes.
                 Grid2(e.Row, e.Col) = SoilData.Stratigraphies(idpsave).Layers(e.Row).Description
@@ -313,10 +313,10 @@ Partial Friend Class StratigraphyForm
         Dim i As Integer
 
         For i = 0 To UBound(files)
-            My.Forms.CanvasRefresher.VectorControl.ActiveDocument.HatchPatterns.Load(files(i), True)
+            My.Forms.DrawingForm.DrawingCanvas.ActiveDocument.HatchPatterns.Load(files(i), True)
         Next
 
-        form = VectorDraw.Professional.Dialogs.GetHatchPatternsDialog.Show(My.Forms.CanvasRefresher.Canvas.Document, My.Forms.CanvasRefresher.VectorControl.ActiveControl, My.Forms.CanvasRefresher.Canvas.Document.HatchPatterns.Solid)
+        form = VectorDraw.Professional.Dialogs.GetHatchPatternsDialog.Show(My.Forms.DrawingForm.DrawingCanvas.Document, My.Forms.DrawingForm.DrawingCanvas.ActiveControl, My.Forms.DrawingForm.DrawingCanvas.Document.HatchPatterns.Solid)
 
         If Not form.finalSelected Is Nothing Then
             MessageBox.Show(form.finalSelected.Name & " hatch selected.")

@@ -548,7 +548,7 @@ Inherits System.Windows.Forms.Form
             ProjectState.PointCoords(Rig).Y = Spr1 + SoilData.Layer(Rig).Thickness * 0.5
         Next Rig
 
-        Call My.Forms.CanvasRefresher.Canvas_Paint_Refresh()
+        Call My.Forms.DrawingForm.Canvas_Paint_Refresh()
 
         FoundationAnalysis.State.bvo = ValR(DensityTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
         FoundationAnalysis.State.bvp = ValR(WeightTextBox.Text)

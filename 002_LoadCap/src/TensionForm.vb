@@ -19,8 +19,8 @@ Partial Class TensionForm
         ' Chiamata richiesta da Progettazione Windows Form.
         InitializeComponent()
         ' Aggiungere un codice di inizializzazione dopo la chiamata a InitializeComponent().
-        Me.MdiParent = FoundationForm
-        FoundationForm.Show()
+        Me.MdiParent = MDIForm1
+        MDIForm1.Show()
     End Sub
 
     'Calcolo dei punti del grafico delle tensioni
@@ -186,7 +186,7 @@ Partial Class TensionForm
             ' Any other IntEuler value is reset to 1 in the project as well.
             Case Else : FoundationAnalysis.Project.bxu = 1 : labelx = "m"
         End Select
-        GraphTension(FoundationAnalysis.Project.B, FoundationAnalysis.Project.L, FoundationAnalysis.Eccentricity.Qsicc, 0.5, True, mTensione)
+        GraphTension(FoundationAnalysis.Project.B, FoundationAnalysis.Project.L, FoundationAnalysis.Eccentricity.ShearStrength, 0.5, True, mTensione)
 
         ' the upper bound of mTensione is the number of points on the graph
         k = UBound(mTensione, 1)

@@ -102,7 +102,7 @@ Partial Friend Class TerrainListControl
         ' Assign first so the repaint shows the copied values; the repaint also runs after a
         ' refusal.
         Assegna()
-        CanvasRefresher.Canvas_Paint_Refresh()
+        DrawingForm.Canvas_Paint_Refresh()
 
     End Sub
 

@@ -86,7 +86,7 @@ Friend Module StatusBarHandlers
         Select Case KeyUpper
             'CHIUDE APPLICAZIONE
             Case StringTable.erp(76107)
-                My.Forms.FoundationForm.Close()
+                My.Forms.MDIForm1.Close()
             Case StringTable.erp(76111)
                 ' INUTILE... L'UTENTE NON è ANCORA LOGGATO CON E-MAIL ALFA
             Case StringTable.erp(76145)
