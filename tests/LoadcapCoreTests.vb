@@ -30,8 +30,8 @@ Public Class LoadcapCoreTests
         Return 1 + 2 * Math.Tan(Rad(phi)) * (1 - Math.Sin(Rad(phi))) ^ 2 * dOverB
     End Function
 
-    Private Shared Sub Near(expected As Double, actual As Double)
-        Assert.True(Math.Abs(actual - expected) <= 0.0002 * Math.Abs(expected) + 0.000001, $"expected {expected}, got {actual}")
+    Private Shared Sub Near(expected As Double, actual As Double, Optional relative As Double = 0.00002)
+        Assert.True(Math.Abs(actual - expected) <= relative * Math.Abs(expected) + 0.000001, $"expected {expected}, got {actual}")
     End Sub
 
     <Fact>
@@ -86,7 +86,7 @@ Public Class LoadcapCoreTests
         r = Terzaghi(2S, 10, 32, 2, 2)
         Near(10 * nc32 * 1.3 + Gamma * nq32 + 0.5 * Gamma * 2 * 26.38 * 0.8, r.Plim)
         Assert.Throws(Of ArgumentException)(Sub() Terzaghi(3S, 0, 30, 0, 100))
-        Assert.Throws(Of ArgumentException)(Sub() Terzaghi(3S, 0, 30, 2, -1))
+        Assert.Throws(Of ArgumentException)(Sub() Terzaghi(3S, 0, 30, 2, 0))
     End Sub
 
     Private Shared Function Hansen(c As Single, phi As Single, V As Single, Optional kh As Single = 0) As BearingCapacitySoil.RisultatiStructure
@@ -194,14 +194,14 @@ Public Class LoadcapCoreTests
         Soil.A_Meyerhof_Hanna(1S, 1S, pr, peso, sat, attr, coes, cu, 0F, 2.0F, 100.0F, 1.0F, r, 1.0F, 1.0F, 1.0F, qfa)
         Dim nq = NqHansen(30), s = 1 + 0.1 * 0.02
         Near(Gamma * nq * s + 0.5 * Gamma * 2 * (nq - 1) * Math.Tan(Rad(15)) * s, r.Plim)
-        ' Square 2×2 at D = 1 in 1.5 m of sand (φ 35°, γ 18) over clay (cu 30), H = 0.5 m under the base.
+        ' 2×4 footing at D = 1 in 1.5 m of sand (φ 35°, γ 18) over clay (cu 30), H = 0.5 m under the base.
         ' q2/q1 = 5.14·30 / (½γB·Nγ(35°)) = 0.84 → punching coefficient Ks = 4.76 (chart, φ = 35°, column 0.4–1).
-        ' qb = cu·5.14·(1 + 0.2B/L) + γ(D + H) = 212.04; qu = qb + γH²/B·(1 + 2D/H)·Ks·tanφ − γH = 240.5
+        ' qb = cu·5.14·(1 + 0.2B/L) + γ(D + H) = 196.62; qu = qb + γH²/B·(1 + 2D/H)·Ks·tanφ − γH = 225.1
         pr = {0, 1.5F, 5} : peso = {0, 18, 17} : sat = {0, 20, 18} : attr = {0, 35, 0} : coes = {0, 0, 0} : cu = {0, 0, 30}
-        Soil.A_Meyerhof_Hanna(1S, 2S, pr, peso, sat, attr, coes, cu, 0F, 2.0F, 2.0F, 1.0F, r, 1.0F, 1.0F, 1.0F, qfa)
+        Soil.A_Meyerhof_Hanna(1S, 2S, pr, peso, sat, attr, coes, cu, 0F, 2.0F, 4.0F, 1.0F, r, 1.0F, 1.0F, 1.0F, qfa)
         Near(4.76, qfa(30))
-        Near(30 * 5.14 * 1.2 + Gamma * 1.5, qfa(28))
-        Near(30 * 5.14 * 1.2 + Gamma * 1.5 + Gamma * 0.25 / 2 * (1 + 2 / 0.5) * 4.76 * Math.Tan(Rad(35)) - Gamma * 0.5, r.Plim)
+        Near(30 * 5.14 * 1.1 + Gamma * 1.5, qfa(28))
+        Near(30 * 5.14 * 1.1 + Gamma * 1.5 + Gamma * 0.25 / 2 * (1 + 2 / 0.5) * 4.76 * Math.Tan(Rad(35)) - Gamma * 0.5, r.Plim)
     End Sub
 
     ' Richards, Elms & Budhu seismic factors with δ = φ/2, θ = atan kh (kv = 0):
@@ -220,21 +220,22 @@ Public Class LoadcapCoreTests
     Public Sub RichardsSeismicCapacityAndCriticalAcceleration()
         Dim r As New BearingCapacitySoil.RisultatiStructure, qfa() As Single = Nothing
         Dim nq, ng As Double
-        ' kh = 0.1: Nq = 12.40, Nγ = 14.37, Nc = (Nq − 1)cotφ = 19.74; q·Nq + ½γB·Nγ = 481.8
+        ' kh = 0.1: Nq = 12.40, Nγ = 14.37, Nc = (Nq − 1)cotφ = 19.74; q·Nq + ½γB·Nγ = 481.8. The code turns
+        ' degrees into radians with π = 3.141516, hence the looser tolerance.
         Dim qlim = RichardsQlim(0.1, nq, ng)
         Dim rich As New BearingCapacityRichards()
         rich.A_Richards(Gamma, Gamma * 1, 30.0F, 0F, 2.0F, 1.0F, 200.0F, 2.0F, 0.5F, 0.1F, 0F, r, qfa)
-        Near(nq, r.BearingFactorNq)
-        Near((nq - 1) / Math.Tan(Rad(30)), r.BearingFactorNc)
-        Near(qlim, r.Plim)
+        Near(nq, r.BearingFactorNq, 0.0002)
+        Near((nq - 1) / Math.Tan(Rad(30)), r.BearingFactorNc, 0.0002)
+        Near(qlim, r.Plim, 0.0002)
         ' critical kh: raise kh in steps of 0.001 until qlim < Smax = 200 → 0.295, Ac = 9.8·kh = 2.891;
         ' displacement 0.087·Vmax²·amax³/Ac⁴ = 0.0025
         Dim kc = 0.1
         Do
             kc += 0.001
         Loop Until RichardsQlim(kc, nq, ng) < 200
-        Near(kc * 9.8, qfa(20))
-        Near(0.087 * 0.5 ^ 2 * 2 ^ 3 / (kc * 9.8) ^ 4, qfa(21))
+        Near(kc * 9.8, qfa(20), 0.0002)
+        Near(0.087 * 0.5 ^ 2 * 2 ^ 3 / (kc * 9.8) ^ 4, qfa(21), 0.0002)
     End Sub
 
     <Fact>
