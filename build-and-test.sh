@@ -10,7 +10,7 @@ if [ -n "$need" ]; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
 dotnet build tests/LoadCap.Tests.vbproj -nologo -v:q -clp:NoSummary
-for p in stubs/*/*.vbproj; do dotnet build "$p" -nologo -v:q -clp:NoSummary; done  # LoadCap itself joins once it compiles
+dotnet build LoadCap.slnx -nologo -v:q -clp:NoSummary
 runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe)
 export MONO_IOMAP=all
 set +e

@@ -28,6 +28,10 @@ Module AppUtilities
 
         RSS
 
+        WEBSITE = Homepage
+
+        ONLINE_HELP = FAQ
+
     End Enum
     Private Sub GetAllNodes(ByVal treeview As TreeView)
 

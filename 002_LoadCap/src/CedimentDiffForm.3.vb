@@ -33,7 +33,7 @@ Partial Friend Class CedimentDiffForm
     End Sub
 
     Private Sub ChKVisualizzaTabellaSezione_CheckStateChanged(sender As Object, e As EventArgs)
-        MeshGeometry.CurrentState.Opzioni.VisualizzaTabellaSezione = CShort(Math.Abs(ShowSectionTableCheckBox.CheckState))
+        MeshGeometry.CurrentState.Input.Category = CShort(Math.Abs(ShowSectionTableCheckBox.CheckState))
         Mnu2D_Click()
     End Sub
 

@@ -52,12 +52,12 @@ Partial Friend Class CedimentDiffForm
         With MeshGeometry.CurrentState
             ' An upper bound of 0 means only the unused slot 0 exists. One area and one footprint
             ' are seeded at index 1, because every loop over these arrays starts at 1.
-            If UBound(.Areas, 1) = 0 Then
-                ReDim .Areas(1)
-                ReDim .Footprints(1)
-                With .Areas(1)
+            If UBound(.Aree, 1) = 0 Then
+                ReDim .Aree(1)
+                ReDim .Impronte(1)
+                With .Aree(1)
                     .Modulus = ColorTranslator.ToOle(Color.Yellow)
-                    .Kind = SoilData.CurrentIndex
+                    .StratigraphyIndex = SoilData.CurrentIndex
                     .UnitWeight = 0
                     .SaturatedUnitWeight = 0
                     .Cohesion = 0
@@ -68,11 +68,11 @@ Partial Friend Class CedimentDiffForm
                     .SoilName = erp(53728)
                 End With
 
-                With .Footprints(1)
+                With .Impronte(1)
                     .FrictionAngle = FoundationAnalysis.Project.B
                     .Depth = FoundationAnalysis.Project.l
                     ' BaseDepth is the foundation depth plus the base thickness.
-                    .BaseDepth = FoundationAnalysis.Project.D + FoundationAnalysis.Project.bxc
+                    .Altezza = FoundationAnalysis.Project.D + FoundationAnalysis.Project.bxc
                     ' Uses Areas(1), so the area block above must run first. The value is half the
                     ' gap between the two sizes: B = 2 gives an area of 8, so (8 - 2) * 0.5 = 3.
                     .UnitWeight = (MeshGeometry.CurrentState.Aree(1).FrictionAngle - FoundationAnalysis.Project.B) * 0.5

@@ -188,9 +188,9 @@ Partial Friend Class CedimentDiffForm
 
         If ShowSectionTableCheckBox.Checked = True Then
             ' The setting is stored as 1 or 0, not as a Boolean.
-            MeshGeometry.CurrentState.Settings.ShowSectionTable = 1
+            MeshGeometry.CurrentState.Input.Category = 1
         Else
-            MeshGeometry.CurrentState.Settings.ShowSectionTable = 0
+            MeshGeometry.CurrentState.Input.Category = 0
         End If
 
         Redraw()

@@ -345,7 +345,7 @@ Public Class Class_Aggiornamenti_SenzaClickOnce
         Try
             Using client = New HttpClient()
                 client.Timeout = TimeSpan.FromSeconds(8)
-                Using response = client.Send(New HttpRequestMessage(HttpMethod.Get, url), HttpCompletionOption.ResponseHeadersRead)
+                Using response = client.SendAsync(New HttpRequestMessage(HttpMethod.Get, url), HttpCompletionOption.ResponseHeadersRead).Result
                     Return response.IsSuccessStatusCode
                 End Using
             End Using

@@ -20,6 +20,11 @@ Public Class Class_Flexgrid
     Public Sub let_Cell(ByVal b As Object, ByVal r As Integer, ByVal c As Integer, ByVal r1 As Integer, ByVal c1 As Integer, ByVal img As Image)
         Call GridHelpers.Flex_AssegnaRetino(grid, r, c, img)
     End Sub
+    Public WriteOnly Property Cell(ByVal b As Object, ByVal r As Integer, ByVal c As Integer, ByVal r1 As Integer, ByVal c1 As Integer) As Object
+        Set(ByVal value As Object)
+            If TypeOf value Is Image Then let_Cell(b, r, c, r1, c1, DirectCast(value, Image)) Else let_Cell(b, r, c, r1, c1, CInt(value))
+        End Set
+    End Property
     Public Property TextMatrix(ByVal r As Int32, ByVal c As Int32) As String
 
         Set(ByVal value As String)

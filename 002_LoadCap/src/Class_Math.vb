@@ -162,9 +162,9 @@ Public Class Class_Math
   End Sub
 
   'Conversione da gradi sessagesimali a radianti
-  Public Function ToRadians(ByVal Ang As Single) As Single
+  Public Function Rad(ByVal Ang As Single) As Single
 
-    ToRadians = Ang * pigreco / 180
+    Rad = Ang * pigreco / 180
 
   End Function
 

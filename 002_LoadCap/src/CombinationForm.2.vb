@@ -178,7 +178,7 @@ Partial Friend Class CombinationForm
                         ' plus the survey self weight over B for shape 5. The effective area is
                         ' gross and both eccentricities stay 0.
                         Di = ProjectState.Layers(indexispz).Parameters.Ratio
-                        If (FoundationAnalysis.Project.bxe = 5) And PileCalculator.CurrentSurvey.HasSelfWeight Then
+                        If (FoundationAnalysis.Project.bxe = 5) And PileCalculator.CurrentSurvey.IsChecked Then
                             PileCalculator.RilevatoPesoProprio(selfWeight, selfLoad, selfNormal, selfShear)
                             Di = Di + (selfLoad / (FoundationAnalysis.Project.B * 1))
                         End If
@@ -256,9 +256,9 @@ Partial Friend Class CombinationForm
                             ' In a single-line If, every statement after Then is conditional, so
                             ' all three self-weight terms become 0 only when the survey has no
                             ' self weight.
-                            If Not PileCalculator.CurrentSurvey.HasSelfWeight Then embLoad = 0 : embNormal = 0 : embShear = 0
+                            If Not PileCalculator.CurrentSurvey.IsChecked Then embLoad = 0 : embNormal = 0 : embShear = 0
 
-                            If PileCalculator.CurrentSurvey.IsInclined Then
+                            If PileCalculator.CurrentSurvey.IsFreeform Then
                                 ' Base inclination is the Atan2 angle from vertex 1 to vertex 4,
                                 ' using absolute X values. Base length runs from vertex 2 to
                                 ' vertex 3, and BL becomes the distance from vertex 1 to vertex 4.
@@ -266,7 +266,7 @@ Partial Friend Class CombinationForm
                                 baseLength = Math.Sqrt((PileCalculator.CurrentSurvey.Vertices(3).X - PileCalculator.CurrentSurvey.Vertices(2).X) ^ 2 + (PileCalculator.CurrentSurvey.Vertices(3).Y - PileCalculator.CurrentSurvey.Vertices(2).Y) ^ 2)
                                 BL = Math.Sqrt((PileCalculator.CurrentSurvey.Vertices(4).X - PileCalculator.CurrentSurvey.Vertices(1).X) ^ 2 + (PileCalculator.CurrentSurvey.Vertices(4).Y - PileCalculator.CurrentSurvey.Vertices(1).Y) ^ 2)
                             Else
-                                baseLength = PileCalculator.CurrentSurvey.BaseLength
+                                baseLength = PileCalculator.CurrentSurvey.Reserved2
                                 Domega = 0
                             End If
                             ' The line load over the base length, less uplift, is split into

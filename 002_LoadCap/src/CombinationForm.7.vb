@@ -13,6 +13,12 @@ Partial Friend Class CombinationForm
         Standard = 1
         Alternative = 2
         Seismic = 3
+        ' Names the callers use: command 453 opens the bearing-capacity check (title 453), command
+        ' 268 the combinations without the check.
+        rps = Standard
+        qDesigning = Standard
+        rpa = Alternative
+        fnNoVerifica = Alternative
     End Enum
 
     ''' <summary>

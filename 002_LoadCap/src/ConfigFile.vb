@@ -45,8 +45,8 @@ Module ConfigFile
     ''' </summary>
     Public Structure ProjectSettings
         Public IsDrained As Boolean
-        Public IsLayered As Boolean
-        Public IsSaturated As Boolean
+        Public bru As Boolean
+        Public brv As Boolean
         Public Thickness As Single
         Public MaterialA As Byte
         Public MaterialB As Byte
@@ -62,14 +62,14 @@ Module ConfigFile
         Public Iterations As Integer
         Public DepthStep As Single
         Public WidthStep As Single
-        Public LoadFactor As Single
+        Public bsl As Single
         Public Mode As Byte
         Public GridDimensions As GridIndex
         Public NodeCount As Integer
         Public ElementCount As Integer
         Public Code As Short
-        Public Tolerance As Single
-        Public Revision As Integer
-        Public Offset As Single
+        Public GridMargin As Single
+        Public bss As Integer
+        Public bst As Single
     End Structure
 End Module

@@ -24,12 +24,12 @@ Module DataExchangeModule
     End Structure
 
     Public Structure HatchFile
-        Public ScaleX As Single
-        Public ScaleY As Single
-        Public Rotation As Single
-        Public Zoom As Single
-        Public Opacity As Single
-        Public Hatches() As HatchEntry
+        Public elq As Single
+        Public B As Single
+        Public D As Single
+        Public elr As Single
+        Public els As Single
+        Public elt() As HatchEntry
     End Structure
 
     Public Sub DataExcangeSave(ByRef fileName As String)

@@ -216,7 +216,7 @@ Partial Class CedimentDiffForm
             For j = 0 To UBound(MeshGeometry.CurrentState.Curves)
                 ' Elevations are negated and multiplied by the scale, so Quota 2 with scale 5 is
                 ' drawn at -10.
-                zs = -MeshGeometry.CurrentState.Curves(j).Quota * ss
+                zs = -MeshGeometry.CurrentState.Curves(j).q * ss
                 For i = 1 To UBound(MeshGeometry.CurrentState.Curves(j).P) - 1
                     _viewer.DwLine(MeshGeometry.CurrentState.Curves(j).P(i).x, MeshGeometry.CurrentState.Curves(j).P(i).y, zs, MeshGeometry.CurrentState.Curves(j).P(i + 1).x, MeshGeometry.CurrentState.Curves(j).P(i + 1).y, zs, col1)
                 Next

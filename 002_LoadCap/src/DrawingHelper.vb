@@ -1171,6 +1171,20 @@ Friend Class DrawingHelper
         VINW = 17
         VISE = 18
         VISW = 19
+        ' Names the callers use. The last four have no case in View3D.
+        Isometric = VISW
+        Isometric_SW = VISW
+        Top_Left_Iso = VINW
+        Right_Iso = VINE
+        Top = VTop
+        Plan = VTop
+        View2D = VTop
+        Shaded = Shade
+        Toggle = Cancel
+        Pan = 20
+        Refresh = 21
+        ZoomAll = 22
+        ZoomExtents = 23
     End Enum
     Sub View3D(ByVal codice As ViewCommand)
 

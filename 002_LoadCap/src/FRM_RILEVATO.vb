@@ -117,34 +117,34 @@ Partial Public Class FRM_RILEVATO
             .Reserved2 = FoundationAnalysis.Project.B
             .Reserved1 = FoundationAnalysis.Project.bxr
             .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
-            .Hydraulics.Pcar = AppUtilities.ValR(Me.Tb_Portata.Text)
+            .Hydraulics.Flow = AppUtilities.ValR(Me.Tb_Portata.Text)
             .Description = Me.TbDescrizione.Text
             .FrictionAngle = AppUtilities.ValR(Me.TbAngAttr.Text)
             .Cohesion = AppUtilities.ValR(Me.TbCoesione.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             .IsChecked = Me.OptionCheckBox.Checked
 
             With .Piles
-                .dia = AppUtilities.ValR(Me.Tb_Diametro.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                .lun = AppUtilities.ValR(Me.Tb_Lunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                .inteasseIX = AppUtilities.ValR(Me.Tb_IX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                .inteasseIZ = AppUtilities.ValR(Me.Tb_Iz.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                .GRIGLIAPALI = Me.OptionsComboBox.SelectedIndex
-                PileCalculator.CurrentSurvey.Hydraulics.permeabilita = AppUtilities.ValR(Me.Tb_permeabilita.Text)
-                .singolipali = Me.PolesActiveCheckBox.Checked
+                .Diameter = AppUtilities.ValR(Me.Tb_Diametro.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .Length = AppUtilities.ValR(Me.Tb_Lunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .SpacingX = AppUtilities.ValR(Me.Tb_IX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .SpacingZ = AppUtilities.ValR(Me.Tb_Iz.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .Kind = Me.OptionsComboBox.SelectedIndex
+                PileCalculator.CurrentSurvey.Hydraulics.Permeability = AppUtilities.ValR(Me.Tb_permeabilita.Text)
+                .IsActive = Me.PolesActiveCheckBox.Checked
                 ' Pile positions, friction angle, Pcar and permeabilita are stored as typed, with
                 ' no unit factor. The first-versus-last checks compare values in the same units,
                 ' so they hold either way.
-                .PosPrimoPaleX = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloX.Text)
-                .PosUltimoPaleX = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloX.Text)
+                .FirstPositionX = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloX.Text)
+                .LastPositionX = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloX.Text)
 
 
-                .PosPrimoPaleZ = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloZ.Text)
-                .PosUltimoPaleZ = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloZ.Text)
+                .FirstPositionZ = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloZ.Text)
+                .LastPositionZ = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloZ.Text)
 
 
-                .CriterioColoreBack = Me.ClickablePicture.BackColor.ToArgb()
-                .modulo = AppUtilities.ValR(Me.TbElasticita.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .Carico_Limite_singolo_Palo = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+                .Colour = Me.ClickablePicture.BackColor.ToArgb()
+                .Elasticity = AppUtilities.ValR(Me.TbElasticita.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .LoadLimit = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
             End With
         End With
 
@@ -166,32 +166,32 @@ Partial Public Class FRM_RILEVATO
         End If
         ' The pile checks run only when single piles are active. Otherwise pile values are stored
         ' but never checked.
-        If PileCalculator.CurrentSurvey.Piles.singolipali = True Then
-            If PileCalculator.CurrentSurvey.Piles.PosPrimoPaleX > PileCalculator.CurrentSurvey.Piles.PosUltimoPaleX Then
+        If PileCalculator.CurrentSurvey.Piles.IsActive = True Then
+            If PileCalculator.CurrentSurvey.Piles.FirstPositionX > PileCalculator.CurrentSurvey.Piles.LastPositionX Then
                 mess.Add(Me.LbLPosX.Text)
 
             End If
 
-            If PileCalculator.CurrentSurvey.Piles.PosPrimoPaleZ > PileCalculator.CurrentSurvey.Piles.PosUltimoPaleZ Then
+            If PileCalculator.CurrentSurvey.Piles.FirstPositionZ > PileCalculator.CurrentSurvey.Piles.LastPositionZ Then
                 mess.Add(Me.LbLPosZ.Text)
             End If
 
             ' Both spacing checks add the same XZ label, so a zero in both directions produces the
             ' text twice.
-            If PileCalculator.CurrentSurvey.Piles.inteasseIX <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.SpacingX <= 0 Then
 
                 mess.Add(Me.LbLInterasseXZ.Text)
             End If
-            If PileCalculator.CurrentSurvey.Piles.inteasseIZ <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.SpacingZ <= 0 Then
                 mess.Add(Me.LbLInterasseXZ.Text)
             End If
 
-            If PileCalculator.CurrentSurvey.Piles.dia <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.Diameter <= 0 Then
 
                 mess.Add(Me.LbLdiam.Text)
             End If
 
-            If PileCalculator.CurrentSurvey.Piles.lun <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.Length <= 0 Then
                 mess.Add(Me.LbLlunghezza.Text)
             End If
         End If
@@ -295,7 +295,7 @@ Partial Public Class FRM_RILEVATO
             .Reserved1 = FoundationAnalysis.Project.bxr
             .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text)
 
-            .Hydraulics.Pcar = AppUtilities.ValR(Me.Tb_Portata.Text)
+            .Hydraulics.Flow = AppUtilities.ValR(Me.Tb_Portata.Text)
             .Description = Me.TbDescrizione.Text
             .FrictionAngle = AppUtilities.ValR(Me.TbAngAttr.Text)
             .Cohesion = AppUtilities.ValR(Me.TbCoesione.Text)
@@ -303,24 +303,24 @@ Partial Public Class FRM_RILEVATO
 
 
             With .Piles
-                .dia = AppUtilities.ValR(Me.Tb_Diametro.Text)
-                .lun = AppUtilities.ValR(Me.Tb_Lunghezza.Text)
-                .inteasseIX = AppUtilities.ValR(Me.Tb_IX.Text)
-                .inteasseIZ = AppUtilities.ValR(Me.Tb_Iz.Text)
-                .GRIGLIAPALI = Me.OptionsComboBox.SelectedIndex
-                PileCalculator.CurrentSurvey.Hydraulics.permeabilita = AppUtilities.ValR(Me.Tb_permeabilita.Text)
-                .singolipali = Me.PolesActiveCheckBox.Checked
-                .PosPrimoPaleX = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloX.Text)
-                .PosUltimoPaleX = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloX.Text)
+                .Diameter = AppUtilities.ValR(Me.Tb_Diametro.Text)
+                .Length = AppUtilities.ValR(Me.Tb_Lunghezza.Text)
+                .SpacingX = AppUtilities.ValR(Me.Tb_IX.Text)
+                .SpacingZ = AppUtilities.ValR(Me.Tb_Iz.Text)
+                .Kind = Me.OptionsComboBox.SelectedIndex
+                PileCalculator.CurrentSurvey.Hydraulics.Permeability = AppUtilities.ValR(Me.Tb_permeabilita.Text)
+                .IsActive = Me.PolesActiveCheckBox.Checked
+                .FirstPositionX = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloX.Text)
+                .LastPositionX = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloX.Text)
 
 
-                .PosPrimoPaleZ = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloZ.Text)
-                .PosUltimoPaleZ = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloZ.Text)
+                .FirstPositionZ = AppUtilities.ValR(Me.Tb_PosizionePrimo_PaloZ.Text)
+                .LastPositionZ = AppUtilities.ValR(Me.Tb_PosizioneUltimo_PaloZ.Text)
 
 
-                .CriterioColoreBack = Me.ClickablePicture.BackColor.ToArgb()
-                .modulo = AppUtilities.ValR(Me.TbElasticita.Text)
-                .Carico_Limite_singolo_Palo = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text)
+                .Colour = Me.ClickablePicture.BackColor.ToArgb()
+                .Elasticity = AppUtilities.ValR(Me.TbElasticita.Text)
+                .LoadLimit = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text)
             End With
         End With
         If PileCalculator.CurrentSurvey.IsFreeform = False Then
@@ -335,28 +335,28 @@ Partial Public Class FRM_RILEVATO
         If PileCalculator.CurrentSurvey.SpecificWeight <= 0 Then
             mess.Add(Me.LblPesoSpecifico.Text)
         End If
-        If PileCalculator.CurrentSurvey.Piles.singolipali = True Then
-            If PileCalculator.CurrentSurvey.Piles.PosPrimoPaleX > PileCalculator.CurrentSurvey.Piles.PosUltimoPaleX Then
+        If PileCalculator.CurrentSurvey.Piles.IsActive = True Then
+            If PileCalculator.CurrentSurvey.Piles.FirstPositionX > PileCalculator.CurrentSurvey.Piles.LastPositionX Then
                 mess.Add(Me.LbLPosX.Text)
             End If
 
-            If PileCalculator.CurrentSurvey.Piles.PosPrimoPaleZ > PileCalculator.CurrentSurvey.Piles.PosUltimoPaleZ Then
+            If PileCalculator.CurrentSurvey.Piles.FirstPositionZ > PileCalculator.CurrentSurvey.Piles.LastPositionZ Then
                 mess.Add(Me.LbLPosZ.Text)
             End If
 
-            If PileCalculator.CurrentSurvey.Piles.inteasseIX <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.SpacingX <= 0 Then
                 mess.Add(Me.LbLInterasseXZ.Text)
             End If
-            If PileCalculator.CurrentSurvey.Piles.inteasseIZ <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.SpacingZ <= 0 Then
                 mess.Add(Me.LbLInterasseXZ.Text)
             End If
 
-            If PileCalculator.CurrentSurvey.Piles.dia <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.Diameter <= 0 Then
 
                 mess.Add(Me.LbLdiam.Text)
             End If
 
-            If PileCalculator.CurrentSurvey.Piles.lun <= 0 Then
+            If PileCalculator.CurrentSurvey.Piles.Length <= 0 Then
                 mess.Add(Me.LbLlunghezza.Text)
             End If
         End If

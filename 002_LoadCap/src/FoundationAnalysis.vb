@@ -154,17 +154,17 @@ Module FoundationAnalysis
         ProfileIndex = 4
 
         'Calcolo le coordinate del piano campagna per i disegni grafici
-        If Project.bxe = 5 And PileCalculator.CurrentSurvey.HasSlopeProfile Then 'valido solo per pendii
+        If Project.bxe = 5 And PileCalculator.CurrentSurvey.IsFreeform Then 'valido solo per pendii
             ProfileIndex = 1
             Profile.PointCount = 4
             xs(1) = 0
             ys(1) = 0
-            xs(4) = PileCalculator.CurrentSurvey.ProfilePoints(4).X
-            ys(4) = PileCalculator.CurrentSurvey.ProfilePoints(4).Y
+            xs(4) = PileCalculator.CurrentSurvey.Vertices(4).X
+            ys(4) = PileCalculator.CurrentSurvey.Vertices(4).Y
             Dim gradient As Single = (ys(4) - ys(1)) / (xs(4) - xs(1))
-            xs(2) = PileCalculator.CurrentSurvey.ProfilePoints(2).X
+            xs(2) = PileCalculator.CurrentSurvey.Vertices(2).X
             ys(2) = ys(1) + gradient * (xs(2) - xs(1))
-            xs(3) = PileCalculator.CurrentSurvey.ProfilePoints(3).X
+            xs(3) = PileCalculator.CurrentSurvey.Vertices(3).X
             ys(3) = ys(2) + gradient * (xs(3) - xs(2))
         End If
         ' The unit conversion runs last, so both layouts are scaled exactly once. It covers only
@@ -932,7 +932,7 @@ Module FoundationAnalysis
 
         ' The equivalent-modulus option can replace the whole array before the base-layer modulus
         ' is read.
-        If PileCalculator.CurrentSurvey.Settings.UseEquivalentModulus Then modulus = PileCalculator.CalcoloElasticitaEquivale(modulus)
+        If PileCalculator.CurrentSurvey.Piles.IsActive Then modulus = PileCalculator.CalcoloElasticitaEquivale(modulus)
 
         Dim layerModulus As Single = modulus(layerIndex)
 

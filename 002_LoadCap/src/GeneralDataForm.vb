@@ -55,7 +55,7 @@ Partial Friend Class GeneralDataForm
         ' After index 7, cjd stays 9 even when another index is chosen, because nothing here
         ' restores it.
         If r = 7 Then
-            SeismicParameters.CoefficientParams.cjd = 9
+            SeismicParameters.CoefficientParams.CoefficientCategory = 9
 
         End If
         If r = 2 Or r = 6 Or r = 7 Or r = 0 Or r = 8 Or r = 9 Then
@@ -107,8 +107,8 @@ Partial Friend Class GeneralDataForm
         ProjectState.ProjectSettings.cxx = ExtraCheckBox.CheckState
 
         SeismicParameters.WorkingRecord.ckl = Trim(Me.ZoneBox.Text)
-        SeismicParameters.WorkingRecord.ckm = AppUtilities.ValR(Me.LatitudeBox.Text)
-        SeismicParameters.WorkingRecord.ckn = AppUtilities.ValR(Me.LongitudeBox.Text)
+        SeismicParameters.WorkingRecord.Latitude = AppUtilities.ValR(Me.LatitudeBox.Text)
+        SeismicParameters.WorkingRecord.Longitude = AppUtilities.ValR(Me.LongitudeBox.Text)
 
         FoundationAnalysis.State.bvv = AppUtilities.ValR(Me.LimitBox.Text)
         FoundationAnalysis.Project.bxt = SiteClassCombo.SelectedIndex + 1
@@ -117,8 +117,8 @@ Partial Friend Class GeneralDataForm
         FoundationAnalysis.State.bvx = AnalysisTypeCombo.SelectedIndex
 
         FoundationAnalysis.Project.bxf = AppUtilities.ValR(Me.ReferenceValueBox.Text)
-        SeismicParameters.WorkingRecord.cla = AppUtilities.ValR(Me.SecondFactorBox.Text)
-        SeismicParameters.WorkingRecord.clb = AppUtilities.ValR(Me.ThirdFactorBox.Text)
+        SeismicParameters.WorkingRecord.HorizontalSeismicCoefficient = AppUtilities.ValR(Me.SecondFactorBox.Text)
+        SeismicParameters.WorkingRecord.VerticalSeismicCoefficient = AppUtilities.ValR(Me.ThirdFactorBox.Text)
 
         FoundationAnalysis.State.bvw = FirstOptionCheckBox.CheckState
         FoundationAnalysis.State.bvl = SecondOptionCheckBox.CheckState
@@ -279,8 +279,8 @@ Partial Friend Class GeneralDataForm
         If ProjectState.ProjectSettings.cxx > 0 And ProjectState.ProjectSettings.cxx <= 1 Then ExtraCheckBox.CheckState = ProjectState.ProjectSettings.cxx
 
         ZoneBox.Text = SeismicParameters.WorkingRecord.ckl
-        LatitudeBox.Text = SeismicParameters.WorkingRecord.ckm
-        LongitudeBox.Text = SeismicParameters.WorkingRecord.ckn
+        LatitudeBox.Text = SeismicParameters.WorkingRecord.Latitude
+        LongitudeBox.Text = SeismicParameters.WorkingRecord.Longitude
 
         ' The map's toolbar and search are hidden at runtime, even though the designer turns them
         ' on.
@@ -325,8 +325,8 @@ Partial Friend Class GeneralDataForm
         End With
 
         Me.ReferenceValueBox.Text = FoundationAnalysis.Project.bxf
-        Me.SecondFactorBox.Text = SeismicParameters.WorkingRecord.cla
-        Me.ThirdFactorBox.Text = SeismicParameters.WorkingRecord.clb
+        Me.SecondFactorBox.Text = SeismicParameters.WorkingRecord.HorizontalSeismicCoefficient
+        Me.ThirdFactorBox.Text = SeismicParameters.WorkingRecord.VerticalSeismicCoefficient
 
         ' This replaces any summary that the standard selection above wrote into the header.
         ResultsTextBox.Text = msgBodyNotFountTR(3)
@@ -386,15 +386,15 @@ Partial Friend Class GeneralDataForm
 
         ' The current text is stored first, so the seismic dialog works on what is on screen.
         SeismicParameters.WorkingRecord.ckl = Trim(Me.ZoneBox.Text)
-        SeismicParameters.WorkingRecord.ckm = AppUtilities.ValR(Me.LatitudeBox.Text)
-        SeismicParameters.WorkingRecord.ckn = AppUtilities.ValR(Me.LongitudeBox.Text)
+        SeismicParameters.WorkingRecord.Latitude = AppUtilities.ValR(Me.LatitudeBox.Text)
+        SeismicParameters.WorkingRecord.Longitude = AppUtilities.ValR(Me.LongitudeBox.Text)
 
         ' A default name here keeps the Contains checks from failing on Nothing.
         If ProjectState.Factors.cwz Is Nothing Then ProjectState.Factors.cwz = StringTable.erp(57990)
 
         If ProjectState.Factors.cwz.Contains(StringTable.erp(57990)) Then
 
-            If SeismicParameters.WorkingRecord.ckq = 0 Then SeismicParameters.WorkingRecord.ckq = 2
+            If SeismicParameters.WorkingRecord.WorkTypeOsp = 0 Then SeismicParameters.WorkingRecord.WorkTypeOsp = 2
             NTC.SoftwareName = StringTable.erp(60595)
 
             ' The parameters go to the dialog as a converted structure and come back the same way.
@@ -405,17 +405,17 @@ Partial Friend Class GeneralDataForm
             SeismicParameters.ParametriSismiciConvertStructInLoc()
 
             ' clh is 0-based, and only values 0 to 3 select an entry in cky.
-            Dim vv As Integer = SeismicParameters.WorkingRecord.clh + 1
+            Dim vv As Integer = SeismicParameters.WorkingRecord.ReferenceLimitState + 1
             If vv > 0 And vv <= 4 Then
-                ReferenceValueBox.Text = Format(SeismicParameters.WorkingRecord.cky(vv).cjx, StringTable.erp(60773))
-                SecondFactorBox.Text = Format(SeismicParameters.WorkingRecord.cky(vv).cka, StringTable.erp(60773))
-                ThirdFactorBox.Text = Format(SeismicParameters.WorkingRecord.cky(vv).cke, StringTable.erp(60773))
+                ReferenceValueBox.Text = Format(SeismicParameters.WorkingRecord.StateLimits(vv).GroundAcceleration, StringTable.erp(60773))
+                SecondFactorBox.Text = Format(SeismicParameters.WorkingRecord.StateLimits(vv).HorizontalCoefficient, StringTable.erp(60773))
+                ThirdFactorBox.Text = Format(SeismicParameters.WorkingRecord.StateLimits(vv).Khi, StringTable.erp(60773))
                 ScaleFactorBox.Text = StringTable.erp(60782)
-                SeismicParameters.WorkingRecord.clg = SeismicParameters.WorkingRecord.cky(vv).ckd
+                SeismicParameters.WorkingRecord.PeakAcceleration = SeismicParameters.WorkingRecord.StateLimits(vv).MaxAcceleration
 
                 ' This overwrites the value formatted above with clg divided by 9.81 and rounded
                 ' to three decimals. For example, 2.943 / 9.81 gives 0.3.
-                ReferenceValueBox.Text = Math.Round(SeismicParameters.WorkingRecord.clg / 9.81, 3)
+                ReferenceValueBox.Text = Math.Round(SeismicParameters.WorkingRecord.PeakAcceleration / 9.81, 3)
             End If
 
         ElseIf ProjectState.Factors.cwz.Contains(StringTable.erp(60780)) OrElse ProjectState.Factors.cwz.Contains(StringTable.erp(60689)) OrElse ProjectState.Factors.cwz.Contains(StringTable.erp(60702)) Then

@@ -312,6 +312,23 @@ Module GridHelpers
         PasteSelection = 3
         SelectAll = 4
         CutSelection = 5
+        ' Names the callers use for the same actions.
+        Cancella = ClearSelection
+        CancellaTutto = ClearAll
+        inizio = ClearAll
+        ColSlct = ClearAll
+        Copia = CopySelection
+        Copy = CopySelection
+        CopySlct = CopySelection
+        Copia_Colonne = CopySelection
+        FlexCopiaSeleziona = CopySelection
+        hd_copia = CopySelection
+        tCOPIA = CopySelection
+        Incolla = PasteSelection
+        PasteSlct = PasteSelection
+        Incolla_Colonne = PasteSelection
+        hd_incollatutto = PasteSelection
+        AllSlct = SelectAll
     End Enum
 
 End Module

@@ -103,12 +103,12 @@ Public Class LoadCapUpdater
       .WorkingDirectory = InstallDir
     }
     ' Each switch and its value are joined with no separator, for example "-ParentPid1234".
-    si.ArgumentList.Add("-CancelBloccook")
-    si.ArgumentList.Add("-ParentPid" & Process.GetCurrentProcess().Id.ToString())
-    si.ArgumentList.Add("-InstallDir" & InstallDir)
-    si.ArgumentList.Add("-StagingDir" & stagingDir)
-    si.ArgumentList.Add("-templab" & ThreeSegmentOf(CurrentVersion))
-    si.ArgumentList.Add("-HostExe" & hostExePath)
+    si.Arguments &= " """ & "-CancelBloccook" & """"
+    si.Arguments &= " """ & "-ParentPid" & Process.GetCurrentProcess().Id.ToString() & """"
+    si.Arguments &= " """ & "-InstallDir" & InstallDir & """"
+    si.Arguments &= " """ & "-StagingDir" & stagingDir & """"
+    si.Arguments &= " """ & "-templab" & ThreeSegmentOf(CurrentVersion) & """"
+    si.Arguments &= " """ & "-HostExe" & hostExePath & """"
     Process.Start(si)
   End Sub
 

@@ -126,7 +126,7 @@ Partial Public Class MDIForm1
                 Case 841
                     ' The prompt is prefilled with the current offset. A cancelled InputBox
                     ' returns an empty string, which is passed to ValR like any typed entry.
-                    ConfigFile.Settings.Offset = AppUtilities.ValR(InputBox(HelpModule.LookupTranslation(841, ""), My.Application.Info.Title, ConfigFile.Settings.Offset))
+                    ConfigFile.Settings.bst = AppUtilities.ValR(InputBox(HelpModule.LookupTranslation(841, ""), My.Application.Info.Title, ConfigFile.Settings.bst))
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 244
                     ' CalcStrat runs between the toggle and the redraw, so the canvas shows strata
@@ -211,7 +211,7 @@ Partial Public Class MDIForm1
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 591
                     Dim rcb As RibbonCheckBox = DirectCast(sender, RibbonCheckBox)
-                    If rcb.Checked Then ConfigFile.Settings.IsLayered = True Else ConfigFile.Settings.IsLayered = False
+                    If rcb.Checked Then ConfigFile.Settings.bru = True Else ConfigFile.Settings.bru = False
                     My.Forms.DrawingForm.Mostra_Pane(SectionDrawer.ElementCode.Tavolo_da_disegno)
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 248
@@ -452,15 +452,15 @@ Partial Public Class MDIForm1
                 Case 1067
                     ' The margin and header cases read sender.Text late-bound. A sender without
                     ' Text throws, and the error is shown by the outer handler.
-                    OptionsLoader.Layout.LeftMargin = AppUtilities.ValR(sender.Text)
+                    OptionsLoader.Layout.msupsx = AppUtilities.ValR(sender.Text)
                 Case 1068
-                    OptionsLoader.Layout.RightMargin = AppUtilities.ValR(sender.Text)
+                    OptionsLoader.Layout.msupsy = AppUtilities.ValR(sender.Text)
                 Case 1069
-                    OptionsLoader.Layout.TopMargin = AppUtilities.ValR(sender.Text)
+                    OptionsLoader.Layout.mintsx = AppUtilities.ValR(sender.Text)
                 Case 1070
-                    OptionsLoader.Layout.BottomMargin = AppUtilities.ValR(sender.Text)
+                    OptionsLoader.Layout.mintsy = AppUtilities.ValR(sender.Text)
                 Case 532
-                    OptionsLoader.Layout.HeaderText = sender.Text
+                    OptionsLoader.Layout.nmtt1 = sender.Text
                 Case 1046
                     ' ShowIndex and ShowLogo are stored as 1 or 0, read from the late-bound
                     ' Checked member.

@@ -316,9 +316,9 @@ errgefsp:
 
     Public Sub RibbonReportSet()
         TextBox1.Text = OptionsLoader.Layout.nmtt1
-        CheckBox4.Checked = OptionsLoader.Layout.pie
+        CheckBox4.Checked = OptionsLoader.Layout.ShowIndex
         ' Any nonzero vsto checks the box; only 0 leaves it unchecked.
-        If OptionsLoader.Layout.vsto = 0 Then
+        If OptionsLoader.Layout.ShowLogo = 0 Then
             CheckBox5.Checked = False
         Else
             CheckBox5.Checked = True
@@ -336,8 +336,8 @@ errgefsp:
         OptionsLoader.Layout.nmtt1 = TextBox1.Text
         ' CShort(True) is -1 and CShort(False) is 0, so pie and vsto are stored as -1 or 0.
         ' RibbonReportSet treats any nonzero vsto as checked, so -1 reads back as checked.
-        OptionsLoader.Layout.pie = CShort(CheckBox4.Checked)
-        OptionsLoader.Layout.vsto = CShort(CheckBox5.Checked)
+        OptionsLoader.Layout.ShowIndex = CShort(CheckBox4.Checked)
+        OptionsLoader.Layout.ShowLogo = CShort(CheckBox5.Checked)
         ' CSng throws on text that is not a number. When called from FormClosed, On Error Resume
         ' Next skips that assignment and keeps the previous value.
         OptionsLoader.Layout.msupsx = CSng(NumericBox1.Text)

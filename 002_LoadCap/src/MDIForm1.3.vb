@@ -111,12 +111,12 @@ Partial Public Class MDIForm1
         ActiveFile = My.Application.Info.DirectoryPath & "\default.mucv6"
 
         Apri_config(My.Application.Info.DirectoryPath & "\config.cnf")
-        RibbonCheckBoxSeismic2.Checked = ConfigFile.Settings.SeismicEnabled
-        RibbonCheckBoxWind2.Checked = ConfigFile.Settings.WindEnabled
-        RibbonCheckBoxSnow2.Checked = ConfigFile.Settings.SnowEnabled <> 0
-        RibbonToggleButtonToolbar2.Pressed = ConfigFile.Settings.ToolbarVisible <> 0
-        TextBox01.Text = ConfigFile.Settings.AdjacencyFilter
-        TextBox02.Text = ConfigFile.Settings.NextPointFilter
+        RibbonCheckBoxSeismic2.Checked = ConfigFile.Settings.IsDrained
+        RibbonCheckBoxWind2.Checked = ConfigFile.Settings.bru
+        RibbonCheckBoxSnow2.Checked = ConfigFile.Settings.MaterialA <> 0
+        RibbonToggleButtonToolbar2.Pressed = ConfigFile.Settings.MaterialB <> 0
+        TextBox01.Text = ConfigFile.Settings.WidthStep
+        TextBox02.Text = ConfigFile.Settings.Thickness
         RibbonReportSet()
 
         AssegnaMapColor()

@@ -148,8 +148,8 @@ Partial Public Class MDIForm1
                 Apri = True
                 ' Reinforcement data is cleared before reading, leaving one row of six columns (0
                 ' to 5).
-                ReinforcementModule.CurrentData.Count = 0
-                ReinforcementModule.CurrentData.Values = New Single(0, 5) {}
+                ReinforcementModule.CurrentData.dhn = 0
+                ReinforcementModule.CurrentData.dia = New Single(0, 5) {}
                 Call ProjectState.Legge_Dati(ProjectState.ActiveFile)
                 ' Survey file slots are read from index 1. Entries that don't exist on disk are
                 ' skipped. Only entries with the table extension cause the sibling file to load as

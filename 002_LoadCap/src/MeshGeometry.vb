@@ -173,9 +173,9 @@ Module MeshGeometry
         Public Modulus As Single
         Public SoilCode As Short
         Public SoilName As String
-        Public Kind As Short
+        Public StratigraphyIndex As Short
         Public Porosity As Single
-        Public Coefficient As Single
+        Public Altezza As Single
         <VBFixedArray(10)> Public ExtraValues() As Object
         Public Flag As Short
 
@@ -260,14 +260,14 @@ Module MeshGeometry
 
     Public Structure ComputationState
 
-        Public Layers() As SoilLayer
-        Public OtherLayers() As SoilLayer
+        Public Aree() As SoilLayer
+        Public Impronte() As SoilLayer
         Public Input As ProjectInput
-        Public Distances() As SortedDistance
+        Public Fondo() As SortedDistance
         Public Coordinates() As DormetoTriangulate.Delaunay.CoordXYZ
-        Public Triangles() As DormetoTriangulate.Delaunay.Triangolo
+        Public Quota_Limiti() As DormetoTriangulate.Delaunay.Triangolo
         Public Curves() As DormetoTriangulate.Delaunay.Bezier
-        Public Count As Short
+        Public MeshFlag As Short
         Public Settings As AnalysisSettings
 
     End Structure

@@ -6,26 +6,26 @@ Imports System.IO
 Module OptionsLoader
 
     Structure LayoutRecord
-        Dim PosX As Single
-        Dim PosY As Single
-        Dim Width As Single
-        Dim Height As Single
-        Dim MinWidth As Integer
-        Dim MinHeight As Integer
-        Dim Columns As Short
-        Dim Rows As Short
-        Dim Title As String
-        Dim Caption As String
-        Dim Left As Short
-        Dim Top As Short
-        Dim ScaleX As Single
-        Dim ScaleY As Single
-        Dim PesoTubo As Single
-        Dim PaddingY As Single
+        Dim clp As Single
+        Dim clq As Single
+        Dim clr As Single
+        Dim cls As Single
+        Dim clt As Integer
+        Dim clu As Integer
+        Dim clv As Short
+        Dim clw As Short
+        Dim clx As String
+        Dim nmtt1 As String
+        Dim ShowIndex As Short
+        Dim ShowLogo As Short
+        Dim msupsx As Single
+        Dim msupsy As Single
+        Dim mintsx As Single
+        Dim mintsy As Single
         Dim TabIndex As Short
         Dim GroupIndex As Short
-        Dim Hint As String
-        Dim Tooltip As String
+        Dim cKeyUMisInt As String
+        Dim cdef As String
         Dim MinValue As Integer
         Dim MaxValue As Integer
     End Structure

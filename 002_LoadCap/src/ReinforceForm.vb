@@ -208,10 +208,10 @@ Friend Class ReinforceForm
         Value2TextBox.Text = F2(ReinforcementModule.CurrentData.dhm / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
         Value3TextBox.Text = ReinforcementModule.CurrentData.dhn.ToString()
 
-        OptionCombo.Text = F2(ReinforcementModule.CurrentData.dhs / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
+        OptionCombo.Text = F2(ReinforcementModule.CurrentData.ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
         Value4TextBox.Text = F2(ReinforcementModule.CurrentData.dho / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
         Value5TextBox.Text = F2(ReinforcementModule.CurrentData.dhp / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Value6TextBox.Text = F2(ReinforcementModule.CurrentData.l / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Value6TextBox.Text = F2(ReinforcementModule.CurrentData.Extent / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
         Value7TextBox.Text = F2(ReinforcementModule.CurrentData.dhq / ProjectState.UnitConversions(ProjectState.UserUnit).dcs)
         Value8TextBox.Text = F2(ReinforcementModule.CurrentData.dhr)
 
@@ -240,12 +240,12 @@ Friend Class ReinforceForm
 
         ReinforcementModule.CurrentData.dho = AppUtilities.ValR(Value4TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         ReinforcementModule.CurrentData.dhp = AppUtilities.ValR(Value5TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        ReinforcementModule.CurrentData.l = AppUtilities.ValR(Value6TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        ReinforcementModule.CurrentData.Extent = AppUtilities.ValR(Value6TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
 
         ReinforcementModule.CurrentData.dhq = AppUtilities.ValR(Value7TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
         ReinforcementModule.CurrentData.dhr = AppUtilities.ValR(Value8TextBox.Text)
 
-        ReinforcementModule.CurrentData.dhs = AppUtilities.ValR(OptionCombo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+        ReinforcementModule.CurrentData.ElasticModulus = AppUtilities.ValR(OptionCombo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
         ReinforcementModule.CurrentData.dht = ColorSwatch.BackColor.ToArgb()
 
         ReinforcementModule.CurrentData.dhu = FlagCheckBox.CheckState = CheckState.Checked
@@ -282,8 +282,8 @@ Friend Class ReinforceForm
         lines(3) = HelpModule.LookupTranslation(1074, "") & " " & CStr(ReinforcementModule.CurrentData.dhn)
         lines(4) = HelpModule.LookupTranslation(1075, "") & " " & CStr(ReinforcementModule.CurrentData.dho) & "%"
         lines(5) = HelpModule.LookupTranslation(1076, "") & " " & CStr(ReinforcementModule.CurrentData.dhp) & "%"
-        lines(6) = HelpModule.LookupTranslation(1086, "") & " " & CStr(ReinforcementModule.CurrentData.l) & "%"
-        lines(7) = HelpModule.LookupTranslation(1087, "") & " " & Format(ReinforcementModule.CurrentData.dhs, "###,###,##0") & ""
+        lines(6) = HelpModule.LookupTranslation(1086, "") & " " & CStr(ReinforcementModule.CurrentData.Extent) & "%"
+        lines(7) = HelpModule.LookupTranslation(1087, "") & " " & Format(ReinforcementModule.CurrentData.ElasticModulus, "###,###,##0") & ""
         lines(8) = HelpModule.LookupTranslation(1077, "") & " " & CStr(ReinforcementModule.CurrentData.dhq) & ""
         lines(9) = HelpModule.LookupTranslation(1078, "") & " " & CStr(ReinforcementModule.CurrentData.dhr) & ""
         lines(10) = HelpModule.LookupTranslation(863, "") & "" & CStr(ProjectState.Foundation.Length) & ""

@@ -5,15 +5,15 @@ Module ReinforcementModule
 
     Public Sub ReinforceCalcle()
         On Error Resume Next
-        Dim rowCount As Short = CurrentData.RowCount
+        Dim rowCount As Short = CurrentData.dhn
         Dim validRows As Short
         Dim depth As Single
         Dim modulus As Double
-        Dim spacing As Single = CurrentData.Spacing
+        Dim spacing As Single = CurrentData.dhp
         Dim rowDepth As Single
         Dim extent As Single
-        Dim startOffset As Single = CurrentData.StartOffset
-        depth = CurrentData.Depth
+        Dim startOffset As Single = CurrentData.dho
+        depth = CurrentData.dhm
         extent = CurrentData.Extent
         modulus = CurrentData.ElasticModulus
         If CurrentData.ElasticModulus <= 0 Then
@@ -98,24 +98,24 @@ Module ReinforcementModule
             rows(k, 8) = sectionDepth
             rows(k, 9) = rowPressure
         Next
-        CurrentData.Results = New Single(rows.GetUpperBound(0), rows.GetUpperBound(1)) {}
+        CurrentData.dia = New Single(rows.GetUpperBound(0), rows.GetUpperBound(1)) {}
         ' Both arrays have the same shape, so the flat element copy keeps every row and column in
         ' place.
-        Array.Copy(rows, CurrentData.Results, rows.Length)
-        CurrentData.TotalPressure = totalPressure
+        Array.Copy(rows, CurrentData.dia, rows.Length)
+        CurrentData.dib = totalPressure
     End Sub
 
     Public Sub ReinforcedInit()
         ' RowCount is zeroed, so nothing is drawn until rows are set.
-        ReDim CurrentData.Results(0, 5)
+        ReDim CurrentData.dia(0, 5)
         On Error Resume Next
-        CurrentData.RowCount = 0
-        If CurrentData.Width <= 0 Then CurrentData.Width = 1000
-        If CurrentData.Depth <= 0 Then CurrentData.Depth = 600
-        If CurrentData.StartOffset <= 0 Then CurrentData.StartOffset = 0.5
-        If CurrentData.Spacing <= 0 Then CurrentData.Spacing = 0.5
-        If CurrentData.Cover <= 0 Then CurrentData.Cover = 21
-        If CurrentData.BarDiameter <= 0 Then CurrentData.BarDiameter = 25
+        CurrentData.dhn = 0
+        If CurrentData.dhl <= 0 Then CurrentData.dhl = 1000
+        If CurrentData.dhm <= 0 Then CurrentData.dhm = 600
+        If CurrentData.dho <= 0 Then CurrentData.dho = 0.5
+        If CurrentData.dhp <= 0 Then CurrentData.dhp = 0.5
+        If CurrentData.dhq <= 0 Then CurrentData.dhq = 21
+        If CurrentData.dhr <= 0 Then CurrentData.dhr = 25
         If CurrentData.ElasticModulus <= 0 Then CurrentData.ElasticModulus = 372
     End Sub
 
@@ -124,8 +124,8 @@ Module ReinforcementModule
         With CurrentData
             ' Values are divided by the unit factor to return to drawing units. Row i then sits at
             ' StartOffset + (i-1)·Spacing below yy, matching the calculation.
-            Dim LineStepZ As Single = .StartOffset / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            Dim LineStepX As Single = .Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Dim LineStepZ As Single = .dho / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Dim LineStepX As Single = .dhp / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             Dim PassoVMax As Single
             PassoVMax = .Extent * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             Dim xplinto As Single
@@ -134,7 +134,7 @@ Module ReinforcementModule
             If PassoVMax = 0 Then PassoVMax = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             Dim xI As Single
             Dim yI As Single
-            For i As Short = 1 To .RowCount
+            For i As Short = 1 To .dhn
                 Dim ycubettoCa As Single = yy - (LineStepZ + (i - 1) * LineStepX)
                 Dim xa As Single = xx + xplinto - PassoVMax
                 Dim xaa As Single = xx + xplinto + PassoVMax
@@ -185,7 +185,7 @@ Module ReinforcementModule
                     Dim arrx() As Double = {xa, xaa, xaa, xa}
                     Dim arry() As Double = {ycubettoCa, ycubettoCa, ycubettoCa - cd, ycubettoCa - cd}
                     Dim barr() As Double = {0, 0, 0, 0}
-                    .dwPolyGon(arrx, arry, barr, FoundationAnalysis.Project.l, CurrentData.SectionIndex, CurrentData.SectionIndex, "", "", 1, -1)
+                    .dwPolyGon(arrx, arry, barr, FoundationAnalysis.Project.l, CurrentData.dht, CurrentData.dht, "", "", 1, -1)
                 End With
 
             Next i
@@ -257,18 +257,18 @@ Module ReinforcementModule
     End Sub
 
     Public Structure ReinforcementData
-        Dim Caption As String
-        Dim Width As Single
-        Dim Depth As Single
-        Dim RowCount As Short
-        Dim StartOffset As Single
-        Dim Spacing As Single
+        Dim dhk As String
+        Dim dhl As Single
+        Dim dhm As Single
+        Dim dhn As Short
+        Dim dho As Single
+        Dim dhp As Single
         Dim Extent As Single
-        Dim Cover As Single
-        Dim BarDiameter As Single
+        Dim dhq As Single
+        Dim dhr As Single
         Dim ElasticModulus As Single
-        Dim SectionIndex As Integer
-        Dim IsLocked As Boolean
+        Dim dht As Integer
+        Dim dhu As Boolean
         Dim IsEnabled As Boolean
         Dim ShearX As Single
         Dim ShearY As Single
@@ -278,7 +278,7 @@ Module ReinforcementModule
         ''' Columns 1–9 hold index, offset, Δσ, geostatic stress, settlement, stretch, stretch
         ''' factor, section depth and row pressure.
         ''' </summary>
-        Dim Results(,) As Single
-        Dim TotalPressure As Single
+        Dim dia(,) As Single
+        Dim dib As Single
     End Structure
 End Module

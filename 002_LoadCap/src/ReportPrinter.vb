@@ -709,7 +709,7 @@ Module ReportPrinter
         Dim gravity As Single
         For layer = 1 To UBound(LiquefactionCalculator.Layers)
             ' Counts layers rather than setting a flag, because the count also sizes the table.
-            If LiquefactionCalculator.Layers(layer).bid > 0 Then liquefiableCount = liquefiableCount + 1
+            If LiquefactionCalculator.Layers(layer).Depth > 0 Then liquefiableCount = liquefiableCount + 1
         Next
         If liquefiableCount = 0 Then Exit Sub
 
@@ -754,18 +754,18 @@ Module ReportPrinter
         ' The filter must stay identical to the counting loop above. The table has exactly one row
         ' per layer with bid > 0, so a looser test would write past the last row.
         For layer = 1 To UBound(LiquefactionCalculator.Layers)
-            If LiquefactionCalculator.Layers(layer).bid > 0 Then
+            If LiquefactionCalculator.Layers(layer).Depth > 0 Then
                 row += 1
-                tab(row, 1) = LiquefactionCalculator.Layers(layer).bhy
-                tab(row, 2) = Format$(LiquefactionCalculator.Layers(layer).bid / UnitConversions(UserUnit).ddc, StringTable.erp(73886))
-                tab(row, 3) = Format$(LiquefactionCalculator.Layers(layer).bhz, StringTable.erp(73886))
-                tab(row, 4) = Format$(LiquefactionCalculator.Layers(layer).bia, StringTable.erp(73904))
-                tab(row, 5) = Format$(LiquefactionCalculator.Layers(layer).bie * gravity, StringTable.erp(73904))
-                tab(row, 6) = Format$(LiquefactionCalculator.Layers(layer).bif * gravity, StringTable.erp(73904))
-                tab(row, 7) = Format$(LiquefactionCalculator.Layers(layer).big, StringTable.erp(73904))
-                tab(row, 8) = Format$(LiquefactionCalculator.Layers(layer).bih, StringTable.erp(73904))
-                tab(row, 9) = Format$(LiquefactionCalculator.Layers(layer).bii, StringTable.erp(73886))
-                tab(row, 10) = LiquefactionCalculator.Layers(layer).bij
+                tab(row, 1) = LiquefactionCalculator.Layers(layer).LayerIndex
+                tab(row, 2) = Format$(LiquefactionCalculator.Layers(layer).Depth / UnitConversions(UserUnit).ddc, StringTable.erp(73886))
+                tab(row, 3) = Format$(LiquefactionCalculator.Layers(layer).Thickness, StringTable.erp(73886))
+                tab(row, 4) = Format$(LiquefactionCalculator.Layers(layer).MagnitudeScaling, StringTable.erp(73904))
+                tab(row, 5) = Format$(LiquefactionCalculator.Layers(layer).EffectiveStress * gravity, StringTable.erp(73904))
+                tab(row, 6) = Format$(LiquefactionCalculator.Layers(layer).PressureHead * gravity, StringTable.erp(73904))
+                tab(row, 7) = Format$(LiquefactionCalculator.Layers(layer).CyclicStressRatio, StringTable.erp(73904))
+                tab(row, 8) = Format$(LiquefactionCalculator.Layers(layer).CyclicResistance, StringTable.erp(73904))
+                tab(row, 9) = Format$(LiquefactionCalculator.Layers(layer).SafetyFactor, StringTable.erp(73886))
+                tab(row, 10) = LiquefactionCalculator.Layers(layer).Message
             End If
         Next
         TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
@@ -861,15 +861,15 @@ Module ReportPrinter
                     StampaF(tx, text, False, False, 0, 0)
 
                 Case 3
-                    If UBound(SeismicParameters.WorkingRecord.cld) > 0 Then
-                        If SeismicParameters.WorkingRecord.cld(1) > 0 Then
-                            text = StringTable.erp(77330) & SeismicParameters.WorkingRecord.cld(1) & StringTable.erp(74101)
+                    If UBound(SeismicParameters.WorkingRecord.StructureData) > 0 Then
+                        If SeismicParameters.WorkingRecord.StructureData(1) > 0 Then
+                            text = StringTable.erp(77330) & SeismicParameters.WorkingRecord.StructureData(1) & StringTable.erp(74101)
                             If Len(text) > 0 Then
                                 StampaF(tx, text, False, False, 0, 0)
                             End If
                         End If
-                        If SeismicParameters.WorkingRecord.cld(2) > 0 Then
-                            text = StringTable.erp(77347) & SeismicParameters.WorkingRecord.cld(2) & StringTable.erp(74101)
+                        If SeismicParameters.WorkingRecord.StructureData(2) > 0 Then
+                            text = StringTable.erp(77347) & SeismicParameters.WorkingRecord.StructureData(2) & StringTable.erp(74101)
                             If Len(text) > 0 Then
                                 StampaF(tx, text, False, False, 0, 0)
                             End If
@@ -969,7 +969,7 @@ Module ReportPrinter
         If Len(SeismicParameters.WorkingRecord.ckl) > 0 Then
             text = text & LookupTranslation(1021, StringTable.erp(77174)) & StringTable.erp(77181) & SeismicParameters.WorkingRecord.ckl & StringTable.erp(77047)
         End If
-        If SeismicParameters.WorkingRecord.ckm Then text = text & StringTable.erp(77154) & SeismicParameters.WorkingRecord.ckm & StringTable.erp(77085) & SeismicParameters.WorkingRecord.ckn & StringTable.erp(77047)
+        If SeismicParameters.WorkingRecord.Latitude Then text = text & StringTable.erp(77154) & SeismicParameters.WorkingRecord.Latitude & StringTable.erp(77085) & SeismicParameters.WorkingRecord.Longitude & StringTable.erp(77047)
         StampaF(tx, text, False, False, 0, 0)
 
         ' When bxe is 5, the dimension lines are replaced by the text from

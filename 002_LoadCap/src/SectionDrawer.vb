@@ -50,6 +50,11 @@ Module SectionDrawer
         Style22
         Style23
         Style24
+        ' Names the callers use for the mouse modes that DrawingForm handles as 0, 10, 11 and 12.
+        Id_NormalState = [Default]
+        Id_zoomboxstate = Style10
+        Id_zoomrealstate = Style11
+        Id_PanState = Style12
     End Enum
     Public Enum ElementCode
         Code372 = 372
@@ -63,6 +68,14 @@ Module SectionDrawer
         Code460 = 460
         Code275 = 275
         Code283 = 283
+        ' Names the callers use; each value is the Tag of the pane it shows (see DrawingForm.CreateTab).
+        ElencoTerreni = Code849
+        Impostazioni = Code588
+        Tavolo_da_disegno = Code702
+        TipologiaDimensionedelPlinto = Code465
+        misuradistanzegrafiche = Code460
+        Fondazione = Code275
+        Debug = Code283
     End Enum
 #Region "Disegna griglia"
     Public Sub Draw_Grid(ByRef drawing As Object, ByVal x0 As Single, ByVal y0 As Single, ByVal x1 As Single, ByVal y1 As Single,
@@ -171,7 +184,7 @@ Module SectionDrawer
             max_z = max_z - SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             w = AppUtilities.vb6_Format(SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(16870), "")
 
-            If ConfigFile.Settings.brt Then
+            If ConfigFile.Settings.IsDrained Then
                 'disegna quote da quotare
                 DrawingHelpers.Quotag(drawing, puntx(1), prevZ, puntx(1), max_z, 1!, 0.1, w, 2, ProjectState.SoilMaterials.dbx.dbr,
                                       CSng(ProjectState.SoilMaterials.dbx.dbp), 2)
@@ -179,7 +192,7 @@ Module SectionDrawer
         Next
 
         'disegno legenda
-        If ConfigFile.Settings.brx = 1 Then
+        If ConfigFile.Settings.MaterialA = 1 Then
             Draw_Legenda(drawing, ProjectState.SoilMaterials.dbw.dbp)
         End If
         'disegna falda acquifera
@@ -252,9 +265,9 @@ Module SectionDrawer
         'disegna testi
         quota = 1 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         For k = 1 To UBound(GraphRenderer.SeriesList)
-            GraphRenderer.Draw(drawing, CSng(GraphRenderer.SeriesList(k).cik), CSng(GraphRenderer.SeriesList(k).cil), 4 * quota,
-                               GraphRenderer.SeriesList(k).cin * quota, GraphRenderer.SeriesList(k).cip, GraphRenderer.SeriesList(k).cii,
-                               GraphRenderer.SeriesList(k).cij)
+            GraphRenderer.Draw(drawing, CSng(GraphRenderer.SeriesList(k).Min), CSng(GraphRenderer.SeriesList(k).Max), 4 * quota,
+                               GraphRenderer.SeriesList(k).Spacing * quota, GraphRenderer.SeriesList(k).Points, GraphRenderer.SeriesList(k).Index,
+                               GraphRenderer.SeriesList(k).Title)
         Next
         'testi da disegnare
         Draw_Testi(drawing, scale)
@@ -644,13 +657,13 @@ Module SectionDrawer
                 ptx(6) = ptx(1) : pty(6) = pty(3)
                 ptx(7) = ptx(1) : pty(7) = pty(1)
                 If foundationType = 5 Then
-                    If PileCalculator.CurrentSurvey.aec Then
+                    If PileCalculator.CurrentSurvey.IsFreeform Then
                         ' Survey outline: four points taken from aeb, offset by the base point,
                         ' replace the built outline.
                         ReDim ptx(4), pty(4)
                         For n = 1 To 4
-                            ptx(n) = PileCalculator.CurrentSurvey.aeb(n).cbh + baseX
-                            pty(n) = PileCalculator.CurrentSurvey.aeb(n).cbi + baseY
+                            ptx(n) = PileCalculator.CurrentSurvey.Vertices(n).X + baseX
+                            pty(n) = PileCalculator.CurrentSurvey.Vertices(n).Y + baseY
                         Next
                     End If
                 End If
@@ -713,7 +726,7 @@ Module SectionDrawer
         If FoundationAnalysis.Project.bww = 0 Then FoundationAnalysis.Project.bww = 65280
         ptx(0) = ptx(1) : pty(0) = pty(1)
         DrawingHelpers.DrawPoly(drawing, ptx, pty, FoundationAnalysis.Project.bww, 0, DrawingHelpers.PolyFillStyle.Solid, "", 0, True, -1, 1)
-        If PileCalculator.CurrentSurvey.adz.adj Then Call PileCalculator.Draw_Pali(drawing, CSng(ptx(0)), pty(0))
+        If PileCalculator.CurrentSurvey.Piles.IsActive Then Call PileCalculator.Draw_Pali(drawing, CSng(ptx(0)), pty(0))
         ' disegnare una linea per coprire la zona interna tra il quadrato ed il plinto di fondazione
         If FoundationAnalysis.Parameters.elast = 1 And angle = 0 Then
             DrawingHelpers.DrawLine(drawing, ptx(1) - FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, CSng(pty(1)),
@@ -743,7 +756,7 @@ Module SectionDrawer
                     End If
 
                 Case 2, 5
-                    If foundationType = 5 And PileCalculator.CurrentSurvey.aec Then
+                    If foundationType = 5 And PileCalculator.CurrentSurvey.IsFreeform Then
                         DrawingHelpers.Quotag(drawing, ptx(1), pty(1), ptx(2), pty(2), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
                         DrawingHelpers.Quotag(drawing, ptx(2), pty(2), ptx(3), pty(3), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
                         DrawingHelpers.Quotag(drawing, ptx(3), pty(3), ptx(4), pty(3), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)

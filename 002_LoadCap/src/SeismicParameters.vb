@@ -32,7 +32,7 @@ Module SeismicParameters
             ' otherwise it throws. After Parametri_Sismici_AzzeraVariabili it holds 5 elements (0
             ' to 4), so a longer library array does not fit.
             Array.Copy(.DatiStruttura, WorkingRecord.StructureData, .DatiStruttura.Length)
-            WorkingRecord.ZoneDescription = .DescrizioneZona
+            WorkingRecord.ckl = .DescrizioneZona
             WorkingRecord.HorizontalSeismicCoefficient = .kh
             WorkingRecord.VerticalSeismicCoefficient = .kv
             WorkingRecord.Latitude = .Latitudine    'Latitudine 
@@ -89,7 +89,7 @@ Module SeismicParameters
             ' for example, upper bound 4 copies 5 elements.
             ReDim .DatiStruttura(WorkingRecord.StructureData.GetUpperBound(0))        'Muovo i dati della struttura
             Array.Copy(WorkingRecord.StructureData, .DatiStruttura, .DatiStruttura.Length)     'Muovo i dati della struttura
-            .DescrizioneZona = WorkingRecord.ZoneDescription
+            .DescrizioneZona = WorkingRecord.ckl
             .kh = WorkingRecord.HorizontalSeismicCoefficient
             .kv = WorkingRecord.VerticalSeismicCoefficient
             .Latitudine = WorkingRecord.Latitude    'Latitudine 
@@ -142,7 +142,7 @@ Module SeismicParameters
             CoefficientParams.CoefficientValue = 0.0!
             CoefficientParams.ReserveValueA = 0.0!
             CoefficientParams.ReserveValueB = 0.0!
-            .ZoneDescription = ""                                 'Descrizione della zona
+            .ckl = ""                                 'Descrizione della zona
             .Longitude = 0                                        'Longitudine del sito
             .Latitude = 0                                         'Latitudine del sito
             .NominalLife = 0                                      'Vita nominale della struttura [anni]
@@ -271,7 +271,7 @@ Module SeismicParameters
         ReportHelpers.Manage_TabTx(a, tabFormat)
         t1 = "" : t2 = "" : npr = "" : pr = "" : pr2 = ""
         With WorkingRecord
-            t1 = StringTable.AppoggioLngStr(19102) & .ZoneDescription & StringTable.AppoggioLngStr(19197)
+            t1 = StringTable.AppoggioLngStr(19102) & .ckl & StringTable.AppoggioLngStr(19197)
             t1 &= StringTable.AppoggioLngStr(19287) & Formats(.Latitude) & StringTable.AppoggioLngStr(19197)
             t1 &= StringTable.AppoggioLngStr(19259) & Formats(.Longitude) & StringTable.AppoggioLngStr(19197)
             npr = ""
@@ -409,7 +409,7 @@ Module SeismicParameters
         Dim AuxiliaryAmount As Double
     End Structure
     Public Structure SeismicRecord                             'Dichiarazione struttura Parametri sismici (nuova normativa)
-        Dim ZoneDescription As String
+        Dim ckl As String
         Dim Latitude As Double
         Dim Longitude As Double
         Dim UseClass As Short

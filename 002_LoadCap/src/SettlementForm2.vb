@@ -433,10 +433,10 @@ ResumeErrore:
 
             If FoundationAnalysis.Project.bxe = 5 Then
                 Dim altezza As Single
-                If PileCalculator.CurrentSurvey.aec Then
-                    altezza = PileCalculator.CurrentSurvey.aeb(4).cbh - PileCalculator.CurrentSurvey.aeb(1).cbh
+                If PileCalculator.CurrentSurvey.IsFreeform Then
+                    altezza = PileCalculator.CurrentSurvey.Vertices(4).X - PileCalculator.CurrentSurvey.Vertices(1).X
                 Else
-                    altezza = FoundationAnalysis.Project.bxs + PileCalculator.CurrentSurvey.ads + FoundationAnalysis.Project.bxk
+                    altezza = FoundationAnalysis.Project.bxs + PileCalculator.CurrentSurvey.BaseUpper + FoundationAnalysis.Project.bxk
                 End If
                 ' For bxe = 5 the centre X is bwl(1) plus half the summed band widths in altezza.
                 .Load = (FoundationAnalysis.Profile.bwl(1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + altezza * 0.5)
@@ -501,13 +501,13 @@ ResumeErrore:
             Dim pt4 As Single
             Dim x1, x2, x3, x4 As Single
             pt1 = ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            If PileCalculator.CurrentSurvey.aec Then
-                pt2 = (PileCalculator.CurrentSurvey.aeb(2).cbh - PileCalculator.CurrentSurvey.aeb(1).cbh) / pt1
-                pt3 = (PileCalculator.CurrentSurvey.aeb(3).cbh - PileCalculator.CurrentSurvey.aeb(2).cbh) / pt1
-                pt4 = (PileCalculator.CurrentSurvey.aeb(4).cbh - PileCalculator.CurrentSurvey.aeb(3).cbh) / pt1
+            If PileCalculator.CurrentSurvey.IsFreeform Then
+                pt2 = (PileCalculator.CurrentSurvey.Vertices(2).X - PileCalculator.CurrentSurvey.Vertices(1).X) / pt1
+                pt3 = (PileCalculator.CurrentSurvey.Vertices(3).X - PileCalculator.CurrentSurvey.Vertices(2).X) / pt1
+                pt4 = (PileCalculator.CurrentSurvey.Vertices(4).X - PileCalculator.CurrentSurvey.Vertices(3).X) / pt1
             Else
                 pt2 = (FoundationAnalysis.Project.bxs) / pt1
-                pt3 = (PileCalculator.CurrentSurvey.ads) / pt1
+                pt3 = (PileCalculator.CurrentSurvey.BaseUpper) / pt1
                 pt4 = (FoundationAnalysis.Project.bxk) / pt1
             End If
             x1 = FoundationAnalysis.Profile.bwl(1)

@@ -59,7 +59,7 @@ Module SettlementModule
         netPressure = netLoad - baseStress
 
         Dim embankmentA, embankmentLoad, embankmentC, embankmentD As Single
-        If PileCalculator.CurrentSurvey.adz.adj = True And PileCalculator.CurrentSurvey.ady = True Then
+        If PileCalculator.CurrentSurvey.Piles.IsActive = True And PileCalculator.CurrentSurvey.IsChecked = True Then
             Call PileCalculator.RilevatoPesoProprio(embankmentA, embankmentLoad, embankmentC, embankmentD)
             netPressure = netPressure + embankmentLoad / (FoundationAnalysis.Project.B * 1.0!)
         End If
@@ -156,7 +156,7 @@ Module SettlementModule
                 For k = 1 To UBound(SoilData.Layer)
                     elasticModuli(k) = SoilData.Layer(k).dko
                 Next
-                If PileCalculator.CurrentSurvey.adz.adj = True Then
+                If PileCalculator.CurrentSurvey.Piles.IsActive = True Then
                     elasticModuli = PileCalculator.CalcoloElasticitaEquivale(elasticModuli)
                 End If
                 'calcolo cedimenti

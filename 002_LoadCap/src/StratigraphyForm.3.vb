@@ -58,7 +58,7 @@ Partial Friend Class StratigraphyForm
 
                 For j = 1 To UBound(Stratigrafia(i).Parameters)
 
-                    Appo_Changed = Stratigrafia(i).Parameters(j).VALORE
+                    Appo_Changed = Stratigrafia(i).Parameters(j).Text2
 
                     ' In SI units the values are shown as stored. In the technical system columns
                     ' 4 and 5 are multiplied by 100 and columns 7 to 10 by 0.01, e.g. a stored 2
@@ -76,7 +76,7 @@ Partial Friend Class StratigraphyForm
 
                     ' The parameter name is lower-cased before it is compared with the table keys,
                     ' and a parameter matching no key fills no column.
-                    Select Case LCase(Stratigrafia(i).Parameters(j).Caratteristica)
+                    Select Case LCase(Stratigrafia(i).Parameters(j).Text1)
 
                         Case StringTable.GetString(49706)
                             a(i, 4) = (Appo_Changed * ValoreY_Changed).ToString(StringTable.GetString(49896))

@@ -17,6 +17,8 @@ Public Enum PolyFillStyle
 Outline = 0
 Filled = 1
 Hatched = 2
+Solid = Filled
+DefaultPattern = Hatched
 End Enum
 
 ''' <summary>

@@ -6,11 +6,10 @@ Namespace TXTextControl
     Public Class Selection
         Friend ReadOnly Part As TextPart
         Friend _text As String = ""
-        Private _start, _length As Integer
+        Private _start As Integer
         Friend _bold, _italic As Boolean?
         Friend _fontName As String
         Friend _fontSize As Integer?
-        Friend _foreColor As Color?
         Private ReadOnly _paragraph As ParagraphFormat
 
         Public Sub New()
@@ -61,17 +60,6 @@ Namespace TXTextControl
             End Set
         End Property
 
-        Public Property Length As Integer
-            Get
-                Return If(Part Is Nothing, _length, Positions.SelectionLength)
-            End Get
-            Set(value As Integer)
-                If Part Is Nothing Then _length = value : Return
-                Dim b = Positions
-                b.Select(b.SelectionStart, Math.Max(0, Math.Min(value, b.TextLength - b.SelectionStart)))
-            End Set
-        End Property
-
         Public Property Bold As Boolean
             Get
                 Return If(Part Is Nothing, _bold.GetValueOrDefault, CurrentFont.Bold)
@@ -113,16 +101,6 @@ Namespace TXTextControl
             End Set
         End Property
 
-        Public Property ForeColor As Color
-            Get
-                Return If(Part Is Nothing, _foreColor.GetValueOrDefault, Box.SelectionColor)
-            End Get
-            Set(value As Color)
-                _foreColor = value
-                If Part IsNot Nothing Then Part.Format(Sub(b) b.SelectionColor = value)
-            End Set
-        End Property
-
         ' Kept as given: a RichTextBox has no formatting styles.
         Public Property FormattingStyle As String
 
@@ -157,7 +135,6 @@ Namespace TXTextControl
             Dim n = Part.Replace(s, b.SelectionLength, source._text)
             b.Select(s, n)
             SetFont(source._fontName, source._fontSize, source._bold, source._italic)
-            If source._foreColor.HasValue Then Part.Format(Sub(x) x.SelectionColor = source._foreColor.Value)
             source.ParagraphFormat.ApplyTo(Me)
             b.Select(s + n, 0)
         End Sub

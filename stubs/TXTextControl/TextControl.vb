@@ -1,7 +1,7 @@
 ' Stands in for TX Text Control's TextControl: a RichTextBox (so it docks in a form like any control) that holds and shows
 ' the report text written into it at the input position with its font and paragraph format, its tables (as text rows),
 ' images, headers and footers. Save writes RTF (also for TX's internal format), plain text, a plain WordprocessingML .docx
-' and a plain text PDF; Load reads RTF and plain text; Print and PrintPreview print the text with headers and footers.
+' and a plain text PDF; Load reads RTF and plain text; PrintPreview shows the printed pages with headers and footers.
 Imports System.IO
 Imports System.IO.Compression
 Imports System.Drawing.Printing
@@ -48,12 +48,7 @@ Namespace TXTextControl
                 Return New Selection(_part)
             End Get
             Set(value As Selection)
-                If value Is Nothing Then Return
-                If value.Part Is Nothing Then
-                    Selection.Insert(value)
-                Else
-                    Me.Select(value.Start, value.Length)
-                End If
+                If value IsNot Nothing AndAlso value.Part Is Nothing Then Selection.Insert(value)
             End Set
         End Property
 
@@ -64,9 +59,10 @@ Namespace TXTextControl
             End Get
         End Property
 
+        ' Reading it places pending table changes (Mono's TextLength reads it too); alignment and colour follow when idle.
         Public Overrides Property Text As String
             Get
-                If _part IsNot Nothing Then _part.Flush()
+                If _part IsNot Nothing Then _part.Flush(True)
                 Return MyBase.Text
             End Get
             Set(value As String)
@@ -185,12 +181,6 @@ Namespace TXTextControl
             File.WriteAllText(fileName, pdf.ToString(), System.Text.Encoding.GetEncoding(28591))
         End Sub
 
-        Public Sub Print(documentName As String)
-            Using d = CreatePrintDocument(documentName)
-                d.Print()
-            End Using
-        End Sub
-
         Public Sub PrintPreview(documentName As String)
             Using d = CreatePrintDocument(documentName), dlg As New PrintPreviewDialog With {.Document = d}
                 dlg.ShowDialog()
@@ -203,6 +193,7 @@ Namespace TXTextControl
             Dim rest = "", page = 0
             Dim f As New Font(FontFamily.GenericMonospace, 9)
             AddHandler d.BeginPrint, Sub()
+                                         _part.Flush()
                                          rest = Text
                                          page = 0
                                      End Sub

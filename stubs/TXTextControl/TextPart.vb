@@ -1,5 +1,5 @@
 ' Part of the TX Text Control stand-in: one text part (the document, or a header or footer) over a RichTextBox, with its
-' tables. Every change the stand-in makes goes through Replace, so tables after it move along; changes made around it
+' tables. Every change the stand-in makes goes through Change, so tables after it move along; changes made around it
 ' (typing, the RichTextBox's own members) are caught up by Sync, which finds each table again by its text.
 Namespace TXTextControl
 
