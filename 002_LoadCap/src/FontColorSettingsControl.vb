@@ -63,7 +63,7 @@ Partial Class FontColorSettingsControl
     Private Sub PushDefault_Click(sender As System.Object, e As System.EventArgs) Handles DefaultButton.Click
         ' Apply runs first so the settings file is written with the values just chosen.
         CmdApplica_Click(sender, e)
-        ConfigFile.Salva_config(My.Application.Info.DirectoryPath & "\loadcap.ini")
+        ConfigFile.Salva_config(My.Application.Info.DirectoryPath & "\config.cnf")
     End Sub
 
     Private Sub _cFont_0_Click(sender As Object, e As System.EventArgs)

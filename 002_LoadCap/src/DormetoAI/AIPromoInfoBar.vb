@@ -184,5 +184,11 @@ Public Class AIPromoInfoBar
         End Try
     End Sub
 
+    ' Mono's Windows Forms has no Control.LogicalToDeviceUnits (.NET 4.7): the same scaling, from the screen's DPI.
+    Private Shadows Function LogicalToDeviceUnits(value As Integer) As Integer
+        Using g As Graphics = CreateGraphics()
+            Return CInt(Math.Round(value * g.DpiX / 96.0F))
+        End Using
+    End Function
 End Class
 End Namespace
