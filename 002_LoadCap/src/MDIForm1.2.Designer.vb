@@ -253,42 +253,42 @@ Partial Class MDIForm1
         '
         Me.Button01.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button01.Icon"), System.Drawing.Image)))
         Me.Button01.Name = "Button01"
-        Me.Button01.Tag = "Nuovo"
+        Me.Button01.Tag = "233" ' Nuovo
         Me.Button01.Text = "Nuovo"
         '
         'Button02
         '
         Me.Button02.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button02.Icon"), System.Drawing.Image)))
         Me.Button02.Name = "Button02"
-        Me.Button02.Tag = "Apri"
+        Me.Button02.Tag = "156" ' Apri
         Me.Button02.Text = "Apri"
         '
         'Button03
         '
         Me.Button03.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button03.Icon"), System.Drawing.Image)))
         Me.Button03.Name = "Button03"
-        Me.Button03.Tag = "Importa"
+        Me.Button03.Tag = "746" ' Importa
         Me.Button03.Text = "Importa"
         '
         'Button04
         '
         Me.Button04.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button04.Icon"), System.Drawing.Image)))
         Me.Button04.Name = "Button04"
-        Me.Button04.Tag = "Salva"
+        Me.Button04.Tag = "234" ' Salva
         Me.Button04.Text = "Salva"
         '
         'Button05
         '
         Me.Button05.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button05.Icon"), System.Drawing.Image)))
         Me.Button05.Name = "Button05"
-        Me.Button05.Tag = "SalvaConNome"
+        Me.Button05.Tag = "157" ' SalvaConNome
         Me.Button05.Text = "Salva con nome"
         '
         'Button06
         '
         Me.Button06.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button06.Icon"), System.Drawing.Image)))
         Me.Button06.Name = "Button06"
-        Me.Button06.Tag = "CAD"
+        Me.Button06.Tag = "301" ' CAD
         Me.Button06.Text = "CAD"
         '
         'Button07
@@ -309,7 +309,7 @@ Partial Class MDIForm1
         '
         Me.Button09.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button09.Icon"), System.Drawing.Image)))
         Me.Button09.Name = "Button09"
-        Me.Button09.Tag = "Esci"
+        Me.Button09.Tag = "159" ' Esci
         Me.Button09.Text = "Esci"
         '
         'BottomToolBar
@@ -344,7 +344,7 @@ Partial Class MDIForm1
         Me.Button10.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button10.Icon"), System.Drawing.Image)))
         Me.Button10.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("Button10.Icon1"), System.Drawing.Image)))
         Me.Button10.Name = "Button10"
-        Me.Button10.Tag = "Apri"
+        Me.Button10.Tag = "156" ' Apri
         Me.Button10.Text = "Apri"
         '
         'RibbonButtonClose
@@ -352,7 +352,7 @@ Partial Class MDIForm1
         Me.RibbonButtonClose.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonButtonClose.Icon"), System.Drawing.Image)))
         Me.RibbonButtonClose.Name = "RibbonButtonClose"
         Me.RibbonButtonClose.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.RibbonButtonClose.Tag = "Importa"
+        Me.RibbonButtonClose.Tag = "746" ' Importa
         Me.RibbonButtonClose.Text = "Importa"
         '
         'ToggleButton03
@@ -360,7 +360,7 @@ Partial Class MDIForm1
         Me.ToggleButton03.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("ToggleButton03.Icon"), System.Drawing.Image)))
         Me.ToggleButton03.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("ToggleButton03.Icon1"), System.Drawing.Image)))
         Me.ToggleButton03.Name = "ToggleButton03"
-        Me.ToggleButton03.Tag = "CartaInteressi"
+        Me.ToggleButton03.Tag = "1135" ' CartaInteressi
         Me.ToggleButton03.Text = "Rileva posizione"
         '
         'Button30
@@ -368,7 +368,7 @@ Partial Class MDIForm1
         Me.Button30.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button30.Icon"), System.Drawing.Image)))
         Me.Button30.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("Button30.Icon1"), System.Drawing.Image)))
         Me.Button30.Name = "Button30"
-        Me.Button30.Tag = "ReportBC"
+        Me.Button30.Tag = "300" ' ReportBC
         Me.Button30.Text = "Report"
         '
         'Button31
@@ -376,7 +376,7 @@ Partial Class MDIForm1
         Me.Button31.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button31.Icon"), System.Drawing.Image)))
         Me.Button31.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("Button31.Icon1"), System.Drawing.Image)))
         Me.Button31.Name = "Button31"
-        Me.Button31.Tag = "Rendiconto"
+        Me.Button31.Tag = "295" ' Rendiconto
         Me.Button31.Text = "Rendiconto"
         '
         'Button32
@@ -384,7 +384,7 @@ Partial Class MDIForm1
         Me.Button32.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button32.Icon"), System.Drawing.Image)))
         Me.Button32.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("Button32.Icon1"), System.Drawing.Image)))
         Me.Button32.Name = "Button32"
-        Me.Button32.Tag = "Stratigrafia"
+        Me.Button32.Tag = "279" ' Stratigrafia
         Me.Button32.Text = "Stratigrafia"
         '
         'Button34
@@ -392,7 +392,7 @@ Partial Class MDIForm1
         Me.Button34.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button34.Icon"), System.Drawing.Image)))
         Me.Button34.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("Button34.Icon1"), System.Drawing.Image)))
         Me.Button34.Name = "Button34"
-        Me.Button34.Tag = "Sismica"
+        Me.Button34.Tag = "1072" ' Sismica
         Me.Button34.Text = "Sismica (Litosfera)"
         '
         'Button35
@@ -400,28 +400,28 @@ Partial Class MDIForm1
         Me.Button35.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button35.Icon"), System.Drawing.Image)))
         Me.Button35.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("Button35.Icon1"), System.Drawing.Image)))
         Me.Button35.Name = "Button35"
-        Me.Button35.Tag = "CaricoVerticale"
+        Me.Button35.Tag = "268" ' CaricoVerticale
         Me.Button35.Text = "Carico verticale"
         '
         'StratigraphyButton
         '
         Me.StratigraphyButton.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("StratigraphyButton.Icon"), System.Drawing.Image)))
         Me.StratigraphyButton.Name = "StratigraphyButton"
-        Me.StratigraphyButton.Tag = "Drenaggio"
+        Me.StratigraphyButton.Tag = "279" ' Drenaggio
         Me.StratigraphyButton.Text = "Drenaggio"
         '
         'Button1
         '
         Me.Button1.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button1.Icon"), System.Drawing.Image)))
         Me.Button1.Name = "Button1"
-        Me.Button1.Tag = "Consolidamento"
+        Me.Button1.Tag = "962" ' Consolidamento
         Me.Button1.Text = "Consolidamento"
         '
         'Button3
         '
         Me.Button3.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button3.Icon"), System.Drawing.Image)))
         Me.Button3.Name = "Button3"
-        Me.Button3.Tag = "VerificaEffCarico"
+        Me.Button3.Tag = "453" ' VerificaEffCarico
         Me.Button3.Text = "Verifiche carico"
         '
         'RibbonButtonCascade2
@@ -429,7 +429,7 @@ Partial Class MDIForm1
         Me.RibbonButtonCascade2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonButtonCascade2.Icon"), System.Drawing.Image)))
         Me.RibbonButtonCascade2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonButtonCascade2.Icon1"), System.Drawing.Image)))
         Me.RibbonButtonCascade2.Name = "RibbonButtonCascade2"
-        Me.RibbonButtonCascade2.Tag = "Liquefazione"
+        Me.RibbonButtonCascade2.Tag = "799" ' Liquefazione
         Me.RibbonButtonCascade2.Text = "Liquefazione"
         '
         'RibbonButtonTile2
@@ -437,7 +437,7 @@ Partial Class MDIForm1
         Me.RibbonButtonTile2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonButtonTile2.Icon"), System.Drawing.Image)))
         Me.RibbonButtonTile2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonButtonTile2.Icon1"), System.Drawing.Image)))
         Me.RibbonButtonTile2.Name = "RibbonButtonTile2"
-        Me.RibbonButtonTile2.Tag = "Microzonazione"
+        Me.RibbonButtonTile2.Tag = "1156" ' Microzonazione
         Me.RibbonButtonTile2.Text = "Micropali"
         '
         'Button322
@@ -479,7 +479,7 @@ Partial Class MDIForm1
         Me.SplitButton01.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("SplitButton01.Icon"), System.Drawing.Image)))
         Me.SplitButton01.Items.Add(Me.RibbonButtonFooter2)
         Me.SplitButton01.Name = "SplitButton01"
-        Me.SplitButton01.Tag = "Nuovo"
+        Me.SplitButton01.Tag = "233" ' Nuovo
         Me.SplitButton01.Text = "Nuovo"
         '
         'RibbonButtonFooter2
@@ -492,7 +492,7 @@ Partial Class MDIForm1
         '
         Me.Button11.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button11.Icon"), System.Drawing.Image)))
         Me.Button11.Name = "Button11"
-        Me.Button11.Tag = "Close"
+        Me.Button11.Tag = "746" ' Close
         Me.Button11.Text = "Importa"
         '
         'RibbonSplitButtonExport2
@@ -501,14 +501,14 @@ Partial Class MDIForm1
         Me.RibbonSplitButtonExport2.Items.Add(Me.RibbonButtonClose)
         Me.RibbonSplitButtonExport2.Items.Add(Me.RibbonButtonHelpAbout2)
         Me.RibbonSplitButtonExport2.Name = "RibbonSplitButtonExport2"
-        Me.RibbonSplitButtonExport2.Tag = "Importa"
+        Me.RibbonSplitButtonExport2.Tag = "746" ' Importa
         Me.RibbonSplitButtonExport2.Text = "Importa"
         '
         'RibbonButtonHelpAbout2
         '
         Me.RibbonButtonHelpAbout2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(16, 16), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonButtonHelpAbout2.Icon"), System.Drawing.Image)))
         Me.RibbonButtonHelpAbout2.Name = "RibbonButtonHelpAbout2"
-        Me.RibbonButtonHelpAbout2.Tag = "Salva"
+        Me.RibbonButtonHelpAbout2.Tag = "301" ' Salva
         Me.RibbonButtonHelpAbout2.Text = "CAD"
         '
         'Group02
@@ -526,13 +526,13 @@ Partial Class MDIForm1
         Me.SplitButton02.Items.Add(Me.Button13)
         Me.SplitButton02.Items.Add(Me.Button14)
         Me.SplitButton02.Name = "SplitButton02"
-        Me.SplitButton02.Tag = "Projects"
+        Me.SplitButton02.Tag = "1020" ' Projects
         Me.SplitButton02.Text = "Progetto"
         '
         'Button12
         '
         Me.Button12.Name = "Button12"
-        Me.Button12.Tag = "ProjectsHome"
+        Me.Button12.Tag = "1020" ' ProjectsHome
         Me.Button12.Text = "Apri progetto"
         '
         'Separator01
@@ -574,7 +574,7 @@ Partial Class MDIForm1
         '
         Me.Button16.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button16.Icon"), System.Drawing.Image)))
         Me.Button16.Name = "Button16"
-        Me.Button16.Tag = "Sismic"
+        Me.Button16.Tag = "264" ' Sismic
         Me.Button16.Text = "Spettri"
         '
         'RibbonSeparatorFooter2
@@ -585,7 +585,7 @@ Partial Class MDIForm1
         '
         Me.Button15.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button15.Icon"), System.Drawing.Image)))
         Me.Button15.Name = "Button15"
-        Me.Button15.Tag = "BaseCartografica"
+        Me.Button15.Tag = "1135" ' BaseCartografica
         Me.Button15.Text = "Base cartografica"
         '
         'RibbonSeparatorExit2
@@ -596,14 +596,14 @@ Partial Class MDIForm1
         '
         Me.RibbonButtonLicense2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonButtonLicense2.Icon"), System.Drawing.Image)))
         Me.RibbonButtonLicense2.Name = "RibbonButtonLicense2"
-        Me.RibbonButtonLicense2.Tag = StringTable.erp(36549)
+        Me.RibbonButtonLicense2.Tag = "313" ' StringTable.erp(36549)
         Me.RibbonButtonLicense2.Text = StringTable.erp(36767)
         '
         'Button17
         '
         Me.Button17.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button17.Icon"), System.Drawing.Image)))
         Me.Button17.Name = "Button17"
-        Me.Button17.Tag = "seismologia"
+        Me.Button17.Tag = "1072" ' seismologia
         Me.Button17.Text = "Sismologia"
         '
         'Separator02
@@ -614,28 +614,28 @@ Partial Class MDIForm1
         '
         Me.RibbonToggleButtonStatusBar2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonToggleButtonStatusBar2.Icon"), System.Drawing.Image)))
         Me.RibbonToggleButtonStatusBar2.Name = "RibbonToggleButtonStatusBar2"
-        Me.RibbonToggleButtonStatusBar2.Tag = "Albo"
+        Me.RibbonToggleButtonStatusBar2.Tag = "574" ' Albo
         Me.RibbonToggleButtonStatusBar2.Text = "Albo pretorio"
         '
         'RibbonToggleButtonGrid2
         '
         Me.RibbonToggleButtonGrid2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonToggleButtonGrid2.Icon"), System.Drawing.Image)))
         Me.RibbonToggleButtonGrid2.Name = "RibbonToggleButtonGrid2"
-        Me.RibbonToggleButtonGrid2.Tag = "Inventario"
+        Me.RibbonToggleButtonGrid2.Tag = "575" ' Inventario
         Me.RibbonToggleButtonGrid2.Text = "Inventario"
         '
         'ToggleButton01
         '
         Me.ToggleButton01.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("ToggleButton01.Icon"), System.Drawing.Image)))
         Me.ToggleButton01.Name = "ToggleButton01"
-        Me.ToggleButton01.Tag = "Stratigrafie"
+        Me.ToggleButton01.Tag = "576" ' Stratigrafie
         Me.ToggleButton01.Text = "Stratigrafie"
         '
         'RibbonToggleButtonRuler2
         '
         Me.RibbonToggleButtonRuler2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonToggleButtonRuler2.Icon"), System.Drawing.Image)))
         Me.RibbonToggleButtonRuler2.Name = "RibbonToggleButtonRuler2"
-        Me.RibbonToggleButtonRuler2.Tag = "LibreriaS"
+        Me.RibbonToggleButtonRuler2.Tag = "689" ' LibreriaS
         Me.RibbonToggleButtonRuler2.Text = "Libreria sismo"
         '
         'RibbonSeparatorFormat2
@@ -646,7 +646,7 @@ Partial Class MDIForm1
         '
         Me.RibbonToggleButtonLayers2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonToggleButtonLayers2.Icon"), System.Drawing.Image)))
         Me.RibbonToggleButtonLayers2.Name = "RibbonToggleButtonLayers2"
-        Me.RibbonToggleButtonLayers2.Tag = "Satellite"
+        Me.RibbonToggleButtonLayers2.Tag = "1156" ' Satellite
         Me.RibbonToggleButtonLayers2.Text = "Vista satelitare"
         '
         'Group04
@@ -666,7 +666,7 @@ Partial Class MDIForm1
         '
         Me.Button18.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button18.Icon"), System.Drawing.Image)))
         Me.Button18.Name = "Button18"
-        Me.Button18.Tag = "EditText2"
+        Me.Button18.Tag = "275" ' EditText2
         Me.Button18.Text = "Testo"
         '
         'SplitButton03
@@ -703,14 +703,14 @@ Partial Class MDIForm1
         '
         Me.Button22.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button22.Icon"), System.Drawing.Image)))
         Me.Button22.Name = "Button22"
-        Me.Button22.Tag = "GEModuleLibBlGE"
+        Me.Button22.Tag = "314" ' GEModuleLibBlGE
         Me.Button22.Text = "Istruzioni"
         '
         'ToggleButton02
         '
         Me.ToggleButton02.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("ToggleButton02.Icon"), System.Drawing.Image)))
         Me.ToggleButton02.Name = "ToggleButton02"
-        Me.ToggleButton02.Tag = "CartaInteressi"
+        Me.ToggleButton02.Tag = "1135" ' CartaInteressi
         Me.ToggleButton02.Text = "Rileva posizione"
         '
         'Button23
@@ -782,7 +782,7 @@ Partial Class MDIForm1
         '
         Me.Button27.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button27.Icon"), System.Drawing.Image)))
         Me.Button27.Name = "Button27"
-        Me.Button27.Tag = "gCad;ZoomIN"
+        Me.Button27.Tag = "1125" ' gCad;ZoomIN
         Me.Button27.Text = "Zoom in"
         '
         'RibbonSeparatorFile2
@@ -793,7 +793,7 @@ Partial Class MDIForm1
         '
         Me.Button28.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button28.Icon"), System.Drawing.Image)))
         Me.Button28.Name = "Button28"
-        Me.Button28.Tag = "gCad;del"
+        Me.Button28.Tag = "241" ' gCad;del
         Me.Button28.Text = "Cancella"
         '
         'RibbonSeparatorEdit2
@@ -807,7 +807,7 @@ Partial Class MDIForm1
         'RibbonButtonSupport2
         '
         Me.RibbonButtonSupport2.Name = "RibbonButtonSupport2"
-        Me.RibbonButtonSupport2.Tag = "gCad;Pyth"
+        Me.RibbonButtonSupport2.Tag = "959" ' gCad;Pyth
         Me.RibbonButtonSupport2.Text = "Misura"
         '
         'RibbonButtonWeb2
@@ -833,20 +833,20 @@ Partial Class MDIForm1
         'RibbonCheckBoxSeismic2
         '
         Me.RibbonCheckBoxSeismic2.Name = "RibbonCheckBoxSeismic2"
-        Me.RibbonCheckBoxSeismic2.Tag = "gCad;ActionMirror"
+        Me.RibbonCheckBoxSeismic2.Tag = "592" ' gCad;ActionMirror
         Me.RibbonCheckBoxSeismic2.Text = "Simmetria"
         '
         'RibbonCheckBoxWind2
         '
         Me.RibbonCheckBoxWind2.Checked = True
         Me.RibbonCheckBoxWind2.Name = "RibbonCheckBoxWind2"
-        Me.RibbonCheckBoxWind2.Tag = "Annota"
+        Me.RibbonCheckBoxWind2.Tag = "591" ' Annota
         Me.RibbonCheckBoxWind2.Text = "Annota"
         '
         'RibbonCheckBoxSnow2
         '
         Me.RibbonCheckBoxSnow2.Name = "RibbonCheckBoxSnow2"
-        Me.RibbonCheckBoxSnow2.Tag = "gCad;RevCloud"
+        Me.RibbonCheckBoxSnow2.Tag = "710" ' gCad;RevCloud
         Me.RibbonCheckBoxSnow2.Text = "Nuvola"
         '
         'Tab03
@@ -921,28 +921,28 @@ Partial Class MDIForm1
         '
         Me.Button36.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button36.Icon"), System.Drawing.Image)))
         Me.Button36.Name = "Button36"
-        Me.Button36.Tag = ""
+        Me.Button36.Tag = "701"
         Me.Button36.Text = "Font Risultati"
         '
         'Button37
         '
         Me.Button37.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button37.Icon"), System.Drawing.Image)))
         Me.Button37.Name = "Button37"
-        Me.Button37.Tag = ""
+        Me.Button37.Tag = "701"
         Me.Button37.Text = "Colore risultati"
         '
         'Button38
         '
         Me.Button38.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button38.Icon"), System.Drawing.Image)))
         Me.Button38.Name = "Button38"
-        Me.Button38.Tag = ""
+        Me.Button38.Tag = "243"
         Me.Button38.Text = "Font Report"
         '
         'Button39
         '
         Me.Button39.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button39.Icon"), System.Drawing.Image)))
         Me.Button39.Name = "Button39"
-        Me.Button39.Tag = "btOptionsfont"
+        Me.Button39.Tag = "243" ' btOptionsfont
         Me.Button39.Text = "Colore Report"
         '
         'Separator07
@@ -953,21 +953,21 @@ Partial Class MDIForm1
         '
         Me.RibbonToggleButtonToolbar2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonToggleButtonToolbar2.Icon"), System.Drawing.Image)))
         Me.RibbonToggleButtonToolbar2.Name = "RibbonToggleButtonToolbar2"
-        Me.RibbonToggleButtonToolbar2.Tag = StringTable.erp(78627)
+        Me.RibbonToggleButtonToolbar2.Tag = "97" ' StringTable.erp(78627)
         Me.RibbonToggleButtonToolbar2.Text = StringTable.erp(78639)
         '
         'TextBox01
         '
         Me.TextBox01.Label = "Giroscopio"
         Me.TextBox01.Name = "TextBox01"
-        Me.TextBox01.Tag = StringTable.erp(78722)
+        Me.TextBox01.Tag = "1044" ' StringTable.erp(78722)
         Me.TextBox01.TextAreaWidth = 50
         '
         'TextBox02
         '
         Me.TextBox02.Label = "Margine"
         Me.TextBox02.Name = "TextBox02"
-        Me.TextBox02.Tag = StringTable.erp(77926)
+        Me.TextBox02.Tag = "1045" ' StringTable.erp(77926)
         Me.TextBox02.TextAreaWidth = 50
         '
         'RibbonSeparatorWindow2
@@ -1030,37 +1030,37 @@ Partial Class MDIForm1
         'CheckBox01
         '
         Me.CheckBox01.Name = "CheckBox01"
-        Me.CheckBox01.Tag = "DropDownButton24"
+        Me.CheckBox01.Tag = "269" ' DropDownButton24
         Me.CheckBox01.Text = "Output"
         '
         'CheckBox02
         '
         Me.CheckBox02.Name = "CheckBox02"
-        Me.CheckBox02.Tag = "gCad;Logic"
+        Me.CheckBox02.Tag = "270" ' gCad;Logic
         Me.CheckBox02.Text = "Values"
         '
         'CheckBox03
         '
         Me.CheckBox03.Name = "CheckBox03"
-        Me.CheckBox03.Tag = "showvar"
+        Me.CheckBox03.Tag = "271" ' showvar
         Me.CheckBox03.Text = "Var Watch"
         '
         'CheckBox04
         '
         Me.CheckBox04.Name = "CheckBox04"
-        Me.CheckBox04.Tag = StringTable.erp(80086)
+        Me.CheckBox04.Tag = "272" ' StringTable.erp(80086)
         Me.CheckBox04.Text = "Cmd Histo"
         '
         'CheckBox05
         '
         Me.CheckBox05.Name = "CheckBox05"
-        Me.CheckBox05.Tag = "gCad;ActionLayer"
+        Me.CheckBox05.Tag = "846" ' gCad;ActionLayer
         Me.CheckBox05.Text = "Layers"
         '
         'CheckBox1
         '
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Tag = "gCad;ActionLinetype"
+        Me.CheckBox1.Tag = "1105" ' gCad;ActionLinetype
         Me.CheckBox1.Text = "Linetype"
         '
         'Separator1
@@ -1070,13 +1070,13 @@ Partial Class MDIForm1
         'CheckBox2
         '
         Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Tag = StringTable.erp(75278)
+        Me.CheckBox2.Tag = "273" ' StringTable.erp(75278)
         Me.CheckBox2.Text = StringTable.erp(75298)
         '
         'CheckBox3
         '
         Me.CheckBox3.Name = "CheckBox3"
-        Me.CheckBox3.Tag = StringTable.erp(75499)
+        Me.CheckBox3.Tag = "274" ' StringTable.erp(75499)
         Me.CheckBox3.Text = StringTable.erp(75422)
         '
         'Separator2
@@ -1237,7 +1237,7 @@ Partial Class MDIForm1
         '
         Me.Button152.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button152.Icon"), System.Drawing.Image)))
         Me.Button152.Name = "Button152"
-        Me.Button152.Tag = "Close"
+        Me.Button152.Tag = "746" ' Close
         Me.Button152.Text = "Importa"
         '
         'Button162
@@ -1286,18 +1286,18 @@ Partial Class MDIForm1
         '
         Me.TextBox1.Label = "Setting"
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Tag = StringTable.erp(77196)
+        Me.TextBox1.Tag = "532" ' StringTable.erp(77196)
         '
         'CheckBox4
         '
         Me.CheckBox4.Name = "CheckBox4"
-        Me.CheckBox4.Tag = StringTable.erp(76370)
+        Me.CheckBox4.Tag = "1046" ' StringTable.erp(76370)
         Me.CheckBox4.Text = "Excel"
         '
         'CheckBox5
         '
         Me.CheckBox5.Name = "CheckBox5"
-        Me.CheckBox5.Tag = StringTable.erp(76338)
+        Me.CheckBox5.Tag = "1047" ' StringTable.erp(76338)
         Me.CheckBox5.Text = "Interno"
         '
         'Separator13
@@ -1311,7 +1311,7 @@ Partial Class MDIForm1
         Me.NumericBox1.LabelWidth = 60
         Me.NumericBox1.Maximum = New Decimal(New Integer() {5, 0, 0, 0})
         Me.NumericBox1.Name = "NumericBox1"
-        Me.NumericBox1.Tag = StringTable.erp(76468)
+        Me.NumericBox1.Tag = "1067" ' StringTable.erp(76468)
         Me.NumericBox1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericBox1.TextAreaWidth = 50
         '
@@ -1322,7 +1322,7 @@ Partial Class MDIForm1
         Me.NumericBox2.LabelWidth = 60
         Me.NumericBox2.Maximum = New Decimal(New Integer() {5, 0, 0, 0})
         Me.NumericBox2.Name = "NumericBox2"
-        Me.NumericBox2.Tag = StringTable.erp(76621)
+        Me.NumericBox2.Tag = "1068" ' StringTable.erp(76621)
         Me.NumericBox2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericBox2.TextAreaWidth = 50
         '
@@ -1335,7 +1335,7 @@ Partial Class MDIForm1
         Me.NumericBox3.Label = "Liquef."
         Me.NumericBox3.LabelWidth = 60
         Me.NumericBox3.Name = "NumericBox3"
-        Me.NumericBox3.Tag = StringTable.erp(76587)
+        Me.NumericBox3.Tag = "1069" ' StringTable.erp(76587)
         Me.NumericBox3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericBox3.TextAreaWidth = 50
         '
@@ -1346,7 +1346,7 @@ Partial Class MDIForm1
         Me.NumericBox4.LabelWidth = 60
         Me.NumericBox4.Maximum = New Decimal(New Integer() {5, 0, 0, 0})
         Me.NumericBox4.Name = "NumericBox4"
-        Me.NumericBox4.Tag = StringTable.erp(75903)
+        Me.NumericBox4.Tag = "1070" ' StringTable.erp(75903)
         Me.NumericBox4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericBox4.TextAreaWidth = 50
         '
@@ -1358,7 +1358,7 @@ Partial Class MDIForm1
         '
         Me.Button192.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button192.Icon"), System.Drawing.Image)))
         Me.Button192.Name = "Button192"
-        Me.Button192.Tag = "ReportBC"
+        Me.Button192.Tag = "300" ' ReportBC
         Me.Button192.Text = "Input"
         '
         'Button202
@@ -1420,7 +1420,7 @@ Partial Class MDIForm1
         '
         Me.Button222.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("Button222.Icon"), System.Drawing.Image)))
         Me.Button222.Name = "Button222"
-        Me.Button222.Tag = "Filesfolders"
+        Me.Button222.Tag = "337" ' Filesfolders
         Me.Button222.Text = "Files folders"
         '
         'RibbonButtonPrint2
