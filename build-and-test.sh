@@ -3,7 +3,7 @@
 set -e
 cd "$(dirname "$0")"
 need=""
-for p in mono-devel libmono-system-windows-forms4.0-cil libgdiplus xvfb xauth; do
+for p in mono-devel libmono-system-windows-forms4.0-cil libgdiplus xvfb xauth xdotool; do
   dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
 done
 if [ -n "$need" ]; then
@@ -11,7 +11,9 @@ if [ -n "$need" ]; then
 fi
 dotnet build tests/LoadCap.Tests.vbproj -nologo -v:q -clp:NoSummary
 dotnet build LoadCap.slnx -nologo -v:q -clp:NoSummary
-runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe)
+# the runner sits beside the tests, so that the program's folder (My.Application.Info.DirectoryPath) is theirs
+cp "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/* tests/bin/Debug/
+runner=tests/bin/Debug/xunit.console.exe
 export MONO_IOMAP=all
 set +e
 xvfb-run -a mono "$runner" tests/bin/Debug/LoadCap.Tests.dll -noshadow -xml tests/bin/results.xml

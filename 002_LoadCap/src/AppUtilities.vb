@@ -389,11 +389,13 @@ err:
     End Sub
 
     ''' <summary>
-    ''' Attaches the handler to the Click of every item, and of the items of each split button.
+    ''' Attaches the handler to the Click of every item, and of the items of each split button. A text
+    ''' box also hands on its committed text (Enter), which its commands read.
     ''' </summary>
     Public Sub AddItemHandler(ByVal items As RibbonItemCollection, ByVal handler As System.EventHandler)
         For Each item As RibbonItem In items
             AddHandler item.Click, handler
+            If TypeOf item Is RibbonTextBox Then AddHandler DirectCast(item, RibbonTextBox).ChangeCommitted, handler
             If TypeOf item Is RibbonSplitButton Then AddItemHandler(DirectCast(item, RibbonSplitButton).Items, handler)
         Next
     End Sub

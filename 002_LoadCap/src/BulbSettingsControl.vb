@@ -10,9 +10,9 @@ Friend Class BulbSettingsControl
 	Private Sub CmbCombinazione_SelectedIndexChanged(ByVal a As System.Object, ByVal b As System.EventArgs) Handles CmbCombination.SelectedIndexChanged
 		On Error Resume Next
 
-		' Val reads only the leading number in characters 4 to 9 of the item text; anything else
-		' gives 0 and the notice below.
-		Dim el As Short = CShort(Val(Mid(CmbCombination.Text, 4, 6)))
+		' Val reads only the leading number in characters 25 to 30 of the item text, just after
+		' "Allowable Combination N " (LoadDati); anything else gives 0 and the notice below.
+		Dim el As Short = CShort(Val(Mid(CmbCombination.Text, 25, 6)))
 		' Both branches set el to 1, so the box always shows layer 1's vertical load; the range
 		' check only decides whether the notice appears.
 		If el > 0 And el <= UBound(ProjectState.Layers) Then

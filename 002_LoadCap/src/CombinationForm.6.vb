@@ -97,11 +97,11 @@ Partial Friend Class CombinationForm
         StatusLabel2.Visible = False
 
         ModelDropDown.Text = HelpModule.LookupTranslation(1140, StringTable.erp(42786))
-        ToolsDropDown.Text = HelpModule.LookupTranslation(ToolsDropDown.Tag, "")
-        DrainedConditionItem.Text = HelpModule.LookupTranslation(DrainedConditionItem.Tag, "")
-        UndrainedConditionItem.Text = HelpModule.LookupTranslation(UndrainedConditionItem.Tag, "")
-        WeightedMeanItem.Text = HelpModule.LookupTranslation(WeightedMeanItem.Tag, "")
-        ClassicMethodItem.Text = HelpModule.LookupTranslation(ClassicMethodItem.Tag, "")
+        ToolsDropDown.Text = HelpModule.LookupTranslation(Val(ToolsDropDown.Tag), "")
+        DrainedConditionItem.Text = HelpModule.LookupTranslation(Val(DrainedConditionItem.Tag), "")
+        UndrainedConditionItem.Text = HelpModule.LookupTranslation(Val(UndrainedConditionItem.Tag), "")
+        WeightedMeanItem.Text = HelpModule.LookupTranslation(Val(WeightedMeanItem.Tag), "")
+        ClassicMethodItem.Text = HelpModule.LookupTranslation(Val(ClassicMethodItem.Tag), "")
 
         CreateContextmenu()
 

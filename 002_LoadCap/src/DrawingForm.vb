@@ -454,6 +454,23 @@ Friend Class DrawingForm
 
 
     ''' <summary>
+    ''' A context-menu item that gives the dispatcher its command number through Id, as a ribbon item does.
+    ''' </summary>
+    Public Class CommandMenuItem
+        Inherits ToolStripMenuItem
+
+        Public Sub New(text As String)
+            MyBase.New(text)
+        End Sub
+
+        Public ReadOnly Property Id As Object
+            Get
+                Return Tag
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>
     ''' The menu id is kept in Tag so the shared click handler can tell the items apart; a separator
     ''' follows the item when IsSeparator is True.
     ''' </summary>
@@ -461,7 +478,7 @@ Friend Class DrawingForm
         Dim tx As String
         Dim kid As ToolStripMenuItem
         tx = ""
-        kid = New ToolStripMenuItem(HelpModule.LookupTranslation(IDMenu, tx))
+        kid = New CommandMenuItem(HelpModule.LookupTranslation(IDMenu, tx))
         kid.Tag = IDMenu
         cm.Items.Add(kid)
         AddHandler kid.Click, GestoreClick

@@ -139,7 +139,7 @@ Partial Class LiquefactionForm
         Me.ResultGrid.AutoResize = True
         Me.ResultGrid.BackColor = System.Drawing.Color.White
         Me.ResultGrid.BorderStyle = C1.Win.FlexGrid.Util.BaseControls.BorderStyleEnum.FixedSingle
-        Me.ResultGrid.ColumnInfo = "10,1,0,0,0,105,Columns:0{Width:139;AllowResizing:False;}" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        Me.ResultGrid.ColumnInfo = "11,1,0,0,0,105,Columns:0{Width:139;AllowResizing:False;}" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
         Me.ResultGrid.ExtendLastCol = True
         Me.ResultGrid.ForeColor = System.Drawing.Color.FromArgb(CType(CType(68, Byte), Integer), CType(CType(68, Byte), Integer), CType(CType(68, Byte), Integer))
         Me.ResultGrid.Location = New System.Drawing.Point(5, 86)

@@ -492,6 +492,8 @@ Partial Public Class MDIForm1
                     Dim textControl As TXTextControl.TextControl = ReportHelpers.ReportPrinter.getTxTextControl
                     ' The control is set to read-and-select before the report is written into it.
                     textControl.EditMode = TXTextControl.EditMode.ReadAndSelect
+                    ' The sections that print to ReportPrinter.ReportControl write into the same document.
+                    ReportPrinter.ReportControl = textControl
 
                     ' At print time the index flag is taken from CheckBox4. This overwrites
                     ' whatever command 1046 last stored.

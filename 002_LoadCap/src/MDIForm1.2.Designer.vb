@@ -205,6 +205,57 @@ Partial Class MDIForm1
         Me.DockingTabPageMain2 = New C1.Win.Command.C1DockingTabPage()
         Me.Picture4 = New System.Windows.Forms.PictureBox()
         Me.ThemeController2 = New C1.Win.Themes.C1ThemeController()
+        Me.NewTemplateButton = New C1.Win.Ribbon.RibbonButton()
+        Me.GuidedProjectButton = New C1.Win.Ribbon.RibbonButton()
+        Me.UndoButton = New C1.Win.Ribbon.RibbonButton()
+        Me.RedoButton = New C1.Win.Ribbon.RibbonButton()
+        Me.ExportSplitButton = New C1.Win.Ribbon.RibbonSplitButton()
+        Me.ExportGfasButton = New C1.Win.Ribbon.RibbonButton()
+        Me.ExportSlopeButton = New C1.Win.Ribbon.RibbonButton()
+        Me.PrintPreviewSplitButton = New C1.Win.Ribbon.RibbonSplitButton()
+        Me.DrawingPreviewButton = New C1.Win.Ribbon.RibbonButton()
+        Me.DeleteTestsButton = New C1.Win.Ribbon.RibbonButton()
+        Me.GeometryButton = New C1.Win.Ribbon.RibbonButton()
+        Me.SoilDatabaseButton = New C1.Win.Ribbon.RibbonButton()
+        Me.InsertLayerButton = New C1.Win.Ribbon.RibbonButton()
+        Me.DeleteLayerButton = New C1.Win.Ribbon.RibbonButton()
+        Me.LayerThicknessButton = New C1.Win.Ribbon.RibbonButton()
+        Me.AssignSoilToggleButton = New C1.Win.Ribbon.RibbonToggleButton()
+        Me.CongruenceButton = New C1.Win.Ribbon.RibbonButton()
+        Me.DeleteTextButton = New C1.Win.Ribbon.RibbonButton()
+        Me.ZoomOutButton = New C1.Win.Ribbon.RibbonButton()
+        Me.View2DButton = New C1.Win.Ribbon.RibbonButton()
+        Me.IsometricButton = New C1.Win.Ribbon.RibbonButton()
+        Me.View3DToggleButton = New C1.Win.Ribbon.RibbonToggleButton()
+        Me.CopyButton = New C1.Win.Ribbon.RibbonButton()
+        Me.PasteButton = New C1.Win.Ribbon.RibbonButton()
+        Me.MeasureButton = New C1.Win.Ribbon.RibbonButton()
+        Me.DrawingPrintPreviewButton = New C1.Win.Ribbon.RibbonButton()
+        Me.GridToggleButton = New C1.Win.Ribbon.RibbonToggleButton()
+        Me.DrawingSettingsButton = New C1.Win.Ribbon.RibbonButton()
+        Me.SoilListButton = New C1.Win.Ribbon.RibbonButton()
+        Me.WedgesButton = New C1.Win.Ribbon.RibbonButton()
+        Me.ElasticSettlementButton = New C1.Win.Ribbon.RibbonButton()
+        Me.DifferentialSettlementButton = New C1.Win.Ribbon.RibbonButton()
+        Me.PostSeismicButton = New C1.Win.Ribbon.RibbonButton()
+        Me.ReinforcementButton = New C1.Win.Ribbon.RibbonButton()
+        Me.LayersChartButton = New C1.Win.Ribbon.RibbonButton()
+        Me.ProfileChartButton = New C1.Win.Ribbon.RibbonButton()
+        Me.StressChartButton = New C1.Win.Ribbon.RibbonButton()
+        Me.BulbsButton = New C1.Win.Ribbon.RibbonButton()
+        Me.PreferencesButton = New C1.Win.Ribbon.RibbonButton()
+        Me.PersonalDataButton = New C1.Win.Ribbon.RibbonButton()
+        Me.HelpSplitButton = New C1.Win.Ribbon.RibbonSplitButton()
+        Me.OnlineHelpButton = New C1.Win.Ribbon.RibbonButton()
+        Me.WebHelpButton = New C1.Win.Ribbon.RibbonButton()
+        Me.LicenseSplitButton = New C1.Win.Ribbon.RibbonSplitButton()
+        Me.LicenseEntry1101Button = New C1.Win.Ribbon.RibbonButton()
+        Me.LicenseEntry908Button = New C1.Win.Ribbon.RibbonButton()
+        Me.LicenseEntry1042Button = New C1.Win.Ribbon.RibbonButton()
+        Me.WebsiteButton = New C1.Win.Ribbon.RibbonButton()
+        Me.TicketButton = New C1.Win.Ribbon.RibbonButton()
+        Me.UpdatesButton = New C1.Win.Ribbon.RibbonButton()
+        Me.CompanionButton = New C1.Win.Ribbon.RibbonButton()
         CType(Me.MainRibbon, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.StatusBar1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DockingTabMain2, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -471,6 +522,10 @@ Partial Class MDIForm1
         Me.Group01.Items.Add(Me.Button10)
         Me.Group01.Items.Add(Me.Button11)
         Me.Group01.Items.Add(Me.RibbonSplitButtonExport2)
+        Me.Group01.Items.Add(Me.UndoButton)
+        Me.Group01.Items.Add(Me.RedoButton)
+        Me.Group01.Items.Add(Me.ExportSplitButton)
+        Me.Group01.Items.Add(Me.PrintPreviewSplitButton)
         Me.Group01.Name = "Group01"
         Me.Group01.Text = "Portali"
         '
@@ -478,6 +533,8 @@ Partial Class MDIForm1
         '
         Me.SplitButton01.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("SplitButton01.Icon"), System.Drawing.Image)))
         Me.SplitButton01.Items.Add(Me.RibbonButtonFooter2)
+        Me.SplitButton01.Items.Add(Me.NewTemplateButton)
+        Me.SplitButton01.Items.Add(Me.GuidedProjectButton)
         Me.SplitButton01.Name = "SplitButton01"
         Me.SplitButton01.Tag = "233" ' Nuovo
         Me.SplitButton01.Text = "Nuovo"
@@ -500,6 +557,7 @@ Partial Class MDIForm1
         Me.RibbonSplitButtonExport2.IconSet.Add(New C1.Framework.C1BitmapIcon(Nothing, New System.Drawing.Size(32, 32), System.Drawing.Color.Transparent, CType(resources.GetObject("RibbonSplitButtonExport2.Icon"), System.Drawing.Image)))
         Me.RibbonSplitButtonExport2.Items.Add(Me.RibbonButtonClose)
         Me.RibbonSplitButtonExport2.Items.Add(Me.RibbonButtonHelpAbout2)
+        Me.RibbonSplitButtonExport2.Items.Add(Me.DeleteTestsButton)
         Me.RibbonSplitButtonExport2.Name = "RibbonSplitButtonExport2"
         Me.RibbonSplitButtonExport2.Tag = "746" ' Importa
         Me.RibbonSplitButtonExport2.Text = "Importa"
@@ -560,6 +618,7 @@ Partial Class MDIForm1
         Me.Group03.Items.Add(Me.RibbonButtonLicense2)
         Me.Group03.Items.Add(Me.Button17)
         Me.Group03.Items.Add(Me.Separator02)
+        Me.Group03.Items.Add(Me.GeometryButton)
         Me.Group03.Items.Add(Me.RibbonToggleButtonStatusBar2)
         Me.Group03.Items.Add(Me.RibbonToggleButtonGrid2)
         Me.Group03.Items.Add(Me.ToggleButton01)
@@ -652,7 +711,14 @@ Partial Class MDIForm1
         'Group04
         '
         Me.Group04.Items.Add(Me.StratigraphyButton)
+        Me.Group04.Items.Add(Me.SoilDatabaseButton)
+        Me.Group04.Items.Add(Me.InsertLayerButton)
+        Me.Group04.Items.Add(Me.DeleteLayerButton)
+        Me.Group04.Items.Add(Me.LayerThicknessButton)
+        Me.Group04.Items.Add(Me.AssignSoilToggleButton)
+        Me.Group04.Items.Add(Me.CongruenceButton)
         Me.Group04.Items.Add(Me.Button18)
+        Me.Group04.Items.Add(Me.DeleteTextButton)
         Me.Group04.Items.Add(Me.SplitButton03)
         Me.Group04.Items.Add(Me.Button21)
         Me.Group04.Items.Add(Me.Button22)
@@ -753,13 +819,20 @@ Partial Class MDIForm1
         '
         Me.Group06.Items.Add(Me.Button26)
         Me.Group06.Items.Add(Me.Button27)
+        Me.Group06.Items.Add(Me.ZoomOutButton)
+        Me.Group06.Items.Add(Me.View2DButton)
+        Me.Group06.Items.Add(Me.IsometricButton)
+        Me.Group06.Items.Add(Me.View3DToggleButton)
         Me.Group06.Items.Add(Me.RibbonSeparatorFile2)
         Me.Group06.Items.Add(Me.Button28)
+        Me.Group06.Items.Add(Me.CopyButton)
+        Me.Group06.Items.Add(Me.PasteButton)
         Me.Group06.Items.Add(Me.RibbonSeparatorEdit2)
         Me.Group06.Items.Add(Me.Button322)
         Me.Group06.Items.Add(Me.RibbonButtonOpen2)
         Me.Group06.Items.Add(Me.RibbonSeparatorSupport2)
         Me.Group06.Items.Add(Me.RibbonButtonSupport2)
+        Me.Group06.Items.Add(Me.MeasureButton)
         Me.Group06.Items.Add(Me.RibbonButtonWeb2)
         Me.Group06.Items.Add(Me.RibbonSeparatorReport2)
         Me.Group06.Items.Add(Me.RibbonButtonReport2)
@@ -767,6 +840,7 @@ Partial Class MDIForm1
         Me.Group06.Items.Add(Me.RibbonCheckBoxSeismic2)
         Me.Group06.Items.Add(Me.RibbonCheckBoxWind2)
         Me.Group06.Items.Add(Me.RibbonCheckBoxSnow2)
+        Me.Group06.Items.Add(Me.DrawingPrintPreviewButton)
         Me.Group06.Name = "Group06"
         Me.Group06.Tag = "gCadA"
         Me.Group06.Text = StringTable.erp(54375)
@@ -874,8 +948,12 @@ Partial Class MDIForm1
         Me.Group07.Items.Add(Me.Button37)
         Me.Group07.Items.Add(Me.Button38)
         Me.Group07.Items.Add(Me.Button39)
+        Me.Group07.Items.Add(Me.DrawingSettingsButton)
+        Me.Group07.Items.Add(Me.SoilListButton)
+        Me.Group07.Items.Add(Me.WedgesButton)
         Me.Group07.Items.Add(Me.Separator07)
         Me.Group07.Items.Add(Me.RibbonToggleButtonToolbar2)
+        Me.Group07.Items.Add(Me.GridToggleButton)
         Me.Group07.Items.Add(Me.TextBox01)
         Me.Group07.Items.Add(Me.TextBox02)
         Me.Group07.Items.Add(Me.RibbonSeparatorWindow2)
@@ -1005,6 +1083,10 @@ Partial Class MDIForm1
         Me.Group08.Items.Add(Me.CheckBox3)
         Me.Group08.Items.Add(Me.Separator2)
         Me.Group08.Items.Add(Me.Button1)
+        Me.Group08.Items.Add(Me.ElasticSettlementButton)
+        Me.Group08.Items.Add(Me.DifferentialSettlementButton)
+        Me.Group08.Items.Add(Me.PostSeismicButton)
+        Me.Group08.Items.Add(Me.ReinforcementButton)
         Me.Group08.Items.Add(Me.Separator3)
         Me.Group08.Items.Add(Me.Button2)
         Me.Group08.Items.Add(Me.Separator4)
@@ -1223,6 +1305,10 @@ Partial Class MDIForm1
         Me.Group1.Items.Add(Me.Button162)
         Me.Group1.Items.Add(Me.Button172)
         Me.Group1.Items.Add(Me.Button182)
+        Me.Group1.Items.Add(Me.LayersChartButton)
+        Me.Group1.Items.Add(Me.ProfileChartButton)
+        Me.Group1.Items.Add(Me.StressChartButton)
+        Me.Group1.Items.Add(Me.BulbsButton)
         Me.Group1.Name = "Group1"
         Me.Group1.Text = StringTable.erp(74022)
         '
@@ -1408,6 +1494,12 @@ Partial Class MDIForm1
         Me.Group3.Items.Add(Me.Button262)
         Me.Group3.Items.Add(Me.Separator21)
         Me.Group3.Items.Add(Me.Button272)
+        Me.Group3.Items.Add(Me.PreferencesButton)
+        Me.Group3.Items.Add(Me.PersonalDataButton)
+        Me.Group3.Items.Add(Me.HelpSplitButton)
+        Me.Group3.Items.Add(Me.LicenseSplitButton)
+        Me.Group3.Items.Add(Me.UpdatesButton)
+        Me.Group3.Items.Add(Me.CompanionButton)
         Me.Group3.Name = "Group3"
         Me.Group3.Tag = StringTable.erp(87139)
         Me.Group3.Text = "Utilities"
@@ -1484,6 +1576,322 @@ Partial Class MDIForm1
         Me.Button272.Name = "Button272"
         Me.Button272.Tag = "Theme"
         Me.Button272.Text = "Themes"
+        '
+        'NewTemplateButton
+        '
+        Me.NewTemplateButton.Name = "NewTemplateButton"
+        Me.NewTemplateButton.Tag = "96"
+        Me.NewTemplateButton.Text = HelpModule.LookupTranslation(96, "Nuovo da modello")
+        '
+        'GuidedProjectButton
+        '
+        Me.GuidedProjectButton.Name = "GuidedProjectButton"
+        Me.GuidedProjectButton.Tag = "236"
+        Me.GuidedProjectButton.Text = HelpModule.LookupTranslation(236, "Progetto guidato")
+        '
+        'UndoButton
+        '
+        Me.UndoButton.Name = "UndoButton"
+        Me.UndoButton.Tag = "213"
+        Me.UndoButton.Text = HelpModule.LookupTranslation(213, "Annulla")
+        '
+        'RedoButton
+        '
+        Me.RedoButton.Name = "RedoButton"
+        Me.RedoButton.Tag = "214"
+        Me.RedoButton.Text = HelpModule.LookupTranslation(214, "Ripristina")
+        '
+        'ExportSplitButton
+        '
+        Me.ExportSplitButton.Items.Add(Me.ExportGfasButton)
+        Me.ExportSplitButton.Items.Add(Me.ExportSlopeButton)
+        Me.ExportSplitButton.Name = "ExportSplitButton"
+        Me.ExportSplitButton.Tag = "302"
+        Me.ExportSplitButton.Text = HelpModule.LookupTranslation(302, "Esporta immagine")
+        '
+        'ExportGfasButton
+        '
+        Me.ExportGfasButton.Name = "ExportGfasButton"
+        Me.ExportGfasButton.Tag = "1050"
+        Me.ExportGfasButton.Text = HelpModule.LookupTranslation(1050, "Esporta GFAS")
+        '
+        'ExportSlopeButton
+        '
+        Me.ExportSlopeButton.Name = "ExportSlopeButton"
+        Me.ExportSlopeButton.Tag = "1055"
+        Me.ExportSlopeButton.Text = HelpModule.LookupTranslation(1055, "Esporta Slope")
+        '
+        'PrintPreviewSplitButton
+        '
+        Me.PrintPreviewSplitButton.Items.Add(Me.DrawingPreviewButton)
+        Me.PrintPreviewSplitButton.Name = "PrintPreviewSplitButton"
+        Me.PrintPreviewSplitButton.Tag = "238"
+        Me.PrintPreviewSplitButton.Text = HelpModule.LookupTranslation(238, "Anteprima di stampa")
+        '
+        'DrawingPreviewButton
+        '
+        Me.DrawingPreviewButton.Name = "DrawingPreviewButton"
+        Me.DrawingPreviewButton.Tag = "237"
+        Me.DrawingPreviewButton.Text = HelpModule.LookupTranslation(237, "Anteprima disegno")
+        '
+        'DeleteTestsButton
+        '
+        Me.DeleteTestsButton.Name = "DeleteTestsButton"
+        Me.DeleteTestsButton.Tag = "286"
+        Me.DeleteTestsButton.Text = HelpModule.LookupTranslation(286, "Elimina prove")
+        '
+        'GeometryButton
+        '
+        Me.GeometryButton.Name = "GeometryButton"
+        Me.GeometryButton.Tag = "782"
+        Me.GeometryButton.Text = HelpModule.LookupTranslation(782, "Geometria fondazione")
+        '
+        'SoilDatabaseButton
+        '
+        Me.SoilDatabaseButton.Name = "SoilDatabaseButton"
+        Me.SoilDatabaseButton.Tag = "263"
+        Me.SoilDatabaseButton.Text = HelpModule.LookupTranslation(263, "Database terreni")
+        '
+        'InsertLayerButton
+        '
+        Me.InsertLayerButton.Name = "InsertLayerButton"
+        Me.InsertLayerButton.Tag = "282"
+        Me.InsertLayerButton.Text = HelpModule.LookupTranslation(282, "Inserisci strato")
+        '
+        'DeleteLayerButton
+        '
+        Me.DeleteLayerButton.Name = "DeleteLayerButton"
+        Me.DeleteLayerButton.Tag = "284"
+        Me.DeleteLayerButton.Text = HelpModule.LookupTranslation(284, "Elimina strato")
+        '
+        'LayerThicknessButton
+        '
+        Me.LayerThicknessButton.Name = "LayerThicknessButton"
+        Me.LayerThicknessButton.Tag = "573"
+        Me.LayerThicknessButton.Text = HelpModule.LookupTranslation(573, "Modifica spessore")
+        '
+        'AssignSoilToggleButton
+        '
+        Me.AssignSoilToggleButton.Name = "AssignSoilToggleButton"
+        Me.AssignSoilToggleButton.Tag = "283"
+        Me.AssignSoilToggleButton.Text = HelpModule.LookupTranslation(283, "Assegna terreno")
+        '
+        'CongruenceButton
+        '
+        Me.CongruenceButton.Name = "CongruenceButton"
+        Me.CongruenceButton.Tag = "288"
+        Me.CongruenceButton.Text = HelpModule.LookupTranslation(288, "Verifica congruenza")
+        '
+        'DeleteTextButton
+        '
+        Me.DeleteTextButton.Name = "DeleteTextButton"
+        Me.DeleteTextButton.Tag = "276"
+        Me.DeleteTextButton.Text = HelpModule.LookupTranslation(276, "Cancella testo")
+        '
+        'ZoomOutButton
+        '
+        Me.ZoomOutButton.Name = "ZoomOutButton"
+        Me.ZoomOutButton.Tag = "1126"
+        Me.ZoomOutButton.Text = HelpModule.LookupTranslation(1126, "Zoom out")
+        '
+        'View2DButton
+        '
+        Me.View2DButton.Name = "View2DButton"
+        Me.View2DButton.Tag = "1129"
+        Me.View2DButton.Text = HelpModule.LookupTranslation(1129, "Vista 2D")
+        '
+        'IsometricButton
+        '
+        Me.IsometricButton.Name = "IsometricButton"
+        Me.IsometricButton.Tag = "1130"
+        Me.IsometricButton.Text = HelpModule.LookupTranslation(1130, "Vista isometrica")
+        '
+        'View3DToggleButton
+        '
+        Me.View3DToggleButton.Name = "View3DToggleButton"
+        Me.View3DToggleButton.Tag = "880"
+        Me.View3DToggleButton.Text = HelpModule.LookupTranslation(880, "Vista 3D")
+        '
+        'CopyButton
+        '
+        Me.CopyButton.Name = "CopyButton"
+        Me.CopyButton.Tag = "215"
+        Me.CopyButton.Text = HelpModule.LookupTranslation(215, "Copia")
+        '
+        'PasteButton
+        '
+        Me.PasteButton.Name = "PasteButton"
+        Me.PasteButton.Tag = "216"
+        Me.PasteButton.Text = HelpModule.LookupTranslation(216, "Incolla")
+        '
+        'MeasureButton
+        '
+        Me.MeasureButton.Name = "MeasureButton"
+        Me.MeasureButton.Tag = "959"
+        Me.MeasureButton.Text = HelpModule.LookupTranslation(959, "Misura distanza")
+        '
+        'DrawingPrintPreviewButton
+        '
+        Me.DrawingPrintPreviewButton.Name = "DrawingPrintPreviewButton"
+        Me.DrawingPrintPreviewButton.Tag = "1114"
+        Me.DrawingPrintPreviewButton.Text = HelpModule.LookupTranslation(1114, "Anteprima disegno")
+        '
+        'GridToggleButton
+        '
+        Me.GridToggleButton.Name = "GridToggleButton"
+        Me.GridToggleButton.Tag = "1043"
+        Me.GridToggleButton.Text = HelpModule.LookupTranslation(1043, "Griglia")
+        '
+        'DrawingSettingsButton
+        '
+        Me.DrawingSettingsButton.Name = "DrawingSettingsButton"
+        Me.DrawingSettingsButton.Tag = "289"
+        Me.DrawingSettingsButton.Text = HelpModule.LookupTranslation(289, "Impostazioni")
+        '
+        'SoilListButton
+        '
+        Me.SoilListButton.Name = "SoilListButton"
+        Me.SoilListButton.Tag = "849"
+        Me.SoilListButton.Text = HelpModule.LookupTranslation(849, "Elenco terreni")
+        '
+        'WedgesButton
+        '
+        Me.WedgesButton.Name = "WedgesButton"
+        Me.WedgesButton.Tag = "244"
+        Me.WedgesButton.Text = HelpModule.LookupTranslation(244, "Cunei di rottura")
+        '
+        'ElasticSettlementButton
+        '
+        Me.ElasticSettlementButton.Name = "ElasticSettlementButton"
+        Me.ElasticSettlementButton.Tag = "987"
+        Me.ElasticSettlementButton.Text = HelpModule.LookupTranslation(987, "Cedimenti elastici")
+        '
+        'DifferentialSettlementButton
+        '
+        Me.DifferentialSettlementButton.Name = "DifferentialSettlementButton"
+        Me.DifferentialSettlementButton.Tag = "903"
+        Me.DifferentialSettlementButton.Text = HelpModule.LookupTranslation(903, "Cedimenti differenziali")
+        '
+        'PostSeismicButton
+        '
+        Me.PostSeismicButton.Name = "PostSeismicButton"
+        Me.PostSeismicButton.Tag = "292"
+        Me.PostSeismicButton.Text = HelpModule.LookupTranslation(292, "Cedimento post sismico")
+        '
+        'ReinforcementButton
+        '
+        Me.ReinforcementButton.Name = "ReinforcementButton"
+        Me.ReinforcementButton.Tag = "545"
+        Me.ReinforcementButton.Text = HelpModule.LookupTranslation(545, "Rinforzo terreno")
+        '
+        'LayersChartButton
+        '
+        Me.LayersChartButton.Name = "LayersChartButton"
+        Me.LayersChartButton.Tag = "446"
+        Me.LayersChartButton.Text = HelpModule.LookupTranslation(446, "Grafico carico limite (strati)")
+        '
+        'ProfileChartButton
+        '
+        Me.ProfileChartButton.Name = "ProfileChartButton"
+        Me.ProfileChartButton.Tag = "402"
+        Me.ProfileChartButton.Text = HelpModule.LookupTranslation(402, "Grafico carico limite (profilo)")
+        '
+        'StressChartButton
+        '
+        Me.StressChartButton.Name = "StressChartButton"
+        Me.StressChartButton.Tag = "298"
+        Me.StressChartButton.Text = HelpModule.LookupTranslation(298, "Distribuzione delle tensioni nel terreno")
+        '
+        'BulbsButton
+        '
+        Me.BulbsButton.Name = "BulbsButton"
+        Me.BulbsButton.Tag = "245"
+        Me.BulbsButton.Text = HelpModule.LookupTranslation(245, "Bulbi di pressione")
+        '
+        'PreferencesButton
+        '
+        Me.PreferencesButton.Name = "PreferencesButton"
+        Me.PreferencesButton.Tag = "304"
+        Me.PreferencesButton.Text = HelpModule.LookupTranslation(304, "PREFERENZE")
+        '
+        'PersonalDataButton
+        '
+        Me.PersonalDataButton.Name = "PersonalDataButton"
+        Me.PersonalDataButton.Tag = "1102"
+        Me.PersonalDataButton.Text = HelpModule.LookupTranslation(1102, "Anagrafica Studio Tecnico")
+        '
+        'HelpSplitButton
+        '
+        Me.HelpSplitButton.Items.Add(Me.OnlineHelpButton)
+        Me.HelpSplitButton.Items.Add(Me.WebHelpButton)
+        Me.HelpSplitButton.Name = "HelpSplitButton"
+        Me.HelpSplitButton.Tag = "314"
+        Me.HelpSplitButton.Text = HelpModule.LookupTranslation(314, "Guida")
+        '
+        'OnlineHelpButton
+        '
+        Me.OnlineHelpButton.Name = "OnlineHelpButton"
+        Me.OnlineHelpButton.Tag = "311"
+        Me.OnlineHelpButton.Text = HelpModule.LookupTranslation(311, "Guida online")
+        '
+        'WebHelpButton
+        '
+        Me.WebHelpButton.Name = "WebHelpButton"
+        Me.WebHelpButton.Tag = "1009"
+        Me.WebHelpButton.Text = HelpModule.LookupTranslation(1009, "")
+        '
+        'LicenseSplitButton
+        '
+        Me.LicenseSplitButton.Items.Add(Me.LicenseEntry1101Button)
+        Me.LicenseSplitButton.Items.Add(Me.LicenseEntry908Button)
+        Me.LicenseSplitButton.Items.Add(Me.LicenseEntry1042Button)
+        Me.LicenseSplitButton.Items.Add(Me.WebsiteButton)
+        Me.LicenseSplitButton.Items.Add(Me.TicketButton)
+        Me.LicenseSplitButton.Name = "LicenseSplitButton"
+        Me.LicenseSplitButton.Tag = "313"
+        Me.LicenseSplitButton.Text = HelpModule.LookupTranslation(313, "Registrazione")
+        '
+        'LicenseEntry1101Button
+        '
+        Me.LicenseEntry1101Button.Name = "LicenseEntry1101Button"
+        Me.LicenseEntry1101Button.Tag = "1101"
+        Me.LicenseEntry1101Button.Text = HelpModule.LookupTranslation(1101, "")
+        '
+        'LicenseEntry908Button
+        '
+        Me.LicenseEntry908Button.Name = "LicenseEntry908Button"
+        Me.LicenseEntry908Button.Tag = "908"
+        Me.LicenseEntry908Button.Text = HelpModule.LookupTranslation(908, "")
+        '
+        'LicenseEntry1042Button
+        '
+        Me.LicenseEntry1042Button.Name = "LicenseEntry1042Button"
+        Me.LicenseEntry1042Button.Tag = "1042"
+        Me.LicenseEntry1042Button.Text = HelpModule.LookupTranslation(1042, "")
+        '
+        'WebsiteButton
+        '
+        Me.WebsiteButton.Name = "WebsiteButton"
+        Me.WebsiteButton.Tag = "907"
+        Me.WebsiteButton.Text = HelpModule.LookupTranslation(907, "Sito web")
+        '
+        'TicketButton
+        '
+        Me.TicketButton.Name = "TicketButton"
+        Me.TicketButton.Tag = "1041"
+        Me.TicketButton.Text = HelpModule.LookupTranslation(1041, "Ticket assistenza")
+        '
+        'UpdatesButton
+        '
+        Me.UpdatesButton.Name = "UpdatesButton"
+        Me.UpdatesButton.Tag = "906"
+        Me.UpdatesButton.Text = HelpModule.LookupTranslation(906, "Aggiornamenti")
+        '
+        'CompanionButton
+        '
+        Me.CompanionButton.Name = "CompanionButton"
+        Me.CompanionButton.Tag = "688"
+        Me.CompanionButton.Text = HelpModule.LookupTranslation(688, "Modulo rilevati")
         '
         'TopToolBar1
         '

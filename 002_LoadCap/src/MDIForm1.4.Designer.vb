@@ -80,4 +80,56 @@ Partial Class MDIForm1
     Friend WithEvents Button302 As C1.Win.Ribbon.RibbonButton
     Friend WithEvents Button312 As C1.Win.Ribbon.RibbonButton
     Friend WithEvents Button322 As C1.Win.Ribbon.RibbonButton
+    ' Items for the dispatcher commands that no item of the designer names (see CommandBars_Excute).
+    Friend WithEvents NewTemplateButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents GuidedProjectButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents UndoButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents RedoButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents ExportSplitButton As C1.Win.Ribbon.RibbonSplitButton
+    Friend WithEvents ExportGfasButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents ExportSlopeButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents PrintPreviewSplitButton As C1.Win.Ribbon.RibbonSplitButton
+    Friend WithEvents DrawingPreviewButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents DeleteTestsButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents GeometryButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents SoilDatabaseButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents InsertLayerButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents DeleteLayerButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents LayerThicknessButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents AssignSoilToggleButton As C1.Win.Ribbon.RibbonToggleButton
+    Friend WithEvents CongruenceButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents DeleteTextButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents ZoomOutButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents View2DButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents IsometricButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents View3DToggleButton As C1.Win.Ribbon.RibbonToggleButton
+    Friend WithEvents CopyButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents PasteButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents MeasureButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents DrawingPrintPreviewButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents GridToggleButton As C1.Win.Ribbon.RibbonToggleButton
+    Friend WithEvents DrawingSettingsButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents SoilListButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents WedgesButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents ElasticSettlementButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents DifferentialSettlementButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents PostSeismicButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents ReinforcementButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents LayersChartButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents ProfileChartButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents StressChartButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents BulbsButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents PreferencesButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents PersonalDataButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents HelpSplitButton As C1.Win.Ribbon.RibbonSplitButton
+    Friend WithEvents OnlineHelpButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents WebHelpButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents LicenseSplitButton As C1.Win.Ribbon.RibbonSplitButton
+    Friend WithEvents LicenseEntry1101Button As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents LicenseEntry908Button As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents LicenseEntry1042Button As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents WebsiteButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents TicketButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents UpdatesButton As C1.Win.Ribbon.RibbonButton
+    Friend WithEvents CompanionButton As C1.Win.Ribbon.RibbonButton
 End Class

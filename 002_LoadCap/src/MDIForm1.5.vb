@@ -358,6 +358,11 @@ Partial Public Class MDIForm1
     End Sub
     Public Sub SetPrinter()
         Dim p As New PrinterSettings
+        ' Without an installed printer there are no paper sizes to read.
+        If PrinterSettings.InstalledPrinters.Count = 0 Then
+            Button282.Visible = True
+            Exit Sub
+        End If
         Dim m_DefaultPrinter As String = p.PrinterName
         Dim i As Integer
         For i = 0 To p.PaperSizes.Count - 1
@@ -512,9 +517,12 @@ Fine:
             Me.ActiveMdiChild.Size = New Size(cr.Width, cr.Height - Me.MainRibbon.Height - Me.StatusBar1.Height - DockingTabMain2.Height)
             tp.Text = Me.ActiveMdiChild.Text
             tp.Tag = Me.ActiveMdiChild
+            ' The Tag is set before the tab is added (the first page added is selected at once) and
+            ' selected: selecting it selects the form, which can raise this event again, and a
+            ' child already tagged is not tabbed a second time.
+            Me.ActiveMdiChild.Tag = tp
             tp.Parent = Me.DockingTabMain2
             DockingTabMain2.SelectedTab = tp
-            Me.ActiveMdiChild.Tag = tp
             AddHandler Me.ActiveMdiChild.FormClosed, AddressOf Me.ActiveMdiChild_FormClosed
         End If
         If Not DockingTabMain2.Visible Then DockingTabMain2.Visible = True

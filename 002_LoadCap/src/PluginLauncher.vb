@@ -12,7 +12,8 @@ Public Module PluginLauncher
 		Dim Icon As String
 	End Structure
 
-	Public Plugins() As PluginInfo
+	' Entries start at 1; slot 0 stays empty, so an empty list is one unused slot, not Nothing.
+	Public Plugins(0) As PluginInfo
 
 	''' <summary>
 	''' Starts every plugin whose Id matches, searching from index 1. The stored setting, in upper

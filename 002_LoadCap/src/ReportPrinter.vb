@@ -934,10 +934,17 @@ Module ReportPrinter
         Stampa_CedimentiBurland(tx)
         Stampa_Liquefazione(ReportControl, tableColor, headerColor)
         text = ""
+        ' The header text of the layout options (command 532); without one, the studio's name from
+        ' the personal data.
+        text = OptionsLoader.Layout.nmtt1
+        If Len(text) = 0 Then text = GraphPrintSettings.PrintLabel10
         ' Header, footer, index and view refresh come last, after every section and bookmark has
         ' been written.
         AggiungiHeaderFooter(ReportHelpers.ReportPrinter, text, "")
-        ReportHelpers.ReportPrinter.StampaIndiceVeloce()
+        ' The index only when the layout option asks for it (command 1046, CheckBox4 at print time).
+        If OptionsLoader.Layout.ShowIndex <> 0 Then
+            ReportHelpers.ReportPrinter.StampaIndiceVeloce()
+        End If
         ReportHelpers.ReportPrinter.CaricaTV()
     End Sub
 
