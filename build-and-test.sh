@@ -15,13 +15,20 @@ dotnet build LoadCap.slnx -nologo -v:q -clp:NoSummary
 cp "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/* tests/bin/Debug/
 runner=tests/bin/Debug/xunit.console.exe
 export MONO_IOMAP=all
-set +e
-xvfb-run -a mono "$runner" tests/bin/Debug/LoadCap.Tests.dll -noshadow -xml tests/bin/results.xml
-rc=$?
-set -e
+# The program keeps its state in modules, one set per process, as when it runs: each test class runs in a process of
+# its own, one after another.
+rm -f tests/bin/results-*.xml
+rc=0
+for f in tests/*Tests.vb; do
+  class=$(basename "$f" .vb)
+  timeout 600 xvfb-run -a mono "$runner" tests/bin/Debug/LoadCap.Tests.dll -noshadow -class "LoadCap.Tests.$class" -xml "tests/bin/results-$class.xml" || rc=1
+done
 python3 - <<'PY'
-import xml.etree.ElementTree as ET
-a = ET.parse("tests/bin/results.xml").getroot().find("assembly")
-print(f"{a.get('passed')} passed, {int(a.get('failed')) + int(a.get('errors'))} failed, {a.get('skipped')} skipped")
+import glob, xml.etree.ElementTree as ET
+passed = failed = skipped = 0
+for f in glob.glob("tests/bin/results-*.xml"):
+    a = ET.parse(f).getroot().find("assembly")
+    passed += int(a.get("passed")); failed += int(a.get("failed")) + int(a.get("errors")); skipped += int(a.get("skipped"))
+print(f"{passed} passed, {failed} failed, {skipped} skipped")
 PY
 exit $rc

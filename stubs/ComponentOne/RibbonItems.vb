@@ -15,6 +15,9 @@ Namespace C1.Win.Ribbon
         Friend Sub New(c As Control, width As Integer)
             MyBase.New(c)
             _width = width
+            ' Mono's ToolStripControlHost disposes its control from the finalizer, on the finalizer thread, which
+            ' lays out a strip that is already gone: the host is disposed with its strip instead.
+            GC.SuppressFinalize(Me)
         End Sub
 
         Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
