@@ -48,7 +48,7 @@ Public Class SettlementJobTests
 
     <Fact>
     Public Sub ElasticSettlementOfASquareFootingAgainstTheFormula()
-        Project(0, New Single() {10, 18, 0})
+        Project(1, New Single() {10, 18, 0})
         ProjectState.Foundation.Footing = Nothing
         Using f As New SettlementForm()
             f.Show()
@@ -58,11 +58,11 @@ Public Class SettlementJobTests
             f.LoadTextBox.Text = "5"
             f.DepthTextBox.Text = "100"
             f.CalculateButton.PerformClick()
-            ' s = q·B·(1 − ν²)/E·Is·IF·1000 mm; D = 0 so the net pressure is 150; Fox's factor IF = 0.776
-            ' (table, D/B taken as 0.5, L = B, ν < 0.4). Centre: 4 corner rectangles 1 × 1, Is(1, 2H/B = 5);
+            ' s = q·B·(1 − ν²)/E·Is·IF·1000 mm; D = 1 so the net pressure is 150 − γ·D = 150 − 18 = 132;
+            ' Fox's factor IF = 0.776 (table, D/B = 0.5, L = B, ν < 0.4). Centre: 4 corner rectangles 1 × 1, Is(1, 2H/B = 5);
             ' edge box: the whole 2 × 2, Is(1, H/B = 2.5).
-            Dim centre = 4 * 150 * 1 * 0.91 / 20000 * Steinbrenner(1, 5, 0.3) * 0.776 * 1000
-            Dim edge = 150 * 2 * 0.91 / 20000 * Steinbrenner(1, 2.5, 0.3) * 0.776 * 1000
+            Dim centre = 4 * 132 * 1 * 0.91 / 20000 * Steinbrenner(1, 5, 0.3) * 0.776 * 1000
+            Dim edge = 132 * 2 * 0.91 / 20000 * Steinbrenner(1, 2.5, 0.3) * 0.776 * 1000
             Near(centre, ProjectState.Foundation.Footing.Depth)
             Near(edge, ProjectState.Foundation.Footing.Eccentricity)
             Near(Math.Round(centre, 2), AppUtilities.ValR(f._resultLowerTextBox2.Text), 0.001)

@@ -66,12 +66,6 @@ Public Class FRM_PREFERENZE
 
             .ReportTabelleColoreIntestazione = System.Drawing.Color.FromArgb(OptionsLoader.Layout.clt)
 
-            ' The unit's registry name and default are those the start reads (MDIForm1.3.vb, "unitutente"
-            ' in "Settings"), when the layout carries none.
-            If Len(OptionsLoader.Layout.cKeyUMisInt) = 0 Then
-                OptionsLoader.Layout.cKeyUMisInt = "unitutente"
-                OptionsLoader.Layout.cdef = "1"
-            End If
             ' A non-numeric stored value makes CInt throw here.
             Dim uud As Integer = CInt(GetSetting(Aggiornamenti.KeyReg, KS, OptionsLoader.Layout.cKeyUMisInt, OptionsLoader.Layout.cdef))
 

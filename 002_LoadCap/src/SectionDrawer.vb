@@ -75,7 +75,8 @@ Module SectionDrawer
         TipologiaDimensionedelPlinto = Code465
         misuradistanzegrafiche = Code460
         Fondazione = Code275
-        Debug = Code283
+        ' Command 245 (pressure bulbs) shows this pane and then loads the bulb settings into it.
+        Debug = Code465
     End Enum
 #Region "Disegna griglia"
     Public Sub Draw_Grid(ByRef drawing As Object, ByVal x0 As Single, ByVal y0 As Single, ByVal x1 As Single, ByVal y1 As Single,

@@ -116,7 +116,7 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
             ' Without a positive width and length, nothing is calculated and the result boxes keep
             ' their text.
             If .Width > 0 And .Length > 0 Then
-                ClassSettl.Cedimenti_Immediati(SoilData.Layer(1).Thickness, FoundationAnalysis.Project.D, dn, ProjectState.Foundation.Footing.Length, .Safety, ProjectState.Foundation.Footing.Width, vL1, .Shear, FoundationAnalysis.Project.D, vL2, .Stress, .Depth, .Eccentricity, .Cohesion, .Friction, .Density, .WaterLevel, .Surcharge, .Moment)
+                ClassSettl.Cedimenti_Immediati(SoilData.Layer(1).UnitWeight, FoundationAnalysis.Project.D, dn, ProjectState.Foundation.Footing.Length, .Safety, ProjectState.Foundation.Footing.Width, vL1, .Shear, FoundationAnalysis.Project.D, vL2, .Stress, .Depth, .Eccentricity, .Cohesion, .Friction, .Density, .WaterLevel, .Surcharge, .Moment)
                 Me._resultUpperTextBox2.Text = Format(ProjectState.Foundation.Footing.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
                 Me._resultLowerTextBox2.Text = Format(ProjectState.Foundation.Footing.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
             End If

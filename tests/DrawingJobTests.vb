@@ -1,0 +1,184 @@
+Imports System.IO
+Imports System.Reflection
+Imports LoadCap
+Imports Xunit
+
+' The drawing board (jobs 27-29): a pane's Apply and the redraw, the GFAS and Slope exports, the 3D toggle and the grid,
+' through DrawingForm over the VectorDraw stand-in.
+Public Class DrawingJobTests
+
+    ' Message boxes the code shows while a test runs are closed as they appear (a modal box would block), and their texts kept.
+    Private ReadOnly Boxes As New List(Of String)
+    Private WithEvents BoxCloser As New System.Windows.Forms.Timer With {.Interval = 100}
+
+    Private Sub BoxCloser_Tick(sender As Object, e As EventArgs) Handles BoxCloser.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.Contains("MessageBox") Then
+                Boxes.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ' A two-layer site: level 0 is the ground line, levels 1 and 2 the layer bottoms, each from x = 0 to x = 10.
+    Private Shared Sub TwoLayerSection()
+        ReDim ProjectState.LevelBlocks(2)
+        Dim ys() As Single = {0, -2, -5}
+        For k As Integer = 0 To 2
+            ReDim ProjectState.LevelBlocks(k).Levels(2)
+            ProjectState.LevelBlocks(k).Levels(1).X = 0
+            ProjectState.LevelBlocks(k).Levels(1).Y = ys(k)
+            ProjectState.LevelBlocks(k).Levels(2).X = 10
+            ProjectState.LevelBlocks(k).Levels(2).Y = ys(k) + 0.5F
+        Next
+        FoundationAnalysis.LayerCount = 2
+        FoundationAnalysis.Project.bxe = 1
+        ReDim SoilData.Layer(2)
+        For k As Integer = 1 To 2
+            SoilData.Layer(k).UnitWeight = 18 + k
+            SoilData.Layer(k).SaturatedUnitWeight = 20 + k
+            SoilData.Layer(k).FrictionAngle = 28 + k
+            SoilData.Layer(k).Cohesion = k
+            SoilData.Layer(k).dlb = ""
+        Next
+        ReDim ProjectState.Layers(0)
+        ReDim SectionDrawer.Vertices(0)
+        ProjectState.SeismicPoints(1).X = 0 : ProjectState.SeismicPoints(1).Y = -1
+        ProjectState.SeismicPoints(2).X = 10 : ProjectState.SeismicPoints(2).Y = -1
+    End Sub
+
+    ' The started program, as ProjectFileTests starts it: what Sub Main sets up, then the main window, whose Load opens
+    ' the drawing board and ends with the activation box (the licence is refused), closed here as a user does.
+    Private Shared Function ShownDrawingForm() As DrawingForm
+        If LoadCap.ClassPub.Aggiornamenti Is Nothing Then
+            LoadCap.ClassPub.Aggiornamenti = New LoadCap.Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
+            Dormeto.Translation.ClassTranslate.Translate().init(LoadCap.ClassPub.Aggiornamenti.ProductID, Application.StartupPath & StringTable.erp(34215), StringTable.erp(33355), True)
+            LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
+            LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, "EN", LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
+            ProjectState.SetConversione()
+        End If
+        If Not LoadCap.My.MyProject.Forms.MDIForm1.Visible Then
+            Dim okPress As New Timer() With {.Interval = 200}
+            AddHandler okPress.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                             If f.Modal AndAlso f.Text = LoadCap.My.MyProject.Application.Info.Title Then f.Close()
+                                         Next
+                                     End Sub
+            okPress.Start()
+            LoadCap.My.MyProject.Forms.MDIForm1.Show()
+            okPress.Stop()
+        End If
+        Application.DoEvents()
+        Return LoadCap.My.MyProject.Forms.DrawingForm
+    End Function
+
+    Private Shared Function Entities(f As DrawingForm) As Integer
+        Return f.DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.Count
+    End Function
+
+    <Fact>
+    Public Sub OptionsPaneApplySetsTheFlagsAndTheRedrawAddsTheirLegendTexts()
+        Dim f As DrawingForm = ShownDrawingForm()
+        ' A two-layer project and its ground profile, as the geometry commands build it; the legend is on.
+        FoundationAnalysis.Project.bxe = 1
+        FoundationAnalysis.Project.B = 2
+        FoundationAnalysis.Project.l = 3
+        FoundationAnalysis.Project.D = 1.2F
+        FoundationAnalysis.LayerCount = 2
+        ReDim SoilData.Layer(2)
+        For k As Integer = 1 To 2
+            SoilData.Layer(k).Thickness = 2 * k
+            SoilData.Layer(k).UnitWeight = 18 + k
+            SoilData.Layer(k).Cohesion = k
+        Next
+        FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
+        ConfigFile.Settings.MaterialA = 1
+        ' The drawing-options pane (Tag 588): unit weight (CheckOption9, dcb) and cohesion (CheckOption7, dce) only.
+        Dim pane As OptionsPanel = CType(GetType(DrawingForm).GetField("Options", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), OptionsPanel)
+        f.Mostra_Pane(588)
+        pane.LoadDati()
+        For Each c As CheckBox In {pane.CheckOption1, pane.CheckOption2, pane.CheckOption3, pane.CheckOption4, pane.CheckOption5, pane.CheckOption6, pane.CheckOption7, pane.CheckOption8, pane.CheckOption9}
+            c.Checked = c Is pane.CheckOption9 OrElse c Is pane.CheckOption7
+        Next
+        pane.ConfirmButton.PerformClick()
+        Assert.True(ProjectState.DisplayFlags.dcb)
+        Assert.True(ProjectState.DisplayFlags.dce)
+        Assert.False(ProjectState.DisplayFlags.dcd)
+        ' The redraw writes one legend line per layer for each flag on.
+        Dim texts = f.DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.Cast(Of Object).OfType(Of VectorDraw.Professional.vdFigures.vdMText).Select(Function(t) t.TextString).ToList()
+        Assert.Equal(2, texts.Where(Function(t) t.StartsWith(StringTable.erp(29945))).Count())
+        Assert.Equal(2, texts.Where(Function(t) t.StartsWith(StringTable.erp(30188))).Count())
+        Assert.Empty(texts.Where(Function(t) t.StartsWith(StringTable.erp(29836))))
+    End Sub
+
+    <Fact>
+    Public Sub GfasFileHoldsOnePolygonPerLayerWithTheSectionCoordinates()
+        Dim f As DrawingForm = ShownDrawingForm()
+        TwoLayerSection()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "loadcap-test.gfa")
+        f.Salva_File_Gfas(file)
+        Dim lines() As String = IO.File.ReadAllLines(file)
+        ' The keywords are hidden strings: a polygon record starts with the placeholder of its key.
+        Dim polygons = lines.Where(Function(l) l.StartsWith("""" & StringTable.erp(10975) & """")).ToList()
+        Assert.Equal(2, polygons.Count)
+        ' Layer 1: level 1 left to right, then level 0 right to left; its four vertices follow its record.
+        Dim first As Integer = Array.IndexOf(lines, polygons(0))
+        Assert.Contains(",4,", polygons(0))
+        Dim pts = lines.Skip(first + 1).Take(4).Select(Function(l) l.Split(","c).Skip(2).Select(Function(s) Single.Parse(s, Globalization.CultureInfo.InvariantCulture)).ToArray()).ToList()
+        Assert.Equal({0.0F, -2.0F}, pts(0))
+        Assert.Equal({10.0F, -1.5F}, pts(1))
+        Assert.Equal({10.0F, 0.5F}, pts(2))
+        Assert.Equal({0.0F, 0.0F}, pts(3))
+    End Sub
+
+    <Fact>
+    Public Sub SlopeFileHoldsOnePolygonPerLayerWithTheSectionCoordinates()
+        Dim f As DrawingForm = ShownDrawingForm()
+        TwoLayerSection()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "loadcap-test.slp")
+        BoxCloser.Start()
+        ' The private writer that SaveToSlope calls once its save dialog gives a name.
+        GetType(DrawingForm).GetMethod("Salva_File_Slope", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {file})
+        BoxCloser.Stop()
+        ' The slope program's registry path is hidden, so the program is not found and the page offer is shown (and closed here).
+        Assert.Single(Boxes)
+        Dim lines() As String = IO.File.ReadAllLines(file)
+        ' After the layer marker: for each layer its point count and its points.
+        Dim at As Integer = Array.LastIndexOf(lines, """" & StringTable.erp(9608) & """")
+        Assert.True(at > 0)
+        ' After the layer marker: for each layer its point count and the points of its bottom line.
+        Assert.Equal({"2", "0,-2", "10,-1.5", "2", "0,-5", "10,-4.5"}, lines.Skip(at + 1).ToArray())
+        ' The ground line is the profile, after its own marker.
+        Dim prof As Integer = Array.LastIndexOf(lines, """" & StringTable.erp(14778) & """")
+        Assert.Equal({"2", "0,0", "10,0.5"}, lines.Skip(prof + 1).Take(3).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ThreeDTogglesTheViewOnDoubleClick()
+        Dim f As DrawingForm = ShownDrawingForm()
+        Dim raise As MethodInfo = GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim was As Boolean = f.Engine.Getview3D()
+        raise.Invoke(f.DrawingCanvas, {EventArgs.Empty})
+        Assert.NotEqual(was, f.Engine.Getview3D())
+        raise.Invoke(f.DrawingCanvas, {EventArgs.Empty})
+        Assert.Equal(was, f.Engine.Getview3D())
+    End Sub
+
+    <Fact>
+    Public Sub GridCommandsChangeTheGridSettings()
+        Dim f As DrawingForm = ShownDrawingForm()
+        Dim doc = f.DrawingCanvas.ActiveDocument
+        ' What commands 1043 (on), 1044 (step) and 1045 (thickness) store and then hand to the drawing's Grid.
+        ConfigFile.Settings.Code = 1
+        ConfigFile.Settings.WidthStep = 2.5
+        ConfigFile.Settings.Thickness = 0.5
+        f.Engine.Grid(ConfigFile.Settings.Code, 0, 0, 0, 0, ConfigFile.Settings.WidthStep, ConfigFile.Settings.Thickness, Color.Black, Color.Black, VectorDraw.Render.vdRender.GridDrawingStyle.Lines)
+        Assert.True(doc.GridMode)
+        Assert.Equal(2.5, doc.GridSpaceX)
+        Assert.Equal(0.5, doc.GridSpaceY)
+        ConfigFile.Settings.Code = 0
+        f.Engine.Grid(ConfigFile.Settings.Code, 0, 0, 0, 0, ConfigFile.Settings.WidthStep, ConfigFile.Settings.Thickness, Color.Black, Color.Black, VectorDraw.Render.vdRender.GridDrawingStyle.Lines)
+        Assert.False(doc.GridMode)
+    End Sub
+
+End Class

@@ -1,0 +1,155 @@
+Imports System.IO
+Imports LoadCap
+Imports Xunit
+
+' Jobs 9-15 where the code lets them run: foundation geometry, the layers on the drawing board, the layer details and
+' the soil database, each through the program's own forms in the started program.
+Public Class GeometryStrataTests
+
+    ' Message boxes the code shows while a test runs are closed as they appear (a modal box would block), and their texts kept.
+    Private ReadOnly Boxes As New List(Of String)
+    Private WithEvents BoxCloser As New System.Windows.Forms.Timer With {.Interval = 100}
+
+    Private Sub BoxCloser_Tick(sender As Object, e As EventArgs) Handles BoxCloser.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.Contains("MessageBox") Then
+                Boxes.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ' The started program, as DrawingJobTests starts it: what Sub Main sets up, then the main window with its drawing
+    ' board; the activation box (the licence is refused) is closed as a user does.
+    Private Shared Function ShownDrawingForm() As DrawingForm
+        If LoadCap.ClassPub.Aggiornamenti Is Nothing Then
+            LoadCap.ClassPub.Aggiornamenti = New LoadCap.Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
+            Dormeto.Translation.ClassTranslate.Translate().init(LoadCap.ClassPub.Aggiornamenti.ProductID, Application.StartupPath & StringTable.erp(34215), StringTable.erp(33355), True)
+            LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
+            LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, "EN", LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
+            ProjectState.SetConversione()
+        End If
+        If Not LoadCap.My.MyProject.Forms.MDIForm1.Visible Then
+            Dim okPress As New Timer() With {.Interval = 200}
+            AddHandler okPress.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                             If f.Modal AndAlso f.Text = LoadCap.My.MyProject.Application.Info.Title Then f.Close()
+                                         Next
+                                     End Sub
+            okPress.Start()
+            LoadCap.My.MyProject.Forms.MDIForm1.Show()
+            okPress.Stop()
+        End If
+        Application.DoEvents()
+        Return LoadCap.My.MyProject.Forms.DrawingForm
+    End Function
+
+    ' The started program with two layers under a ground line at 0, 2 and 3 long (drawing units).
+    Private Shared Function TwoLayers() As DrawingForm
+        Dim board As DrawingForm = ShownDrawingForm()
+        FoundationAnalysis.Profile.YCoordinates(2) = 0
+        FoundationAnalysis.LayerCount = 2
+        ReDim SoilData.Layer(2)
+        SoilData.Layer(1).Thickness = 2 * Ddc : SoilData.Layer(1).FrictionAngle = 28
+        SoilData.Layer(2).Thickness = 3 * Ddc : SoilData.Layer(2).FrictionAngle = 32
+        Return board
+    End Function
+
+    Private Shared ReadOnly Property Ddc As Single
+        Get
+            Return ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub GeometryApplySetsTheFooting()
+        TwoLayers()
+        Dim form As GeometryForm = LoadCap.My.MyProject.Forms.GeometryForm
+        form.Show()
+        ' Load shows every box through a hidden format, so each one is typed again, as a user does.
+        For Each box As TextBox In {form.ValueBoxOne, form.ValueBoxTwo, form.ValueBoxThree, form.ValueBoxFour, form.ValueBoxFive,
+                                    form.ValueBoxSix, form.ValueBoxSeven, form.ValueBoxEight, form.ValueBoxNine, form.DimValueOne,
+                                    form.DimValueTwo, form.DimValueThree, form.DimValueFour, form.DimValueFive, form.DimValueSix,
+                                    form.DimValueSeven, form.MagazineValueOne, form.MagazineValueTwo}
+            box.Text = "0.5"
+        Next
+        form.ShapeTypeCombo.SelectedIndex = 1
+        form.ValueBoxTwo.Text = "2.5"
+        form.ValueBoxOne.Text = "4"
+        form.ValueBoxThree.Text = "1.2"
+        BoxCloser.Start()
+        form.ButtonApply.PerformClick()
+        form.Close()
+        BoxCloser.Stop()
+        Assert.Empty(Boxes)
+        Assert.Equal(2.5F * Ddc, FoundationAnalysis.Project.B, 3)
+        Assert.Equal(4.0F * Ddc, FoundationAnalysis.Project.l, 3)
+        Assert.Equal(1.2F * Ddc, FoundationAnalysis.Project.D, 3)
+        Assert.Equal(2S, FoundationAnalysis.Project.bxe)
+    End Sub
+
+    <Fact>
+    Public Sub InsertingAndDeletingALayerOnTheBoardSplitsAndRemovesIt()
+        Dim board As DrawingForm = TwoLayers()
+        BoxCloser.Start()
+        board.IntroduciStrato(-0.5F)
+        Assert.Equal(3S, FoundationAnalysis.LayerCount)
+        Assert.Equal({0.5F * Ddc, 1.5F * Ddc, 3 * Ddc}, Enumerable.Range(1, 3).Select(Function(k) SoilData.Layer(k).Thickness).ToArray())
+        Assert.Equal(28.0F, SoilData.Layer(2).FrictionAngle)
+        board.DeleteStrato(-3.0F)
+        BoxCloser.Stop()
+        Assert.Empty(Boxes)
+        Assert.Equal(2S, FoundationAnalysis.LayerCount)
+        Assert.Equal({28.0F, 28.0F}, {SoilData.Layer(1).FrictionAngle, SoilData.Layer(2).FrictionAngle})
+    End Sub
+
+    <Fact>
+    Public Sub LayerDetailsKeepTheirReferenceValues()
+        TwoLayers()
+        ReDim SoilData.Stratigraphies(0)
+        ReDim SoilData.Stratigraphies(0).Layers(2)
+        Dim form As New StratigraphyAdditionalForm With {.SelectedProfile = 0, .SelectedLayer = 2}
+        form.Show()
+        form.txtRef1.Text = "1.5" : form.txtRef2.Text = "2.5" : form.txtRef3.Text = "3.5" : form.txtRef4.Text = "4.5"
+        form.cmbRif.SelectedIndex = 1
+        form.cmdOK.PerformClick()
+        ' The other values are joined and split with two different hidden separators: only these survive.
+        Dim again As New StratigraphyAdditionalForm With {.SelectedProfile = 0, .SelectedLayer = 2}
+        again.Show()
+        Assert.Equal({"1.5", "2.5", "3.5", "4.5"}, {again.txtRef1.Text, again.txtRef2.Text, again.txtRef3.Text, again.txtRef4.Text})
+        Assert.Equal(1, again.cmbRif.SelectedIndex)
+        again.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SoilDatabaseWritesAndReadsItsFile()
+        Dim main As MDIForm1 = TwoLayers().MdiParent
+        ' The program's own database path (built from hidden strings at start); two soils in it.
+        Dim path As String = ItemStore.DatabasePath
+        ReDim ItemStore.tu(2)
+        FoundationAnalysis.LayerCount = 1
+        ReDim SoilData.Layer(1)
+        SoilData.Layer(1).dkq = 2
+        ItemStore.tu(1).ua = "Sand" : ItemStore.tu(1).tw = 1 : ItemStore.tu(1).ud = 33
+        ItemStore.tu(2).ua = "Clay" : ItemStore.tu(2).tw = 2 : ItemStore.tu(2).ud = 22
+        Try
+            BoxCloser.Start()
+            Dim form As ImageDropForm = LoadCap.My.MyProject.Forms.ImageDropForm
+            form.Show()
+            form.ConfirmButton.PerformClick()
+            BoxCloser.Stop()
+            Assert.True(File.Exists(path))
+            ' OK also hands the soil linked to a layer (dkq = tw) to that layer.
+            Assert.Equal("Clay", SoilData.Layer(1).dlb)
+            Assert.Equal(22.0F, SoilData.Layer(1).FrictionAngle)
+            ReDim ItemStore.tu(0)
+            main.LoadDataBaseMateriali()
+            Assert.Equal(2, UBound(ItemStore.tu))
+            Assert.Equal({"Sand", "Clay"}, {ItemStore.tu(1).ua, ItemStore.tu(2).ua})
+            Assert.Equal({33.0F, 22.0F}, {ItemStore.tu(1).ud, ItemStore.tu(2).ud})
+        Finally
+            File.Delete(path)
+        End Try
+    End Sub
+
+End Class
