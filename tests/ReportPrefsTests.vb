@@ -118,6 +118,8 @@ Public Class ReportPrefsTests
     ' Opens the preference page (its Load reads the registry), lets the caller set it, and confirms with OK.
     Private Shared Sub Preferences(change As Action(Of USC_PREFER))
         If ClassPub.Aggiornamenti Is Nothing Then ClassPub.Aggiornamenti = New Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
+        ' the settings the start reads (MDIForm1's Load)
+        ConfigFile.Apri_config(LoadCap.My.MyProject.Application.Info.DirectoryPath & "\config.cnf")
         Using page As New FRM_PREFERENZE()
             page.Show()
             change(page.Preferences)
