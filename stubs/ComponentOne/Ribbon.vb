@@ -205,11 +205,12 @@ Namespace C1.Win.Ribbon
             Release(_bar.Items)
             _menu.Host = Me
             _bar.Items.AddRange(_menu.CreateProxies(False))
-            _qat.Host = Me
-            AddItems(Me, _bar.Items, _qat.ItemLinks, False)
-            _bar.Items.Add(New ToolStripSeparator())
+            ' The tab headers come before the quick-access items, so that a narrow window overflows the latter.
             If Not Tabs.Contains(_selected) Then _selected = If(Tabs.FirstOrDefault(Function(t) t.WantsSelection), Tabs.FirstOrDefault())
             AddItems(Me, _bar.Items, Tabs, False)
+            _bar.Items.Add(New ToolStripSeparator())
+            _qat.Host = Me
+            AddItems(Me, _bar.Items, _qat.ItemLinks, False)
             BuildBody()
         End Sub
 
