@@ -89,6 +89,39 @@ Public Class GeometryStrataTests
     End Sub
 
     <Fact>
+    Public Sub EmbankmentApplyStoresItsValues()
+        TwoLayers()
+        Dim form As FRM_RILEVATO = LoadCap.My.MyProject.Forms.FRM_RILEVATO
+        form.Show()
+        ' Load shows the lengths through a hidden format, so the boxes Salvadati reads are typed again.
+        For Each box As TextBox In {form.TB_CoordV1x, form.TB_CoordV1y, form.TB_CoordV2x, form.TB_CoordV2y, form.TB_CoordV3x,
+                                    form.TB_CoordV3y, form.TB_CoordV4x, form.TB_CoordV4y, form.Tb_Portata, form.Tb_permeabilita,
+                                    form.TbElasticita, form.TbCaricoLimiteSingoloPalo, form.TxtFalda, form.TbCoesione}
+            box.Text = "0"
+        Next
+        form.InputTabs.SelectedIndex = 0
+        form.Text_Base_Inferiore.Text = "10" : form.Text_Base_Superiore.Text = "6" : form.Text_Altezza.Text = "2"
+        form.TbLunghezza.Text = "20" : form.Text1_13.Text = "5" : form.Text1_14.Text = "5"
+        form.Tb_PesoSpecifico.Text = "19" : form.TbAngAttr.Text = "30"
+        form.PolesActiveCheckBox.Checked = True
+        form.Tb_Diametro.Text = "0.6" : form.Tb_Lunghezza.Text = "12" : form.Tb_IX.Text = "1.5" : form.Tb_Iz.Text = "1.5"
+        form.Tb_PosizionePrimo_PaloX.Text = "1" : form.Tb_PosizioneUltimo_PaloX.Text = "9"
+        form.Tb_PosizionePrimo_PaloZ.Text = "1" : form.Tb_PosizioneUltimo_PaloZ.Text = "19"
+        BoxCloser.Start()
+        form.cmdApplica.PerformClick()
+        form.Close()
+        BoxCloser.Stop()
+        Assert.Empty(Boxes)
+        Assert.Equal({10.0, 2.0, 20.0, 2.0}, {FoundationAnalysis.Project.B, FoundationAnalysis.Project.bxr, FoundationAnalysis.Project.l, FoundationAnalysis.Project.bxs}.Select(Function(v) Math.Round(v / Ddc, 3)))
+        With PileCalculator.CurrentSurvey
+            Assert.Equal(30.0F, .FrictionAngle)
+            Assert.Equal({6.0, 0.6, 12.0, 1.5}, {.BaseUpper, .Piles.Diameter, .Piles.Length, .Piles.SpacingX}.Select(Function(v) Math.Round(v / Ddc, 3)))
+            Assert.True(.Piles.IsActive)
+            Assert.False(.IsFreeform)
+        End With
+    End Sub
+
+    <Fact>
     Public Sub InsertingAndDeletingALayerOnTheBoardSplitsAndRemovesIt()
         Dim board As DrawingForm = TwoLayers()
         BoxCloser.Start()
