@@ -10,23 +10,10 @@ Public Class DifferentialSettlementTests
     Public Sub DifferentialAnalysisSettlesMoreUnderTheMoreLoadedFootprint()
         ' What Sub Main sets up before it runs the main window: the licence client refuses, so command 903
         ' stays closed.
-        LoadCap.ClassPub.Aggiornamenti = New LoadCap.Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
-        Dormeto.Translation.ClassTranslate.Translate().init(LoadCap.ClassPub.Aggiornamenti.ProductID, Application.StartupPath & StringTable.erp(34215), StringTable.erp(33355), True)
-        LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
-        LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, "EN", LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
-        ProjectState.SetConversione()
+        StartedProgram.SetUpAsMain()
         Assert.True(ClassRegistrazione.VersioneDiprovaGPA_WP(""))
-        ' The view is a child of the main window. The main window's Load ends with the activation box
-        ' (the licence is refused); the timer presses OK on it as a user does.
-        Dim okPress As New Timer() With {.Interval = 200}
-        AddHandler okPress.Tick, Sub()
-                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                         If f.Modal AndAlso f.Text = LoadCap.My.MyProject.Application.Info.Title Then f.Close()
-                                     Next
-                                 End Sub
-        okPress.Start()
-        LoadCap.My.MyProject.Forms.MDIForm1.Show()
-        okPress.Stop()
+        ' The view is a child of the main window.
+        StartedProgram.ShownDrawingForm()
 
         ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits
         ProjectState.SetConversione()

@@ -47,31 +47,6 @@ Public Class DrawingJobTests
         ProjectState.SeismicPoints(2).X = 10 : ProjectState.SeismicPoints(2).Y = -1
     End Sub
 
-    ' The started program, as ProjectFileTests starts it: what Sub Main sets up, then the main window, whose Load opens
-    ' the drawing board and ends with the activation box (the licence is refused), closed here as a user does.
-    Private Shared Function ShownDrawingForm() As DrawingForm
-        If LoadCap.ClassPub.Aggiornamenti Is Nothing Then
-            LoadCap.ClassPub.Aggiornamenti = New LoadCap.Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
-            Dormeto.Translation.ClassTranslate.Translate().init(LoadCap.ClassPub.Aggiornamenti.ProductID, Application.StartupPath & StringTable.erp(34215), StringTable.erp(33355), True)
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, "EN", LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
-            ProjectState.SetConversione()
-        End If
-        If Not LoadCap.My.MyProject.Forms.MDIForm1.Visible Then
-            Dim okPress As New Timer() With {.Interval = 200}
-            AddHandler okPress.Tick, Sub()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                             If f.Modal AndAlso f.Text = LoadCap.My.MyProject.Application.Info.Title Then f.Close()
-                                         Next
-                                     End Sub
-            okPress.Start()
-            LoadCap.My.MyProject.Forms.MDIForm1.Show()
-            okPress.Stop()
-        End If
-        Application.DoEvents()
-        Return LoadCap.My.MyProject.Forms.DrawingForm
-    End Function
-
     Private Shared Function Entities(f As DrawingForm) As Integer
         Return f.DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.Count
     End Function

@@ -19,31 +19,6 @@ Public Class GeometryStrataTests
         Next
     End Sub
 
-    ' The started program, as DrawingJobTests starts it: what Sub Main sets up, then the main window with its drawing
-    ' board; the activation box (the licence is refused) is closed as a user does.
-    Private Shared Function ShownDrawingForm() As DrawingForm
-        If LoadCap.ClassPub.Aggiornamenti Is Nothing Then
-            LoadCap.ClassPub.Aggiornamenti = New LoadCap.Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
-            Dormeto.Translation.ClassTranslate.Translate().init(LoadCap.ClassPub.Aggiornamenti.ProductID, Application.StartupPath & StringTable.erp(34215), StringTable.erp(33355), True)
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, "EN", LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
-            ProjectState.SetConversione()
-        End If
-        If Not LoadCap.My.MyProject.Forms.MDIForm1.Visible Then
-            Dim okPress As New Timer() With {.Interval = 200}
-            AddHandler okPress.Tick, Sub()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                             If f.Modal AndAlso f.Text = LoadCap.My.MyProject.Application.Info.Title Then f.Close()
-                                         Next
-                                     End Sub
-            okPress.Start()
-            LoadCap.My.MyProject.Forms.MDIForm1.Show()
-            okPress.Stop()
-        End If
-        Application.DoEvents()
-        Return LoadCap.My.MyProject.Forms.DrawingForm
-    End Function
-
     ' The started program with two layers under a ground line at 0, 2 and 3 long (drawing units).
     Private Shared Function TwoLayers() As DrawingForm
         Dim board As DrawingForm = ShownDrawingForm()

@@ -4,30 +4,10 @@ Imports Xunit
 
 Public Class ProjectFileTests
 
-    ' The drawing board's Load builds the drawing engine, the docked panes and the snapshot list,
-    ' which New, the guided project and Open use.
+    ' The drawing board's Load (in the started program) builds the drawing engine, the docked panes and the snapshot
+    ' list, which New, the guided project and Open use.
     Private Shared Sub DrawingBoard()
-        If LoadCap.ClassPub.Aggiornamenti Is Nothing Then
-            ' What Sub Main sets up before it runs the main window.
-            LoadCap.ClassPub.Aggiornamenti = New LoadCap.Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
-            Dormeto.Translation.ClassTranslate.Translate().init(LoadCap.ClassPub.Aggiornamenti.ProductID, Application.StartupPath & StringTable.erp(34215), StringTable.erp(33355), True)
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, "EN", LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
-            ProjectState.SetConversione()
-        End If
-        ' As Application.Run does: the main window's Load opens the drawing board. Load ends with
-        ' the activation box (the licence is refused); the timer presses OK on it as a user does.
-        If Not LoadCap.My.MyProject.Forms.MDIForm1.Visible Then
-            Dim okPress As New Timer() With {.Interval = 200}
-            AddHandler okPress.Tick, Sub()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                             If f.Modal AndAlso f.Text = LoadCap.My.MyProject.Application.Info.Title Then f.Close()
-                                         Next
-                                     End Sub
-            okPress.Start()
-            LoadCap.My.MyProject.Forms.MDIForm1.Show()
-            okPress.Stop()
-        End If
+        StartedProgram.ShownDrawingForm()
         LoadCap.My.MyProject.Forms.DrawingForm.InizializzaMatrici()
     End Sub
 

@@ -24,13 +24,7 @@ Public Class RibbonCommandTests
     ' The started program as Sub Main runs it: the main window, whose Load wires the ribbon to the dispatcher and
     ' opens the drawing board, then the guided project's defaults (three layers, a 1 x 1 m footing).
     Private Shared Function MainWindow() As MDIForm1
-        If LoadCap.ClassPub.Aggiornamenti Is Nothing Then
-            LoadCap.ClassPub.Aggiornamenti = New LoadCap.Class_Aggiornamenti_SenzaClickOnce(StringTable.erp(40224), StringTable.erp(40400), 13)
-            Dormeto.Translation.ClassTranslate.Translate().init(LoadCap.ClassPub.Aggiornamenti.ProductID, Application.StartupPath & StringTable.erp(34215), StringTable.erp(33355), True)
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP = New DormetoLicenseWP.Class_WPActivation()
-            LoadCap.ClassRegistrazione.LicenzaGPA_WP.Init(LoadCap.ClassPub.Aggiornamenti.ProductID, "EN", LoadCap.ClassRegistrazione.URLPATH, StringTable.erp(48788))
-            ProjectState.SetConversione()
-        End If
+        StartedProgram.SetUpAsMain()
         If Closer Is Nothing Then
             Closer = New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler Closer.Tick, AddressOf CloseModals
