@@ -303,65 +303,22 @@ Namespace C1.Win.FlexGrid
         End Property
     End Class
 
-    Public Class RowCollection
-        Private ReadOnly _grid As C1FlexGrid
-        Friend ReadOnly List As New List(Of Row)
+    ''' <summary>What rows and columns share: their count, the fixed ones at the start and the default size.</summary>
+    Public MustInherit Class RowColCollection(Of T)
+        Protected ReadOnly Grid As C1FlexGrid
+        Friend ReadOnly List As New List(Of T)
         Private _fixed As Integer = 1
-        Private _defaultSize As Integer = 19
+        Private _defaultSize As Integer
 
-        Friend Sub New(grid As C1FlexGrid)
-            _grid = grid
+        Friend Sub New(grid As C1FlexGrid, defaultSize As Integer)
+            Me.Grid = grid
+            _defaultSize = defaultSize
         End Sub
 
-        Public Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-            Set(value As Integer)
-                If value < 0 Then Throw New ArgumentOutOfRangeException(NameOf(Count))
-                If value < List.Count Then List.RemoveRange(value, List.Count - value)
-                Do While List.Count < value
-                    List.Add(New Row(_grid))
-                Loop
-                _grid.CountsChanged()
-            End Set
-        End Property
+        Protected MustOverride Function NewItem() As T
 
-        Public Property Fixed As Integer
-            Get
-                Return _fixed
-            End Get
-            Set(value As Integer)
-                _fixed = Math.Max(0, value)
-                If List.Count < _fixed Then Count = _fixed Else _grid.CountsChanged()
-            End Set
-        End Property
-
-        Public Property DefaultSize As Integer
-            Get
-                Return _defaultSize
-            End Get
-            Set(value As Integer)
-                _defaultSize = value
-                _grid.LayoutChanged()
-            End Set
-        End Property
-
-        Default Public ReadOnly Property Item(index As Integer) As Row
-            Get
-                Return List(index)
-            End Get
-        End Property
-    End Class
-
-    Public Class ColumnCollection
-        Private ReadOnly _grid As C1FlexGrid
-        Friend ReadOnly List As New List(Of Column)
-        Private _fixed As Integer = 1
-        Private _defaultSize As Integer = 75
-
-        Friend Sub New(grid As C1FlexGrid)
-            _grid = grid
+        ''' <summary>Called after the items from index on were removed.</summary>
+        Protected Overridable Sub Dropped(index As Integer)
         End Sub
 
         Public Property Count As Integer
@@ -372,12 +329,12 @@ Namespace C1.Win.FlexGrid
                 If value < 0 Then Throw New ArgumentOutOfRangeException(NameOf(Count))
                 If value < List.Count Then
                     List.RemoveRange(value, List.Count - value)
-                    _grid.DropCellsFrom(value)
+                    Dropped(value)
                 End If
                 Do While List.Count < value
-                    List.Add(New Column(_grid))
+                    List.Add(NewItem())
                 Loop
-                _grid.CountsChanged()
+                Grid.CountsChanged()
             End Set
         End Property
 
@@ -387,25 +344,53 @@ Namespace C1.Win.FlexGrid
             End Get
             Set(value As Integer)
                 _fixed = Math.Max(0, value)
-                If List.Count < _fixed Then Count = _fixed Else _grid.CountsChanged()
+                If List.Count < _fixed Then Count = _fixed Else Grid.CountsChanged()
             End Set
         End Property
 
-        Friend Property DefaultSize As Integer
+        Public Property DefaultSize As Integer
             Get
                 Return _defaultSize
             End Get
             Set(value As Integer)
                 _defaultSize = value
-                _grid.LayoutChanged()
+                Grid.LayoutChanged()
             End Set
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As Column
+        Default Public ReadOnly Property Item(index As Integer) As T
             Get
                 Return List(index)
             End Get
         End Property
+    End Class
+
+    Public Class RowCollection
+        Inherits RowColCollection(Of Row)
+
+        Friend Sub New(grid As C1FlexGrid)
+            MyBase.New(grid, 19)
+        End Sub
+
+        Protected Overrides Function NewItem() As Row
+            Return New Row(Grid)
+        End Function
+    End Class
+
+    Public Class ColumnCollection
+        Inherits RowColCollection(Of Column)
+
+        Friend Sub New(grid As C1FlexGrid)
+            MyBase.New(grid, 75)
+        End Sub
+
+        Protected Overrides Function NewItem() As Column
+            Return New Column(Grid)
+        End Function
+
+        Protected Overrides Sub Dropped(index As Integer)
+            Grid.DropCellsFrom(index)
+        End Sub
     End Class
 
     Friend Class GridCell
