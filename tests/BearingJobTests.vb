@@ -89,6 +89,17 @@ Public Class BearingJobTests
         Check(6, 456.66, 250) ' Meyerhof-Hanna
     End Sub
 
+    ' The units the program starts with (technical, unitutente 1): the form shows the load in kgf and the pressure in
+    ' kg/cm² and stores them back in kN and kPa, so the results are those of SI.
+    <Fact>
+    Public Sub TechnicalUnitsGiveTheSiResults()
+        SetUpSand()
+        ProjectState.UserUnit = ProjectState.UnitUserE.S_TECNICO
+        Calculate()
+        Near(1000, ProjectState.Layers(1).Parameters.Length)
+        Check(2, 630.28, 250)
+    End Sub
+
     <Fact>
     Public Sub UndrainedClayGivesTheCuBasedResult()
         SetUpSand(0, 0, 50)
@@ -180,6 +191,9 @@ Public Class BearingJobTests
         Near(18 * nq + 0.5 * 18 * 1 * 15.7 * 0.9, values(1))
         Near(630.28, values(2))
         Near(700.93, values(3))
+        ' Hansen with no project load (only the guided project sets one): the combination's value for B = L = 2
+        FoundationAnalysis.CaricolimiteV(0S, values, 2, 1, 0S, False)
+        Near(760.61, values(2))
         ' the project's own width is put back
         Assert.Equal(2.0F, FoundationAnalysis.Project.B)
     End Sub

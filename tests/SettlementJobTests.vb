@@ -71,6 +71,25 @@ Public Class SettlementJobTests
         End Using
     End Sub
 
+    ' The pressure box follows the chosen combination: only those of type 1 are listed ("NV<n>; name; P= …").
+    <Fact>
+    Public Sub PressureOfTheChosenCombination()
+        Project(1, New Single() {10, 18, 0})
+        ReDim ProjectState.Layers(3)
+        For i As Integer = 1 To 3
+            ProjectState.Layers(i).Parameters.Kh = If(i = 1, 0S, 1S)
+            ProjectState.Layers(i).Parameters.Ratio = 100 * i
+        Next
+        ProjectState.Foundation.Count = 0
+        Using f As New SettlementForm()
+            f.Show()
+            Assert.Equal(200.0F, AppUtilities.ValR(f.PressureTextBox.Text))
+            f.CombinationComboBox.SelectedIndex = 1
+            Assert.Equal(300.0F, AppUtilities.ValR(f.PressureTextBox.Text))
+            f.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub OedometricSettlementOfTwoClayLayersAtTheCentre()
         ' Clay 2 m (γ 18, M 5000) over clay 4 m (γ 19, M 8000); footing base at D = 1, q = 150.

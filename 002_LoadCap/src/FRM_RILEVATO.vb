@@ -46,10 +46,10 @@ Partial Public Class FRM_RILEVATO
             MessageBox.Show(messa, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End If
-        Dim pp, iX, iY, iZ As Single
+        Dim area, pp, iX, iY, iZ As Single
         ' This must follow Salvadati so the self-weight is computed from the values just stored.
-        ' The result text reads all four values after the call.
-        PileCalculator.RilevatoPesoProprio(pp, iX, iY, iZ)
+        ' The section has no Y component, so iY stays 0.
+        PileCalculator.RilevatoPesoProprio(area, pp, iX, iZ)
         Dim st As String = String.Concat(HelpModule.LookupTranslation(1188, "Peso proprio") & ": ", pp.ToString("F2"), " [N] " & "(" & HelpModule.LookupTranslation(1185, "sull'ascissa X") & ": ", iX.ToString("F2"), " [N], " & HelpModule.LookupTranslation(1186, "Ascissa Y") & ": " & iY.ToString("F2"), " [N], " & HelpModule.LookupTranslation(1187, "sull'ascissa Z") & ": ", iZ.ToString("F2"), "  [N])")
 
         Me.ResultLabel.Visible = True

@@ -3,7 +3,7 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
     Private Sub CmbCombinazione_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CombinationComboBox.SelectedIndexChanged
         On Error Resume Next
         Dim i As Short
-        i = Val(Mid$(CombinationComboBox.Text, 4, 6))
+        i = Val(Mid$(CombinationComboBox.Text, 3, 6))
         If i <= UBound(ProjectState.Layers) Then
             PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
         End If
@@ -46,7 +46,7 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
                 ' 3 items a stored 3 becomes 0.
                 If ProjectState.Foundation.Count <= 0 Or ProjectState.Foundation.Count >= .Items.Count Then ProjectState.Foundation.Count = 0
                 .SelectedIndex = ProjectState.Foundation.Count
-                i = Val(Mid$(.Text, 4, 6))
+                i = Val(Mid$(.Text, 3, 6))
                 If i <= UBound(ProjectState.Layers) Then
                     PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                 End If

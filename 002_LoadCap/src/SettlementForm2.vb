@@ -49,7 +49,7 @@ Friend Class SettlementForm2
 
         Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
         Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        Me.LuceNorm = AppUtilities.ValR(Me.AngleTextBox.Text)
+        Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
         ProjectState.Foundation.Shear = ProjectState.Foundation.Load + Me.LuceDist * Math.Cos(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         ProjectState.Foundation.Stress = ProjectState.Foundation.Moment + Me.LuceDist * Math.Sin(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
@@ -73,7 +73,7 @@ Friend Class SettlementForm2
             Case CommandCalcola, CommandMenuaScelta, CommandMenuaDistanza
                 Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
                 Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                Me.LuceNorm = AppUtilities.ValR(Me.AngleTextBox.Text)
+                Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
                 ' The point is the centre plus the distance along the angle. Load and Moment hold
                 ' the centre set by the last CalcoloCedimentoXY. With centre (3, 1), distance 2
                 ' and angle 90, Shear = 3 + 2 * 0 = 3 and Stress = 1 + 2 * 1 = 3.
@@ -259,7 +259,7 @@ ResumeErrore:
                 ' the first entry.
                 If ProjectState.Foundation.Count <= 0 Or ProjectState.Foundation.Count >= Me.CombinationCombo.Items.Count Then ProjectState.Foundation.Count = 0
                 Me.CombinationCombo.SelectedIndex = ProjectState.Foundation.Count
-                n = CShort(Val(Mid(Me.CombinationCombo.Text, 4, 6)))
+                n = CShort(Val(Mid(Me.CombinationCombo.Text, 2, 6)))
                 Me.PressureTextBox.Text = ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
             End If
         End With
@@ -858,7 +858,7 @@ errore:
     End Sub
 
     Private Sub ControlComboCombinazioni_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CombinationCombo.SelectedIndexChanged
-        Dim n As Integer = CInt(Val(Mid(Me.CombinationCombo.Text, 4, 6)))
+        Dim n As Integer = CInt(Val(Mid(Me.CombinationCombo.Text, 2, 6)))
         ' The guard keeps an index read from the text within Layers.
         If n <= UBound(ProjectState.Layers) Then Me.PressureTextBox.Text = CStr(Math.Round(ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 3))
     End Sub
@@ -866,7 +866,7 @@ errore:
     Private Sub RicalcolaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecalculateMenuItem.Click
         Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
         Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        Me.LuceNorm = AppUtilities.ValR(Me.AngleTextBox.Text)
+        Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
         ProjectState.Foundation.Shear = ProjectState.Foundation.Load + Me.LuceDist * Math.Cos(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         ProjectState.Foundation.Stress = ProjectState.Foundation.Moment + Me.LuceDist * Math.Sin(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)

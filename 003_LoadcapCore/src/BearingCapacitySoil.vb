@@ -544,8 +544,8 @@ ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single
                 '
                 If Alf = 0 Then
                     ' Example with Alf = 0 and z5/V = 0.2: ig = 0.86^5 = 0.470. A non-positive ig
-                    ' is then replaced by 1.
-                    ig = (1 - 0.7 * z5 / (SNV + (Bridotta * Lridotta * Coes * CoefRid) / Math.Tan(FiRad))) ^ 5
+                    ' is then replaced by 1; with no load at all (V = 0) ig is 1, as in the branch below.
+                    If Vtot <> 0 Then ig = (1 - 0.7 * z5 / (SNV + (Bridotta * Lridotta * Coes * CoefRid) / Math.Tan(FiRad))) ^ 5 Else ig = 1
                 Else
                     If SNV + (lar2 * Lung * Coes * CoefRid) / Math.Tan(FiRad) <> 0 Then
                         ig = (1 - (0.7 - Alf / 450) * z5 / (SNV + (Bridotta * Lridotta * Coes * CoefRid) / Math.Tan(FiRad))) ^ 5
