@@ -128,6 +128,21 @@ Public Class DrawingJobTests
         Assert.Equal({"2", "0,0", "10,0.5"}, lines.Skip(prof + 1).Take(3).ToArray())
     End Sub
 
+    ' Delete text (276) finds the text under the click: a text stands on its Y, its box Load wide and Weight high; the
+    ' redraw keeps the box where it is.
+    <Fact>
+    Public Sub AClickOnATextFindsIt()
+        Dim f As DrawingForm = ShownDrawingForm()
+        ReDim ProjectState.Profiles(1)
+        With ProjectState.Profiles(1)
+            .dec = "Note" : .X = 2 : .Y = -1 : .Load = 1 : .Weight = 0.3F : .Angle = 0.25F : .Unit = "Arial" : .Index = Color.Black.ToArgb
+        End With
+        f.Canvas_Paint_Refresh()
+        f.Canvas_Paint_Refresh()
+        Assert.Equal(1, f.FindText(2.5, -0.85))
+        Assert.Equal(0, f.FindText(2.5, -1.1))
+    End Sub
+
     <Fact>
     Public Sub ThreeDTogglesTheViewOnDoubleClick()
         Dim f As DrawingForm = ShownDrawingForm()

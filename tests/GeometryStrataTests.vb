@@ -111,6 +111,20 @@ Public Class GeometryStrataTests
         Assert.Equal({28.0F, 28.0F}, {SoilData.Layer(1).FrictionAngle, SoilData.Layer(2).FrictionAngle})
     End Sub
 
+    ' Assign soil (283): a click on a layer points the soil pane at that layer; its combo holds every layer number, with
+    ' no soil in the database here.
+    <Fact>
+    Public Sub AssignSoilPointsThePaneAtTheClickedLayer()
+        Dim board As DrawingForm = TwoLayers()
+        BoxCloser.Start()
+        board.IntroduciStrato(-0.5F)
+        BoxCloser.Stop()
+        Dim pane As TerrainListControl = CType(GetType(DrawingForm).GetField("TerrainList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(board), TerrainListControl)
+        pane.LoadDati()
+        pane.CurrentIndex = board.StratoCerca(-4.0F)
+        Assert.Equal("3", pane.IndexComboBox.Text)
+    End Sub
+
     <Fact>
     Public Sub LayerDetailsKeepTheirReferenceValues()
         TwoLayers()

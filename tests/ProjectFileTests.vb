@@ -134,6 +134,7 @@ Public Class ProjectFileTests
         Assert.Equal(0.0F, FoundationAnalysis.Project.B)
         Assert.Equal(0.0F, FoundationAnalysis.Project.l)
         Assert.Equal(0.0F, FoundationAnalysis.Project.D)
+        Assert.Equal("", FoundationAnalysis.Project.ProjectName)
     End Sub
 
     <Fact>

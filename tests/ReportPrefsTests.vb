@@ -106,8 +106,11 @@ Public Class ReportPrefsTests
     Public Sub PersonalDataEnteredReachTheHeader()
         TwoLayerProject()
         OptionsLoader.Layout.nmtt1 = ""
+        GraphPrintSettings.PrintLabel10 = "Studio Rossi"
         Using form As New PersonalDataForm()
-            form.LoadDati()
+            form.Show()
+            ' the form's Load shows the stored data
+            Assert.Equal("Studio Rossi", form.InputField01.Text)
             form.InputField01.Text = "Studio Geologico Rossi"
             form.Salva()
         End Using

@@ -53,9 +53,8 @@ Module ChartHelpers
     ''' Copies the chart, as drawn on screen, to the clipboard as a picture.
     ''' </summary>
     Public Sub ChartCopy(ByVal chart As FlexChart)
-        Using immagine As Bitmap = ChartImage(chart)
-            Clipboard.SetImage(immagine)
-        End Using
+        ' The clipboard keeps the picture, so it is not disposed here.
+        Clipboard.SetImage(ChartImage(chart))
     End Sub
 
     ''' <summary>

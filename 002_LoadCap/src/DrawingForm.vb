@@ -133,6 +133,7 @@ Friend Class DrawingForm
             ReinforcementModule.ReinforcedInit()
             FoundationAnalysis.Project.D = 0
             FoundationAnalysis.Project.B = 0
+            FoundationAnalysis.Project.ProjectName = ""
             ConfigFile.Settings.bst = 0.4
             FoundationAnalysis.Project.bxe = 1
             FoundationAnalysis.Project.bxp = 1
@@ -445,7 +446,7 @@ Friend Class DrawingForm
 
                 If .Weight <= 0 Then .Weight = Engine.TextHeight(ProjectState.Profiles(i).dec)
 
-                If vdx >= .X And vdx <= .X + .Load And vdy <= .Y And vdy >= .Y - .Weight Then FindText = i
+                If vdx >= .X And vdx <= .X + .Load And vdy >= .Y And vdy <= .Y + .Weight Then FindText = i
             End With
 
         Next
@@ -1088,7 +1089,7 @@ err_Open_Prova_Penetrometrica:
         saveFileDialog1.Filter = StringTable.erp(14351)
         saveFileDialog1.Title = HelpModule.LookupTranslation(484, "")
         saveFileDialog1.FileName = StringTable.erp(14534)
-        saveFileDialog1.ShowDialog()
+        If saveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         fileName = saveFileDialog1.FileName
         If fileName <> "" Then Salva_File_Slope(fileName)
@@ -1168,6 +1169,7 @@ err_Open_Prova_Penetrometrica:
                 WriteLine(1, SoilData.Layer(K).Cohesion)
                 WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
                 WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(SoilData.Layer(K).dkr)))
+                If SoilData.Layer(K).dla Is Nothing Then SoilData.Layer(K).dla = ""
                 WriteLine(1, SoilData.Layer(K).dla)
                 If SoilData.Layer(K).dlb Is Nothing Then SoilData.Layer(K).dlb = ""
                 WriteLine(1, SoilData.Layer(K).dlb)
@@ -1182,7 +1184,9 @@ err_Open_Prova_Penetrometrica:
                 WriteLine(1, SoilData.Layer(K).Cohesion)
                 WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
                 WriteLine(1, SoilData.Layer(K).dkr)
+                If SoilData.Layer(K).dla Is Nothing Then SoilData.Layer(K).dla = ""
                 WriteLine(1, SoilData.Layer(K).dla)
+                If SoilData.Layer(K).dlb Is Nothing Then SoilData.Layer(K).dlb = ""
                 WriteLine(1, SoilData.Layer(K).dlb)
 
             Next
@@ -2005,13 +2009,13 @@ exMisura:
 
     Friend Sub C1DockingTab1_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles DockingTab.Click
 
-        ' Only tabs 0, 1 and 5 reload their data on click; the others keep what they loaded last.
+        ' Only tabs 0, 1 and 4 reload their data on click; the others keep what they loaded last.
         Select Case DockingTab.SelectedIndex
             Case 0
                 ColorPairSettings.LoadDati()
             Case 1
                 BulbiCaricaDati()
-            Case 5
+            Case 4
                 ParameterChart.LoadDati()
         End Select
     End Sub

@@ -1952,6 +1952,7 @@ Partial Class MDIForm1
         'RibbonButtonPrintPreview2
         '
         Me.RibbonButtonPrintPreview2.Name = "RibbonButtonPrintPreview2"
+        Me.RibbonButtonPrintPreview2.Tag = "300" ' ReportBC
         Me.RibbonButtonPrintPreview2.Text = "Report"
         '
         'RibbonSeparatorLayout2

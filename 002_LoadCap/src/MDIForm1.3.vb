@@ -122,6 +122,8 @@ Partial Public Class MDIForm1
         AssegnaMapColor()
 
         AddRibbonHandler(Me.MainRibbon, AddressOf CommandBars_Excute)
+        ' The status bar's Report pane runs the report command, as the ribbon's Report item does.
+        AddHandler RibbonButtonPrintPreview2.Click, AddressOf CommandBars_Excute
 
 
         _currentFile = ClassTranslate.Translate.CurrentLanguage

@@ -149,7 +149,7 @@ Friend Class PersonalDataForm
 
         For intY = 1 To UBound(arFrmRes)
             arValori = Split(arFrmRes(intY), "|")
-            If (key = CShort(arValori(0))) Then
+            If (key = Val(arValori(0))) Then
                 LookupResource = arValori(numlingua)
                 Exit Function
             End If

@@ -829,9 +829,9 @@ Module SectionDrawer
         Dim k As Short, xEnd As Single, yEnd As Single
         For k = 1 To UBound(ProjectState.Profiles)
             With ProjectState.Profiles(k)
-                ' Each text box runs from (X, Y) to (X + Load, Y - Weight).
+                ' Each text box runs from (X, Y) to (X + Load, Y + Weight): the text stands on Y.
                 xEnd = .X + .Load
-                yEnd = .Y - .Weight
+                yEnd = .Y + .Weight
                 DrawingHelpers.Text_Rect(drawing, .dec, .X, .Y, xEnd, yEnd, .Angle, .Index, 0)
                 ProjectState.Profiles(k).Load = xEnd - .X
                 ProjectState.Profiles(k).Weight = yEnd - .Y

@@ -4,8 +4,8 @@ Partial Friend Class TerrainListControl
 
 
     ''' <summary>
-    ''' Slot 0 of ItemStore.tu is skipped; the combo gets one entry per slot, the list only soils
-    ''' with a name.
+    ''' Slot 0 of ItemStore.tu is skipped; the list gets the soils with a name. The combo holds the
+    ''' layer numbers, filled when a layer is chosen.
     ''' </summary>
     Public Sub LoadDati()
         TerrainList.Items.Clear()
@@ -16,7 +16,6 @@ Partial Friend Class TerrainListControl
             If Not ItemStore.tu(i).ty Is Nothing Then
                 TerrainList.Items.Add(ItemStore.tu(i).ty)
             End If
-            IndexComboBox.Items.Add(i.ToString)
 
         Next
     End Sub
@@ -32,6 +31,9 @@ Partial Friend Class TerrainListControl
         End Get
 
         Set(ByVal value As Integer)
+            For i As Integer = IndexComboBox.Items.Count + 1 To FoundationAnalysis.LayerCount
+                IndexComboBox.Items.Add(i.ToString)
+            Next
             Me.Indice = value
             IndexComboBox.SelectedIndex = Indice - 1
         End Set
