@@ -8,17 +8,7 @@ Imports Xunit
 Public Class DrawingJobTests
 
     ' Message boxes the code shows while a test runs are closed as they appear (a modal box would block), and their texts kept.
-    Private ReadOnly Boxes As New List(Of String)
-    Private WithEvents BoxCloser As New System.Windows.Forms.Timer With {.Interval = 100}
-
-    Private Sub BoxCloser_Tick(sender As Object, e As EventArgs) Handles BoxCloser.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType.Name.Contains("MessageBox") Then
-                Boxes.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                f.Close()
-            End If
-        Next
-    End Sub
+    Private ReadOnly BoxCloser As New MessageBoxCloser
 
     ' A two-layer site: level 0 is the ground line, levels 1 and 2 the layer bottoms, each from x = 0 to x = 10.
     Private Shared Sub TwoLayerSection()
@@ -116,7 +106,7 @@ Public Class DrawingJobTests
         GetType(DrawingForm).GetMethod("Salva_File_Slope", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {file})
         BoxCloser.Stop()
         ' The slope program's registry path is hidden, so the program is not found and the page offer is shown (and closed here).
-        Assert.Single(Boxes)
+        Assert.Single(BoxCloser.Boxes)
         Dim lines() As String = IO.File.ReadAllLines(file)
         ' After the layer marker: for each layer its point count and its points.
         Dim at As Integer = Array.LastIndexOf(lines, """" & StringTable.erp(9608) & """")

@@ -7,17 +7,7 @@ Imports Xunit
 Public Class GeometryStrataTests
 
     ' Message boxes the code shows while a test runs are closed as they appear (a modal box would block), and their texts kept.
-    Private ReadOnly Boxes As New List(Of String)
-    Private WithEvents BoxCloser As New System.Windows.Forms.Timer With {.Interval = 100}
-
-    Private Sub BoxCloser_Tick(sender As Object, e As EventArgs) Handles BoxCloser.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType.Name.Contains("MessageBox") Then
-                Boxes.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
-                f.Close()
-            End If
-        Next
-    End Sub
+    Private ReadOnly BoxCloser As New MessageBoxCloser
 
     ' The started program with two layers under a ground line at 0, 2 and 3 long (drawing units).
     Private Shared Function TwoLayers() As DrawingForm
@@ -56,7 +46,7 @@ Public Class GeometryStrataTests
         form.ButtonApply.PerformClick()
         form.Close()
         BoxCloser.Stop()
-        Assert.Empty(Boxes)
+        Assert.Empty(BoxCloser.Boxes)
         Assert.Equal(2.5F * Ddc, FoundationAnalysis.Project.B, 3)
         Assert.Equal(4.0F * Ddc, FoundationAnalysis.Project.l, 3)
         Assert.Equal(1.2F * Ddc, FoundationAnalysis.Project.D, 3)
@@ -86,7 +76,7 @@ Public Class GeometryStrataTests
         form.cmdApplica.PerformClick()
         form.Close()
         BoxCloser.Stop()
-        Assert.Empty(Boxes)
+        Assert.Empty(BoxCloser.Boxes)
         Assert.Equal({10.0, 2.0, 20.0, 2.0}, {FoundationAnalysis.Project.B, FoundationAnalysis.Project.bxr, FoundationAnalysis.Project.l, FoundationAnalysis.Project.bxs}.Select(Function(v) Math.Round(v / Ddc, 3)))
         With PileCalculator.CurrentSurvey
             Assert.Equal(30.0F, .FrictionAngle)
@@ -106,7 +96,7 @@ Public Class GeometryStrataTests
         Assert.Equal(28.0F, SoilData.Layer(2).FrictionAngle)
         board.DeleteStrato(-3.0F)
         BoxCloser.Stop()
-        Assert.Empty(Boxes)
+        Assert.Empty(BoxCloser.Boxes)
         Assert.Equal(2S, FoundationAnalysis.LayerCount)
         Assert.Equal({28.0F, 28.0F}, {SoilData.Layer(1).FrictionAngle, SoilData.Layer(2).FrictionAngle})
     End Sub

@@ -282,7 +282,7 @@ Public Class LoadcapCoreTests
     End Sub
 
     ' Steinbrenner's corner factor Is = F1 + (1 − 2ν)/(1 − ν)·F2 for m = L/B, n = H/B.
-    Private Shared Function Steinbrenner(m As Double, n As Double, nu As Double) As Double
+    Friend Shared Function Steinbrenner(m As Double, n As Double, nu As Double) As Double
         Dim f1 = (m * Math.Log((1 + Math.Sqrt(m * m + 1)) * Math.Sqrt(m * m + n * n) / (m * (1 + Math.Sqrt(m * m + n * n + 1)))) +
                   Math.Log((m + Math.Sqrt(m * m + 1)) * Math.Sqrt(1 + n * n) / (m + Math.Sqrt(m * m + n * n + 1)))) / Math.PI
         Dim f2 = n / (2 * Math.PI) * Math.Atan(m / (n * Math.Sqrt(m * m + n * n + 1)))

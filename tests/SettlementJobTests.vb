@@ -13,14 +13,6 @@ Public Class SettlementJobTests
         Return (2 * m * n * Math.Sqrt(c1) / (c1 + c2) * (c1 + 1) / c1 + Math.Atan2(2 * m * n * Math.Sqrt(c1), c1 - c2)) / (4 * Math.PI)
     End Function
 
-    ' Steinbrenner's corner factor Is = F1 + (1 − 2ν)/(1 − ν)·F2 for m = L/B, n = H/B.
-    Private Shared Function Steinbrenner(m As Double, n As Double, nu As Double) As Double
-        Dim f1 = (m * Math.Log((1 + Math.Sqrt(m * m + 1)) * Math.Sqrt(m * m + n * n) / (m * (1 + Math.Sqrt(m * m + n * n + 1)))) +
-                  Math.Log((m + Math.Sqrt(m * m + 1)) * Math.Sqrt(1 + n * n) / (m + Math.Sqrt(m * m + n * n + 1)))) / Math.PI
-        Dim f2 = n / (2 * Math.PI) * Math.Atan(m / (n * Math.Sqrt(m * m + n * n + 1)))
-        Return f1 + (1 - 2 * nu) / (1 - nu) * f2
-    End Function
-
     ' A square footing B = L = 2 m in SI units on the given layers (thickness, γ, oedometric modulus).
     Private Shared Sub Project(d As Single, ParamArray layers As Single()())
         ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits
@@ -61,8 +53,8 @@ Public Class SettlementJobTests
             ' s = q·B·(1 − ν²)/E·Is·IF·1000 mm; D = 1 so the net pressure is 150 − γ·D = 150 − 18 = 132;
             ' Fox's factor IF = 0.776 (table, D/B = 0.5, L = B, ν < 0.4). Centre: 4 corner rectangles 1 × 1, Is(1, 2H/B = 5);
             ' edge box: the whole 2 × 2, Is(1, H/B = 2.5).
-            Dim centre = 4 * 132 * 1 * 0.91 / 20000 * Steinbrenner(1, 5, 0.3) * 0.776 * 1000
-            Dim edge = 132 * 2 * 0.91 / 20000 * Steinbrenner(1, 2.5, 0.3) * 0.776 * 1000
+            Dim centre = 4 * 132 * 1 * 0.91 / 20000 * LoadcapCoreTests.Steinbrenner(1, 5, 0.3) * 0.776 * 1000
+            Dim edge = 132 * 2 * 0.91 / 20000 * LoadcapCoreTests.Steinbrenner(1, 2.5, 0.3) * 0.776 * 1000
             Near(centre, ProjectState.Foundation.Footing.Depth)
             Near(edge, ProjectState.Foundation.Footing.Eccentricity)
             Near(Math.Round(centre, 2), AppUtilities.ValR(f._resultLowerTextBox2.Text), 0.001)

@@ -30,3 +30,26 @@ Module StartedProgram
         Return LoadCap.My.MyProject.Forms.DrawingForm
     End Function
 End Module
+
+' Closes the message boxes the code shows while it runs (a modal box would block the test) and keeps their texts.
+Class MessageBoxCloser
+    Public ReadOnly Boxes As New List(Of String)
+    Private WithEvents Ticker As New Timer With {.Interval = 100}
+
+    Sub Start()
+        Ticker.Start()
+    End Sub
+
+    Sub [Stop]()
+        Ticker.Stop()
+    End Sub
+
+    Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType.Name.Contains("MessageBox") Then
+                Boxes.Add(f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)))
+                f.Close()
+            End If
+        Next
+    End Sub
+End Class
