@@ -741,6 +741,7 @@ ErrHandler:
             Threading.Thread.CurrentThread.CurrentCulture = oCulture
             ' Conversion factors must exist before the main form runs, since Init divides by them.
             SetConversione()
+            AddHandler Application.ThreadException, AddressOf LoadCap.ClassPub.ErrorHandler
             Application.Run(My.Forms.MDIForm1)
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -72,7 +72,13 @@ Namespace VectorDraw.Professional.Control
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             If mPanFrom.HasValue Then mPanFrom = Nothing : ActiveDocument.Panning = False
             Track(e)
-            MyBase.OnMouseUp(e)
+            ' Windows gives the mouse back once its button is up, even when a handler throws; Mono keeps it for the
+            ' control unless it is released here.
+            Try
+                MyBase.OnMouseUp(e)
+            Finally
+                Capture = False
+            End Try
         End Sub
     End Class
 
@@ -111,11 +117,12 @@ Namespace VectorDraw.Professional.ActionUtilities
             mDocument.Panning = False
         End Sub
 
-        ''' <summary>Places a picture on the clipboard at pt, one picture pixel per screen pixel.</summary>
+        ''' <summary>Places the picture the clipboard hands back at pt, one picture pixel per screen pixel.</summary>
         Public Sub CmdClipPaste(pt As gPoint)
-            If Not Clipboard.ContainsImage() Then Return
+            Dim picture As Image = Clipboard.GetImage()
+            If picture Is Nothing Then Return
             Dim def As New vdImageDef(mDocument)
-            def.Image.SelectImage(New Bitmap(Clipboard.GetImage()))
+            def.Image.SelectImage(New Bitmap(picture))
             mDocument.Images.Add(def)
             Dim img As New vdImage With {.ImageDefinition = def, .InsertionPoint = New gPoint(pt.x, pt.y, pt.z)}
             img.SetUnRegisterDocument(mDocument)
