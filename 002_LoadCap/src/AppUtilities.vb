@@ -306,7 +306,7 @@ err:
 
         End With
 
-        TooltipCap.Dispose()
+        AddHandler Control.Disposed, Sub(s, e) TooltipCap.Dispose()
 
     End Sub
     Public Function ColorIntegerToColor(ByVal colorValue As Integer) As Color
