@@ -105,7 +105,7 @@ Partial Friend Class CedimentDiffForm
 
             CF = MeshGeometry.CurrentState.Impronte(i).Porosity - W0
 
-            If MeshGeometry.CurrentState.Impronte(S).Flag = 1 Then
+            If MeshGeometry.CurrentState.Impronte(i).Flag = 1 Then
                 D = L  'Se inserito il carico totalmente distribuito
             End If
 
@@ -190,7 +190,7 @@ Partial Friend Class CedimentDiffForm
             For Pz = 1 To UBound(MeshGeometry.CurrentState.Aree)
                 If Xsin < MeshGeometry.CurrentState.Aree(Pz).UnitWeight + MeshGeometry.CurrentState.Aree(Pz).FrictionAngle And Xsin > MeshGeometry.CurrentState.Aree(Pz).UnitWeight And Z0 > MeshGeometry.CurrentState.Aree(Pz).SaturatedUnitWeight And Z0 < MeshGeometry.CurrentState.Aree(Pz).SaturatedUnitWeight + MeshGeometry.CurrentState.Aree(Pz).Depth Then Exit For
             Next Pz
-            If Pz = 0 Then
+            If Pz > UBound(MeshGeometry.CurrentState.Aree) Then
                 MessageBox.Show(HelpModule.LookupTranslation(1193, StringTable.GetString(35019)), StringTable.GetString(34828), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -253,8 +253,8 @@ Partial Friend Class CedimentDiffForm
         Dim n As Short, j As Short
         Dim KAree As Object
 
-        ' The list ends at the first blank name. If no name cell is blank, j stays 0 and only slot
-        ' 0 is kept.
+        ' The list ends at the first blank name. If no name cell is blank, every row is kept.
+        j = AreeGrid.Rows.Count - 1
         For n = 1 To AreeGrid.Rows.Count - 1
             If Len(Trim(AreeGrid(n, 1))) = 0 Then
                 j = n - 1
