@@ -74,9 +74,9 @@ Partial Friend Class CedimentDiffForm
         Dim xmax As Object = -10000
         Dim ymax As Object = -10000
 
-        ' From here on, any failing statement is skipped and execution continues with the next
-        ' one.
-        On Error Resume Next
+        ' From here on, any failing statement stops the analysis and its error is shown to the
+        ' user.
+        On Error GoTo ErrAnalisi
 
         Application.DoEvents()
 
@@ -193,6 +193,9 @@ Partial Friend Class CedimentDiffForm
         ComputeProgressBar2.Value = 100
 
         Me.Redraw()
+        Exit Sub
+ErrAnalisi:
+        MessageBox.Show(Err.Description)
     End Sub
 
     Private Function Cedimento_3d(ByVal X As Single, ByVal Y As Single) As Object
@@ -283,8 +286,11 @@ Partial Friend Class CedimentDiffForm
         ' FileGet reads the whole state record in binary. The file layout must match what
         ' Command15 writes with FilePut from the same structure. File number 1 is fixed, so no
         ' other file may be open on it at the same time.
-        FileGet(1, MeshGeometry.CurrentState)
-        FileClose(1)
+        Try
+            FileGet(1, MeshGeometry.CurrentState)
+        Finally
+            FileClose(1)
+        End Try
 
         fd = Nothing
 
@@ -298,6 +304,7 @@ Partial Friend Class CedimentDiffForm
         Dim fd As New OpenFileDialog()
 
         fd.Filter = StringTable.GetString(45031)
+        fd.CheckFileExists = False
 
         If fd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
