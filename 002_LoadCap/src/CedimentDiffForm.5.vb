@@ -147,12 +147,10 @@ Partial Friend Class CedimentDiffForm
         Dim i, j As Integer
         Dim k As Integer
         Dim bCarica As Boolean = False
-        ' ShowDialog's result is not checked. Only the file's existence decides whether anything
-        ' is read.
+        ' Nothing is read when the dialog is cancelled or the chosen file does not exist.
         With Me._openFileDialog
             .Filter = erp(56434)
-            .ShowDialog()
-            If System.IO.File.Exists(.FileName) = True Then
+            If .ShowDialog() = DialogResult.OK AndAlso System.IO.File.Exists(.FileName) = True Then
                 bCarica = True
                 ' File number 1 is fixed, so it must be closed before another FileOpen(1) can use
                 ' it.
@@ -162,6 +160,7 @@ Partial Friend Class CedimentDiffForm
                     ' Any line that contains either marker is skipped entirely and adds no row.
                     If Not (StrRiga.Contains(erp(56424)) Or StrRiga.Contains(erp(56430))) Then
                         zArea = Split(StrRiga, erp(56428))
+                        If UBound(zArea) < 3 Then Continue Do
 
                         ' Slot 0 stays empty, so parsed row i lines up with grid row i.
                         i = UBound(AreaDaQuota, 1) + 1
@@ -184,6 +183,7 @@ Partial Friend Class CedimentDiffForm
             End If
         End With
 
+        If Not bCarica Then Return False
 
         j = 0
         Select Case indiceGriglia
@@ -316,7 +316,7 @@ Partial Friend Class CedimentDiffForm
     Private Sub FGAREE_CellButtonClick(ByVal sender As Object, ByVal e As C1.Win.FlexGrid.RowColEventArgs) Handles AreeGrid.CellButtonClick
         ' Only column 4 opens the colour dialog.
         If e.Col = 4 Then
-            _colorDialog.ShowDialog()
+            If _colorDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             AreeGrid.Row = AreeGrid.RowSel
 
             ' Black is never applied, so picking black keeps the cell's current colour.
@@ -549,8 +549,7 @@ Partial Friend Class CedimentDiffForm
     End Sub
 
     Private Sub Label15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewLabel.Click
-        ImportaFileTXT(1)
-        SalvaAreeImpronte()
+        If ImportaFileTXT(1) Then SalvaAreeImpronte()
     End Sub
 
     Private Sub LabelImportaStratigrafiche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportStratigraficheLabel.Click
@@ -586,7 +585,7 @@ Partial Friend Class CedimentDiffForm
 
     Private Sub PictureBoxColMesh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MeshPictureBox2.Click
         On Error Resume Next
-        _colorDialog.ShowDialog()
+        If _colorDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         Me.MeshPictureBox2.BackColor = _colorDialog.Color
 
         If _colorDialog.Color = Nothing Then Exit Sub
@@ -596,7 +595,7 @@ Partial Friend Class CedimentDiffForm
 
     Private Sub PictureBoxColCurve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CurvePictureBox2.Click
         On Error Resume Next
-        _colorDialog.ShowDialog()
+        If _colorDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         Me.CurvePictureBox2.BackColor = _colorDialog.Color
         SalvaImpostazioni()
         Redraw()
@@ -608,7 +607,7 @@ Partial Friend Class CedimentDiffForm
 
     Private Sub FGIMPRONTE_CellButtonClick_1(ByVal sender As Object, ByVal e As C1.Win.FlexGrid.RowColEventArgs) Handles ImpronteGrid.CellButtonClick
         If e.Col = 4 Then
-            _colorDialog.ShowDialog()
+            If _colorDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             ImpronteGrid.Row = ImpronteGrid.RowSel
             If _colorDialog.Color <> Color.Black Then Flex_Set_RetinoColore(ImpronteGrid, e.Row, 4, _colorDialog.Color, "")
         End If
