@@ -218,7 +218,8 @@ Partial Friend Class CedimentDiffForm
             Dim r As Integer
             ' Rows above the first empty cell in column 1 count as pasted; if row 1 is empty, c
             ' stays 0 and no row is recoloured.
-            For r = 1 To hh.Rows.Count
+            c = hh.Rows.Count - 1
+            For r = 1 To hh.Rows.Count - 1
                 If hh.Item(r, 1) Is Nothing OrElse hh.Item(r, 1).ToString.Length = 0 Then
                     c = r - 1
                     Exit For
