@@ -219,6 +219,7 @@ Public NotInheritable Class ClassPub
        bmpSource.Dispose()
 
        bmpSource = CType(bmpDest.Clone, Bitmap)
+       bmpDest.Dispose()
 
    End Sub
 
@@ -231,11 +232,13 @@ Public NotInheritable Class ClassPub
        ' 166.5, stored as 166. A zero width or height makes the Bitmap constructor raise.
        Dim newWidth As Integer = img.Width * ZoomValue / 100
        Dim newHeigth As Integer = img.Height * ZoomValue / 100
-       Dim Zoomed As New Bitmap(img, newWidth, newHeigth)
-       Dim g As Graphics = Graphics.FromImage(Zoomed)
-       g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+       Dim Zoomed As New Bitmap(newWidth, newHeigth)
+       Using g As Graphics = Graphics.FromImage(Zoomed)
+           g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+           g.DrawImage(img, 0, 0, newWidth, newHeigth)
+       End Using
 
-       Return CType(Zoomed.Clone, Bitmap)
+       Return Zoomed
    End Function
 
    ''' <summary>
@@ -446,8 +449,7 @@ Public NotInheritable Class ClassPub
        End If
 
        Try
-           Dim mailClient = New SmtpClient()
-           Dim message = New MailMessage()
+           Using mailClient = New SmtpClient(), message = New MailMessage()
            mailClient.Credentials = New Net.NetworkCredential(
                strMailInfoUsrn,
                strMailInfoPssw)
@@ -459,7 +461,6 @@ Public NotInheritable Class ClassPub
            ' 60000 ms, so Send can block the calling thread for up to 60 seconds. Any failure
            ' returns False without detail.
            mailClient.Timeout = 60000
-           message = New MailMessage()
            message.From = New MailAddress(mailFrom)
            message.To.Add(mailTo)
 
@@ -474,6 +475,7 @@ Public NotInheritable Class ClassPub
            End If
 
            mailClient.Send(message)
+           End Using
 
            Return True
        Catch
