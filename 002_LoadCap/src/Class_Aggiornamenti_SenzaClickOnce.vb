@@ -93,7 +93,7 @@ Public Class Class_Aggiornamenti_SenzaClickOnce
         availableUpdate = New Dictionary(Of Integer, String)
 
         Select Case Me.UpdateTypeCode
-            Case "LoadCapADV_PRO"
+            Case "LOADCAPADV_PRO"
                 availableUpdate.Add(1, "La nuova version e' disponibile")
                 availableUpdate.Add(2, "Licenza scaduta non e' possibile procedere con l'aggiornamento")
                 availableUpdate.Add(3, "L'aggiornamento non è disponibile!")
@@ -115,7 +115,7 @@ Public Class Class_Aggiornamenti_SenzaClickOnce
                 availableUpdate.Add(19, "L'aggiornamento comporterà l'installazione di una nuova release del programma.")
                 availableUpdate.Add(20, "Impossibile determinare il tipo di aggiornamento. Controllare di aver installato l'ultima versione di UpdateDormeto.")
                 availableUpdate.Add(21, "Nuova versione non disponibile")
-            Case "LoadCapGwt_PRO"
+            Case "LOADCAPGWT_PRO"
                 availableUpdate.Add(1, "New version available.")
                 availableUpdate.Add(2, "Your license is expired.")
                 availableUpdate.Add(3, "Update not available.")
@@ -296,7 +296,7 @@ Public Class Class_Aggiornamenti_SenzaClickOnce
                 Exit Sub
             End Try
 
-            update = update & availableUpdate(5) & "Attendere qualche minuto al termine dell'installazione avvierà automaticamente il programma." & availableUpdate(17)
+            update = update & availableUpdate(6) & "Attendere qualche minuto al termine dell'installazione avvierà automaticamente il programma." & availableUpdate(17)
             If MessageBox.Show(update, GetProductName(), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 If DisattivaLicenza() Then
                     AggiornamentoClassico()
@@ -355,14 +355,14 @@ Public Class Class_Aggiornamenti_SenzaClickOnce
     End Function
     Private Sub StartUpdate(ByVal myupdate As String)
         Dim type As Integer
-        If UpdateTypeCode = "LoadCapADV_PRO" Then
+        If UpdateTypeCode = "LOADCAPADV_PRO" Then
             type = 1
         Else
             type = 2
         End If
         Dim cmd As String = Application.StartupPath & "\UpdateDormeto.exe"
         If System.IO.File.Exists(cmd) Then
-            Dim args As String = Application.ExecutablePath & """ """ & myupdate & """ """ & type.ToString
+            Dim args As String = """" & Application.ExecutablePath & """ """ & myupdate & """ """ & type.ToString & """"
 
             Dim ps As ProcessStartInfo = New ProcessStartInfo(cmd, args)
             ps.UseShellExecute = True
