@@ -24,7 +24,7 @@ Public Class Class_Math
             ArcCos = 0
         ElseIf Math.Round(x, 8) = -1 Then
             ' Il coseno e` -1 per 180 gradi
-            ArcCos = Math.PI
+            ArcCos = 180
         Else
             ArcCos = Math.Atan(-x / Math.Sqrt(-x * x + 1)) + 2 * Math.Atan(1)
 
