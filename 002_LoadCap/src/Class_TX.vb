@@ -303,6 +303,7 @@ Public Class Class_TX
                 NomeFile = fname
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
