@@ -104,6 +104,9 @@ Partial Friend Class CombinationForm
 
                 For indexispz = 1 To ProjectState.Layers.GetUpperBound(0)
 
+                    BL = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
+                    LL = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+
                     ' A zero or negative partial factor is replaced with 1 because each one is a
                     ' divisor below: design cohesion, design friction angle and admissible load.
                     ' The clamped values are written back into the combination, so they stay there
@@ -277,11 +280,9 @@ Partial Friend Class CombinationForm
                             cdrSlittamentoGeom = embShear + ProjectState.Layers(indexispz).Parameters.Ratio * baseLength * Math.Sin(Domega)
 
                         Else
-                            ' BL and LL are reassigned here and in the shape 5 branch, and they
-                            ' keep these values into the next combination. From the second
-                            ' combination on, the effective-area and pressure step therefore
-                            ' starts from these sizes, not from the widened ones set before the
-                            ' loop.
+                            ' BL and LL are reassigned here and in the shape 5 branch. They are
+                            ' reset to the widened sizes at the start of each combination, so the
+                            ' effective-area and pressure step always starts from those.
                             BL = FoundationAnalysis.Project.B : LL = FoundationAnalysis.Project.l
                             ' Base friction and adhesion are passed only for non-embankment
                             ' shapes; shape 5 sends 0 for both.
@@ -616,6 +617,7 @@ Partial Friend Class CombinationForm
                     End If
 
                 Next
+                ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite)
                 ' The result grids are reloaded once, after every combination has been processed.
                 LoadCaricoLimiteVerticale() : LoadCaricoLimiteOrizontale()
             End If
