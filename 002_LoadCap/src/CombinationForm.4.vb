@@ -13,7 +13,8 @@ Partial Friend Class CombinationForm
     Dim I As Integer, Nd As Integer
 
     ' Nd is the count of rows before the first row whose column 1 is empty. If no such row exists,
-    ' Nd stays 0 and the loop below writes nothing.
+    ' Nd is the number of data rows in the grid.
+    Nd = SecondGrid.Rows.Count - 1
     For I = 1 To (SecondGrid.Rows.Count - 1)
       If Convert.ToString(SecondGrid(I, 1)) = "" Then
         Nd = I - 1
@@ -179,7 +180,9 @@ Partial Friend Class CombinationForm
 
       myFileCSV.Filter = "Excel files|*.csv;*.txt"
 
-      _openFileDialog.ShowDialog()
+      If _openFileDialog.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+        Exit Sub
+      End If
 
       If _openFileDialog.FileName = "" Then
         Exit Sub
@@ -198,6 +201,7 @@ Partial Friend Class CombinationForm
       Next
 
       FileOpen(1, _openFileDialog.FileName, OpenMode.Input)
+      Try
       n = 0
 
       Do Until EOF(1)
@@ -207,10 +211,11 @@ Partial Friend Class CombinationForm
         ' Each line is expected as "caption:value", for example "G1:250" gives caption "G1" and
         ' value 250.
         Pos = scarto1.IndexOf(":"c) + 1
+        If Pos = 0 Then Continue Do
         scarto4 = scarto1.Substring(0, Math.Min((Pos - 1), scarto1.Length))
         num = AppUtilities.ValR(scarto1.Substring(Pos, Math.Min(Len(scarto1), (scarto1.Length - Pos))))
 
-        If (scarto4.ToUpper <> "Indirizzo") Then
+        If (scarto4.ToUpper <> "INDIRIZZO") Then
 
           n += 1
           ' n counts every accepted line, but only the first five are written to the grid.
@@ -234,7 +239,9 @@ Partial Friend Class CombinationForm
         End If
 
       Loop
-      FileClose(1)
+      Finally
+        FileClose(1)
+      End Try
 
       Dim psi0(1) As Double
       Dim gammaSfav0(1) As Double
@@ -245,7 +252,7 @@ Partial Friend Class CombinationForm
       ' GoSub_ADDFG22 only sets the checkbox when SeismicMode is not 0.
       For J = 1 To n
         scarto1 = Convert.ToString(SecondGrid(J, 2)).ToUpper
-        If scarto1.IndexOf("G1") >= 0 Or scarto1.IndexOf("g (permanenti)") >= 0 Then
+        If scarto1.IndexOf("G1") >= 0 Or scarto1.IndexOf("G (PERMANENTI)") >= 0 Then
           FoundationAnalysis.State.bvx = 3
           DetailGrid(0, 2) = HelpModule.LookupTranslation(950, "Attenzione: Impostato il tipo di suolo a D") & Environment.NewLine & ProjectState.Parentesi("Verificare analisi batter variabile con la profondità")
         End If
@@ -254,7 +261,7 @@ Partial Friend Class CombinationForm
         scarto1 = Convert.ToString(SecondGrid(J, 2)).ToUpper
         DiscreccaK = 0
         ' This test has to precede the generic "G1" branch, since "G11(+)" also contains "G1".
-        If scarto1.IndexOf("G11(+)") >= 0 Or scarto1.IndexOf("G1 (sfavorevole)") >= 0 Or scarto1.IndexOf("Peso proprio (sfav)") >= 0 Or scarto1.IndexOf("Terreno (sfav)") >= 0 Or scarto1.IndexOf("Peso proprio (sfav)") >= 0 Then
+        If scarto1.IndexOf("G11(+)") >= 0 Or scarto1.IndexOf("G1 (SFAVOREVOLE)") >= 0 Or scarto1.IndexOf("PESO PROPRIO (SFAV)") >= 0 Or scarto1.IndexOf("TERRENO (SFAV)") >= 0 Or scarto1.IndexOf("PESO PROPRIO (SFAV)") >= 0 Then
           DKx0 = 1.0
           DKy0 = 1.0
           gamma0 = 1.0
@@ -268,7 +275,7 @@ Partial Friend Class CombinationForm
             DiscreccaG = 1
           End If
           GoSub_ADDFG22(J, DiscreccaG, DiscreccaK, DKx0, DKy0, gamma0, gammaSfav_Sta, gammaSfav_Sism, gammaSfav0(1), psi0(1))
-        ElseIf scarto1.IndexOf("g (permanenti)") >= 0 Or scarto1.IndexOf("G1") >= 0 Then
+        ElseIf scarto1.IndexOf("G (PERMANENTI)") >= 0 Or scarto1.IndexOf("G1") >= 0 Then
           DKx0 = 1.25
           DKy0 = 1.25
           gamma0 = 1.4
@@ -287,7 +294,7 @@ Partial Friend Class CombinationForm
       CF = False
       For J = 1 To n
         scarto1 = Convert.ToString(SecondGrid(J, 2)).ToUpper
-        If scarto1.IndexOf("G11(+)") >= 0 Or scarto1.IndexOf("g (permanenti)") >= 0 Then
+        If scarto1.IndexOf("G11(+)") >= 0 Or scarto1.IndexOf("G (PERMANENTI)") >= 0 Then
           CF = True
         End If
       Next J
@@ -297,7 +304,8 @@ Partial Friend Class CombinationForm
       End If
 
     Catch ex As Exception
-
+      MessageBox.Show("Errore durante l'importazione" & Environment.NewLine &
+                        ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
 
   End Sub
@@ -378,7 +386,7 @@ Partial Friend Class CombinationForm
   Private Function CsvNum(value As String) As String
 
     Dim num As Double
-    If Double.TryParse(value.Trim(), System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.InvariantCulture, num) Then
+    If Double.TryParse(value.Trim().Replace(","c, "."c), System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.InvariantCulture, num) Then
       CsvNum = CStr(num)
     Else
       CsvNum = "0" ' Default se la stringa non è valida
@@ -508,37 +516,37 @@ Partial Friend Class CombinationForm
     ' Requires a focused control, because ActiveControl is read without a check.
     Dim NameCurrControl As String = ActiveControl.Name.ToUpper
 
-    If NameCurrControl = "FMN" Then
+    If NameCurrControl = "SECONDGRID" Then
       Me.ExtraMenuItem.Visible = True
     Else
       Me.ExtraMenuItem.Visible = False
     End If
 
     If sender.Name = "mnuCopy" Then
-      If NameCurrControl = "FMN" Then
+      If NameCurrControl = "SECONDGRID" Then
         GridHelpers.Flex_Copia_Incolla_Seleziona(SecondGrid, GridHelpers.EditAction.CopySlct, False)
-      ElseIf NameCurrControl = "FMO" Then
+      ElseIf NameCurrControl = "DETAILGRID" Then
         GridHelpers.Flex_Copia_Incolla_Seleziona(DetailGrid, GridHelpers.EditAction.CopySlct, False)
-      ElseIf NameCurrControl = "FMl" Then
+      ElseIf NameCurrControl = "QLIMOUTGRID" Then
         GridHelpers.Flex_Copia_Incolla_Seleziona(QlimOutGrid, GridHelpers.EditAction.CopySlct, False)
       End If
     ElseIf sender.Name = "mnuPaste" Then
-      If NameCurrControl = "FMN" Then
+      If NameCurrControl = "SECONDGRID" Then
         GridHelpers.Flex_Copia_Incolla_Seleziona(SecondGrid, GridHelpers.EditAction.PasteSlct, False)
-      ElseIf NameCurrControl = "FMO" Then
+      ElseIf NameCurrControl = "DETAILGRID" Then
         GridHelpers.Flex_Copia_Incolla_Seleziona(DetailGrid, GridHelpers.EditAction.PasteSlct, False)
-      ElseIf NameCurrControl = "FMl" Then
+      ElseIf NameCurrControl = "QLIMOUTGRID" Then
         GridHelpers.Flex_Copia_Incolla_Seleziona(QlimOutGrid, GridHelpers.EditAction.PasteSlct, False)
       End If
     ElseIf sender.Name = "mnuImportaCSV" Then
       ImportaCSV()
     ElseIf sender.Name = "mnuSelAll" Then
-      If NameCurrControl = "FMN" Then
+      If NameCurrControl = "SECONDGRID" Then
         GridHelpers.Flex_Copia_Incolla_Seleziona(SecondGrid, GridHelpers.EditAction.AllSlct, False)
-      ElseIf NameCurrControl = "FMO" Then
-        GridHelpers.Flex_Copia_Incolla_Seleziona(DetailGrid, GridHelpers.EditAction.ColSlct, False)
-      ElseIf NameCurrControl = "FMl" Then
-        GridHelpers.Flex_Copia_Incolla_Seleziona(QlimOutGrid, GridHelpers.EditAction.ColSlct, False)
+      ElseIf NameCurrControl = "DETAILGRID" Then
+        GridHelpers.Flex_Copia_Incolla_Seleziona(DetailGrid, GridHelpers.EditAction.AllSlct, False)
+      ElseIf NameCurrControl = "QLIMOUTGRID" Then
+        GridHelpers.Flex_Copia_Incolla_Seleziona(QlimOutGrid, GridHelpers.EditAction.AllSlct, False)
       End If
     End If
 
