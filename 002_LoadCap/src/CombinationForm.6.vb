@@ -116,7 +116,7 @@ Partial Friend Class CombinationForm
             .Items.Add(HelpModule.LookupTranslation(453, StringTable.erp(42792)))
             .Items.Add(HelpModule.LookupTranslation(947, StringTable.erp(42970)))
 
-            If ProjectState.ModeCode >= 0 And ProjectState.ModeCode <= MethodComboBox.Items.Count Then
+            If ProjectState.ModeCode >= 0 And ProjectState.ModeCode < MethodComboBox.Items.Count Then
                 MethodComboBox.SelectedIndex = ProjectState.ModeCode
             End If
 
@@ -390,16 +390,18 @@ Partial Friend Class CombinationForm
 
     Private Sub PushOk_Click(ByVal a As Object, ByVal b As EventArgs) Handles OkButton.Click
 
+        Dim previousMode As Integer = ProjectState.ModeCode
         Try
             ' SelectedIndex is -1 when nothing is selected, and it is stored as is. The next load
             ' clamps it to 0.
             ProjectState.ModeCode = CShort(MethodComboBox.SelectedIndex)
             SaveAzioniResistenze()
-            ' Close is reached only if saving succeeded. On any exception the error is swallowed
-            ' and the dialog stays open.
+            ' Close is reached only if saving succeeded. On any exception the error is shown, the
+            ' method code is restored and the dialog stays open.
             Me.Close()
         Catch ex As Exception
-
+            ProjectState.ModeCode = CShort(previousMode)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
