@@ -38,9 +38,10 @@ Partial Class CombinationForm
         Try
             ' Recalculates first so the row values below use the current result.
             Call PushCalcola_Click(CalculateButton, New EventArgs)
+            f = SecondGrid.Rows.Count - 1
             For k = 1 To SecondGrid.Rows.Count - 1
                 ' Row 0 is skipped. f becomes the last row before the first empty cell in column
-                ' 1. With no empty cell, f stays 0 and no row is written.
+                ' 1. With no empty cell, every row is written.
                 If Convert.ToString(CType(Me.SecondGrid(k, 1), Object)) = "" Then f = k - 1 : Exit For
             Next
             For k = 1 To f
@@ -49,7 +50,7 @@ Partial Class CombinationForm
                 Me.SecondGrid(k, 3) = CStr(Math.Round(_footingWidth / ProjectState.UnitConversions(ProjectState.UserUnit).dcu / 3, 2))
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub Cmdcancel_Click(sender As Object, e As EventArgs)
