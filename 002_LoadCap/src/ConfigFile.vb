@@ -11,23 +11,27 @@ Module ConfigFile
         Dim fileNumber As Short
         fileNumber = CShort(FreeFile())
         FileOpen(fileNumber, CStr(fileName), OpenMode.Binary, OpenAccess.Read)
-        FileGet(fileNumber, Settings)
-        FileGet(fileNumber, ProjectState.SoilMaterials)
-        FileGet(fileNumber, OptionsLoader.Layout)
-        FileClose(fileNumber)
+        Try
+            FileGet(fileNumber, Settings)
+            FileGet(fileNumber, ProjectState.SoilMaterials)
+            FileGet(fileNumber, OptionsLoader.Layout)
+        Finally
+            FileClose(fileNumber)
+        End Try
     End Function
 
     Public Function Salva_config(ByRef fileName As Object) As Short
-        ' Any error skips to the next statement, so the caller gets no signal that the open or a
-        ' write failed.
-        On Error Resume Next
+        ' Any error in the open or a write raises to the caller; the file is closed either way.
         Dim fileNumber As Short
         fileNumber = CShort(FreeFile())
         FileOpen(fileNumber, CStr(fileName), OpenMode.Binary, OpenAccess.Write)
-        FilePut(fileNumber, Settings)
-        FilePut(fileNumber, ProjectState.SoilMaterials)
-        FilePut(fileNumber, OptionsLoader.Layout)
-        FileClose(fileNumber)
+        Try
+            FilePut(fileNumber, Settings)
+            FilePut(fileNumber, ProjectState.SoilMaterials)
+            FilePut(fileNumber, OptionsLoader.Layout)
+        Finally
+            FileClose(fileNumber)
+        End Try
     End Function
 
     ''' <summary>
