@@ -37,15 +37,21 @@ Module DataExchangeModule
         ' File number 1 is fixed, so it must not already be open when this runs, or FileOpen
         ' throws.
         FileOpen(1, fileName, OpenMode.Binary, OpenAccess.Write)
-        FilePut(1, CurrentData)
-        FileClose(1)
+        Try
+            FilePut(1, CurrentData)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
     Public Sub DataExcangeOpen(ByRef fileName As String)
-        Dim data As ValueType = Nothing
+        Dim data As ValueType = New HatchFile
         FileOpen(1, fileName, OpenMode.Binary, OpenAccess.Read)
-        FileGet(1, data)
-        FileClose(1)
+        Try
+            FileGet(1, data)
+        Finally
+            FileClose(1)
+        End Try
         CurrentData = CType(data, HatchFile)
     End Sub
 End Module
