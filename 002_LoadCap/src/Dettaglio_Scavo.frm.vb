@@ -24,6 +24,7 @@ Partial Class CedimentDiffForm
         With ImpronteGrid
             ' The first row with a blank name ends the list, and rows after it are not saved.
             ' Index 0 of Impronte stays unused.
+            num = .Rows.Count - 1
             For i = 1 To .Rows.Count - 1
                 If Len(Trim(.Item(i, 1))) = 0 Then
                     num = i - 1

@@ -11,9 +11,9 @@ Partial Class SismicaForm
     End Sub
     Private Sub BtnValidazione_Click(sender As Object, e As EventArgs) Handles CheckButton.Click, ValidateButton.Click
         Dim row, lastRow As Integer
-        lastRow = 0
+        lastRow = GridWrapper.rows - 1
         ' Data rows run up to, but not including, the first row whose column 2 reads as 0. If no
-        ' row reads as 0, lastRow stays 0 and nothing is validated.
+        ' row reads as 0, every row is validated.
         For row = 1 To GridWrapper.rows - 1
             If AppUtilities.ValR(GridWrapper.TextMatrix(row, 2)) = 0 Then
                 lastRow = row - 1
@@ -50,7 +50,7 @@ Partial Class SismicaForm
         ' Two header lines come before the data rows.
         PrintLine(1, StringTable.erp(18437))
         PrintLine(1, StringTable.erp(18637))
-        lastRow = 0
+        lastRow = GridWrapper.rows - 1
         ' This uses the same end-of-data rule as validation, and only rows 1 to lastRow are
         ' written.
         For row = 1 To GridWrapper.rows - 1
