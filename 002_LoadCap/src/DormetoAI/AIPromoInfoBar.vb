@@ -121,6 +121,7 @@ Public Class AIPromoInfoBar
         End With
         Dim tip As New ToolTip()
         tip.SetToolTip(dismissButton, promoCopy.DismissLabel)
+        AddHandler Me.Disposed, Sub(s, e) tip.Dispose()
         AddHandler dismissButton.Click, Sub(s, e)
                                             ' The flag is written first, so once it is stored,
                                             ' ShouldShow for this key returns False even if the
