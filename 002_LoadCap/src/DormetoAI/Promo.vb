@@ -119,8 +119,8 @@ Public Module Promo
                 t.DismissLabel = "Dismiss"
         End Select
 
-        ' Appended for every language, after a blank line.
-        t.Body += vbCrLf & vbCrLf & My.Resources.Language.apprendista_scopri_qui & Dormeto.Translation.ClassTranslate.LINK_CHECKOUT_ONLINE()
+        ' Appended for every language, then every run of whitespace becomes one space so the copy stays on one line.
+        t.Body = String.Join(" ", (t.Body & " " & My.Resources.Language.apprendista_scopri_qui & Dormeto.Translation.ClassTranslate.LINK_CHECKOUT_ONLINE()).Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries))
         Return t
     End Function
 
