@@ -128,6 +128,10 @@ Public Class MaintenanceInfoBar
         btnDismiss.FlatAppearance.BorderSize = 0
         Dim ttDis As New ToolTip()
         ttDis.SetToolTip(btnDismiss, testo.DismissTip)
+        AddHandler Disposed, Sub(s, ev)
+                                 tt.Dispose()
+                                 ttDis.Dispose()
+                             End Sub
         AddHandler btnDismiss.Click, Sub()
                                           ' The milestone is saved before the banner is removed,
                                           ' so it stays hidden in later sessions until the
