@@ -18,7 +18,7 @@ Public Class DormetoNotification
 
                                 Dim st As Integer = 40
                                 Dim i As Integer = 0
-                                Do While i < w
+                                Do While i < w + st
                                     Thread.Sleep(5)
                                     n.Width = i
                                     If n.Width > w Then n.Width = w
