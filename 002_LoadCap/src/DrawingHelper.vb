@@ -60,9 +60,8 @@ Friend Class DrawingHelper
         dlg.Filter = szFilter.ToString
         dlg.FileName = System.IO.Path.GetFileNameWithoutExtension(filename)
 
-        dlg.ShowDialog()
-        Dim name As String
-        name = dlg.FileName
+        Dim name As String = ""
+        If dlg.ShowDialog() = DialogResult.OK Then name = dlg.FileName
         If name.Length > 0 Then
             If dlg.FilterIndex = 1 Then
                 Vdraw.ExportToFile(name)
@@ -138,7 +137,7 @@ Friend Class DrawingHelper
             DwSaveas.Dispose()
         End If
         ' filename is ByRef, so a path chosen in the dialog is returned to the caller.
-        Vdraw.SaveAs(filename)
+        If filename.Length > 0 Then Vdraw.SaveAs(filename)
 
     End Sub
     Public WriteOnly Property FontFile2() As String
@@ -428,7 +427,7 @@ Friend Class DrawingHelper
         r.LineWeight = lt
         If Not ft = VdConstFill.VdFillModeNone Then
             r.HatchProperties = New vdHatchProperties
-            r.HatchProperties.FillMode = VdConstFill.VdFillModeHatchBDiagonal
+            r.HatchProperties.FillMode = ft
             r.HatchProperties.FillColor.AlphaBlending = 100
             r.HatchProperties.FillColor.SystemColor = bc
 
@@ -736,6 +735,8 @@ Friend Class DrawingHelper
                              ByRef R As Single, _
                              ByRef Color As Integer, ByRef BkColor As Integer, Optional AlphaBlendingBk As Byte = 0) As vdFigures.vdCircle
         Dim C As New vdFigures.vdCircle
+        C.SetUnRegisterDocument(vd.ActiveDocument)
+        C.setDocumentDefaults()
         Dim p As gPoint
         If FlipY Then
             p = New gPoint(X, -Y)
@@ -752,8 +753,6 @@ Friend Class DrawingHelper
             If Not AlphaBlendingBk = 0 Then C.HatchProperties.FillColor.AlphaBlending = AlphaBlendingBk
             C.HatchProperties.FillColor.SystemColor = System.Drawing.Color.FromArgb(BkColor)
         End If
-        C.SetUnRegisterDocument(vd.ActiveDocument)
-        C.setDocumentDefaults()
         Vl.Entities.AddItem(C)
         p.Dispose()
         Return C
@@ -1078,7 +1077,7 @@ Friend Class DrawingHelper
         Vl.Entities.AddItem(mText)
         textwidth = mText.TextBox.Width
         textHeight = mText.TextBox.Height
-        Vdraw.ActiveLayOut.Entities.RemoveItem(mText)
+        Vl.Entities.RemoveItem(mText)
         mText.Dispose()
     End Sub
     Public Function DwRect(ByVal a As vdBlock, ByVal X As Single, _
