@@ -174,7 +174,7 @@ Public Class FRM_PREFERENZE
             Else
                 SaveSetting(PathReg, KS, "Help", 2)
             End If
-            Const PathupdRegDef As String = "Carichi_Profondita_Default"
+            Const PathupdRegDef As String = DEFAULTTEXTURE
             SaveSetting(PathupdRegDef, KS, "GRA_MAT_INC_JPG", Preferences.TextureIncoerenti)
             SaveSetting(PathupdRegDef, KS, "GRA_MAT_COE_JPG", Preferences.TextureCoesivi)
             SaveSetting(PathupdRegDef, KS, "GRA_MAT_ROC_JPG", Preferences.TextureRocce)
