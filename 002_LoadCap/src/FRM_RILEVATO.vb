@@ -420,11 +420,11 @@ Partial Public Class FRM_RILEVATO
         Dim f As New ColorDialog
         ' The dialog opens on the stored project colour, not on the picture's current colour.
         f.Color = System.Drawing.Color.FromArgb(FoundationAnalysis.Project.bww)
-        f.ShowDialog()
-        ' The dialog result is not checked. On Cancel, f.Color still holds the initial project
-        ' colour, so the picture reverts to Lay_Cols. Lay_Cols itself changes only when Salvadati
-        ' runs.
-        ColoreFondazPicture.BackColor = f.Color
+        ' On Cancel the picture keeps its current colour. Lay_Cols itself changes only when
+        ' Salvadati runs.
+        If f.ShowDialog() = DialogResult.OK Then
+            ColoreFondazPicture.BackColor = f.Color
+        End If
     End Sub
 
 

@@ -330,10 +330,8 @@ Partial Friend Class GeometryForm
         Dim dialog As New ColorDialog()
 
         dialog.Color = Color.FromArgb(FoundationAnalysis.Project.bww)
-        ' The result is ignored. On cancel, dialog.Color keeps its initial value, so the swatch
-        ' reverts to the stored colour rather than any unsaved pick.
-        dialog.ShowDialog()
-        BackgroundColourPicture.BackColor = dialog.Color
+        ' On cancel the swatch keeps its colour, including any unsaved pick.
+        If dialog.ShowDialog() = DialogResult.OK Then BackgroundColourPicture.BackColor = dialog.Color
 
     End Sub
 
@@ -343,9 +341,8 @@ Partial Friend Class GeometryForm
         Dim dialog As New ColorDialog()
 
         dialog.Color = Color.FromArgb(FoundationAnalysis.Parameters.bwp)
-        ' Same as above: cancelling resets the swatch to the stored colour.
-        dialog.ShowDialog()
-        MagazineColourPicture.BackColor = dialog.Color
+        ' Same as above: cancelling keeps the swatch's colour.
+        If dialog.ShowDialog() = DialogResult.OK Then MagazineColourPicture.BackColor = dialog.Color
 
     End Sub
 
