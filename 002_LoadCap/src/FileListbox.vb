@@ -14,17 +14,20 @@ Public Class FileListBox
 
     Private Sub UpdateList()
         If Not Directory.Exists(_path) Then
+            Items.Clear()
             Return
         End If
         BeginUpdate()
-        Items.Clear()
+        Try
+            Items.Clear()
 
-        Dim files As String() = Directory.GetFiles(_path, _filter)
-        For Each file As String In files
-            Me.Items.Add(System.IO.Path.GetFileName(file))
-        Next
-
-        EndUpdate()
+            Dim files As String() = Directory.GetFiles(_path, _filter)
+            For Each file As String In files
+                Me.Items.Add(System.IO.Path.GetFileName(file))
+            Next
+        Finally
+            EndUpdate()
+        End Try
     End Sub
 
     Public Property Path As String
@@ -59,15 +62,17 @@ Public Class FileListBox
 
     Public Overloads Sub Refresh()
         BeginUpdate()
-        Items.Clear()
+        Try
+            Items.Clear()
 
-        If Directory.Exists(_path) Then
-            Dim files As String() = Directory.GetFiles(_path, _filter)
-            For Each file As String In files
-                Me.Items.Add(System.IO.Path.GetFileName(file))
-            Next
-        End If
-
-        EndUpdate()
+            If Directory.Exists(_path) Then
+                Dim files As String() = Directory.GetFiles(_path, _filter)
+                For Each file As String In files
+                    Me.Items.Add(System.IO.Path.GetFileName(file))
+                Next
+            End If
+        Finally
+            EndUpdate()
+        End Try
     End Sub
 End Class
