@@ -57,6 +57,7 @@ Partial Class FontColorSettingsControl
         For Each objFamily In objFonts.Families
             Me.FontComboBox.Items.Add(objFamily.Name)
         Next objFamily
+        objFonts.Dispose()
 
     End Sub
 
