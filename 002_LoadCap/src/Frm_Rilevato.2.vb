@@ -117,12 +117,11 @@ Partial Public Class FRM_RILEVATO
     End Function
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClickablePicture.Click
-        Dim objColorDialog As New ColorDialog
-        objColorDialog.Color = Color.FromArgb(CurrentSurvey.Piles.Colour)
-        ' The dialog result is ignored. On cancel, Color keeps the stored colour, and
-        ' CurrentSurvey is not changed here.
-        objColorDialog.ShowDialog()
-        Me.ClickablePicture.BackColor = objColorDialog.Color
+        Using objColorDialog As New ColorDialog
+            objColorDialog.Color = Color.FromArgb(CurrentSurvey.Piles.Colour)
+            ' On cancel the picture keeps its colour. CurrentSurvey is not changed here.
+            If objColorDialog.ShowDialog() = DialogResult.OK Then Me.ClickablePicture.BackColor = objColorDialog.Color
+        End Using
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles ResultLink.LinkClicked
