@@ -2,6 +2,7 @@ Imports DormetoSismica
 Imports Dormeto.Standard.Geo.Classi
 Imports System.Xml
 Imports System.IO
+Imports System.Globalization
 
 Partial Friend Class GeneralDataForm
 
@@ -477,7 +478,7 @@ Partial Friend Class GeneralDataForm
     End Sub
 
     Private Sub TextZona_TextChanged(a As Object, b As EventArgs) Handles ZoneBox.TextChanged
-        ZoneLookupButton.Enabled = (Len(Me.Text) > 0)
+        AbilitaPulsanteZona()
     End Sub
 
     Private Sub PushButton2_Click(a As Object, b As EventArgs) Handles MenuButton.Click
@@ -627,8 +628,8 @@ Partial Friend Class GeneralDataForm
             Dim lat As String = document.DocumentElement.SelectSingleNode(StringTable.erp(78285), namespaceManager).InnerText
             Dim [long] As String = document.DocumentElement.SelectSingleNode(StringTable.erp(78309), namespaceManager).InnerText
 
-            ' CDbl parses using the current culture.
-            Dim latlong As New LoadCap.LatLon(CDbl(lat), CDbl([long]))
+            ' The coordinates are parsed with the invariant culture.
+            Dim latlong As New LoadCap.LatLon(Double.Parse(lat, CultureInfo.InvariantCulture), Double.Parse([long], CultureInfo.InvariantCulture))
             Return latlong
         Catch ex As Exception
             ' Any failure returns Nothing, including a network error, a missing node or an
