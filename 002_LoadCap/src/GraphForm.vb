@@ -102,9 +102,9 @@ Friend Class GraphForm
         If currentBase = 0 Then Exit Sub
 
         If FoundationAnalysis.Project.bxt = 1 Then
-            GraphEarth(pointCount, chartOffset, currentLoad, currentBase)
+            GraphEarth(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
         ElseIf FoundationAnalysis.Project.bxt = 2 Then
-            GraphRock(pointCount, chartOffset, currentLoad, currentBase)
+            GraphRock(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
         Else
             MessageBox.Show(HelpModule.LookupTranslation(619, ""), StringTable.erp(12050), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -302,7 +302,7 @@ Friend Class GraphForm
 
 
         ' Both bounds are inclusive, so the array is 0..pointCount by 0..columnCount. Row 0 and
-        ' column 0 are never written, so every series starts with a (0, 0) point. Rows 1 up to
+        ' column 0 are never written, and AddSeries leaves out row 0 and unfilled rows. Rows 1 up to
         ' pointCount are filled, and a loop that produced more depths would index past the array.
         Dim chartData(pointCount, columnCount) As Single    'Matrice dati grafico limiti
         Dim methodOptions As String    'Opzioni tipologia grafico
@@ -391,6 +391,7 @@ Friend Class GraphForm
 
         'Configurazione Grafico
         ChartView2.Series.Clear()
+        selectedSeriesIndex = -1
         ChartView2.ChartType = C1.Chart.ChartType.Line
         ChartView2.Stacking = C1.Chart.Stacking.None
 
@@ -434,12 +435,16 @@ Friend Class GraphForm
     '-------------------------------------------------------------------------------------------------------------------------------------------------
 
     Public Function AddSeries(ByRef chart As FlexChart, ByRef data(,) As Single, ByRef name As String, ByRef xColumn As Short, ByRef yColumn As Short, ByRef colorIndex As Short) As Series
-        Dim xValues() As Single = New Single(UBound(data, 1)) {}
-        Dim yValues() As Single = New Single(UBound(data, 1)) {}
-        For i = 0 To UBound(data, 1)
-            xValues(i) = data(i, xColumn)
-            yValues(i) = data(i, yColumn)
+        Dim xList As New System.Collections.Generic.List(Of Single)
+        Dim yList As New System.Collections.Generic.List(Of Single)
+        For i = 1 To UBound(data, 1)
+            If data(i, xColumn) <> 0 Or data(i, yColumn) <> 0 Then
+                xList.Add(data(i, xColumn))
+                yList.Add(data(i, yColumn))
+            End If
         Next
+        Dim xValues() As Single = xList.ToArray()
+        Dim yValues() As Single = yList.ToArray()
 
         Dim result As Series = ChartHelpers.ChartCreateSeries(chart, xValues, yValues, seriesColors(colorIndex), name, True)
         chart.Series.Add(result)
@@ -502,9 +507,9 @@ Friend Class GraphForm
         HelpModule.LookupTranslation(760, "")
         HelpModule.LookupTranslation(761, "")
 
-        ' Unlike GraphEarth, there is no +0.001 margin here, so Single rounding can drop the last
+        ' As in GraphEarth, the +0.001 margin keeps Single rounding from dropping the last
         ' depth from the rock curves.
-        For depth = ProjectState.GeneralParams.ddh To ProjectState.GeneralParams.ddi Step ProjectState.GeneralParams.ddj
+        For depth = ProjectState.GeneralParams.ddh To ProjectState.GeneralParams.ddi + 0.001 Step ProjectState.GeneralParams.ddj
             FoundationAnalysis.Project.D = depth
             row = row + 1
 
@@ -543,6 +548,7 @@ Friend Class GraphForm
 
         Dim seriesIndex As Short = -1
         ChartView2.Series.Clear()
+        selectedSeriesIndex = -1
 
         If terzaghiX > 0 Then
             seriesIndex = seriesIndex + 1
@@ -652,7 +658,7 @@ Friend Class GraphForm
 
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
 
-            Me.chartMenu.Show()
+            Me.chartMenu.Show(ChartView2, e.Location)
 
         End If
     End Sub

@@ -136,7 +136,7 @@ Partial Class TensionForm
     End Sub
     Private Sub ChartControl_MouseUp(sender As Object, e As MouseEventArgs) Handles FlexChart.MouseUp
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
-            mnu.Show()
+            mnu.Show(FlexChart, e.Location)
         End If
     End Sub
     Private Sub FRM_Tensioni_Load(sender As Object, e As EventArgs) Handles Me.Load
