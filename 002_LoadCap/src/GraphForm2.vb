@@ -351,7 +351,7 @@ Friend Class GraphForm2
             .Stacking = Stacking.Stacked
             .Series.Clear()
             ' tmp counts the added series from 0.
-            If Azmolt > 0 Then tmp += 1 : AddSeries(Chart, FsR, "Bierregaard et al. (2014)", Azmolt, LunMolt, tmp)
+            If Azmolt > 0 Then tmp += 1 : AddSeries(Chart, FsR, "Hansen", Azmolt, LunMolt, tmp)
             If IfSer > 0 Then tmp += 1 : AddSeries(Chart, FsR, "Terzaghi", IfSer, SottoSerie, tmp)
             If VarTemp7 > 0 Then tmp += 1 : AddSeries(Chart, FsR, "Meyerhof", VarTemp7, SottoSerieAM, tmp)
             If Sottoserievesic > 0 Then tmp += 1 : AddSeries(Chart, FsR, "Vesic", VarTemp8, Sottoserievesic, tmp)
@@ -514,7 +514,7 @@ Friend Class GraphForm2
             SerieY(j) = CSng(b(j, e))
         Next
 
-        aSerie = ChartHelpers.ChartCreateSeries(a, SerieX, SerieY, nColors(1), c, True)
+        aSerie = ChartHelpers.ChartCreateSeries(a, SerieX, SerieY, nColors(f Mod nColors.Length), c, True)
 
         With a.Series
             .Add(aSerie)
@@ -525,7 +525,7 @@ Friend Class GraphForm2
 
     Private Sub ChartControl_MouseUp(sender As Object, e As MouseEventArgs) Handles Chart.MouseUp
         If e.Button = MouseButtons.Right Then
-            MnuChart.Show()
+            MnuChart.Show(Chart, e.Location)
         End If
     End Sub
 End Class
