@@ -181,9 +181,9 @@ Module GridHelpers
     End Sub
 
     Public Sub Flex_AssegnaColore(ByRef Griglia As C1FlexGrid, ByVal Riga As Integer, ByVal Colonna As Integer, ByVal Colore As Color)
-        ' The style name comes from the row number only, so calls for the same row with different
-        ' columns use the same name.
-        Dim stile As CellStyle = Griglia.Styles.Add(Riga.ToString())
+        ' The style name comes from both the row and the column number, so each cell gets its
+        ' own style.
+        Dim stile As CellStyle = Griglia.Styles.Add(Riga.ToString() & StringTable.erp(54527) & Colonna.ToString())
         stile.BackColor = Colore
         Griglia.SetCellStyle(Riga, Colonna, stile)
     End Sub
@@ -194,7 +194,7 @@ Module GridHelpers
     ''' keep the new colour.
     ''' </summary>
     Public Sub Flex_AssegnaColore(ByRef Griglia As C1FlexGrid, ByVal Riga1 As Integer, ByVal Colonna1 As Integer, ByVal Riga2 As Integer, ByVal Colonna2 As Integer, ByVal Colore As Color)
-        Dim stile As CellStyle = Griglia.Styles.Add(Riga1.ToString())
+        Dim stile As CellStyle = Griglia.Styles.Add(Riga1.ToString() & StringTable.erp(54527) & Colonna1.ToString() & StringTable.erp(54527) & Riga2.ToString() & StringTable.erp(54527) & Colonna2.ToString())
         stile.BackColor = Colore
         Try
             Dim riga, colonna As Integer
@@ -211,7 +211,7 @@ Module GridHelpers
     ''' This overload has no Try, so an out-of-range cell raises an error to the caller.
     ''' </summary>
     Public Sub Flex_AssegnaColore(ByRef Griglia As C1FlexGrid, ByVal Riga1 As Integer, ByVal Colonna1 As Integer, ByVal Riga2 As Integer, ByVal Colonna2 As Integer, ByVal Colore As Color, ByVal ColoreTesto As Color)
-        Dim stile As CellStyle = Griglia.Styles.Add(Riga1.ToString())
+        Dim stile As CellStyle = Griglia.Styles.Add(Riga1.ToString() & StringTable.erp(54527) & Colonna1.ToString() & StringTable.erp(54527) & Riga2.ToString() & StringTable.erp(54527) & Colonna2.ToString())
         stile.BackColor = Colore
         stile.ForeColor = ColoreTesto
         Dim riga, colonna As Integer
