@@ -41,9 +41,10 @@ Module HelpModule
             Case ".CHM", ".PDF", ".HLP"
 
                 If contextid > 0 Then
-                    ' contextid takes priority over contextid2. For example, contextid 120 gives
-                    ' "file.chm#120_Top".
-                    strfin = strPath + "#" + CStr(contextid) + "_Top"
+                    ' contextid takes priority over contextid2. For example, contextid 120 opens
+                    ' the topic with id 120.
+                    Help.ShowHelp(control, strPath, HelpNavigator.TopicId, CStr(contextid))
+                    Return 0
                 ElseIf Len(contextid2) > 0 Then
                     strfin = strPath + "#" + contextid2 + "_Top"
                 Else
