@@ -87,7 +87,7 @@ Partial Friend Class ImageDropForm
                 ' A texture file takes precedence over the colour. The colour in ur is shown only
                 ' when the path in uq does not exist.
                 If System.IO.File.Exists(.uq) Then
-                    DropPicture.Image = System.Drawing.Image.FromFile(.uq)
+                    CaricaImmagine(.uq)
                 Else
                     DropPicture.Image = Nothing
                     DropPicture.BackColor = ColorTranslator.FromOle(.ur)
@@ -97,6 +97,13 @@ Partial Friend Class ImageDropForm
     End Sub
 
     '===========================================================
+    Private Sub CaricaImmagine(ByVal percorso As String)
+        Dim vecchia As System.Drawing.Image = DropPicture.Image
+        Using img As System.Drawing.Image = System.Drawing.Image.FromFile(percorso)
+            DropPicture.Image = New System.Drawing.Bitmap(img)
+        End Using
+        If vecchia IsNot Nothing Then vecchia.Dispose()
+    End Sub
     Private Sub Picture1_LostFocus()
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
         ItemStore.tu(_currentIndex).uq = ""
@@ -104,16 +111,16 @@ Partial Friend Class ImageDropForm
     '-----------------------------------------------------------
     Private Sub Pic_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DropPicture.Click
 
-        DropPicture.Image = Nothing
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
         Dim cldg As Windows.Forms.ColorDialog = New ColorDialog
-        cldg.Color = System.Drawing.Color.FromArgb(ItemStore.tu(_currentIndex).ur)
-        cldg.ShowDialog()
+        cldg.Color = ColorTranslator.FromOle(ItemStore.tu(_currentIndex).ur)
+        If cldg.ShowDialog() <> DialogResult.OK Then Exit Sub
+        DropPicture.Image = Nothing
         ' uq is cleared so the chosen colour is shown from now on. Otherwise an existing texture
         ' file would still win when the data is displayed.
         ItemStore.tu(_currentIndex).uq = ""
         With ItemStore.tu(_currentIndex)
-            .ur = cldg.Color.ToArgb
+            .ur = ColorTranslator.ToOle(cldg.Color)
         End With
         DropPicture.BackColor = cldg.Color
 
@@ -348,7 +355,7 @@ Partial Friend Class ImageDropForm
     'Function : nuovo terreno
     '==========================================================================
     Sub Mnunuovo_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles NewMenuItem.Click
-        Dim c As Int16
+        Dim c As Int16, k As Int16
         Dim testo As String
 
         ' The new soil is appended after the current last entry. ReDim Preserve keeps the existing
@@ -359,9 +366,12 @@ Partial Friend Class ImageDropForm
         ItemStore.tu(c).ua = testo
 
         ' tw is the number that layers use to find their soil (matched against dkq when saving).
-        ' For c = 3 it is 103. Moving entries on delete copies tw along, so layer links survive
-        ' the shift.
+        ' It starts at 100 + c and is raised above every existing tw, so it is never shared.
+        ' Moving entries on delete copies tw along, so layer links survive the shift.
         ItemStore.tu(c).tw = 100 + c      'nome progressivo del terreno
+        For k = 1 To c - 1
+            If ItemStore.tu(k).tw >= ItemStore.tu(c).tw Then ItemStore.tu(c).tw = ItemStore.tu(k).tw + 1
+        Next k
         ItemStore.tu(c).ty = testo
         RinfrescaAlbero(LandTree)
     End Sub
@@ -522,7 +532,7 @@ Partial Friend Class ImageDropForm
         ' The item Tag holds the texture's file path. Storing it in uq makes the texture override
         ' the soil's colour.
         If System.IO.File.Exists(RetiniList.FocusedItem.Tag) Then
-            DropPicture.Image = System.Drawing.Image.FromFile(RetiniList.FocusedItem.Tag)
+            CaricaImmagine(RetiniList.FocusedItem.Tag)
             '     Aggiunto il 27.09.10
             Dim j As Double
             j = Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2)))
@@ -538,7 +548,7 @@ Partial Friend Class ImageDropForm
     Private Sub LV_Click(eventSender As Object, eventArgs As EventArgs) Handles RetiniList.Click
         ' The item Tag holds the texture's file path. Nothing changes unless that file exists.
         If System.IO.File.Exists(RetiniList.FocusedItem.Tag) Then
-            DropPicture.Image = System.Drawing.Image.FromFile(RetiniList.FocusedItem.Tag)
+            CaricaImmagine(RetiniList.FocusedItem.Tag)
             '     Aggiunto il 27.09.10
             Dim j As Double
             j = Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2)))
