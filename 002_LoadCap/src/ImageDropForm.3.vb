@@ -33,7 +33,9 @@ Partial Friend Class ImageDropForm
                 Return
             End If
 
+            Dim oldImage As Image = DropPicture.Image
             DropPicture.Image = Image.FromFile(im)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             e.Effect = DragDropEffects.Copy
 
 
