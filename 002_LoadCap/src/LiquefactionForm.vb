@@ -145,6 +145,8 @@ Partial Friend Class LiquefactionForm
                     cnr = qc1 + 2
                 ElseIf Dr = 6 Then
                     cnr = qc1 + 1
+                ElseIf Dr > 5 Then
+                    cnr = qc1 + (Dr - 5)
                 ElseIf Dr <= 5 Then
                     cnr = qc1 + 0
                 End If
