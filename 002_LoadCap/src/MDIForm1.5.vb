@@ -182,7 +182,7 @@ Partial Public Class MDIForm1
         cd.Filter = StringTable.GetString(82312) & My.Application.Info.Title & StringTable.GetString(82354)
         cd.FileName = FileName
         cd.Title = HelpModule.LookupTranslation(484, "")
-        cd.ShowDialog()
+        If cd.ShowDialog() <> DialogResult.OK Then Err.Raise(32755)
         cd.FileName = cd.FileName
         ' The result and FilterIndex are written back only when Err.Number is not 32755; otherwise
         ' the result is empty.
@@ -207,8 +207,8 @@ Partial Public Class MDIForm1
             ' and leaves ActiveFile unchanged.
             If FilterIndex = 1 Then
                 ProjectState.Scrive_Dati(Appo)
-                Call MDIForm1_Caption()
                 ProjectState.ActiveFile = Appo
+                Call MDIForm1_Caption()
             ElseIf FilterIndex = 2 Then
                 My.Forms.DrawingForm.Salva_File_Gfas(Appo)
             End If
