@@ -168,7 +168,7 @@ Module MapColorRenderer
         If step1.GetUpperBound(0) <= 2 Then Exit Sub
         ct1 = 0
         ' Looks for the band i with bound(i) <= Z1 < bound(i+1).
-        Do Until ct1 > numcelle - 1 Or (Z1 >= step1(ct1, 0) And Z1 < step1(ct1 + 1, 0))
+        Do Until ct1 > numcelle - 1 OrElse (Z1 >= step1(ct1, 0) AndAlso Z1 < step1(ct1 + 1, 0))
 
             ct1 = ct1 + 1
         Loop
