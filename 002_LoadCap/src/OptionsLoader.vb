@@ -54,6 +54,7 @@ Module OptionsLoader
                 ' Input reads one comma-delimited field, not a whole line, so a line with commas
                 ' yields several entries.
                 Input(1, testo)
+                If Err.Number <> 0 Then Exit Do
                 cont = cont + 1
                 ReDim Preserve Options(cont)
                 Options(cont).Text = Trim(testo)
