@@ -110,8 +110,8 @@ Module PileCalculator
     '——— Draw_Pali ———
     Public Sub Draw_Pali(ByRef Disegno As DrawingHelper, ByVal OffsetX As Single, ByRef QuotaY As Single)
         Dim nrX As Integer
-        ' nrX stays 0, so nothing is drawn, when SpacingX or LastPositionX is not positive. CInt
-        ' rounds, so first 0, last 4, spacing 2 gives 3 piles.
+        ' nrX stays 0, so nothing is drawn, when SpacingX or LastPositionX is not positive and the
+        ' first and last positions differ. CInt rounds, so first 0, last 4, spacing 2 gives 3 piles.
         If CurrentSurvey.Piles.SpacingX > 0 And CurrentSurvey.Piles.LastPositionX > 0 Then
             nrX = CInt((CurrentSurvey.Piles.LastPositionX - CurrentSurvey.Piles.FirstPositionX) / CurrentSurvey.Piles.SpacingX + 1)
             ' A last position below the first gives a negative count, which is forced to one pile.
@@ -119,6 +119,8 @@ Module PileCalculator
             If nrX < 0 Then
                 nrX = 1
             End If
+        ElseIf CurrentSurvey.Piles.LastPositionX = CurrentSurvey.Piles.FirstPositionX Then
+            nrX = 1
         End If
         Dim nrZ As Integer
         If CurrentSurvey.Piles.SpacingZ > 0 And CurrentSurvey.Piles.LastPositionZ > 0 Then
@@ -126,6 +128,8 @@ Module PileCalculator
             If nrZ < 0 Then
                 nrZ = 1
             End If
+        ElseIf CurrentSurvey.Piles.LastPositionZ = CurrentSurvey.Piles.FirstPositionZ Then
+            nrZ = 1
         End If
         Dim px As Single
         Dim pz As Single
@@ -303,8 +307,8 @@ Module PileCalculator
             Ida = 0
             Tv = 0
             ' Ida is the first layer whose cumulative bottom lies deeper than the pile tip.
-            ' Thicknesses 3, 4, 5 with Hp 6 give Ida 2. Ida stays 0 when piles reach the last
-            ' layer bottom, and then every layer keeps Eq.
+            ' Thicknesses 3, 4, 5 with Hp 6 give Ida 2. Ida is the last layer when piles reach
+            ' the last layer bottom.
             For I = 1 To FoundationAnalysis.LayerCount
                 Tv += SoilData.Layer(I).Thickness
                 If Hp < Tv Then
@@ -312,6 +316,7 @@ Module PileCalculator
                     Exit For
                 End If
             Next I
+            If Ida = 0 Then Ida = FoundationAnalysis.LayerCount
             Tv = 0
             Sti = 0
             For I = 1 To FoundationAnalysis.LayerCount
