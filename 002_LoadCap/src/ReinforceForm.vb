@@ -90,7 +90,7 @@ Friend Class ReinforceForm
         If ReinforcementModule.CurrentData.dib <= 0 Then
             ErrorProvider1.Clear()
             ErrorProvider1.SetIconAlignment(ResultTextBox, ErrorIconAlignment.TopLeft)
-            ErrorProvider1.SetError(ThirdUnitLabel, HelpModule.LookupTranslation(1122, ""))
+            ErrorProvider1.SetError(ResultTextBox, HelpModule.LookupTranslation(1122, ""))
         Else
             ErrorProvider1.Clear()
         End If
@@ -174,6 +174,7 @@ Friend Class ReinforceForm
                 HelpModule.LookupTranslation(1085, "") & "A s2# =" & ts & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 8), 3)) & ts & ""
 
         Next
+        PreviewTextBox.Text = testo
 
         Dim dd(3, 2) As Single
 
@@ -234,9 +235,9 @@ Friend Class ReinforceForm
         ReinforcementModule.CurrentData.dhk = DescriptionTextBox.Text
         ReinforcementModule.CurrentData.dhl = AppUtilities.ValR(Value1TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
         ReinforcementModule.CurrentData.dhm = AppUtilities.ValR(Value2TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
-        ' CShort rounds half to even, so 2.5 becomes 2. A value outside -32768..32767 throws an
-        ' overflow.
-        ReinforcementModule.CurrentData.dhn = CShort(AppUtilities.ValR(Value3TextBox.Text))
+        ' CShort rounds half to even, so 2.5 becomes 2. A value outside -32768..32767 is held to
+        ' that range.
+        ReinforcementModule.CurrentData.dhn = CShort(Math.Max(Short.MinValue, Math.Min(Short.MaxValue, AppUtilities.ValR(Value3TextBox.Text))))
 
         ReinforcementModule.CurrentData.dho = AppUtilities.ValR(Value4TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
         ReinforcementModule.CurrentData.dhp = AppUtilities.ValR(Value5TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
@@ -309,7 +310,7 @@ Friend Class ReinforceForm
             lines(9) = HelpModule.LookupTranslation(1085, "") & "A s2# =" & sep & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 8), 3)) & sep & "cm2"
 
             ReportHelpers.StampaF(tx, " ", False, False, 0, 0)
-            For idx = 1 To UBound(lines, 1)
+            For idx = 1 To 9
                 ReportHelpers.StampaF(tx, lines(idx) & " ", False, False, 0, 0)
             Next
         Next
@@ -326,7 +327,6 @@ Friend Class ReinforceForm
     Private Sub ColorPicher_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ColorSwatch.Click
         Dim dialog As New ColorDialog
         dialog.Color = Color.FromArgb(ReinforcementModule.CurrentData.dht)
-        dialog.ShowDialog()
-        ColorSwatch.BackColor = dialog.Color
+        If dialog.ShowDialog() = DialogResult.OK Then ColorSwatch.BackColor = dialog.Color
     End Sub
 End Class
