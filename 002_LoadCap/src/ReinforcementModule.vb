@@ -15,10 +15,10 @@ Module ReinforcementModule
         Dim startOffset As Single = CurrentData.dho
         depth = CurrentData.dhm
         extent = CurrentData.Extent
-        modulus = CurrentData.ElasticModulus
         If CurrentData.ElasticModulus <= 0 Then
             CurrentData.ElasticModulus = 500
         End If
+        modulus = CurrentData.ElasticModulus
         Dim rowPressure As Single
         Dim totalPressure As Single
         Dim wedgeX() As Single
