@@ -85,7 +85,7 @@ Module RemoteHelp
                     ' Controlla se AddInfo.htm?ctx=<anchor> è raggiungibile
                     Dim base As New Uri(strPath)
                     Dim addInfo As New Uri(base, "AddInfo.htm?ctx=")
-                    Dim ctxUrl As Uri = New Uri(addInfo, anchor)
+                    Dim ctxUrl As Uri = New Uri(addInfo.AbsoluteUri + anchor)
 
                     Dim existsOnline As Boolean = Await RemoteFileExistsAsync(ctxUrl.ToString())
 
