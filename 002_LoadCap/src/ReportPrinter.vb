@@ -391,8 +391,8 @@ Module ReportPrinter
                     Next
 
                 End With
+                TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
             End If
-            TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
         Next index
 
     End Sub
@@ -584,7 +584,7 @@ Module ReportPrinter
                 text = LookupTranslation(937, StringTable.erp(72692)) & StringTable.erp(78514) & Trasf(.Profile(8)) & StringTable.erp(61244)
                 StampaF(tx, text, False, False, 0, 0)
             End If
-            If (.Profile(9) > 0) Then
+            If (.Profile(9) <> 0) Then
                 text = LookupTranslation(938, StringTable.erp(72585)) & StringTable.erp(78509) & Trasf(.Profile(9)) & StringTable.erp(61244)
                 StampaF(tx, text, False, False, 0, 0)
             End If
