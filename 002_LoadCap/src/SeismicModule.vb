@@ -131,11 +131,11 @@ Module SeismicModule
                     coeffA = InterpolazioneLineare(piTable, coeffATable, plasticityIndex)
                     coeffB = InterpolazioneLineare(piTable, coeffBTable, plasticityIndex)
                     thresholdStrain = coeffA * (overconsolidationRatio - 1) + coeffB
-                    ' Below the threshold, poreRatio is 1, so 1 - poreRatio is 0 and
+                    ' Below the threshold, poreRatio is 0, so the log term is 0 and
                     ' settlementRatio stays 0. For the threshold, PI 40 gives 0.0012 and 0.0011,
                     ' and OCR 2 then gives 0.0012 + 0.0011 = 0.0023.
                     If cyclicStress / thresholdStrain < 1 Then
-                        poreRatio = 1
+                        poreRatio = 0
                     Else
                         poreRatio = slope * Math.Log(cyclicStress / thresholdStrain)
                     End If
@@ -182,7 +182,7 @@ Module SeismicModule
                         message = HelpModule.LookupTranslation(1099, StringTable.erp(17532)) & StringTable.erp(16427)
                     End If
                 Case 1
-                    If FoundationAnalysis.State.bvv > 4.1 Then
+                    If FoundationAnalysis.State.bvv > 4.1 AndAlso blowCount > 0 Then
                         Dim scaledStrain As Single = shearStrain * (blowCount / 20.0!) ^ -1.2
                         finesTerm = (FoundationAnalysis.State.bvv - 4.0!) ^ 2.17
                         normalizedStrain = scaledStrain * (finesTerm / 15.0!) ^ 0.45
