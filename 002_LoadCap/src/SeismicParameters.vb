@@ -149,6 +149,10 @@ Module SeismicParameters
             .ReferenceLife = 0                                    'Vita di riferimento della struttura [anni]
             .PeakAcceleration = 0
             .HorizontalSeismicCoefficient = 0
+            .VerticalSeismicCoefficient = 0
+            .ReferencePeriod = 0
+            .WallsNoDisplacement = 0
+            .SeismicZone = 0
             .ReferenceLimitState = 0                              'Stato limite di riferimento
             ' Only states 1 to 4 are listed here, the ones printed in the report tables. The ReDim
             ' above has already zeroed every entry.
@@ -282,6 +286,7 @@ Module SeismicParameters
                 Case 3 : npr = StringTable.AppoggioLngStr(29764)
             End Select
             t1 &= StringTable.AppoggioLngStr(29804) & npr & StringTable.AppoggioLngStr(19197)
+            npr = ""
             Select Case .UseClass
                 Case 1 : npr = StringTable.AppoggioLngStr(29711)
                 Case 2 : npr = StringTable.AppoggioLngStr(32011)
@@ -324,6 +329,7 @@ Module SeismicParameters
             ReportHelpers.StampaF(a, title, True, False, 0, 0)
             ReportHelpers.StampaF(a, StringTable.AppoggioLngStr(19197), False, False, 0, 0)
 
+            npr = ""
             Select Case .WorkTypeOsp
                 Case 1 : npr = StringTable.AppoggioLngStr(24707)
                 Case 2 : npr = StringTable.AppoggioLngStr(24976)
