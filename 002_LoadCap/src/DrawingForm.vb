@@ -1589,7 +1589,7 @@ err_Open_Prova_Penetrometrica:
                             ' Select Case takes the first matching branch, so when LonArray equals
                             ' 1 the first-point branch runs.
                             Case LonArray
-                                Variabiley1 = CSng(Math.Atan((PtY - ProjectState.ProfileSlices(SelectedLine).Points(NumArray).Y) / (ProjectState.ProfileSlices(SelectedLine).Points(NumArray).X - ProjectState.ProfileSlices(SelectedLine).Points(1).X)) * 57.35)
+                                Variabiley1 = CSng(Math.Atan((PtY - ProjectState.ProfileSlices(SelectedLine).Points(NumArray).Y) / (ProjectState.ProfileSlices(SelectedLine).Points(NumArray).X - ProjectState.ProfileSlices(SelectedLine).Points(1).X)) * 180 / Math.PI)
                                 Variabiley_1 = CSng(PtY - (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount) - FoundationAnalysis.Profile.bwl(1)) * Math.Tan(ProjectState.MathHelper.Rad(Variabiley1)))
                                 If PtY < FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex - 1) And Variabiley_1 < FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex - 1) Then
                                     WaterTableMoved = True

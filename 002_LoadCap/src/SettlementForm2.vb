@@ -454,7 +454,7 @@ ResumeErrore:
             .Depth = CSng(Math.Sqrt((.Load - .Shear) * (.Load - .Shear) + (.Moment - .Stress) * (.Moment - .Stress)))
             .Thickness = CSng(ProjectState.MathHelper.Angle(.Load, .Moment, .Shear, .Stress))
             ' The scaled value is what LoadAngoloDistanza rounds and shows with a degree sign.
-            .Thickness = CSng(.Thickness * 57.35)
+            .Thickness = CSng(.Thickness * 180.0 / Math.PI)
 
             .Safety = CSng(CalcolaCedimentiCaricaGriglia(p1QD, LunDw, LunUp, ds, .Shear, .Stress))
 
