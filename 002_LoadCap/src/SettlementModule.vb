@@ -91,14 +91,14 @@ Module SettlementModule
         End With
 
         'Caustica negativa
-        With FoundationAnalysis.buf(1)
+        With FoundationAnalysis.buf(2)
             If .LayerThickness > 0 And .Load > 0 Then
                 offset = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex + 1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + .Weight
                 surchargeBreadth = .Breadth
                 surchargeHeight = .Height
                 surchargeUnit = .Unit
                 influence = ProjectState.FootingStress.VerticalPressureBoussinesq(surchargeBreadth, surchargeHeight, pointX, pointY, depthBelowBase, offset, surchargeUnit, FoundationAnalysis.Project.bxu, poisson)
-                lowerIncrement = influence * FoundationAnalysis.buf(1).Load
+                lowerIncrement = influence * FoundationAnalysis.buf(2).Load
             End If
         End With
         stressIncrement = baseIncrement + upperIncrement + lowerIncrement
@@ -168,7 +168,7 @@ Module SettlementModule
                     FoundationAnalysis.Settlement.bwg = 0
                 End If
                 FoundationAnalysis.Settlement.bwj = 0
-                FoundationAnalysis.Settlement.bwj = (thickness - FoundationAnalysis.Settlement.bwg) * creepCoeff * Math.Log10(FoundationAnalysis.Project.bxb / 1.0!)
+                If FoundationAnalysis.Project.bxb > 0 Then FoundationAnalysis.Settlement.bwj = (thickness - FoundationAnalysis.Settlement.bwg) * creepCoeff * Math.Log10(FoundationAnalysis.Project.bxb / 1.0!)
             Case Else
                 MessageBox.Show(HelpModule.LookupTranslation(754, ""), StringTable.erp(18070), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Select
