@@ -31,10 +31,10 @@ Partial Class CombinationForm
             ' from nothing.
             Select Case memo_corr
                 Case 8
-                    ' Preserve sets the upper bound of Layers to 1 and keeps the entries already
-                    ' there. Any field of Layers(1) not assigned below, such as Parameters.Kh,
-                    ' carries over from the previous list.
-                    ReDim Preserve ProjectState.Layers(1)
+                    ' This ReDim sets the upper bound of Layers to 1 and discards the entries
+                    ' already there, so no field such as Parameters.Kh carries over from the
+                    ' previous list.
+                    ReDim ProjectState.Layers(1)
 
                     ' Bound 1 gives two slots, but only index 1 is written below. Slot 0 keeps
                     ' whatever it held.
@@ -54,7 +54,7 @@ Partial Class CombinationForm
 
 
                     ' Without a positive PressioneVentoFalda the list stops at bound 2. A third
-                    ' combination left from an earlier run is then dropped by this ReDim.
+                    ' combination left from an earlier run was already dropped by the first ReDim.
                     ReDim Preserve ProjectState.Layers(2)
 
                     ReDim Preserve ProjectState.Layers(2).Geometry.PsiMin(1)
@@ -456,12 +456,12 @@ Partial Class CombinationForm
     ''' </summary>
     Public Sub CancellaRiga(ByRef MYGRID As C1.Win.FlexGrid.C1FlexGrid)
         Dim maxnr As Integer
-        ' Any exception ends the method with no message. Rows already shifted stay shifted.
+        ' Any exception ends the method with a message. Rows already shifted stay shifted.
         Try
             Dim icont1 As Integer
             ' Column 1 marks a row as filled, and the first row with it empty ends the data; maxnr
-            ' is the row before it. If no row has an empty column 1, maxnr stays 0 and nothing is
-            ' shifted or renumbered.
+            ' is the row before it. If no row has an empty column 1, maxnr is the last grid row.
+            maxnr = MYGRID.Rows.Count - 1
             For icont1 = 1 To MYGRID.Rows.Count - 1
                 If Convert.ToString(MYGRID(icont1, 1)) = "" Then
                     maxnr = icont1 - 1
@@ -469,19 +469,19 @@ Partial Class CombinationForm
                 End If
             Next
 
-            ' This is the number of selected rows, assuming RowSel >= Row. For example, Row 3 and
-            ' RowSel 5 give 3, so row 3 takes row 6 and row 4 takes row 7.
-            Dim dif As Integer = MYGRID.RowSel - MYGRID.Row + 1
+            ' This is the number of selected rows, in either selection direction. For example, Row 3
+            ' and RowSel 5 give 3, so row 3 takes row 6 and row 4 takes row 7.
+            Dim dif As Integer = Math.Abs(MYGRID.RowSel - MYGRID.Row) + 1
             Dim iriga As Integer
             Dim icolon As Integer
             ' Rows are walked top-down so each source row, iriga + dif, is read before the loop
             ' overwrites it. The last dif rows up to maxnr take their values from the empty rows
-            ' after the data, so they become blank.
-            For iriga = MYGRID.Row To maxnr
+            ' after the data or past the grid end, so they become blank.
+            For iriga = Math.Min(MYGRID.Row, MYGRID.RowSel) To maxnr
                 ' Fixed columns are left alone. Every copied value becomes a string, and
                 ' Convert.ToString turns Nothing into "".
                 For icolon = MYGRID.Cols.Fixed To MYGRID.Cols.Count - 1
-                    MYGRID(iriga, icolon) = Convert.ToString(MYGRID(iriga + dif, icolon))
+                    MYGRID(iriga, icolon) = If(iriga + dif < MYGRID.Rows.Count, Convert.ToString(MYGRID(iriga + dif, icolon)), "")
                 Next icolon
             Next iriga
 
@@ -494,7 +494,7 @@ Partial Class CombinationForm
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, My.Application.Info.Title)
 
         End Try
     End Sub
