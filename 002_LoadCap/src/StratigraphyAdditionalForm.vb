@@ -139,9 +139,9 @@ Partial Friend Class StratigraphyAdditionalForm
 			End If
 
 			parts = Split(.Description, StringTable.erp(52016))
-			' Fewer than seven fields are padded to nine, so the reads below up to index 8 find an
+			' Fewer than nine fields are padded to nine, so the reads below up to index 8 find an
 			' element.
-			If UBound(parts) < 6 Then ReDim Preserve parts(8)
+			If UBound(parts) < 8 Then ReDim Preserve parts(8)
 
 			If UBound(parts) >= 5 Then
 				txtValue0.Text = parts(0)
