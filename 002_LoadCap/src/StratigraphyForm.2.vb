@@ -89,7 +89,7 @@ Partial Friend Class StratigraphyForm
         With SoilData.Stratigraphies(i)
             ProjectState.IsSeismic = True
 
-            For j = 1 To Grid2.Rows.Count
+            For j = 1 To Grid2.Rows.Count - 1
 
                 ' The layer count ends at the first row whose column 1 is zero, blank or
                 ' non-numeric, and rows below it are ignored. If no such row is found, LayerCount

@@ -16,7 +16,7 @@ Partial Friend Class StratigraphyForm
 
         Dim NomeFile As String
         _importDialog2.Filter = StringTable.GetString(49686)
-        _importDialog2.ShowDialog()
+        If _importDialog2.ShowDialog() <> DialogResult.OK Then Exit Sub
         NomeFile = _importDialog2.FileName
 
         If System.IO.File.Exists(NomeFile) Then
@@ -24,7 +24,9 @@ Partial Friend Class StratigraphyForm
             ' The combo index is zero-based and the characteristics are stored from index 1, so
             ' the selected entry maps to element SelectedIndex + 1; the array is resized so that
             ' slot exists.
-            ReDim Preserve XmlConfigReader.Characteristics(StratigraphyComboBox.SelectedIndex + 1)
+            If XmlConfigReader.Characteristics Is Nothing OrElse UBound(XmlConfigReader.Characteristics) < StratigraphyComboBox.SelectedIndex + 1 Then
+                ReDim Preserve XmlConfigReader.Characteristics(StratigraphyComboBox.SelectedIndex + 1)
+            End If
             XmlConfigReader.Characteristics(StratigraphyComboBox.SelectedIndex + 1) = VarStratigrafia
 
             Dim clpR As Short = StratigraphyComboBox.SelectedIndex + 1
@@ -117,7 +119,7 @@ Partial Friend Class StratigraphyForm
 
                     If Stratigrafia(i).Color <> 0 Then
 
-                        GridHelpers.Flex_Set_RetinoColore(a, i, 12, Color.FromArgb(Stratigrafia(i).Color), "")
+                        GridHelpers.Flex_Set_RetinoColore(a, i, 12, ColorTranslator.FromOle(Stratigrafia(i).Color), "")
 
                     Else
 
@@ -126,7 +128,7 @@ Partial Friend Class StratigraphyForm
                         ' the cell had.
                         If (i * 10) < 255 Then
 
-                            GridHelpers.Flex_Set_RetinoColore(a, i, 12, Color.FromArgb(RGB(255 - (i * 10), 255, CInt(i))), "")
+                            GridHelpers.Flex_Set_RetinoColore(a, i, 12, ColorTranslator.FromOle(RGB(255 - (i * 10), 255, CInt(i))), "")
 
                         End If
 
@@ -462,12 +464,11 @@ Partial Friend Class StratigraphyForm
 
         _importDialog.Filter = StringTable.GetString(58352)
 
-        _importDialog.ShowDialog()
+        If _importDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         NomePath = _importDialog.FileName
 
-        ' A name that is not an existing file, including the empty name of a cancelled dialog, is
-        ' cleared, and the grid is left unchanged.
+        ' A name that is not an existing file is cleared, and the grid is left unchanged.
         If Not System.IO.File.Exists(NomePath) Then NomePath = ""
 
         If NomePath.Trim.Length > 0 Then
@@ -517,7 +518,7 @@ Partial Friend Class StratigraphyForm
         ' The pasted block ends at the first row whose column 1 is 0 or not a number, e.g. rows 1
         ' to 3 numbered and row 4 blank give Fine = 3. If no such row is found, Fine stays 0 and
         ' no row is recoloured.
-        For i = 1 To Grid2.Rows.Count
+        For i = 1 To Grid2.Rows.Count - 1
             If Val(Grid2.Item(i, 1)) = 0 Then
                 Fine = i - 1
                 Exit For

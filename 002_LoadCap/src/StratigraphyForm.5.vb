@@ -22,7 +22,7 @@ Partial Friend Class StratigraphyForm
             ' The first row whose column 1 is 0 ends the layer list, so LayerCount becomes k - 1.
             ' For example, rows 1 to 3 filled and row 4 empty give 3. If no such row turns up,
             ' LayerCount keeps its earlier value.
-            For k = 1 To Grid2.Rows.Count
+            For k = 1 To Grid2.Rows.Count - 1
                 If Val(Grid2(k, 1)) = 0 Then
                     FoundationAnalysis.LayerCount = k - 1
                     Exit For
