@@ -11,7 +11,7 @@ Partial Friend Class StratigraphyForm
 
         _importDialog2.Filter = StringTable.erp(59940)
 
-        _importDialog2.ShowDialog()
+        If _importDialog2.ShowDialog() <> DialogResult.OK Then Exit Sub
         _importDialog2.FileName = _importDialog2.FileName
         If _importDialog2.FileName.Length = 0 Then Exit Sub
 
@@ -165,11 +165,16 @@ Partial Friend Class StratigraphyForm
 
         _saveDialog.Filter = StringTable.erp(60032)
 
-        _saveDialog.ShowDialog()
+        If _saveDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' The chosen path is also handed to the open dialog used for loading the model.
         _importDialog2.FileName = _saveDialog.FileName
         If Len(_importDialog2.FileName) > 0 Then
+            Err.Clear()
             Call DataExchangeModule.DataExcangeSave(_importDialog2.FileName)
+            If Err.Number <> 0 Then
+                MessageBox.Show(Err.Description, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Err.Clear()
+            End If
 
         End If
 
@@ -287,7 +292,7 @@ Partial Friend Class StratigraphyForm
             Dim i, irowvar, ricolsel As Short
             Dim ColorCella As Color
 
-            For irow = 1 To ppC1Flex.Rows.Count
+            For irow = 1 To ppC1Flex.Rows.Count - 1
 
                 If Val(ppC1Flex.Item(irow, 1)) = 0 Then
                     irowEmpty = CShort(irow - 1)
@@ -352,7 +357,7 @@ Partial Friend Class StratigraphyForm
 
         Dim irowEmpty, irowvar, irowsel, irow, icol As Short
 
-        For irowvar = 1 To ppC1Flex.Rows.Count
+        For irowvar = 1 To ppC1Flex.Rows.Count - 1
             ' Here the end of the data is the first row with an empty column 1, not one whose
             ' value is 0.
             If ppC1Flex.Item(irowvar, 1) = "" Then
@@ -523,7 +528,7 @@ Partial Friend Class StratigraphyForm
 
         _importDialog.Filter = HelpModule.LookupTranslation(652, "") & StringTable.erp(59844)
 
-        _importDialog.ShowDialog()
+        If _importDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         fName = _importDialog.FileName
         If Not File.Exists(fName) Then Exit Sub
 
