@@ -150,7 +150,7 @@ Inherits System.Windows.Forms.Form
     Private Sub Fg2_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles Grid.MouseUp
         'Risponde al click del tasto destro
         If eventArgs.Button = Windows.Forms.MouseButtons.Right Then
-            Me.EditMenuItem.DropDown.Show(New Point(eventArgs.X, eventArgs.Y))
+            Me.EditMenuItem.DropDown.Show(Grid, New Point(eventArgs.X, eventArgs.Y))
         End If
     End Sub
     Public Sub mnucolore_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ColorMenuItem.Click
@@ -253,7 +253,7 @@ Inherits System.Windows.Forms.Form
         Dim Col As Short
 
         If Grid.ColSel <> Grid.Col Then
-            For i = 1 To Grid.Rows.Count
+            For i = 1 To Grid.Rows.Count - 1
                 If CStr(Grid.Item(i, 1)) = "" Then
                     DelRow = i - 1
                     Exit For
@@ -270,8 +270,8 @@ Inherits System.Windows.Forms.Form
                 Next Col
             Next i
 
-            For i = 1 To DelRow
-                If Grid.Item(i, 1) = "" Then Grid.Item(i, 1) = i
+            For i = 1 To DelRow - Lig
+                Grid.Item(i, 1) = i
             Next i
         Else
             Grid.Item(Grid.Row, Grid.Col) = ""
@@ -287,7 +287,7 @@ Inherits System.Windows.Forms.Form
         Dim Lig As Short
         Dim Col As Short
 
-        For i = 1 To Grid.Rows.Count
+        For i = 1 To Grid.Rows.Count - 1
             If Val(Grid.Item(i, 1)) = 0 Then
                 InsRow = i - 1
                 Exit For
@@ -336,7 +336,7 @@ Inherits System.Windows.Forms.Form
 
         With opfExist
             .Filter = LookupTranslation(652) & "|*.loa"
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
         End With
         NomeFile = opfExist.FileName
         If Not System.IO.File.Exists(NomeFile) Then Exit Sub
@@ -390,6 +390,13 @@ Inherits System.Windows.Forms.Form
 
         FoundationAnalysis.LayerCount = NLayer
 
+        Dim Rig As Short, Col As Short
+        For Rig = NLayer + 1 To Grid.Rows.Count - 1
+            For Col = 1 To Grid.Cols.Count - 1
+                Grid.Item(Rig, Col) = ""
+            Next Col
+        Next Rig
+
         Call Me.LoadGrid()
     End Sub
     Sub LoadGrid()
@@ -422,6 +429,7 @@ Inherits System.Windows.Forms.Form
                                 Call Flex_Set_RetinoColore(Grid, Rig, riga, Color.White, SoilData.Layer(Rig).dla)
                                 .Item(Rig, 13) = SoilData.Layer(Rig).dla
                             Else
+                                .Item(Rig, 13) = ""
                                 If SoilData.Layer(Rig).dkr <> 0 Then
                                     ' Forcing the alpha byte to FF makes the stored RGB opaque.
                                     ' For example, &H00FF0000 becomes opaque red.
@@ -480,7 +488,7 @@ Inherits System.Windows.Forms.Form
             ProjectState.IsSeismic = True
             ' The layer count is the number of rows before the first row whose column 1 reads as
             ' 0. If no such row is found, LayerCount keeps its previous value.
-            For Rig = 1 To .Rows.Count
+            For Rig = 1 To .Rows.Count - 1
                 If ValR(Grid.Item(Rig, 1)) = 0 Then
                     FoundationAnalysis.LayerCount = Rig - 1
                     Exit For
