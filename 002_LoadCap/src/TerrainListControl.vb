@@ -46,8 +46,18 @@ Partial Friend Class TerrainListControl
             Return
         End If
 
-        ' List position 0 is read as soil 1 of ItemStore.tu.
-        Dim z As Int16 = CInt(TerrainList.SelectedIndex + 1)
+        ' List position is read as the named soil of ItemStore.tu shown at that position.
+        Dim z As Int16 = 0
+        Dim n As Integer = -1
+        For k As Integer = 1 To UBound(ItemStore.tu)
+            If Not ItemStore.tu(k).ty Is Nothing Then
+                n += 1
+                If n = TerrainList.SelectedIndex Then
+                    z = CShort(k)
+                    Exit For
+                End If
+            End If
+        Next
 
         Select Case z
             Case 0
