@@ -3,8 +3,8 @@ Partial Friend Class TextStylePanel
     Dim mStyleCode As Short, mFontSize As Single
 
     ''' <summary>
-    ''' Load runs after any property set before the panel is shown, so a FontSize set earlier is
-    ''' replaced by 0.2, and a FontName by Arial when that family is installed.
+    ''' Load runs after any property set before the panel is shown; a FontSize or FontName set
+    ''' earlier is kept, otherwise the 0.2 and Arial defaults apply.
     ''' </summary>
     Private Sub FRM_Text_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         AddFonts()
@@ -12,6 +12,7 @@ Partial Friend Class TextStylePanel
     End Sub
 
     Private Sub AddSize()
+        Dim savedSize As Single = mFontSize
         With SizeCombo
             .Items.Clear()
             Dim i As Single = 0.1F
@@ -21,21 +22,23 @@ Partial Friend Class TextStylePanel
                 .Items.Add(CStr(i))
                 i += 0.5F
             Loop While i <= 10.0F
-            .Text = CStr(0.2)
+            If savedSize > 0 Then .Text = CStr(savedSize) Else .Text = CStr(0.2)
         End With
     End Sub
 
     Private Sub AddFonts()
         Dim fonts As New Drawing.Text.InstalledFontCollection
         Dim families As FontFamily() = fonts.Families
+        Dim savedName As String = mFontName
         With FontCombo
             .Items.Clear()
             Dim family As FontFamily
             For Each family In families
                 .Items.Add(family.Name)
             Next
-            .Text = "Arial"
+            If String.IsNullOrEmpty(savedName) Then .Text = "Arial" Else .Text = savedName
         End With
+        fonts.Dispose()
     End Sub
 
     Dim mOffsetX As Single
