@@ -134,7 +134,7 @@ Module TextureLoader
 
         lx = UBound(textureFiles)
 
-        If lx = 0 Then
+        If lx < 0 Then
 
             Exit Function
 
@@ -152,12 +152,12 @@ Module TextureLoader
     End Function
 
     ''' <summary>
-    ''' Val reads the leading number of the file name. Zero, or a value above maxIndex, leaves
+    ''' Val reads the number that follows the Rtn_ prefix of the file name. Zero, or a value above maxIndex, leaves
     ''' caption empty.
     ''' </summary>
     Public Sub GoSub_GetDex(ByRef caption As String, ByVal maxIndex As Integer, ByVal names() As String, ByVal index As Integer)
         caption = ""
-        Dim dex As Double = Val(System.IO.Path.GetFileName(textureFiles(index)))
+        Dim dex As Double = Val(Mid(System.IO.Path.GetFileName(textureFiles(index)), 5))
         If dex <> 0 And dex <= maxIndex Then
             caption = names(CInt(dex))
         End If
@@ -169,7 +169,9 @@ Module TextureLoader
     ''' </summary>
     Public Sub AddImg(ByRef fileName As String, ByRef caption As String)
         If Not fileName Is Nothing Then
-            previewBox.Image() = Image.FromFile(fileName)
+            Using img As Image = Image.FromFile(fileName)
+                previewBox.Image() = New Bitmap(img)
+            End Using
             Dim tx As String = System.IO.Path.GetFileName(fileName)
             thumbnails.Images.Add(tx, previewBox.Image)
 
@@ -194,7 +196,9 @@ Module TextureLoader
         ' immagine più inclinazione
         If Not fileName Is Nothing Then
 
-            previewBox.Image() = Image.FromFile(fileName)
+            Using img As Image = Image.FromFile(fileName)
+                previewBox.Image() = New Bitmap(img)
+            End Using
             Dim tx As String
             tx = System.IO.Path.GetFileName(fileName)
             thumbnails.Images.Add(tx, previewBox.Image)
