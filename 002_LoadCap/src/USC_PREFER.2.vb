@@ -385,8 +385,9 @@ Partial Public Class USC_PREFER
         With _openFileDialog
             .FileName = "" ' Nome indispensabile altirimenti si inceppa passando una stringa vuota
             .Filter = "(*.bmp ; *.dwg)|*.bmp;*.dwg"
-            .ShowDialog()
-            TextLogo.Text = .FileName
+            If .ShowDialog() = DialogResult.OK Then
+                TextLogo.Text = .FileName
+            End If
         End With
     End Sub
 
@@ -394,8 +395,9 @@ Partial Public Class USC_PREFER
         With _openFileDialog
             .FileName = "" ' Nome indispensabile altirimenti si inceppa passando una stringa vuota
             .Filter = "(*.bmp ; *.dwg)|*.bmp;*.dwg"
-            .ShowDialog()
-            TextLogoA.Text = .FileName
+            If .ShowDialog() = DialogResult.OK Then
+                TextLogoA.Text = .FileName
+            End If
         End With
     End Sub
 
