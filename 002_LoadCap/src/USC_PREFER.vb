@@ -42,6 +42,12 @@ Partial Public Class USC_PREFER
             If disposing AndAlso _components IsNot Nothing Then
                 _components.Dispose()
             End If
+            If disposing Then
+                _openFileDialog.Dispose()
+                _errorProvider.Dispose()
+                _folderBrowser.Dispose()
+                _colorDialog.Dispose()
+            End If
         Finally
             ' The base class releases the window handle and the child controls, so it must run on
             ' both the disposing and the finalizer paths.
