@@ -104,7 +104,7 @@ Public Module XmlConfigReader
 		ReDim Stratigrafia.Strata(0)
 		ReDim Stratigrafia.Strata(0).Parameters(0)
 		For i = 0 To xmlelem.ChildNodes.Count - 1
-			ElemName = Trim(xmlelem.ChildNodes.Item(i).Name)
+			ElemName = Trim(xmlelem.ChildNodes.Item(i).InnerText)
 			' Tags are compared after trimming and lower-casing, so tag case does not matter.
 			Select Case LCase(Trim(xmlelem.ChildNodes.Item(i).Name))
 				Case StringTable.erp(16388)
@@ -164,7 +164,7 @@ errore:
 	Public Sub EstraiParametriStrato(ByRef xmlnode2 As Xml.XmlNode, ByRef Stratigrafia As Stratum)
 		Dim i As Short, ElemName As String
 		For i = 0 To xmlnode2.ChildNodes.Count - 1
-			ElemName = Trim(xmlnode2.ChildNodes.Item(i).Name)
+			ElemName = Trim(xmlnode2.ChildNodes.Item(i).InnerText)
 			Select Case LCase(Trim(xmlnode2.ChildNodes.Item(i).Name))
 				Case StringTable.erp(19407)
 					Stratigrafia.Name = ElemName
@@ -197,16 +197,16 @@ errore:
 			ReDim Preserve Stratigrafia.Parameters(i + 1)
 			xmlnode = xmlnode4.ChildNodes.Item(i)
 			For j = 0 To xmlnode.ChildNodes.Count - 1
-				ElemName = Trim(xmlnode.ChildNodes(j).Value)
+				ElemName = Trim(xmlnode.ChildNodes(j).InnerText)
 				Select Case LCase(Trim(xmlnode.ChildNodes.Item(j).Name))
 					Case StringTable.erp(19366)
-						Stratigrafia.Parameters(i + 1).Text1 = Trim(xmlnode.ChildNodes(j).Value)
+						Stratigrafia.Parameters(i + 1).Text1 = Trim(xmlnode.ChildNodes(j).InnerText)
 					Case StringTable.erp(19369)
-						Stratigrafia.Parameters(i + 1).Text2 = Trim(xmlnode.ChildNodes(j).Value)
+						Stratigrafia.Parameters(i + 1).Text2 = Trim(xmlnode.ChildNodes(j).InnerText)
 					Case StringTable.erp(18520)
-						Stratigrafia.Parameters(i + 1).Text3 = Trim(xmlnode.ChildNodes(j).Value)
+						Stratigrafia.Parameters(i + 1).Text3 = Trim(xmlnode.ChildNodes(j).InnerText)
 					Case StringTable.erp(18546)
-						Stratigrafia.Parameters(i + 1).ElaType = CType(CInt(AppUtilities.ValR(Trim(xmlnode.ChildNodes(j).Value))), ElaKind)
+						Stratigrafia.Parameters(i + 1).ElaType = CType(CInt(AppUtilities.ValR(Trim(xmlnode.ChildNodes(j).InnerText))), ElaKind)
 
 					Case StringTable.erp(30462)
 						' Attribute names are compared in lower case. CBool raises an error on
@@ -230,7 +230,7 @@ errore:
 						ReDim Stratigrafia.Parameters(i + 1).Values(0)
 						For t = 0 To xmlValori.ChildNodes.Count - 1
 							ReDim Preserve Stratigrafia.Parameters(i + 1).Values(t + 1)
-							Stratigrafia.Parameters(i + 1).Values(t + 1) = AppUtilities.ValR(Trim(xmlValori.ChildNodes(t).Value))
+							Stratigrafia.Parameters(i + 1).Values(t + 1) = AppUtilities.ValR(Trim(xmlValori.ChildNodes(t).InnerText))
 						Next
 
 					Case StringTable.erp(30131)
@@ -240,34 +240,34 @@ errore:
 							' position, so their order in the file does not matter.
 							Select Case LCase(Trim(xmlParametri.ChildNodes(t).Name))
 								Case StringTable.erp(29266)
-									Stratigrafia.Parameters(i + 1).Parameter1 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter1 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29274)
-									Stratigrafia.Parameters(i + 1).Parameter2 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter2 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29250)
-									Stratigrafia.Parameters(i + 1).Parameter3 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter3 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29262)
-									Stratigrafia.Parameters(i + 1).Parameter4 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter4 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29206)
-									Stratigrafia.Parameters(i + 1).Parameter5 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter5 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29390)
-									Stratigrafia.Parameters(i + 1).Parameter7 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter7 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29413)
-									Stratigrafia.Parameters(i + 1).Parameter8 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter8 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29330)
-									Stratigrafia.Parameters(i + 1).Parameter9 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter9 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29531)
-									Stratigrafia.Parameters(i + 1).Parameter10 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter10 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 
 								Case StringTable.erp(29535)
-									Stratigrafia.Parameters(i + 1).Parameter6 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).Name))
+									Stratigrafia.Parameters(i + 1).Parameter6 = AppUtilities.ValR(Trim(xmlParametri.ChildNodes(t).InnerText))
 							End Select
 						Next
 				End Select
