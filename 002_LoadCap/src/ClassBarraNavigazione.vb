@@ -287,6 +287,7 @@ Public Class ClassBarraNavigazione
         ' match nothing is started.
         If IO.File.Exists(C) Then
             Start(New ProcessStartInfo(C) With {.UseShellExecute = True})
+            B = 1
         End If
         Return B
     End Function

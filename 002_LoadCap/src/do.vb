@@ -133,7 +133,7 @@ Friend Module StatusBarHandlers
                 ' skipped and the values from the previous entry stay in place.
                 bik = Split(CoordinateText, StringTable.erp(86553))
                 OriginX = CSng(bik(0))
-                ScaleFactor = CSng(bik(2))
+                ScaleFactor = CSng(bik(1))
                 OffsetFactor = CSng(bik(2))
             Case StringTable.erp(87200)
                 KeyString = StringTable.erp(86534)
@@ -198,6 +198,7 @@ Friend Module StatusBarHandlers
         If File.Exists(ShowMessage) Then
             Dim Shw1 As String = ShowMessage
             Process.Start(New ProcessStartInfo(Shw1) With {.UseShellExecute = True})
+            BarraStato_ExcuteProgramm = 1
             Exit Function
         End If
 
