@@ -86,9 +86,9 @@ Partial Class frmCoordTrans
         ' 
         ' optLaT_Long
         ' 
-        optLaT_Long.Location = New System.Drawing.Point(8, 24)
+        optLaT_Long.Location = New System.Drawing.Point(8, 16)
         optLaT_Long.Name = "optLaT_Long"
-        optLaT_Long.Size = New System.Drawing.Size(168, 48)
+        optLaT_Long.Size = New System.Drawing.Size(168, 28)
         optLaT_Long.TabIndex = 3
         optLaT_Long.Text = "Latitude - Longitude"
         optLaT_Long.UseVisualStyleBackColor = True
@@ -96,9 +96,9 @@ Partial Class frmCoordTrans
         ' optLat_Lon
         ' 
         optLat_Lon.Checked = True
-        optLat_Lon.Location = New System.Drawing.Point(8, 24)
+        optLat_Lon.Location = New System.Drawing.Point(8, 48)
         optLat_Lon.Name = "optLat_Lon"
-        optLat_Lon.Size = New System.Drawing.Size(168, 48)
+        optLat_Lon.Size = New System.Drawing.Size(168, 28)
         optLat_Lon.TabIndex = 2
         optLat_Lon.TabStop = True
         optLat_Lon.Text = "Lat - Lon"
