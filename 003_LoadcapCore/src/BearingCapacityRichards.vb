@@ -13,7 +13,7 @@ Public Class BearingCapacityRichards
     '
     ' -----   MESSA A ZERO DI ARRAYS E VARIABILI DI OUTPUT  -----------------
     ' Se il nuovo kh è minore di Kh , ho il doppio calcolo
-    Const Pi = 3.141516
+    Const Pi = 3.14159265358979
     Public Sub A_Richards(ByRef Gammaeq As Single, ByRef TensionePianoPosa As Single, ByRef Fi As Single, ByRef c As Single, ByRef B As Single, ByRef D As Single, ByRef Smax As Single, ByRef amax As Single, ByRef Vmax As Single, ByRef DatiE_kh As Single, ByRef DatiE_Kv As Single, ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single)
         ' ReDim discards earlier contents; only indices 20 and 21 are written here.
         ReDim Qfa(21)
@@ -204,7 +204,7 @@ Public Class BearingCapacityRichards
         End If
     End Sub
     Private Function gradi_rad(ByRef gradi As Single) As Single
-        Const Pi = 3.141516
+        Const Pi = 3.14159265358979
         gradi_rad = Pi / 180 * gradi
     End Function
 End Class
