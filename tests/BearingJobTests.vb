@@ -86,7 +86,7 @@ Public Class BearingJobTests
         Check(3, 866.26, 250) ' Meyerhof
         Check(4, 839.81, 250) ' Vesic
         Check(5, 821.71, 250) ' Brinch-Hansen EC8
-        Check(6, 456.66, 250) ' Meyerhof-Hanna
+        Check(6, 539.69, 250) ' Meyerhof-Hanna
     End Sub
 
     ' The units the program starts with (technical, unitutente 1): the form shows the load in kgf and the pressure in

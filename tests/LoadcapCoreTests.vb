@@ -188,11 +188,11 @@ Public Class LoadcapCoreTests
     Public Sub MeyerhofHannaOneLayerAndSandOverClay()
         Dim r As New BearingCapacitySoil.RisultatiStructure, qfa() As Single = Nothing
         ' One layer: the strength of that layer, Qf2 = q·Nq·sq + ½γB·Nγ·sγ with Nγ = (Nq − 1)tan(φ/2) and
-        ' s = 1 + 0.1·Kp·B/L, where the code takes Kp of the layer below (tan²45° = 1 when there is none) → 416.0
+        ' s = 1 + 0.1·Kp·B/L, Kp = tan²(45° + φ/2) = 3 → 417.6
         Dim pr() As Single = {0, 10}, peso() As Single = {0, 18}, sat() As Single = {0, 20}
         Dim attr() As Single = {0, 30}, coes() As Single = {0, 0}, cu() As Single = {0, 0}
         Soil.A_Meyerhof_Hanna(1S, 1S, pr, peso, sat, attr, coes, cu, 0F, 2.0F, 100.0F, 1.0F, r, 1.0F, 1.0F, 1.0F, qfa)
-        Dim nq = NqHansen(30), s = 1 + 0.1 * 0.02
+        Dim nq = NqHansen(30), s = 1 + 0.1 * 3 * 0.02
         Near(Gamma * nq * s + 0.5 * Gamma * 2 * (nq - 1) * Math.Tan(Rad(15)) * s, r.Plim)
         ' 2×4 footing at D = 1 in 1.5 m of sand (φ 35°, γ 18) over clay (cu 30), H = 0.5 m under the base.
         ' q2/q1 = 5.14·30 / (½γB·Nγ(35°)) = 0.84 → punching coefficient Ks = 4.76 (chart, φ = 35°, column 0.4–1).
@@ -220,8 +220,7 @@ Public Class LoadcapCoreTests
     Public Sub RichardsSeismicCapacityAndCriticalAcceleration()
         Dim r As New BearingCapacitySoil.RisultatiStructure, qfa() As Single = Nothing
         Dim nq, ng As Double
-        ' kh = 0.1: Nq = 12.40, Nγ = 14.37, Nc = (Nq − 1)cotφ = 19.74; q·Nq + ½γB·Nγ = 481.8. The code turns
-        ' degrees into radians with π = 3.141516, hence the looser tolerance.
+        ' kh = 0.1: Nq = 12.40, Nγ = 14.37, Nc = (Nq − 1)cotφ = 19.74; q·Nq + ½γB·Nγ = 481.8.
         Dim qlim = RichardsQlim(0.1, nq, ng)
         Dim rich As New BearingCapacityRichards()
         rich.A_Richards(Gamma, Gamma * 1, 30.0F, 0F, 2.0F, 1.0F, 200.0F, 2.0F, 0.5F, 0.1F, 0F, r, qfa)

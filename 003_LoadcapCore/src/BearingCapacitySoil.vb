@@ -51,6 +51,7 @@ ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single
         If Fondaz_Tipologia = 4 Then
             Dim MezzaB = Fondaz_B / 2
             SoilFactorFunctions.MathUtil.Max(Math.Abs(EcB), Math.Abs(EcL))
+            SoilFactorFunctions.ComputeSectionProperties(MezzaB, EcB, Lridotta, Bridotta)
 
             ' For type 4 with a non-positive reduced size the routine stops here. Qfa stays all
             ' zeros, and Risultati and rd keep their caller values.
@@ -393,7 +394,7 @@ ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single
         ' A zero reference area is replaced by 999 so RidNq has no division by zero.
         If AreaRif = 0 Then AreaRif = 999
         RidNq = AreaCuneo * CosRatio / AreaRif
-        If InclGradi = 0.001 Then
+        If InclGradi = 0.001F Then
             RidNc = 1
             RidNq = 1
         End If
@@ -929,9 +930,9 @@ ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single
             Dim Be As Int16
             If SNV <> 0 Then
                 ' The assignment to Int16 rounds the angle to whole degrees. Example: z5/SNV = 0.1
-                ' gives 5.72, stored as 6. Inclinations under half a degree give 0 and select the
+                ' gives 5.71, stored as 6. Inclinations under half a degree give 0 and select the
                 ' formula without inclination.
-                Be = Math.Atan(z5 / SNV) * 57.35
+                Be = Math.Atan(z5 / SNV) * 180 / PI
             Else
                 Be = 0
             End If
@@ -968,7 +969,7 @@ ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single
                 Dq = 1 + 0.1 * (Kp ^ 0.5) * Pr / Larg
                 Dg = Dq
             End If
-            If FiRad = 0 Then
+            If FiRad <= 10 * PI / 180 Then
                 Sq = 1
                 Sg = 1
                 Dq = 1
@@ -1169,7 +1170,7 @@ ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single
                 sc0 = 0.2 * RapportoBL
                 dc0 = 0.4 * Kprof
                 If Bridotta * Lridotta * Coes * CoefRid * Nc > 0 And z5 <> 0 Then
-                    ic0 = 1 - mExp * z5 / (Bridotta * Lridotta * Coes * CoefRid * Nc)
+                    ic0 = mExp * z5 / (Bridotta * Lridotta * Coes * CoefRid * Nc)
                 Else
                     ' A zero ic0 means no reduction, because the Fi = 0 formula subtracts ic0.
                     ic0 = 0
@@ -1180,7 +1181,7 @@ ByRef Risultati As BearingCapacitySoil.RisultatiStructure, ByRef Qfa() As Single
                 If beta <> 0 Then
                     ' When Fi = 0, Ng only reaches the reported BearingFactorNg, because the Fi =
                     ' 0 formula has no gamma term.
-                    Ng = -2 * Math.Sin(Math.Abs(beta))
+                    Ng = -2 * Math.Sin(Math.Abs(beta) * PI / 180)
                 End If
                 '-------------------------------- Fi > 0 --------------------------------            
             Case Is > 0
@@ -1435,7 +1436,7 @@ Errore:
         If StratoPosa < NumStrati Then
             ' Without a layer below, Peso2, ANG2 and C2 stay 0.
             If PianoFalda = StratoPosa + 1 Or FalSat_StratoPosa = True Then
-                Peso2 = strati_Peso(StratoPosa + 1) - 9.87
+                Peso2 = strati_PesoSat(StratoPosa + 1) - 9.807
                 '--------------FALDA------------------
             Else
                 Peso2 = strati_Peso(StratoPosa + 1)
@@ -1475,6 +1476,7 @@ Errore:
             Ca2_Fo0 = 1
         End If
         Qf1 = C2 * Nc2 * cs2 + Pesorif * (Df + DiststratoPosaDallaFalda) * Nq2 * Ca2 + 1 / 2 * Peso2 * B * Ng2 * Ca2_Fo0
+        fa = Math.Tan(PI / 4 + Angrif / 2) ^ 2
         cs = (1 + 0.2 * fa * fb)
         Cq = (1 + 0.1 * fa * fb)
         Cq_Fo0 = Cq
