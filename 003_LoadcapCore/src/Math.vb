@@ -242,7 +242,7 @@ Public Class Sliding
         Dim SLsliding As Single, SLSlidingNote As String
         SLNote = ""
         'ADESIONE
-        If (Fondaz_Tipologia = 2 And (DatiE_CarichiSLU_TB <> 0 Or DatiE_CarichiSLU_Tl <> 0 And DatiE_CarichiSLU_N > 0)) And DatiE_delta = 0 And DatiE_Adesione = 0 Then
+        If (Fondaz_Tipologia = 2 And ((DatiE_CarichiSLU_TB <> 0 Or DatiE_CarichiSLU_Tl <> 0) And DatiE_CarichiSLU_N > 0)) And DatiE_delta = 0 And DatiE_Adesione = 0 Then
             MessageBoxHelper.Show(Lr_786, MsgBoxStyle.Information, Nothing)
         End If
         '-----------------------------------
@@ -523,7 +523,7 @@ Public Class CMath
             ArcCos = 0   'Caso speciale per x=1
             Exit Function
         ElseIf Math.Round(x, 8) = -1 Then
-            ArcCos = PI
+            ArcCos = 180
             Exit Function
         Else
             ArcCos = Math.Atan(-(x) / Math.Sqrt(-(x) * (x) + 1)) + 2 * Math.Atan(1)
@@ -551,7 +551,7 @@ Public Class SettlementElastic
         If hstrato <= 0 Then hstrato = 5 * Larg
         ' A rock depth above the layer base limits the compressible thickness to the depth below
         ' the founding level.
-        If Procc < hstrato Then hstrato = Procc - Pposa
+        If Procc > 0 And Procc - Pposa < hstrato Then hstrato = Procc - Pposa
         Dim IsmMax As Single, IsmMin As Single, Iess As Single
         'Parametri diagramma carichi rettangolari
         L = Lung / Larg
@@ -594,7 +594,7 @@ Public Class SettlementElastic
         'secondo integrale
         Dim P As Single
         P = a / (B * Math.Sqrt(a ^ 2 + B ^ 2 + 1))
-        Isr = B * Math.Atan(P) / 2 / 3.141596
+        Isr = B * Math.Atan(P) / 2 / 3.1415927F
     End Function
     Private Function IlrD(ByVal a As Single, ByVal B As Single, ByVal c As Double) As Single
         Dim I As Short
