@@ -296,7 +296,10 @@ Module SectionSolver
 					tempStrain = highStrain
 					highStrain = lowStrain
 					lowStrain = tempStrain
-					LowPointX = HighPointX
+					Dim tempX As Double
+					tempX = HighPointX
+					HighPointX = LowPointX
+					LowPointX = tempX
 					Dim tempY As Double
 					tempY = HighPointY
 					HighPointY = LowPointY
@@ -666,6 +669,8 @@ Module SectionSolver
 				Stop
 			End If
 			
+			momentSumX = SumAx
+			momentSumY = SumAy
 			CentroidOffsetX = (momentSumX / Area)
 			CentroidOffsetY = (momentSumY / Area)
 		End If
@@ -727,7 +732,7 @@ Module SectionSolver
 			
 			LoadTerm = Span * 100
 			FirstMomentTerm = ((Modulus * 10000) + (LoadTerm * CentroidOffsetY))
-			SecondMomentTerm = ((Eccentricity * 10000) + (Span * CentroidOffsetX))
+			SecondMomentTerm = ((Eccentricity * 10000) + (LoadTerm * CentroidOffsetX))
 			
 			convergedFlag = StringResources.Lookup(23112)
 			RunIterations(convergedFlag, LoadTerm, FirstMomentTerm, SecondMomentTerm, ModeFlag)
