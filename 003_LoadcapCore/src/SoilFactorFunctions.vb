@@ -92,7 +92,7 @@ Friend Module SoilFactorFunctions
         ' angle is in radians, since it goes straight into Math.Tan; zero or negative keeps the
         ' factor at 1.
         If angle > 0 Then _
-           factor = (1 - ratio / Math.Tan(angle)) ^ 0.45
+           factor = Math.Max(0, 1 - ratio / Math.Tan(angle)) ^ 0.45
         If factor < 0 Then factor = 0
         result = factor
     End Function
@@ -105,7 +105,7 @@ Friend Module SoilFactorFunctions
         On Error GoTo ERR_fu_iptrasl
         Dim R, S As Single
         result = 1 : R = 1 : S = 1
-        If angle > 0 Then R = (1 - ratio1 / Math.Tan(angle)) ^ 0.45
+        If angle > 0 Then R = Math.Max(0, 1 - ratio1 / Math.Tan(angle)) ^ 0.45
         If R < 0 Then R = 0
         ' For ratio2 above about 1.43 the base is negative and the odd power stays negative, so
         ' the clamp below sets S to 0. Example ratio2=0.5: 0.65^5 ≈ 0.116.
