@@ -179,7 +179,7 @@ Public Class StressSoilFooting
                 ' When (mn)² exceeds C1 the atan argument is negative, and π is added to keep the
                 ' angle in the second quadrant. When C1 equals C2 the division gives infinity and
                 ' Atan returns π/2.
-                If C2 > C1 Then t3 = t3 + 3.141598
+                If C2 > C1 Then t3 = t3 + SoilFactorFunctions.MathUtil.PI
                 ComputeInfluenceValue = (T1 * t2 + t3) / (4 * SoilFactorFunctions.MathUtil.PI)
             End If
             '------------------------------------------
