@@ -87,6 +87,16 @@ Public Class BearingJobTests
         Check(4, 839.81, 250) ' Vesic
         Check(5, 821.71, 250) ' Brinch-Hansen EC8
         Check(6, 539.69, 250) ' Meyerhof-Hanna
+        ' With a 0.25 m widening every combination has the design pressure of the widened 2.5 × 2.5 base: 1000/6.25 = 160.
+        SetUpSand()
+        FoundationAnalysis.Parameters.bwn = 0.25
+        ReDim Preserve ProjectState.Layers(2)
+        ProjectState.Layers(2) = ProjectState.Layers(1)
+        ProjectState.Layers(2).Caption = "C2"
+        Calculate()
+        FoundationAnalysis.Parameters.bwn = 0
+        Near(160, FoundationAnalysis.LoadCases(1).Strata(2).LimitState.SettlementMax)
+        Near(160, FoundationAnalysis.LoadCases(2).Strata(2).LimitState.SettlementMax)
     End Sub
 
     ' The units the program starts with (technical, unitutente 1): the form shows the load in kgf and the pressure in

@@ -164,6 +164,12 @@ Public Class LoadcapCoreTests
         ' no cohesion and no overburden: no punching
         Soil.Punzonamento(0F, 30.0F, 0F, 10000.0F, 0.3F, 0F, 2.0F, 2.0F, punz, ir, icrit)
         Assert.False(punz)
+        ' φ = 0, cu = 50, strip, H = 10 on V = 1000: cu·5.14·(1 + 0.2B/L + 0.4D/B − m·H/(B·L·cu·Nc)) + q with
+        ' m = (2 + B/L)/(1 + B/L) → 327.3
+        Dim r As New BearingCapacitySoil.RisultatiStructure, qfa() As Single = Nothing
+        Soil.A_Vesic(18.0F, 3S, 20000.0F, 0.3F, 0F, 0F, 0S, 0F, 0F, False, 0F, 0F, 1.0F, False, False, 1S, "", 0F, Gamma,
+                     50.0F, 0F, CByte(0), 0F, 0F, 1000.0F, 10.0F, 0F, 2.0F, 100.0F, 1.0F, r, qfa)
+        Near(50 * 5.14 * (1 + 0.2 * 0.02 + 0.4 * 0.5 - 2.02 / 1.02 * 10 / (2 * 100 * 50 * 5.14)) + 18, r.Plim, 0.0005)
     End Sub
 
     <Fact>

@@ -106,6 +106,12 @@ Public Class SettlementJobTests
         Dim s2 = 4 * (74 + ds2) / (0.435 * 8000) * Math.Log10((74 + ds2) / 74)
         ' bwg is in centimetres
         Near((s1 + s2) * 100, total, 0.001)
+        ' The elastic method with no time given (bxb 0) adds no creep.
+        FoundationAnalysis.ConsolidationGrade = 2
+        Dim dsig2, sv2 As Single
+        SettlementModule.Cedimento_Edometrico(q, 1, b, d, l, dsig2, 0, 0, x, y, sv2)
+        Assert.Equal(0.0F, FoundationAnalysis.Settlement.bwj)
+        Assert.Equal(FoundationAnalysis.Settlement.bwg, FoundationAnalysis.Settlement.bwi)
     End Sub
 
     <Fact>

@@ -102,6 +102,12 @@ Public Class SiteSeismicTests
             Next
             Assert.Equal(total * 1000.0, CDbl(f.Grid(4, 13)), 1)
         End Using
+        ' A type 1 layer with no blow count gets the message that it can't be computed, not an infinite settlement.
+        FoundationAnalysis.State.bvv = 5
+        Dim silt As New SeismicModule.LayerData With {.Category = 1, .Stress = 2.4515, .Modulus = 100, .Pressure = 15, .Depth = 3.5}
+        SeismicModule.CalcoloDeformazionePostSismica(silt, 1)
+        Assert.Equal(0.0, CDbl(silt.Settlement))
+        Assert.Equal(HelpModule.LookupTranslation(1099, StringTable.erp(17532)) & StringTable.erp(19852), silt.Result)
     End Sub
 
     <Fact>
