@@ -54,8 +54,6 @@ Public Class Class_Math
         ' For x <= 0 the result keeps its default of 0; x = 1000 gives 3.
         If (x > 0) Then Log10 = Math.Log(x) / Math.Log(10)
 
-        Log10 = Log10
-
     End Function
 
     'CONVERSIONE DA GRADI A RADIANTI

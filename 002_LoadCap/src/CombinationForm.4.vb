@@ -229,8 +229,6 @@ Partial Friend Class CombinationForm
               num1 = num / (FoundationAnalysis.Project.B * FoundationAnalysis.Project.l)
               If ProjectState.UserUnit = ProjectState.UnitUserE.S_TECNICO Then
                 num1 = num1 * 0.010197
-              Else
-                num1 = num1
               End If
             End If
             SecondGrid(n, 3) = CStr(Math.Round(num1, 2))

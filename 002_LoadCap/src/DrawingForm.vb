@@ -640,7 +640,6 @@ err_Canvas_Paint_Refresh:
             FoundationAnalysis.LayerCount = FoundationAnalysis.LayerCount + 1
             ReDim Preserve SoilData.Layer(FoundationAnalysis.LayerCount)
             ReDim Preserve SoilData.dke.dkj(FoundationAnalysis.LayerCount)
-            SoilData.Layer(A) = SoilData.Layer(A)
             SoilData.Layer(A + 1) = SoilData.Layer(A)
             SoilData.Layer(A).Thickness = (X - y1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
             SoilData.Layer(A + 1).Thickness = (y1 - n1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc

@@ -183,7 +183,6 @@ Partial Public Class MDIForm1
         cd.FileName = FileName
         cd.Title = HelpModule.LookupTranslation(484, "")
         If cd.ShowDialog() <> DialogResult.OK Then Err.Raise(32755)
-        cd.FileName = cd.FileName
         ' The result and FilterIndex are written back only when Err.Number is not 32755; otherwise
         ' the result is empty.
         If Err.Number <> 32755 Then

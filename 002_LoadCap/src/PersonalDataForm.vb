@@ -214,7 +214,6 @@ Friend Class PersonalDataForm
             Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(GraphPrintSettings.PrintLabel20)
             PhotoPicture.Image = img
             PhotoPicture.Tag = ImageDialog.FileName
-            GraphPrintSettings.PrintLabel20 = GraphPrintSettings.PrintLabel20
         End If
 
     End Sub

@@ -637,7 +637,6 @@ ErrHandler:
         ' profile point. Example: dMaxY 10, layers totalling 8 and GridMargin 2 give dMinY = 10 -
         ' 8 - 3 = -1 and dMaxY = 13.
         dMinY = dMaxY - sumThickness
-        dMaxX = dMaxX
         ' The left edge gets one margin, the top and bottom 1.5 margins each, and the right edge
         ' none.
         dMinX = dMinX - ConfigFile.Settings.GridMargin

@@ -12,7 +12,6 @@ Partial Friend Class StratigraphyForm
         _importDialog2.Filter = StringTable.erp(59940)
 
         If _importDialog2.ShowDialog() <> DialogResult.OK Then Exit Sub
-        _importDialog2.FileName = _importDialog2.FileName
         If _importDialog2.FileName.Length = 0 Then Exit Sub
 
         Call DataExchangeModule.DataExcangeOpen(_importDialog2.FileName)

@@ -40,7 +40,6 @@ Public Class BearingCapacityRichards
         Risultati.BearingFactorNc = nTempNc
         Risultati.BearingFactorNq = nTempNq
         Risultati.BearingFactorNg = nTempNg
-        Risultati.Plim = Risultati.Plim
         ' The foundation stiffness is 40 times Plim; for example, Plim 300 gives 12000.
         Risultati.Kfondazione = 40 * Risultati.Plim
         '' TEORIA DI RICHARDS(1994)
