@@ -221,7 +221,7 @@ Public Class BearingJobTests
     Public Sub BulbGridStressIsBoussinesqs()
         SetUpSand()
         FoundationAnalysis.Project.bxu = 1
-        ProjectState.GeneralParams.ddp = 2 : ProjectState.GeneralParams.Steps = 4
+        ProjectState.GeneralParams.LateralMargin = 2 : ProjectState.GeneralParams.Steps = 4
         ProjectState.GeneralParams.Ratio = 0.5 : ProjectState.GeneralParams.Damping = 0.5
         ' footing 2 m wide from x = 0, 2 m long, cut at half its length; pressure 100 kPa
         StressCalculator.Tensioni_B(2, 2, 100, 0, 0, 0, False, False, 0.5)

@@ -58,7 +58,7 @@ Public Class DrawingJobTests
         Next
         FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
         ConfigFile.Settings.MaterialA = 1
-        ' The drawing-options pane (Tag 588): unit weight (CheckOption9, dcb) and cohesion (CheckOption7, dce) only.
+        ' The drawing-options pane (Tag 588): unit weight (CheckOption9, ShowUnitWeight) and cohesion (CheckOption7, ShowCohesion) only.
         Dim pane As OptionsPanel = CType(GetType(DrawingForm).GetField("Options", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), OptionsPanel)
         f.Mostra_Pane(588)
         pane.LoadDati()
@@ -66,9 +66,9 @@ Public Class DrawingJobTests
             c.Checked = c Is pane.CheckOption9 OrElse c Is pane.CheckOption7
         Next
         pane.ConfirmButton.PerformClick()
-        Assert.True(ProjectState.DisplayFlags.dcb)
-        Assert.True(ProjectState.DisplayFlags.dce)
-        Assert.False(ProjectState.DisplayFlags.dcd)
+        Assert.True(ProjectState.DisplayFlags.ShowUnitWeight)
+        Assert.True(ProjectState.DisplayFlags.ShowCohesion)
+        Assert.False(ProjectState.DisplayFlags.ShowFrictionAngle)
         ' The redraw writes one legend line per layer for each flag on.
         Dim texts = f.DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.Cast(Of Object).OfType(Of VectorDraw.Professional.vdFigures.vdMText).Select(Function(t) t.TextString).ToList()
         Assert.Equal(2, texts.Where(Function(t) t.StartsWith(StringTable.erp(29945))).Count())
@@ -125,7 +125,7 @@ Public Class DrawingJobTests
         Dim f As DrawingForm = ShownDrawingForm()
         ReDim ProjectState.Profiles(1)
         With ProjectState.Profiles(1)
-            .dec = "Note" : .X = 2 : .Y = -1 : .Load = 1 : .Weight = 0.3F : .Angle = 0.25F : .Unit = "Arial" : .Index = Color.Black.ToArgb
+            .TextContent = "Note" : .X = 2 : .Y = -1 : .Load = 1 : .Weight = 0.3F : .Angle = 0.25F : .Unit = "Arial" : .Index = Color.Black.ToArgb
         End With
         f.Canvas_Paint_Refresh()
         f.Canvas_Paint_Refresh()

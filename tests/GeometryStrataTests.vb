@@ -22,7 +22,7 @@ Public Class GeometryStrataTests
 
     Private Shared ReadOnly Property Ddc As Single
         Get
-            Return ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Return ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         End Get
     End Property
 

@@ -138,11 +138,11 @@ Public Class ReportPrefsTests
         Try
             Preferences(Sub(p) p.UmSI = True)
             Assert.Equal(ProjectState.UnitUserE.SiUnits, ProjectState.UserUnit)
-            Assert.Equal(1.0F, ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            Assert.Equal(1.0F, ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
             Assert.Equal(Format$(3, StringTable.erp(30237)), thickness())
             Preferences(Sub(p) p.UmImperiale = True)
             Assert.Equal(ProjectState.UnitUserE.S_IMPERIALE, ProjectState.UserUnit)
-            Assert.Equal(0.3048F, ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            Assert.Equal(0.3048F, ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
             ' the 3 m layer is shown in feet
             Assert.Equal(Format$(3 / 0.3048F, StringTable.erp(30237)), thickness())
             Assert.NotEqual(Format$(3, StringTable.erp(30237)), thickness())

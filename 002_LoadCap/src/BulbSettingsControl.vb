@@ -24,7 +24,7 @@ Friend Class BulbSettingsControl
 
 		' Dividing by ForceFactor turns the stored load into the user's unit; PushOk_Click
 		' multiplies it back (stored 180 with factor 10 shows 18).
-		TxtResult.Text = ProjectState.Layers(el).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcw 'THIS IS THE VERTICAL LOAD
+		TxtResult.Text = ProjectState.Layers(el).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor 'THIS IS THE VERTICAL LOAD
 
 		' Changing the combination clears the three options, so the next OK computes without them
 		' until they are ticked again.
@@ -63,7 +63,7 @@ Friend Class BulbSettingsControl
 		With CmbCombination
 			.Items.Clear()
 			For i = 1 To UBound(ProjectState.Layers)
-				Dim c As String = "Allowable Combination N " & i + 0 & ": " & ProjectState.Layers(i).Caption & ": " & HelpModule.LookupTranslation(768, "Total Load") & " =  " & Format(ProjectState.Layers(i).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, "individual  ") & ": " & ProjectState.UnitConversions(ProjectState.UserUnit).dcv
+				Dim c As String = "Allowable Combination N " & i + 0 & ": " & ProjectState.Layers(i).Caption & ": " & HelpModule.LookupTranslation(768, "Total Load") & " =  " & Format(ProjectState.Layers(i).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, "individual  ") & ": " & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit
 				.Items.Add(c)
 			Next i
 			If .Items.Count > 0 Then .SelectedIndex = 0
@@ -72,17 +72,17 @@ Friend Class BulbSettingsControl
 		Dim lab() As Label = New Label() {LblUnitMy, LblUnitMx, LblUnitFy, LblUnitFx}
 		Dim loc As Integer
 		For loc = 0 To lab.Length - 1
-			lab(loc).Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & ")"
+			lab(loc).Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & ")"
 		Next
 
 		' A non-positive total load is replaced by 18 in stored units before it is shown.
 		If ProjectState.GeneralParams.TotalLoad <= 0 Then ProjectState.GeneralParams.TotalLoad = 18
-		LblMaxUnit.Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).dcv & ")"
-		TxtResult.Text = Math.Round(ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
-		TxtForceX.Text = ProjectState.GeneralParams.ddp / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-		TxtForceY.Text = ProjectState.GeneralParams.Steps / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-		TxtMomentX.Text = ProjectState.GeneralParams.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-		TxtMomentY.Text = ProjectState.GeneralParams.Damping / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		LblMaxUnit.Text = "(" & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & ")"
+		TxtResult.Text = Math.Round(ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
+		TxtForceX.Text = ProjectState.GeneralParams.LateralMargin / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+		TxtForceY.Text = ProjectState.GeneralParams.Steps / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+		TxtMomentX.Text = ProjectState.GeneralParams.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+		TxtMomentY.Text = ProjectState.GeneralParams.Damping / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 		TxtDistance.Text = ProjectState.GeneralParams.Distance
 		TxtCover.Text = ProjectState.GeneralParams.Mode
 
@@ -112,7 +112,7 @@ Friend Class BulbSettingsControl
 		' The percent sign is stripped so that "50%" parses as 50.
 		ProjectState.GeneralParams.FoundationPercent = AppUtilities.ValR(Replace(CmbFoundationPercent.Text, "%", "", 1, -1))
 
-		ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(TxtResult.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+		ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(TxtResult.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
 
 		' A zero load, including unparsable text, falls back to 10 in both the field and the
 		' stored value.
@@ -124,11 +124,11 @@ Friend Class BulbSettingsControl
 		' Percentages outside 0 to 100 fall back to 50.
 		If ProjectState.GeneralParams.FoundationPercent > 100 Or ProjectState.GeneralParams.FoundationPercent < 0 Then ProjectState.GeneralParams.FoundationPercent = 50
 
-		ProjectState.GeneralParams.ddp = Val(TxtForceX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-		ProjectState.GeneralParams.Steps = Val(TxtForceY.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		ProjectState.GeneralParams.LateralMargin = Val(TxtForceX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+		ProjectState.GeneralParams.Steps = Val(TxtForceY.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 		' Val stops at a comma, so commas are turned into dots here to keep the decimals.
-		ProjectState.GeneralParams.Ratio = Val(Replace(TxtMomentX.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-		ProjectState.GeneralParams.Damping = Val(Replace(TxtMomentY.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+		ProjectState.GeneralParams.Ratio = Val(Replace(TxtMomentX.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+		ProjectState.GeneralParams.Damping = Val(Replace(TxtMomentY.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
 		ProjectState.GeneralParams.Distance = Val(Replace(TxtDistance.Text, ",", ".", 1, -1))
 

@@ -155,7 +155,7 @@ Partial Friend Class CedimentDiffForm
 
         RealizeaF = 1
 
-        If ProjectState.GeneralParams.ddp <= 0 Then ProjectState.GeneralParams.ddp = CShort(FoundationAnalysis.Project.B)
+        If ProjectState.GeneralParams.LateralMargin <= 0 Then ProjectState.GeneralParams.LateralMargin = CShort(FoundationAnalysis.Project.B)
         If ProjectState.GeneralParams.Steps <= 0 Then ProjectState.GeneralParams.Steps = CShort(5 * FoundationAnalysis.Project.B)
 
         ' Both steps are kept at 0.05 or more because a For loop with a zero step never ends.

@@ -157,7 +157,7 @@ Partial Class CombinationForm
 
                 MainGrid.Item(i, 1) = FoundationAnalysis.LoadCases(i).bzu
 
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.Normal / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.Normal / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, 2)
 
                 MainGrid.Item(i, 2) = ValS
 
@@ -166,10 +166,10 @@ Partial Class CombinationForm
                 ValS = FoundationAnalysis.LoadCases(i).Details.Shear
                 MainGrid.Item(i, 4) = ValS
 
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.CoefficientX / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.CoefficientX / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
 
                 MainGrid.Item(i, 5) = ValS
-                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.CoefficientY / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
+                ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.CoefficientY / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
 
                 MainGrid.Item(i, 6) = ValS
                 If FoundationAnalysis.LoadCases(i).Details.SafetyFactor <> 0 Then
@@ -237,11 +237,11 @@ Partial Class CombinationForm
 
                     QlimOutGrid.Item(k, 2) = FoundationAnalysis.LoadCases(i).Strata(n).Description
 
-                    QlimOutGrid.Item(k, 3) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 3) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.GetString(34392))
 
-                    QlimOutGrid.Item(k, 4) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.AdmissibleLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 4) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.AdmissibleLoad / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.GetString(34392))
 
-                    QlimOutGrid.Item(k, 5) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.UltimateLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 5) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.UltimateLoad / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.GetString(34392))
 
                     QlimOutGrid.Item(k, 6) = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor
 
@@ -263,7 +263,7 @@ Partial Class CombinationForm
 
                     QlimOutGrid.Item(k, 8) = StringCalc.ToString()
 
-                    QlimOutGrid.Item(k, 9) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SettlementMax / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.GetString(34392))
+                    QlimOutGrid.Item(k, 9) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SettlementMax / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.GetString(34392))
 
                     ' Tecnico mode picks the row with the lowest limit pressure and Imperiale mode
                     ' picks the lowest safety factor. In any other mode aa and RifS stay 0, so no
@@ -327,11 +327,11 @@ Partial Class CombinationForm
                 ' Count must fall between 1 and the stratum upper bound before it is used as an
                 ' index. The status text is written only for a positive limit pressure.
                 If FoundationAnalysis.LoadCases(0).bzt > 0 And FoundationAnalysis.LoadCases(0).bzt <= FoundationAnalysis.LoadCases(0).Strata.GetUpperBound(0) Then
-                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                     If L21 > 0 Then
                         StringCalc = New StringBuilder(FoundationAnalysis.LoadCases(0).bzu & StringTable.GetString(33149))
                         StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(945, StringTable.GetString(33050)) & StringTable.GetString(33027) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.GetString(33149))
-                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(128, StringTable.GetString(36453)) & StringTable.GetString(36390) & Format(L21, StringTable.GetString(34392)) & StringTable.GetString(33149) & ProjectState.UnitConversions(ProjectState.UserUnit).dct)
+                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(128, StringTable.GetString(36453)) & StringTable.GetString(36390) & Format(L21, StringTable.GetString(34392)) & StringTable.GetString(33149) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit)
                         My.Forms.MDIForm1.TextBox3.Text = StringCalc.ToString
                     End If
                 End If
@@ -362,7 +362,7 @@ Partial Class CombinationForm
         If ProjectState.UserUnit = ProjectState.UnitUserE.S_IMPERIALE Then
             _scaleFactor = 0.001356F
         Else
-            _scaleFactor = ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+            _scaleFactor = ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
         End If
 
         For i = 1 To ProjectState.Layers.GetUpperBound(0)
@@ -373,12 +373,12 @@ Partial Class CombinationForm
 
             SecondGrid.Item(i, 1) = Convert.ToString(i)
             SecondGrid.Item(i, 2) = ProjectState.Layers(i).Caption
-            SecondGrid.Item(i, 3) = Convert.ToString(ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
-            SecondGrid.Item(i, 4) = Convert.ToString(ProjectState.Layers(i).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
+            SecondGrid.Item(i, 3) = Convert.ToString(ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
+            SecondGrid.Item(i, 4) = Convert.ToString(ProjectState.Layers(i).Parameters.Length / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
             SecondGrid.Item(i, 5) = Convert.ToString(ProjectState.Layers(i).Parameters.EccX / _scaleFactor)
             SecondGrid.Item(i, 6) = Convert.ToString(ProjectState.Layers(i).Parameters.EccY / _scaleFactor)
-            SecondGrid.Item(i, 7) = Convert.ToString(ProjectState.Layers(i).Parameters.OffsetValue / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
-            SecondGrid.Item(i, 8) = Convert.ToString(ProjectState.Layers(i).Parameters.Slope / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
+            SecondGrid.Item(i, 7) = Convert.ToString(ProjectState.Layers(i).Parameters.OffsetValue / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
+            SecondGrid.Item(i, 8) = Convert.ToString(ProjectState.Layers(i).Parameters.Slope / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
             ' Active must hold integer text; Integer.Parse throws otherwise.
             SecondGrid.SetData(i, 9, Integer.Parse(ProjectState.Layers(i).Parameters.Kh))
 

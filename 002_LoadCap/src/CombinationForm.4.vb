@@ -30,12 +30,12 @@ Partial Friend Class CombinationForm
       ProjectState.Layers(I).Caption = Convert.ToString(SecondGrid(I, 2)).Trim
       ' Grid values are in the user's units and are stored after multiplying by the unit factors.
       ' Eccentricities use _scaleFactor instead.
-      ProjectState.Layers(I).Parameters.Ratio = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 3))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-      ProjectState.Layers(I).Parameters.Length = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 4))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+      ProjectState.Layers(I).Parameters.Ratio = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 3))) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+      ProjectState.Layers(I).Parameters.Length = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 4))) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
       ProjectState.Layers(I).Parameters.EccX = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 5))) * _scaleFactor
       ProjectState.Layers(I).Parameters.EccY = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 6))) * _scaleFactor
-      ProjectState.Layers(I).Parameters.OffsetValue = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 7))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
-      ProjectState.Layers(I).Parameters.Slope = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 8))) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+      ProjectState.Layers(I).Parameters.OffsetValue = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 7))) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
+      ProjectState.Layers(I).Parameters.Slope = AppUtilities.ValR(Convert.ToString(SecondGrid(I, 8))) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
       ' An empty cell, a Nothing cell or non-numeric text all end with Code = 0, the last two
       ' through the Catch.
       Try

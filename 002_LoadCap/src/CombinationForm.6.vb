@@ -155,22 +155,22 @@ Partial Friend Class CombinationForm
         ' later unit change until the form is loaded again.
         SecondGrid(0, 3) =
             HelpModule.LookupTranslation(762, StringTable.erp(43747)) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dct)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit)
 
         SecondGrid(0, 4) = StringTable.erp(43649) & Environment.NewLine &
-                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcv)
+                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit)
 
         SecondGrid(0, 5) = StringTable.erp(43843) & Environment.NewLine &
-                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcv & StringTable.erp(43840) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb)
+                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & StringTable.erp(43840) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit)
 
         SecondGrid(0, 6) = StringTable.erp(43850) & Environment.NewLine &
-                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcv & StringTable.erp(43840) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb)
+                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & StringTable.erp(43840) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit)
 
         SecondGrid(0, 7) = StringTable.erp(43855) & Environment.NewLine &
-                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcv)
+                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit)
 
         SecondGrid(0, 8) = StringTable.erp(43852) & Environment.NewLine &
-                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcv)
+                    ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit)
 
         SecondGrid(0, 9) =
             HelpModule.LookupTranslation(924, StringTable.erp(43889))
@@ -258,15 +258,15 @@ Partial Friend Class CombinationForm
 
         QlimOutGrid(0, 3) =
             HelpModule.LookupTranslation(453, StringTable.erp(42792)) & Environment.NewLine & StringTable.erp(43452) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dct)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit)
 
         QlimOutGrid(0, 4) =
             HelpModule.LookupTranslation(955, StringTable.erp(43429)) & Environment.NewLine & StringTable.erp(54903) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dct)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit)
 
         QlimOutGrid(0, 5) =
             HelpModule.LookupTranslation(635, StringTable.erp(54906)) & Environment.NewLine & StringTable.erp(54881) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dct)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit)
 
         QlimOutGrid(0, 6) =
             HelpModule.LookupTranslation(947, StringTable.erp(42970)) & Environment.NewLine & StringTable.erp(54893)
@@ -291,7 +291,7 @@ Partial Friend Class CombinationForm
 
         MainGrid(0, 2) =
             HelpModule.LookupTranslation(776, StringTable.erp(54757)) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dct)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit)
 
         MainGrid(0, 3) =
             HelpModule.LookupTranslation(778, StringTable.erp(54711)) & Environment.NewLine &
@@ -303,11 +303,11 @@ Partial Friend Class CombinationForm
 
         MainGrid(0, 5) =
             HelpModule.LookupTranslation(955, StringTable.erp(43429)) & Environment.NewLine & StringTable.erp(54903) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcv)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit)
 
         MainGrid(0, 6) =
             HelpModule.LookupTranslation(789, StringTable.erp(53428)) & Environment.NewLine & StringTable.erp(54881) & Environment.NewLine &
-            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).dcv)
+            ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit)
 
         MainGrid(0, 7) =
             HelpModule.LookupTranslation(947, StringTable.erp(42970)) & Environment.NewLine & StringTable.erp(56336)

@@ -46,8 +46,8 @@ Partial Class CombinationForm
             Next
             For k = 1 To f
                 ' Each filled row gets the same value, converted by the user's unit factor,
-                ' divided by 3 and rounded to 2 decimals. Example: 4.5 with dcu 1 gives "1.5".
-                Me.SecondGrid(k, 3) = CStr(Math.Round(_footingWidth / ProjectState.UnitConversions(ProjectState.UserUnit).dcu / 3, 2))
+                ' divided by 3 and rounded to 2 decimals. Example: 4.5 with PressureFactor 1 gives "1.5".
+                Me.SecondGrid(k, 3) = CStr(Math.Round(_footingWidth / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor / 3, 2))
             Next
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -49,7 +49,7 @@ Module ConfigFile
     ''' </summary>
     Public Structure ProjectSettings
         Public IsDrained As Boolean
-        Public bru As Boolean
+        Public ShowDimensions As Boolean
         Public brv As Boolean
         Public Thickness As Single
         Public MaterialA As Byte
@@ -74,6 +74,6 @@ Module ConfigFile
         Public Code As Short
         Public GridMargin As Single
         Public bss As Integer
-        Public bst As Single
+        Public DimensionOffset As Single
     End Structure
 End Module

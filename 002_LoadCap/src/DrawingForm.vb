@@ -134,7 +134,7 @@ Friend Class DrawingForm
             FoundationAnalysis.Project.D = 0
             FoundationAnalysis.Project.B = 0
             FoundationAnalysis.Project.ProjectName = ""
-            ConfigFile.Settings.bst = 0.4
+            ConfigFile.Settings.DimensionOffset = 0.4
             FoundationAnalysis.Project.bxe = 1
             FoundationAnalysis.Project.bxp = 1
             FoundationAnalysis.MinOffsetLeft = 0
@@ -369,7 +369,7 @@ Friend Class DrawingForm
 
 
         With ProjectState.Profiles(inext)
-            .dec = GruppoTesto.SampleText
+            .TextContent = GruppoTesto.SampleText
             .Unit = GruppoTesto.FontName
             .Angle = GruppoTesto.FontSize
             .Index = GruppoTesto.PreviewColor.ToArgb
@@ -442,9 +442,9 @@ Friend Class DrawingForm
 
                 ' Missing sizes are filled from the measured text and written back into the entry,
                 ' so later searches use the stored values.
-                If .Load <= 0 Then .Load = Engine.Textwidth(ProjectState.Profiles(i).dec)
+                If .Load <= 0 Then .Load = Engine.Textwidth(ProjectState.Profiles(i).TextContent)
 
-                If .Weight <= 0 Then .Weight = Engine.TextHeight(ProjectState.Profiles(i).dec)
+                If .Weight <= 0 Then .Weight = Engine.TextHeight(ProjectState.Profiles(i).TextContent)
 
                 If vdx >= .X And vdx <= .X + .Load And vdy >= .Y And vdy <= .Y + .Weight Then FindText = i
             End With
@@ -525,7 +525,7 @@ Friend Class DrawingForm
         If DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.Count > 0 Then DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.EraseAll()
         DrawingCanvas.ActiveDocument.Layers.Add("Grid Display")
         DrawingCanvas.ActiveDocument.Layers.Add("Tabella")
-        FoundationAnalysis.btn = True
+        FoundationAnalysis.ShowProfileNodes = True
         SectionDrawer.RedraW1(Engine, 0, 1)
 
         DrawingCanvas.Redraw()
@@ -620,13 +620,13 @@ err_Canvas_Paint_Refresh:
         n1 = FoundationAnalysis.Profile.YCoordinates(2)
         'si cambia lo spessore alla riga precendente
         A = 0
-        ' Walks down from the top of the profile, YCoordinates(2), dividing each thickness by ddc.
-        ' A layer is hit only when y1 lies strictly between its bottom and top. With top 0, ddc 1
+        ' Walks down from the top of the profile, YCoordinates(2), dividing each thickness by LengthFactor.
+        ' A layer is hit only when y1 lies strictly between its bottom and top. With top 0, LengthFactor 1
         ' and thicknesses 2 and 3, layer 1 spans 0 to -2 and layer 2 spans -2 to -5, so y1 = -3
         ' finds layer 2 and y1 = -2 exactly finds none.
         For K = 1 To FoundationAnalysis.LayerCount
             X = n1
-            n1 = X - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            n1 = X - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             If y1 > n1 And y1 < X Then
                 A = K
                 Exit For
@@ -635,14 +635,14 @@ err_Canvas_Paint_Refresh:
         'aggiunge uno spazio alla dimensione dell'array
         If A <> 0 Then
             ' Split of layer A: it keeps the part above y1 and the new layer A+1 takes the part
-            ' below, both stored back in ddc-scaled units. A layer from 0 to -2 with ddc 1 split
+            ' below, both stored back in LengthFactor-scaled units. A layer from 0 to -2 with LengthFactor 1 split
             ' at y1 = -0.5 gives 0.5 on top and 1.5 below.
             FoundationAnalysis.LayerCount = FoundationAnalysis.LayerCount + 1
             ReDim Preserve SoilData.Layer(FoundationAnalysis.LayerCount)
             ReDim Preserve SoilData.dke.dkj(FoundationAnalysis.LayerCount)
             SoilData.Layer(A + 1) = SoilData.Layer(A)
-            SoilData.Layer(A).Thickness = (X - y1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            SoilData.Layer(A + 1).Thickness = (y1 - n1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            SoilData.Layer(A).Thickness = (X - y1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            SoilData.Layer(A + 1).Thickness = (y1 - n1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             ' Layers after the split move down one place and are taken from Q, so none is read
             ' after being overwritten.
             For K = A + 2 To FoundationAnalysis.LayerCount
@@ -692,7 +692,7 @@ err_Canvas_Paint_Refresh:
         For K = 1 To FoundationAnalysis.LayerCount
 
             X = n1
-            n1 = X - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            n1 = X - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             If y1 > n1 And y1 < X Then
                 A = K
                 Exit For
@@ -726,7 +726,7 @@ err_Canvas_Paint_Refresh:
         A = 0
         For K = 1 To FoundationAnalysis.LayerCount
             Y7 = n1
-            n1 = Y7 - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            n1 = Y7 - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             If y1 > n1 And y1 < Y7 Then
                 A = K
                 Exit For
@@ -757,7 +757,7 @@ err_Canvas_Paint_Refresh:
         For K = 1 To FoundationAnalysis.LayerCount
 
             X1 = x2
-            x2 = X1 - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            x2 = X1 - SoilData.Layer(K).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             If y1 > x2 And y1 < X1 Then
                 a = K
                 Exit For
@@ -766,12 +766,12 @@ err_Canvas_Paint_Refresh:
         Next K
 
         If a > 0 Then
-            ' The prompt shows the thickness divided by ddc and the answer is multiplied back;
-            ' with ddc 100 an answer of 2.5 stores 250. Val yields 0 for text it cannot read, so a
+            ' The prompt shows the thickness divided by LengthFactor and the answer is multiplied back;
+            ' with LengthFactor 100 an answer of 2.5 stores 250. Val yields 0 for text it cannot read, so a
             ' cancelled or non-numeric answer fails the X > 0 test and keeps the old thickness.
-            X = CSng(Val(Replace(InputBox(HelpModule.LookupTranslation(490, ""), My.Application.Info.Title, CStr(SoilData.Layer(a).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)), StringTable.erp(14030), StringTable.erp(14028))))
+            X = CSng(Val(Replace(InputBox(HelpModule.LookupTranslation(490, ""), My.Application.Info.Title, CStr(SoilData.Layer(a).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)), StringTable.erp(14030), StringTable.erp(14028))))
             If X > 0 Then
-                SoilData.Layer(a).Thickness = X * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                SoilData.Layer(a).Thickness = X * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             End If
             Canvas_Paint_Refresh()
         End If
@@ -941,7 +941,7 @@ err_Open_Prova_Penetrometrica:
         Dim L As Integer
         Dim La As Single
 
-        La = ProjectState.SoilMaterials.dbx.dbp
+        La = ProjectState.SoilMaterials.DimensionStyle.FontHeight
 
         WinDim.First.X = X - La
         WinDim.First.Y = Y - La
@@ -1709,15 +1709,15 @@ err_Open_Prova_Penetrometrica:
 
 
         ' When a triangulated surface exists, the Z under the cursor is interpolated on the
-        ' triangle it falls in and divided by dcu for display.
+        ' triangle it falls in and divided by PressureFactor for display.
         If UBound(ProjectState.Triangles) > 0 Then
             ProjectState.Triangulator.Dentro(PtX, PtY, ProjectState.Triangles, TriangleIndex)
             If TriangleIndex > 0 Then
                 With ProjectState.Triangles(TriangleIndex)
                     PointZ = ProjectState.Triangulator.Zp(PtX, PtY, .a.x, .a.y, .a.z, .b.x, .b.y, .b.z, .c.x, .c.y, .c.z)
                 End With
-                zz = PointZ / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                My.Forms.MDIForm1.TextBox3.Text = StringTable.erp(22479) & Format(zz, "0.0") & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                zz = PointZ / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                My.Forms.MDIForm1.TextBox3.Text = StringTable.erp(22479) & Format(zz, "0.0") & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
             Else
                 My.Forms.MDIForm1.TextBox3.Text = StringTable.erp(22420) & HelpModule.LookupTranslation(609, "")
             End If
@@ -1832,7 +1832,7 @@ exMisura:
 
                     With ProjectState.Profiles(SelectedText)
 
-                        GruppoTesto.SampleText = .dec
+                        GruppoTesto.SampleText = .TextContent
                         GruppoTesto.OffsetX = .X
                         GruppoTesto.OffsetY = .Y
                         GruppoTesto.ShapeHeight = CStr(.Weight)
@@ -1984,7 +1984,7 @@ exMisura:
                     '
                     GruppoTesto.StyleCode = SelectedText
                     With ProjectState.Profiles(SelectedText)
-                        GruppoTesto.SampleText = .dec
+                        GruppoTesto.SampleText = .TextContent
                         GruppoTesto.OffsetX = .X
                         GruppoTesto.OffsetY = .Y
                         GruppoTesto.ShapeHeight = CStr(.Weight)

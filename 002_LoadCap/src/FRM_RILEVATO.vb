@@ -68,23 +68,23 @@ Partial Public Class FRM_RILEVATO
         Try
             ' If any conversion in this block throws, the exception is swallowed. The fields after
             ' the failing one keep their previous values, and the rest of the method still runs.
-            FoundationAnalysis.Project.B = AppUtilities.ValR(Me.Text_Base_Inferiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            FoundationAnalysis.Project.B = AppUtilities.ValR(Me.Text_Base_Inferiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             FoundationAnalysis.Project.bxc = 0.0#
-            FoundationAnalysis.Project.bxr = AppUtilities.ValR(Me.Text_Altezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            FoundationAnalysis.Project.bxr = AppUtilities.ValR(Me.Text_Altezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            PileCalculator.CurrentSurvey.Vertices(1).X = AppUtilities.ValR(Me.TB_CoordV1x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            PileCalculator.CurrentSurvey.Vertices(1).Y = AppUtilities.ValR(Me.TB_CoordV1y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(1).X = AppUtilities.ValR(Me.TB_CoordV1x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            PileCalculator.CurrentSurvey.Vertices(1).Y = AppUtilities.ValR(Me.TB_CoordV1y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            PileCalculator.CurrentSurvey.Vertices(2).X = AppUtilities.ValR(Me.TB_CoordV2x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            PileCalculator.CurrentSurvey.Vertices(2).Y = AppUtilities.ValR(Me.TB_CoordV2y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(2).X = AppUtilities.ValR(Me.TB_CoordV2x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            PileCalculator.CurrentSurvey.Vertices(2).Y = AppUtilities.ValR(Me.TB_CoordV2y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            PileCalculator.CurrentSurvey.Vertices(3).X = AppUtilities.ValR(Me.TB_CoordV3x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            PileCalculator.CurrentSurvey.Vertices(3).Y = AppUtilities.ValR(Me.TB_CoordV3y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(3).X = AppUtilities.ValR(Me.TB_CoordV3x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            PileCalculator.CurrentSurvey.Vertices(3).Y = AppUtilities.ValR(Me.TB_CoordV3y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            PileCalculator.CurrentSurvey.Vertices(4).X = AppUtilities.ValR(Me.TB_CoordV4x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            PileCalculator.CurrentSurvey.Vertices(4).Y = AppUtilities.ValR(Me.TB_CoordV4y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PileCalculator.CurrentSurvey.Vertices(4).X = AppUtilities.ValR(Me.TB_CoordV4x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            PileCalculator.CurrentSurvey.Vertices(4).Y = AppUtilities.ValR(Me.TB_CoordV4y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            FoundationAnalysis.Project.l = AppUtilities.ValR(Me.TbLunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            FoundationAnalysis.Project.l = AppUtilities.ValR(Me.TbLunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Catch ex As Exception
         End Try
 
@@ -111,23 +111,23 @@ Partial Public Class FRM_RILEVATO
             FoundationAnalysis.MinOffsetRight = 0
         End If
         With PileCalculator.CurrentSurvey
-            .BaseUpper = AppUtilities.ValR(Me.Text_Base_Superiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            .BaseUpper = AppUtilities.ValR(Me.Text_Base_Superiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             ' This runs after the freeform override, so in freeform mode Reserved2 holds the
             ' computed V1–V4 distance, not the typed lower base.
             .Reserved2 = FoundationAnalysis.Project.B
             .Reserved1 = FoundationAnalysis.Project.bxr
-            .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+            .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
             .Hydraulics.Flow = AppUtilities.ValR(Me.Tb_Portata.Text)
             .Description = Me.TbDescrizione.Text
             .FrictionAngle = AppUtilities.ValR(Me.TbAngAttr.Text)
-            .Cohesion = AppUtilities.ValR(Me.TbCoesione.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            .Cohesion = AppUtilities.ValR(Me.TbCoesione.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             .IsChecked = Me.OptionCheckBox.Checked
 
             With .Piles
-                .Diameter = AppUtilities.ValR(Me.Tb_Diametro.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                .Length = AppUtilities.ValR(Me.Tb_Lunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                .SpacingX = AppUtilities.ValR(Me.Tb_IX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                .SpacingZ = AppUtilities.ValR(Me.Tb_Iz.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .Diameter = AppUtilities.ValR(Me.Tb_Diametro.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+                .Length = AppUtilities.ValR(Me.Tb_Lunghezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+                .SpacingX = AppUtilities.ValR(Me.Tb_IX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+                .SpacingZ = AppUtilities.ValR(Me.Tb_Iz.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 .Kind = Me.OptionsComboBox.SelectedIndex
                 PileCalculator.CurrentSurvey.Hydraulics.Permeability = AppUtilities.ValR(Me.Tb_permeabilita.Text)
                 .IsActive = Me.PolesActiveCheckBox.Checked
@@ -143,8 +143,8 @@ Partial Public Class FRM_RILEVATO
 
 
                 .Colour = Me.ClickablePicture.BackColor.ToArgb()
-                .Elasticity = AppUtilities.ValR(Me.TbElasticita.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .LoadLimit = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+                .Elasticity = AppUtilities.ValR(Me.TbElasticita.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .LoadLimit = AppUtilities.ValR(Me.TbCaricoLimiteSingoloPalo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
             End With
         End With
 
@@ -199,8 +199,8 @@ Partial Public Class FRM_RILEVATO
 
         '**SETTAGGIO DEGI ATTRIBUTI
         FoundationAnalysis.Project.bww = Me.ColoreFondazPicture.BackColor.ToArgb()
-        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(Me.Text1_13.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(Me.Text1_14.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(Me.Text1_13.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(Me.Text1_14.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' The default of 4.0 applies only when both are non-positive. If just one is non-positive,
         ' it is kept as entered. The 4.0 is already in internal units and is not scaled.
         If FoundationAnalysis.SlopeGeometry.SlopeLengthRight <= 0 AndAlso FoundationAnalysis.SlopeGeometry.SlopeLengthLeft <= 0 Then
@@ -239,7 +239,7 @@ Partial Public Class FRM_RILEVATO
         If FoundationAnalysis.Parameters.bwp = 0 Then FoundationAnalysis.Parameters.bwp = RGB(0, 255, 0)
 
         ' The water table level is stored here, but UseGroundwater is set to False just below.
-        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(Me.TxtFalda.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(Me.TxtFalda.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         FoundationAnalysis.UseGroundwater = False
         FoundationAnalysis.UseSeismicLoad = False
         FoundationAnalysis.UseCohesion = False

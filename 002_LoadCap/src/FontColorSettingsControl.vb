@@ -7,17 +7,17 @@ Partial Class FontColorSettingsControl
 
     Private Sub CmdApplica_Click(sender As System.Object, e As System.EventArgs) Handles ApplyButton.Click
         With ProjectState.SoilMaterials
-            .dbw.dbp = AppUtilities.ValR(Me.FirstValueCombo.Text)
+            .LabelStyle.FontHeight = AppUtilities.ValR(Me.FirstValueCombo.Text)
             ' One font name from the single font box goes to all three label groups.
-            .dbw.FontName = Me.FontComboBox.Text
+            .LabelStyle.FontName = Me.FontComboBox.Text
             ' Colours are stored as ARGB integers; LoadDati turns them back with Color.FromArgb.
-            .dbw.dbr = Me.FirstColorBox.BackColor.ToArgb
-            .dbx.dbp = AppUtilities.ValR(Me.SecondValueCombo.Text)
-            .dbx.FontName = Me.FontComboBox.Text
-            .dbx.dbr = Me.SecondColorBox.BackColor.ToArgb
-            .Tertiary.dbp = AppUtilities.ValR(Me.ThirdValueCombo.Text)
+            .LabelStyle.FontColor = Me.FirstColorBox.BackColor.ToArgb
+            .DimensionStyle.FontHeight = AppUtilities.ValR(Me.SecondValueCombo.Text)
+            .DimensionStyle.FontName = Me.FontComboBox.Text
+            .DimensionStyle.FontColor = Me.SecondColorBox.BackColor.ToArgb
+            .Tertiary.FontHeight = AppUtilities.ValR(Me.ThirdValueCombo.Text)
             .Tertiary.FontName = Me.FontComboBox.Text
-            .Tertiary.dbr = Me.ThirdColorBox.BackColor.ToArgb
+            .Tertiary.FontColor = Me.ThirdColorBox.BackColor.ToArgb
         End With
         ' The redraw runs after all nine values are stored, so the drawing never mixes old and new
         ' settings.
@@ -28,24 +28,24 @@ Partial Class FontColorSettingsControl
         With ProjectState.SoilMaterials
             ' A size of zero or less or an empty font name is replaced in the project itself
             ' before the controls are filled.
-            If .dbw.dbp <= 0 Then .dbw.dbp = 0.11
-            If Len(.dbw.FontName) <= 0 Then .dbw.FontName = "Center"
-            If .Tertiary.dbp <= 0 Then .Tertiary.dbp = 0.11
+            If .LabelStyle.FontHeight <= 0 Then .LabelStyle.FontHeight = 0.11
+            If Len(.LabelStyle.FontName) <= 0 Then .LabelStyle.FontName = "Center"
+            If .Tertiary.FontHeight <= 0 Then .Tertiary.FontHeight = 0.11
             If Len(.Tertiary.FontName) <= 0 Then .Tertiary.FontName = "Center"
-            If .dbx.dbp <= 0 Then .dbx.dbp = 0.11
-            If Len(.dbx.FontName) <= 0 Then .dbx.FontName = "Center"
+            If .DimensionStyle.FontHeight <= 0 Then .DimensionStyle.FontHeight = 0.11
+            If Len(.DimensionStyle.FontName) <= 0 Then .DimensionStyle.FontName = "Center"
         End With
         ' The font box is set three times, so the Tertiary name, set last, is the one it shows.
         With ProjectState.SoilMaterials
-            Me.FirstValueCombo.Text = .dbw.dbp
-            Me.FontComboBox.Text = .dbw.FontName
-            Me.FirstColorBox.BackColor = Color.FromArgb(.dbw.dbr)
-            Me.SecondValueCombo.Text = .dbx.dbp
-            Me.FontComboBox.Text = .dbx.FontName
-            Me.SecondColorBox.BackColor = Color.FromArgb(.dbx.dbr)
-            Me.ThirdValueCombo.Text = .Tertiary.dbp
+            Me.FirstValueCombo.Text = .LabelStyle.FontHeight
+            Me.FontComboBox.Text = .LabelStyle.FontName
+            Me.FirstColorBox.BackColor = Color.FromArgb(.LabelStyle.FontColor)
+            Me.SecondValueCombo.Text = .DimensionStyle.FontHeight
+            Me.FontComboBox.Text = .DimensionStyle.FontName
+            Me.SecondColorBox.BackColor = Color.FromArgb(.DimensionStyle.FontColor)
+            Me.ThirdValueCombo.Text = .Tertiary.FontHeight
             Me.FontComboBox.Text = .Tertiary.FontName
-            Me.ThirdColorBox.BackColor = Color.FromArgb(.Tertiary.dbr)
+            Me.ThirdColorBox.BackColor = Color.FromArgb(.Tertiary.FontColor)
         End With
     End Sub
 

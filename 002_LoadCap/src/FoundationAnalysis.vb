@@ -21,7 +21,7 @@ Module FoundationAnalysis
     Public UseSeismicLoad As Boolean
     Public UseCohesion As Boolean
     Public UseFriction As Boolean
-    Public btn As Boolean
+    Public ShowProfileNodes As Boolean
 
     Public State As FoundationState
     Public SlopeGeometry As SlopeInput
@@ -47,7 +47,7 @@ Module FoundationAnalysis
     Public AllowableStress As Single
     Public LoadCases() As LoadCase 'Dati Combinazioni
     Public LoadCaseBuffer(0) As LoadCase 'Dati Combinazioni
-    Public bus As StratumContext
+    Public CurrentStratum As StratumContext
     Public CaseCode As Short
 
     Public Structure LimitStateResult
@@ -170,8 +170,8 @@ Module FoundationAnalysis
         ' The unit conversion runs last, so both layouts are scaled exactly once. It covers only
         ' the first PointCount points, and the conversion factor must be non-zero.
         For i As Integer = 1 To Profile.PointCount
-            xs(i) = xs(i) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            ys(i) = ys(i) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            xs(i) = xs(i) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            ys(i) = ys(i) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Next
     End Sub
 

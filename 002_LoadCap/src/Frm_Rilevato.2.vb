@@ -11,12 +11,12 @@ Partial Public Class FRM_RILEVATO
         HelpModule.Translate_TranslateForm(Me)
 
         ResultLink.Text = HelpModule.LookupTranslation(1179, StringTable.erp(42132))
-        Me.Lbl_Um_Coesione.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        Me.Lbl_Um_PesoSpec.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcr
+        Me.Lbl_Um_Coesione.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        Me.Lbl_Um_PesoSpec.Text = ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit
         Me.Lbl_Um_E_Mpa.Text = ProjectState.UnitConversions(ProjectState.UserUnit).Label5
-        Me.Lbl_Um_Qlim.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcv
+        Me.Lbl_Um_Qlim.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit
         Dim r As String
-        r = ProjectState.UnitConversions(ProjectState.UserUnit).ddb.ToString
+        r = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit.ToString
         Me.Lbl_Um_Lun.Text = r
         Me.Lbl_Um_Lun1.Text = r
         Me.Lbl_Um_Lun2.Text = r
@@ -42,23 +42,23 @@ Partial Public Class FRM_RILEVATO
         ProjectState.IsSeismic = True
         ColoreFondazPicture.BackColor = Color.FromArgb(FoundationAnalysis.Project.bww)
 
-        Me.TbLunghezza.Text = FormatDouble(FoundationAnalysis.Project.l / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Me.Text_Base_Superiore.Text = FormatDouble(CurrentSurvey.BaseUpper / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Me.Text_Base_Inferiore.Text = FormatDouble(FoundationAnalysis.Project.B / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Me.Text_Altezza.Text = FormatDouble(FoundationAnalysis.Project.bxr / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Me.Text1_13.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Me.Text1_14.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Me.TbLunghezza.Text = FormatDouble(FoundationAnalysis.Project.l / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Me.Text_Base_Superiore.Text = FormatDouble(CurrentSurvey.BaseUpper / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Me.Text_Base_Inferiore.Text = FormatDouble(FoundationAnalysis.Project.B / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Me.Text_Altezza.Text = FormatDouble(FoundationAnalysis.Project.bxr / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Me.Text1_13.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Me.Text1_14.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 
-        Me.TxtFalda.Text = FormatDouble(SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Me.TxtFalda.Text = FormatDouble(SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 
         With CurrentSurvey
             Me.TbDescrizione.Text = .Description
             ' The friction angle, pile positions and load limit are written with CStr or ToString,
-            ' so they use the current culture. The pile positions are also shown without the ddc
+            ' so they use the current culture. The pile positions are also shown without the LengthFactor
             ' division used for the other lengths.
             Me.TbAngAttr.Text = CStr(.FrictionAngle)
-            Me.TbCoesione.Text = FormatDouble(.Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
-            Me.Text_Base_Superiore.Text = FormatDouble(.BaseUpper / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            Me.TbCoesione.Text = FormatDouble(.Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
+            Me.Text_Base_Superiore.Text = FormatDouble(.BaseUpper / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 
             OptionCheckBox.Checked = .IsChecked
             ' PALI
@@ -66,11 +66,11 @@ Partial Public Class FRM_RILEVATO
             ' CheckedChanged fires only on a change, so the group state is also set here for the
             ' loaded value.
             SecondGroupBox.Enabled = PolesActiveCheckBox.Checked
-            Me.Tb_PesoSpecifico.Text = FormatDouble(.SpecificWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs)
-            Me.Tb_Diametro.Text = FormatDouble(.Piles.Diameter / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-            Me.Tb_Lunghezza.Text = FormatDouble(.Piles.Length / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-            Me.Tb_IX.Text = FormatDouble(.Piles.SpacingX / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-            Me.Tb_Iz.Text = FormatDouble(.Piles.SpacingZ / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            Me.Tb_PesoSpecifico.Text = FormatDouble(.SpecificWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor)
+            Me.Tb_Diametro.Text = FormatDouble(.Piles.Diameter / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+            Me.Tb_Lunghezza.Text = FormatDouble(.Piles.Length / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+            Me.Tb_IX.Text = FormatDouble(.Piles.SpacingX / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+            Me.Tb_Iz.Text = FormatDouble(.Piles.SpacingZ / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
             ' The combo items added above must stay in PileKind order: Standard is 0 and Alternate
             ' is 1.
             OptionsComboBox.SelectedIndex = .Piles.Kind
@@ -83,7 +83,7 @@ Partial Public Class FRM_RILEVATO
             Me.Tb_PosizionePrimo_PaloZ.Text = .Piles.FirstPositionZ.ToString
             Me.Tb_PosizioneUltimo_PaloZ.Text = .Piles.LastPositionZ.ToString
             Me.TbElasticita.Text = FormatDouble(.Piles.Elasticity / ProjectState.UnitConversions(ProjectState.UserUnit).Factor5)
-            Me.TbCaricoLimiteSingoloPalo.Text = CStr(.Piles.LoadLimit / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
+            Me.TbCaricoLimiteSingoloPalo.Text = CStr(.Piles.LoadLimit / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
 
             ' Tab 1 is vertex input and tab 0 is the trapezoid. Changing the tab fires
             ' SelectedIndexChanged.
@@ -96,14 +96,14 @@ Partial Public Class FRM_RILEVATO
                 ' Vertices 1 to 4 are read, hence the length check of at least 5. Any exception is
                 ' swallowed, leaving the boxes unchanged.
                 If CurrentSurvey.Vertices IsNot Nothing AndAlso CurrentSurvey.Vertices.Length >= 5 Then
-                    TB_CoordV1x.Text = FormatDouble(CurrentSurvey.Vertices(1).X / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                    TB_CoordV1y.Text = FormatDouble(CurrentSurvey.Vertices(1).Y / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                    TB_CoordV2x.Text = FormatDouble(CurrentSurvey.Vertices(2).X / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                    TB_CoordV2y.Text = FormatDouble(CurrentSurvey.Vertices(2).Y / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                    TB_CoordV3x.Text = FormatDouble(CurrentSurvey.Vertices(3).X / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                    TB_CoordV3y.Text = FormatDouble(CurrentSurvey.Vertices(3).Y / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                    TB_CoordV4x.Text = FormatDouble(CurrentSurvey.Vertices(4).X / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                    TB_CoordV4y.Text = FormatDouble(CurrentSurvey.Vertices(4).Y / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                    TB_CoordV1x.Text = FormatDouble(CurrentSurvey.Vertices(1).X / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                    TB_CoordV1y.Text = FormatDouble(CurrentSurvey.Vertices(1).Y / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                    TB_CoordV2x.Text = FormatDouble(CurrentSurvey.Vertices(2).X / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                    TB_CoordV2y.Text = FormatDouble(CurrentSurvey.Vertices(2).Y / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                    TB_CoordV3x.Text = FormatDouble(CurrentSurvey.Vertices(3).X / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                    TB_CoordV3y.Text = FormatDouble(CurrentSurvey.Vertices(3).Y / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                    TB_CoordV4x.Text = FormatDouble(CurrentSurvey.Vertices(4).X / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                    TB_CoordV4y.Text = FormatDouble(CurrentSurvey.Vertices(4).Y / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 End If
             Catch ex As Exception
             End Try

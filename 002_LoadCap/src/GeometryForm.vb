@@ -195,65 +195,65 @@ Partial Friend Class GeometryForm
 
         BackgroundColourPicture.BackColor = Color.FromArgb(FoundationAnalysis.Project.bww)
         MagazineColourPicture.BackColor = Color.FromArgb(FoundationAnalysis.Parameters.bwp)
-        ' Lengths are stored in one unit and shown divided by ddc. For example, 150 with ddc 100
+        ' Lengths are stored in one unit and shown divided by LengthFactor. For example, 150 with LengthFactor 100
         ' shows 1.5 before formatting.
-        ValueBoxSix.Text = Format$(FoundationAnalysis.Project.bwy / UnitConversions(UserUnit).ddc, erp(70763))
-        DimValueSix.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / UnitConversions(UserUnit).ddc, erp(70763))
-        DimValueSeven.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / UnitConversions(UserUnit).ddc, erp(70763))
-        ValueBoxTwo.Text = Format$(FoundationAnalysis.Project.B / UnitConversions(UserUnit).ddc, erp(70763))
-        ValueBoxOne.Text = Format$(FoundationAnalysis.Project.l / UnitConversions(UserUnit).ddc, erp(70763))
-        ValueBoxFive.Text = Format$(FoundationAnalysis.Project.bxc / UnitConversions(UserUnit).ddc, erp(70763))
-        ValueBoxSeven.Text = Format$(FoundationAnalysis.Project.bxr / UnitConversions(UserUnit).ddc, erp(70763))
-        ValueBoxEight.Text = Format$(FoundationAnalysis.Project.bxk / UnitConversions(UserUnit).ddc, erp(70763))
-        ValueBoxNine.Text = Format$(FoundationAnalysis.Project.bxs / UnitConversions(UserUnit).ddc, erp(70763))
-        ValueBoxThree.Text = Format$(FoundationAnalysis.Project.D / UnitConversions(UserUnit).ddc, erp(70763))
-        ' This value and the next two are shown without the ddc factor.
+        ValueBoxSix.Text = Format$(FoundationAnalysis.Project.bwy / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        DimValueSix.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        DimValueSeven.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxTwo.Text = Format$(FoundationAnalysis.Project.B / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxOne.Text = Format$(FoundationAnalysis.Project.l / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxFive.Text = Format$(FoundationAnalysis.Project.bxc / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxSeven.Text = Format$(FoundationAnalysis.Project.bxr / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxEight.Text = Format$(FoundationAnalysis.Project.bxk / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxNine.Text = Format$(FoundationAnalysis.Project.bxs / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxThree.Text = Format$(FoundationAnalysis.Project.D / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ' This value and the next two are shown without the LengthFactor factor.
         ValueBoxFour.Text = Format$(FoundationAnalysis.Project.bxl, erp(70763))
         DimValueFive.Text = Format$(FoundationAnalysis.Project.bxm, erp(70763))
         DimValueTwo.Text = Format$(FoundationAnalysis.SlopeAngle, erp(70763))
-        DimValueFour.Text = Format$(FoundationAnalysis.MinOffsetRight / UnitConversions(UserUnit).ddc, erp(70763))
-        DimValueOne.Text = Format$(FoundationAnalysis.MinOffsetLeft / UnitConversions(UserUnit).ddc, erp(70763))
+        DimValueFour.Text = Format$(FoundationAnalysis.MinOffsetRight / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        DimValueOne.Text = Format$(FoundationAnalysis.MinOffsetLeft / UnitConversions(UserUnit).LengthFactor, erp(70763))
         DimCheck.Checked = FoundationAnalysis.SlopeGeometry.bwf
         ' This raises SelectedIndexChanged, which shows the matching image and writes bxe back. A
         ' bxe of 0 gives -1, which clears the selection. Other out-of-range values throw, and the
         ' error is skipped.
         ShapeTypeCombo.SelectedIndex = FoundationAnalysis.Project.bxe - 1
-        MagazineValueOne.Text = Format$(FoundationAnalysis.Parameters.bwn / UnitConversions(UserUnit).ddc, erp(70763))
-        MagazineValueTwo.Text = Format$(FoundationAnalysis.Parameters.bwo / UnitConversions(UserUnit).ddc, erp(70763))
+        MagazineValueOne.Text = Format$(FoundationAnalysis.Parameters.bwn / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        MagazineValueTwo.Text = Format$(FoundationAnalysis.Parameters.bwo / UnitConversions(UserUnit).LengthFactor, erp(70763))
         OptionCheckBox.CheckState = FoundationAnalysis.Project.bwz
-        DimValueThree.Text = Format$(SoilData.FoundationLayer.WaterDepth / UnitConversions(UserUnit).ddc, erp(70763))
+        DimValueThree.Text = Format$(SoilData.FoundationLayer.WaterDepth / UnitConversions(UserUnit).LengthFactor, erp(70763))
 
     End Sub
 
     ''' <summary>
     ''' Stores the boxes back into the project, the inverse of FRM_GEOMETRIA_Load: lengths shown
-    ''' divided by ddc are multiplied by it again, colours are kept as ARGB. The shape type (bxe)
+    ''' divided by LengthFactor are multiplied by it again, colours are kept as ARGB. The shape type (bxe)
     ''' is already stored by Cmbtipologia_SelectedIndexChanged.
     ''' </summary>
     Sub Salvadati()
         FoundationAnalysis.Project.bww = BackgroundColourPicture.BackColor.ToArgb()
         FoundationAnalysis.Parameters.bwp = MagazineColourPicture.BackColor.ToArgb()
-        FoundationAnalysis.Project.bwy = AppUtilities.ValR(ValueBoxSix.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(DimValueSix.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(DimValueSeven.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Project.B = AppUtilities.ValR(ValueBoxTwo.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Project.l = AppUtilities.ValR(ValueBoxOne.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Project.bxc = AppUtilities.ValR(ValueBoxFive.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Project.bxr = AppUtilities.ValR(ValueBoxSeven.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Project.bxk = AppUtilities.ValR(ValueBoxEight.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Project.bxs = AppUtilities.ValR(ValueBoxNine.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Project.D = AppUtilities.ValR(ValueBoxThree.Text) * UnitConversions(UserUnit).ddc
-        ' These three are shown without the ddc factor, so they are stored as typed.
+        FoundationAnalysis.Project.bwy = AppUtilities.ValR(ValueBoxSix.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(DimValueSix.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(DimValueSeven.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.B = AppUtilities.ValR(ValueBoxTwo.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.l = AppUtilities.ValR(ValueBoxOne.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.bxc = AppUtilities.ValR(ValueBoxFive.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.bxr = AppUtilities.ValR(ValueBoxSeven.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.bxk = AppUtilities.ValR(ValueBoxEight.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.bxs = AppUtilities.ValR(ValueBoxNine.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.D = AppUtilities.ValR(ValueBoxThree.Text) * UnitConversions(UserUnit).LengthFactor
+        ' These three are shown without the LengthFactor factor, so they are stored as typed.
         FoundationAnalysis.Project.bxl = AppUtilities.ValR(ValueBoxFour.Text)
         FoundationAnalysis.Project.bxm = AppUtilities.ValR(DimValueFive.Text)
         FoundationAnalysis.SlopeAngle = AppUtilities.ValR(DimValueTwo.Text)
-        FoundationAnalysis.MinOffsetRight = AppUtilities.ValR(DimValueFour.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.MinOffsetLeft = AppUtilities.ValR(DimValueOne.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.MinOffsetRight = AppUtilities.ValR(DimValueFour.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.MinOffsetLeft = AppUtilities.ValR(DimValueOne.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.SlopeGeometry.bwf = DimCheck.Checked
-        FoundationAnalysis.Parameters.bwn = AppUtilities.ValR(MagazineValueOne.Text) * UnitConversions(UserUnit).ddc
-        FoundationAnalysis.Parameters.bwo = AppUtilities.ValR(MagazineValueTwo.Text) * UnitConversions(UserUnit).ddc
+        FoundationAnalysis.Parameters.bwn = AppUtilities.ValR(MagazineValueOne.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Parameters.bwo = AppUtilities.ValR(MagazineValueTwo.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.Project.bwz = OptionCheckBox.CheckState
-        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(DimValueThree.Text) * UnitConversions(UserUnit).ddc
+        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(DimValueThree.Text) * UnitConversions(UserUnit).LengthFactor
     End Sub
 
     Private Sub PictTRave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ShapeImageFirst.Click, ShapeImageFourth.Click, ShapeImageSecond.Click, ShapeImageThird.Click, ShapeImageLower.Click
@@ -354,7 +354,7 @@ Partial Friend Class GeometryForm
         For i As Integer = 0 To labels.Length - 1
             ' Rewrites the unit suffix on all thirteen unit labels, so they follow the current
             ' user unit.
-            labels(i).Text = erp(71508) + UnitConversions(UserUnit).ddb + erp(71525)
+            labels(i).Text = erp(71508) + UnitConversions(UserUnit).LengthUnit + erp(71525)
         Next
 
         ShapeImageFirst.Visible = False

@@ -56,7 +56,7 @@ Friend Class GraphForm
     Private Sub Cmbbase_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BaseCombo2.SelectedIndexChanged
 
         'Calcolo numero di punti da calcolare
-        pointCount = (ProjectState.GeneralParams.ddi - ProjectState.GeneralParams.ddh) / ProjectState.GeneralParams.ddj + 1
+        pointCount = (ProjectState.GeneralParams.DepthMax - ProjectState.GeneralParams.DepthMin) / ProjectState.GeneralParams.DepthStep + 1
 
         If pointCount <= 0 Then Exit Sub
 
@@ -68,14 +68,14 @@ Friend Class GraphForm
         ' redraw here.
         If currentLoad = 0 Or currentBase = 0 Then Exit Sub
 
-        chartTitle = StringTable.erp(15957) & HelpModule.LookupTranslation(529, "") & StringTable.erp(15961) & Format(currentBase, StringTable.erp(16083)) & StringTable.erp(16076) & Format(currentLoad, StringTable.erp(16112)) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        chartTitle = StringTable.erp(15957) & HelpModule.LookupTranslation(529, "") & StringTable.erp(15961) & Format(currentBase, StringTable.erp(16083)) & StringTable.erp(16076) & Format(currentLoad, StringTable.erp(16112)) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
         ' bxt selects the method family: 1 for soil, 2 for rock. Any other value only shows a
         ' message and leaves the previous chart in place.
         If FoundationAnalysis.Project.bxt = 1 Then
-            GraphEarth(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            GraphEarth(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         ElseIf FoundationAnalysis.Project.bxt = 2 Then
-            GraphRock(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            GraphRock(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Else
             MessageBox.Show(HelpModule.LookupTranslation(619, ""), StringTable.erp(16135), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -89,22 +89,22 @@ Friend Class GraphForm
     Private Sub CmbL_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadCombo2.SelectedIndexChanged
 
         'Calcolo numero di punti da calcolare
-        pointCount = (ProjectState.GeneralParams.ddi - ProjectState.GeneralParams.ddh) / ProjectState.GeneralParams.ddj + 1
+        pointCount = (ProjectState.GeneralParams.DepthMax - ProjectState.GeneralParams.DepthMin) / ProjectState.GeneralParams.DepthStep + 1
 
         If pointCount <= 0 Then Exit Sub
 
         currentLoad = AppUtilities.ValR(Me.LoadCombo2.Text)
 
-        chartTitle = StringTable.erp(15055) & HelpModule.LookupTranslation(529, "") & StringTable.erp(14976) & Format(currentBase, StringTable.erp(10084)) & StringTable.erp(9075) & Format(currentLoad, StringTable.erp(9077)) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        chartTitle = StringTable.erp(15055) & HelpModule.LookupTranslation(529, "") & StringTable.erp(14976) & Format(currentBase, StringTable.erp(10084)) & StringTable.erp(9075) & Format(currentLoad, StringTable.erp(9077)) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
         currentBase = Val(Replace(Me.BaseCombo2.Text, StringTable.erp(11897), StringTable.erp(11792))) 'Convertiamo la stringa in un valore numerico
 
         If currentBase = 0 Then Exit Sub
 
         If FoundationAnalysis.Project.bxt = 1 Then
-            GraphEarth(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            GraphEarth(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         ElseIf FoundationAnalysis.Project.bxt = 2 Then
-            GraphRock(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            GraphRock(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Else
             MessageBox.Show(HelpModule.LookupTranslation(619, ""), StringTable.erp(12050), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -148,8 +148,8 @@ Friend Class GraphForm
         Me.LeftLabel2.Text = HelpModule.LookupTranslation(Me.LeftLabel2.Tag, "")
         Me.CenterLabel2.Text = HelpModule.LookupTranslation(Me.CenterLabel2.Tag, "")
         Me.SeriesLabel2.Text = ""
-        Me.UnitLabelA2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        Me.UnitLabelB2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        Me.UnitLabelA2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        Me.UnitLabelB2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
         ' Tags are stored as boxed Integers and read back with CInt in mnuClick.
         Dim copyItem As New ToolStripMenuItem With {.Text = HelpModule.LookupTranslation(215, ""), .Name = StringTable.erp(10441), .Tag = CInt(215)}
@@ -186,30 +186,30 @@ Friend Class GraphForm
         Next layer
 
         ' This keeps the last plotted depth two steps above the bottom of the layers. Example:
-        ' layers of 3 and 5 with ddj 0.5 give ddi = 7. It runs before ddj is defaulted below, so
-        ' it uses ddj as loaded.
-        If ProjectState.GeneralParams.ddi >= totalDepth Then
-            ProjectState.GeneralParams.ddi = totalDepth - 2 * ProjectState.GeneralParams.ddj
+        ' layers of 3 and 5 with DepthStep 0.5 give DepthMax = 7. It runs before DepthStep is defaulted below, so
+        ' it uses DepthStep as loaded.
+        If ProjectState.GeneralParams.DepthMax >= totalDepth Then
+            ProjectState.GeneralParams.DepthMax = totalDepth - 2 * ProjectState.GeneralParams.DepthStep
         End If
 
 
         'Valori di default se non sono specificati nel file sorgente
         If ProjectState.GeneralParams.WidthMin <= 0 Then ProjectState.GeneralParams.WidthMin = 0.1
-        If ProjectState.GeneralParams.ddj <= 0 Then
-            ' This gives four steps, so five depths. Example: ddh 1 and ddi 5 give ddj 1, plotting
+        If ProjectState.GeneralParams.DepthStep <= 0 Then
+            ' This gives four steps, so five depths. Example: DepthMin 1 and DepthMax 5 give DepthStep 1, plotting
             ' depths 1, 2, 3, 4 and 5.
-            ProjectState.GeneralParams.ddj = (ProjectState.GeneralParams.ddi - ProjectState.GeneralParams.ddh) / 4 'Tale da avere quattro punti sul grafico
-            If ProjectState.GeneralParams.ddj <= 0 Then
+            ProjectState.GeneralParams.DepthStep = (ProjectState.GeneralParams.DepthMax - ProjectState.GeneralParams.DepthMin) / 4 'Tale da avere quattro punti sul grafico
+            If ProjectState.GeneralParams.DepthStep <= 0 Then
                 ' This fallback range, 0.5 to 6 in steps of 0.5, always yields 12 points.
-                ProjectState.GeneralParams.ddh = 0.5
-                ProjectState.GeneralParams.ddi = 6
-                ProjectState.GeneralParams.ddj = 0.5
+                ProjectState.GeneralParams.DepthMin = 0.5
+                ProjectState.GeneralParams.DepthMax = 6
+                ProjectState.GeneralParams.DepthStep = 0.5
             End If
         End If
 
 
         'Calcolo numero di punti da calcolare
-        pointCount = (ProjectState.GeneralParams.ddi - ProjectState.GeneralParams.ddh) / ProjectState.GeneralParams.ddj + 1
+        pointCount = (ProjectState.GeneralParams.DepthMax - ProjectState.GeneralParams.DepthMin) / ProjectState.GeneralParams.DepthStep + 1
 
         ' Exiting here leaves both combos empty and the chart undrawn.
         If pointCount <= 0 Then
@@ -227,13 +227,13 @@ Friend Class GraphForm
         ' The Single step is applied by repeated addition, and values past ddx are excluded.
         ' Example: 0.3 to 1.2 in steps of 0.5 lists only 0.3 and 0.8.
         For load = ProjectState.Limits.ScaleStart To ProjectState.Limits.ScaleEnd Step ProjectState.Limits.ScaleStep
-            Me.LoadCombo2.Items.Add(Format(load * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(22405)))
+            Me.LoadCombo2.Items.Add(Format(load * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(22405)))
         Next load
 
         ' ddm gets no default here and must be positive. ddk must not exceed ddl, because Items(0)
         ' below needs at least one entry in each combo.
         For baseWidth = ProjectState.GeneralParams.WidthMin To ProjectState.GeneralParams.WidthMax Step ProjectState.GeneralParams.WidthStep
-            Me.BaseCombo2.Items.Add(Format(baseWidth * ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(22405)))
+            Me.BaseCombo2.Items.Add(Format(baseWidth * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(22405)))
         Next baseWidth
 
 
@@ -327,7 +327,7 @@ Friend Class GraphForm
         methodOptions = HelpModule.LookupTranslation(638, StringTable.erp(21908))
         savedDepth = FoundationAnalysis.Project.D
         'Calcolo punti grafico------------------------------------------------------------------------
-        For depth = ProjectState.GeneralParams.ddh To ProjectState.GeneralParams.ddi + 0.001 Step ProjectState.GeneralParams.ddj
+        For depth = ProjectState.GeneralParams.DepthMin To ProjectState.GeneralParams.DepthMax + 0.001 Step ProjectState.GeneralParams.DepthStep
             ' The shared Project.D is overwritten with each depth and restored only after the
             ' loop. Anything reading it in the meantime sees the loop depth, and an exception in a
             ' method call leaves it unrestored.
@@ -342,12 +342,12 @@ Friend Class GraphForm
 
             If useHansen = 1 Then     'Hansen
                 hansenX = 1 : hansenY = 2
-                ' Depth is divided by ddc and pressure by dcu to give the axis values in the
+                ' Depth is divided by LengthFactor and pressure by PressureFactor to give the axis values in the
                 ' user's units.
-                chartData(row, hansenX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                chartData(row, hansenX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 ProjectState.BearingSoil.A_Hansen(gammaD, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, methodOptions, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
-                chartData(row, hansenY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                chartData(row, hansenY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
             If useTerzaghi = 1 Then     'Terzaghi
                 ' Each pair starts right after the previous method's Y column. A disabled method
@@ -355,31 +355,31 @@ Friend Class GraphForm
                 ' Meyerhof and Vesic enabled, terzaghiY = 0, so Meyerhof uses columns 1 and 2,
                 ' Vesic uses 3 and 4, and columnCount = 4.
                 terzaghiX = hansenY + 1 : terzaghiY = terzaghiX + 1
-                chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 ProjectState.BearingSoil.A_Terzaghi(gammaD, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.bvx, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, baseWidth, FoundationAnalysis.BearingPressure, FoundationAnalysis.Project.D, load, FoundationAnalysis.Project.bxn, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
-                chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
             If useMeyerhof = 1 Then     'Meyerhof
                 meyerhofX = terzaghiY + 1 : meyerhofY = meyerhofX + 1
-                chartData(row, meyerhofX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                chartData(row, meyerhofX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 ProjectState.BearingSoil.A_Meyerhof(gammaD, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, methodOptions, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
-                chartData(row, meyerhofY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                chartData(row, meyerhofY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
             If useVesic = 1 Then     'Vesic
                 vesicX = meyerhofY + 1 : vesicY = vesicX + 1
-                chartData(row, vesicX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                chartData(row, vesicX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 ProjectState.BearingSoil.A_Vesic(gammaD, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, methodOptions, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
-                chartData(row, vesicY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                chartData(row, vesicY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
             If useBrinch = 1 Then     'Brinch Hansen
                 brinchX = vesicY + 1 : brinchY = brinchX + 1
-                chartData(row, brinchX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                chartData(row, brinchX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 ProjectState.BearingSoil.A_Brich_Hansen_Ec8(gammaD, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra, 0)
                 limit = FoundationAnalysis.LimiteConvert(result)
-                chartData(row, brinchY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                chartData(row, brinchY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
         Next depth
         'Calcolo punti grafico------------------------------------------------------------------------
@@ -420,8 +420,8 @@ Friend Class GraphForm
         ChartView2.Header.Content = chartTitle
 
         'Titoli assi e finestra
-        ChartView2.AxisX.Title = StringTable.erp(21042) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.erp(21050)
-        ChartView2.AxisY.Title = StringTable.erp(21038) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.erp(21050)
+        ChartView2.AxisX.Title = StringTable.erp(21042) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & StringTable.erp(21050)
+        ChartView2.AxisY.Title = StringTable.erp(21038) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & StringTable.erp(21050)
 
         ChartView2.ToolTip.Content = StringTable.erp(21196)
 
@@ -509,7 +509,7 @@ Friend Class GraphForm
 
         ' As in GraphEarth, the +0.001 margin keeps Single rounding from dropping the last
         ' depth from the rock curves.
-        For depth = ProjectState.GeneralParams.ddh To ProjectState.GeneralParams.ddi + 0.001 Step ProjectState.GeneralParams.ddj
+        For depth = ProjectState.GeneralParams.DepthMin To ProjectState.GeneralParams.DepthMax + 0.001 Step ProjectState.GeneralParams.DepthStep
             FoundationAnalysis.Project.D = depth
             row = row + 1
 
@@ -518,20 +518,20 @@ Friend Class GraphForm
 
             If useTerzaghi = 1 Then     'Terzaghi
                 terzaghiX = 1 : terzaghiY = 2
-                chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 ProjectState.BearingRock.Terzaghi_Roccia(gammaD, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, load, baseWidth, SoilData.FoundationLayer.Cohesion, methodOptions, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra, 0, 0, 0)
                 limit = FoundationAnalysis.LimiteConvert(result)
-                chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
 
             If useZienkiewicz = 1 Then     'Zienkiewicz
                 zienkiewiczX = terzaghiY + 1 : zienkiewiczY = zienkiewiczX + 1
-                chartData(row, zienkiewiczX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                chartData(row, zienkiewiczX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
                 ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, methodOptions, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, load, baseWidth, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra)
 
                 limit = FoundationAnalysis.LimiteConvert(result)
-                chartData(row, zienkiewiczY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                chartData(row, zienkiewiczY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 
             End If
 
@@ -543,8 +543,8 @@ Friend Class GraphForm
         ' and load.
         chartTitle = StringTable.erp(23072) & HelpModule.LookupTranslation(529, "")
 
-        ChartView2.AxisX.Title = StringTable.erp(23259) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.erp(23294)
-        ChartView2.AxisY.Title = StringTable.erp(22836) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.erp(23294)
+        ChartView2.AxisX.Title = StringTable.erp(23259) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & StringTable.erp(23294)
+        ChartView2.AxisY.Title = StringTable.erp(22836) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & StringTable.erp(23294)
 
         Dim seriesIndex As Short = -1
         ChartView2.Series.Clear()

@@ -56,10 +56,10 @@ Friend Class GraphForm2
         ' read, so the separator is swapped first. The items are in user units, so multiplying by
         ' LengthFactor reverses the division made in Load. For example, 1.2 stored as 1.2/f gives
         ' Lc back as 1.2, up to three-decimal rounding.
-        Lc = Val(Replace(ScaleBox.Text, pSeparator, cSeparator)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        Lc = Val(Replace(ScaleBox.Text, pSeparator, cSeparator)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
         ' "#.000" drops the leading zero, so a width of 0.5 reads ".500".
-        strChartTitle = LookupTranslation(627, "") & " - B=" & Format(Lc, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & " - D=" & Format(FoundationAnalysis.Project.D, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        strChartTitle = LookupTranslation(627, "") & " - B=" & Format(Lc, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & " - D=" & Format(FoundationAnalysis.Project.D, "#.000") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
 
         ' CalcType 1 draws the soil methods and 2 the rock methods. Any other value warns and
@@ -146,7 +146,7 @@ Friend Class GraphForm2
         ' Items are written in user units by dividing by LengthFactor; the selection handler
         ' multiplies back.
         For X As Single = ProjectState.Limits.ScaleStart To ProjectState.Limits.ScaleEnd Step ProjectState.Limits.ScaleStep
-            ScaleBox.Items.Add(Format((X) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "#0.000"))
+            ScaleBox.Items.Add(Format((X) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "#0.000"))
         Next
         ScaleBox.Text = ScaleBox.Items(0)
         Call CmbL_SelectedIndexChanged(ScaleBox, New System.EventArgs)
@@ -281,15 +281,15 @@ Friend Class GraphForm2
             If VarTemp1 = 1 Then
                 Azmolt = 1 : LunMolt = 2
                 ' X in user length units; the Y column below is in user pressure units.
-                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingSoil.A_Hansen(GmonFS, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, Title, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, LunMolt) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+                FsR(L, LunMolt) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
             'se è attivo il metodo di Terzaghi
             If VarTemp2 = 1 Then
                 IfSer = LunMolt + 1 : SottoSerie = IfSer + 1
-                FsR(L, IfSer) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                FsR(L, IfSer) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingSoil.A_Terzaghi(GmonFS,
                     FoundationAnalysis.EffectiveWidth,
                     FoundationAnalysis.Project.bxm,
@@ -312,31 +312,31 @@ Friend Class GraphForm2
                     FoundationAnalysis.Project.bxn,
                     Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoSerie) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+                FsR(L, SottoSerie) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
             'se è attivo il metodo di Meyerhof
             If VarTemp4 = 1 Then
                 VarTemp7 = SottoSerie + 1 : SottoSerieAM = VarTemp7 + 1
-                FsR(L, VarTemp7) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                FsR(L, VarTemp7) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingSoil.A_Meyerhof(GmonFS, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, Title, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoSerieAM) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+                FsR(L, SottoSerieAM) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
             'se è attivo il metodo di Vesic
             If VarTemp5 = 1 Then
                 VarTemp8 = SottoSerieAM + 1 : Sottoserievesic = VarTemp8 + 1
-                FsR(L, VarTemp8) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                FsR(L, VarTemp8) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingSoil.A_Vesic(GmonFS, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, Title, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, Sottoserievesic) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+                FsR(L, Sottoserievesic) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
             'se è attivo il metodo di Brich Hansen che comprende ec8
             If VarTemp3 = 1 Then
                 VarTemp9 = Sottoserievesic + 1 : SottoserieBrichHansen = VarTemp9 + 1
-                FsR(L, VarTemp9) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                FsR(L, VarTemp9) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingSoil.A_Brich_Hansen_Ec8(GmonFS, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli, 0)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoserieBrichHansen) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+                FsR(L, SottoserieBrichHansen) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
 
         Next ii
@@ -360,8 +360,8 @@ Friend Class GraphForm2
             ' an axis starting at 0.01.
             .AxisX.Min = 0.01
             .Header.Content = strChartTitle
-            .AxisX.Title = LookupTranslation(639, "") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & LookupTranslation(679, "")
-            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).dct & LookupTranslation(679, "")
+            .AxisX.Title = LookupTranslation(639, "") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & LookupTranslation(679, "")
+            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & LookupTranslation(679, "")
         End With
 
         Call ChartHelpers.CorreggiDesign(Chart)
@@ -443,16 +443,16 @@ Friend Class GraphForm2
 
             If VarTemp1 = 1 Then
                 Azmolt = 1 : LunMolt = 2
-                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingRock.Terzaghi_Roccia(GmonFS, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, c, FoundationAnalysis.Project.B, SoilData.FoundationLayer.Cohesion, T1, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Ris, Dettagli, 0, 0, 0)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
                 ' Rock pressures are multiplied by RockFactor, whereas the soil chart divides by
                 ' PressureFactor.
-                FsR(L, LunMolt) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+                FsR(L, LunMolt) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
             If VarTemp2 = 1 Then
                 Ifser = LunMolt + 1 : SottoSerieVes = Ifser + 1
-                FsR(L, Ifser) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                FsR(L, Ifser) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition,
                     FoundationAnalysis.State.bvy,
                     FoundationAnalysis.State.bwa,
@@ -469,7 +469,7 @@ Friend Class GraphForm2
                     SoilData.FoundationLayer.UnitWeight,
                     SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
-                FsR(L, SottoSerieVes) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+                FsR(L, SottoSerieVes) = (Lim.LimitPressure * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
 
             End If
         Next ii
@@ -487,8 +487,8 @@ Friend Class GraphForm2
             If Ifser > 0 Then tmp += 1 : AddSeries(Chart, FsR, "Z - Cu", Ifser, SottoSerieVes, tmp)
             .AxisX.Min = 0.01
             .Header.Content = strChartTitle
-            .AxisX.Title = LookupTranslation(1029, "") & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & LookupTranslation(679, "")
-            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).dct & LookupTranslation(679, "")
+            .AxisX.Title = LookupTranslation(1029, "") & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & LookupTranslation(679, "")
+            .AxisY.Title = LookupTranslation(677, "") & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & LookupTranslation(679, "")
         End With
 
         Call ChartHelpers.CorreggiDesign(Chart)

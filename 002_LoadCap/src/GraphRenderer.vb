@@ -36,7 +36,7 @@ Friend Module GraphRenderer
 		If MaxValue = Nothing Then Return
 
 		If Len(NameDistrib) > 0 Then
-			Dis.PrintVD(NameDistrib, CDbl(HSingle), CDbl(VSingle), CDbl(ProjectState.SoilMaterials.dbx.dbp), 0, 0, VectorDraw.Professional.Constants.VdConstVerJust.VdVerJustBaseline, VectorDraw.Professional.Constants.VdConstHorJust.VdHorJustLeft)
+			Dis.PrintVD(NameDistrib, CDbl(HSingle), CDbl(VSingle), CDbl(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 0, 0, VectorDraw.Professional.Constants.VdConstVerJust.VdVerJustBaseline, VectorDraw.Professional.Constants.VdConstHorJust.VdHorJustLeft)
 		End If
 
 		ActualX = HSingle

@@ -409,13 +409,13 @@ Partial Friend Class ImageDropForm
                 ' The user-unit conversion factors are applied before the file write and the layer
                 ' copy. Both therefore receive the converted values, and the values in
                 ' ItemStore.tu stay converted afterwards.
-                .ub *= ProjectState.UnitConversions(ProjectState.UserUnit).dcs       'peso unita
-                .uc *= ProjectState.UnitConversions(ProjectState.UserUnit).dcs        'peso efficace
-                .uf *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       'coesione
-                .ue *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       ' coesione Drenata
-                .uh *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       ' costante
-                .ug *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu        'ey 
-                .uu *= ProjectState.UnitConversions(ProjectState.UserUnit).dcu       'Derivata angolo 
+                .ub *= ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor       'peso unita
+                .uc *= ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor        'peso efficace
+                .uf *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       'coesione
+                .ue *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       ' coesione Drenata
+                .uh *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       ' costante
+                .ug *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor        'ey 
+                .uu *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       'Derivata angolo 
             End With
         Next i
         RinfrescaAlbero(LandTree)

@@ -147,27 +147,27 @@ Partial Friend Class ImageDropForm
 
         TextureLoader.LoadRetini(StringTable.GetString(34593), RetiniList, ClassTranslate.Translate().CurrentLanguage, StringTable.GetString(34772))
 
-        LabelField1.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        LabelField2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        LabelField4.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcr
-        LabelField5.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcr
-        LabelField6.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        LabelField7.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        LabelField8.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        LabelField1.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        LabelField2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        LabelField4.Text = ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit
+        LabelField5.Text = ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit
+        LabelField6.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        LabelField7.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        LabelField8.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
 
         Dim I As Short
         ' The loop starts at 1, so Layers(0) is never converted. Each load divides every stored
         ' value once by the user-unit factor. With a factor of 10, a stored 180 shows as 18.
         For I = 1 To UBound(ItemStore.tu)
             With ItemStore.tu(I)
-                .ub = .ub / ProjectState.UnitConversions(ProjectState.UserUnit).dcs
-                .uc = .uc / ProjectState.UnitConversions(ProjectState.UserUnit).dcs
-                .uf = .uf / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .ue = .ue / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .uh = .uh / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .ug = .ug / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .ub = .ub / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
+                .uc = .uc / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
+                .uf = .uf / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .ue = .ue / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .uh = .uh / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .ug = .ug / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 ' G is scaled by the stress factor, the same as the stress parameters.
-                .uu = .uu / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .uu = .uu / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End With
         Next
         RinfrescaAlbero(LandTree)

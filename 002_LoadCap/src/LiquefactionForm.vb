@@ -42,12 +42,12 @@ Partial Friend Class LiquefactionForm
             GridHelpers.Flex_HeaderGriglia(ResultGrid, TextAlignEnum.CenterCenter, 80)
             ResultGrid.Rows(0).Height = 80
             ResultGrid(0, 1) = HelpModule.LookupTranslation(324, "")
-            ResultGrid(0, 2) = HelpModule.LookupTranslation(807, "") + " [" + ProjectState.UnitConversions(ProjectState.UserUnit).ddb + "]"
+            ResultGrid(0, 2) = HelpModule.LookupTranslation(807, "") + " [" + ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit + "]"
             ResultGrid(0, 3) = "[g/cmł]"
             ResultGrid(0, 4) = HelpModule.LookupTranslation(801, "")
 
-            ResultGrid(0, 5) = HelpModule.LookupTranslation(1150, "") & " [" & ProjectState.UnitConversions(ProjectState.UserUnit).dct & "]"
-            ResultGrid(0, 6) = HelpModule.LookupTranslation(1151, "") & " [" & ProjectState.UnitConversions(ProjectState.UserUnit).dct & "]"
+            ResultGrid(0, 5) = HelpModule.LookupTranslation(1150, "") & " [" & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & "]"
+            ResultGrid(0, 6) = HelpModule.LookupTranslation(1151, "") & " [" & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & "]"
             ResultGrid(0, 7) = HelpModule.LookupTranslation(1152, "")
             ResultGrid(0, 8) = HelpModule.LookupTranslation(1153, "")
             ResultGrid(0, 9) = HelpModule.LookupTranslation(1154, "")
@@ -76,7 +76,7 @@ Partial Friend Class LiquefactionForm
                     i += 1
 
                     .Item(i, 1) = LiquefactionCalculator.Layers(indice).LayerIndex
-                    .Item(i, 2) = Format(LiquefactionCalculator.Layers(indice).Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, my_double)
+                    .Item(i, 2) = Format(LiquefactionCalculator.Layers(indice).Depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, my_double)
                     .Item(i, 3) = Format(LiquefactionCalculator.Layers(indice).Thickness, my_double)
                     .Item(i, 4) = Format(LiquefactionCalculator.Layers(indice).MagnitudeScaling, my_double)
                     .Item(i, 5) = Format(LiquefactionCalculator.Layers(indice).EffectiveStress * coeffrid, myDouble)

@@ -126,7 +126,7 @@ Partial Public Class MDIForm1
                 Case 841
                     ' The prompt is prefilled with the current offset. A cancelled InputBox
                     ' returns an empty string, which is passed to ValR like any typed entry.
-                    ConfigFile.Settings.bst = AppUtilities.ValR(InputBox(HelpModule.LookupTranslation(841, ""), My.Application.Info.Title, ConfigFile.Settings.bst))
+                    ConfigFile.Settings.DimensionOffset = AppUtilities.ValR(InputBox(HelpModule.LookupTranslation(841, ""), My.Application.Info.Title, ConfigFile.Settings.DimensionOffset))
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 244
                     ' CalcStrat runs between the toggle and the redraw, so the canvas shows strata
@@ -211,7 +211,7 @@ Partial Public Class MDIForm1
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 591
                     Dim rcb As RibbonCheckBox = DirectCast(sender, RibbonCheckBox)
-                    If rcb.Checked Then ConfigFile.Settings.bru = True Else ConfigFile.Settings.bru = False
+                    If rcb.Checked Then ConfigFile.Settings.ShowDimensions = True Else ConfigFile.Settings.ShowDimensions = False
                     My.Forms.DrawingForm.Mostra_Pane(SectionDrawer.ElementCode.Tavolo_da_disegno)
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 248

@@ -64,11 +64,11 @@ Partial Public Class MDIForm1
 
         ReDim ProjectState.Layers(0)
         ReDim LoadCases(0)
-        DisplayFlags.dcb = True
-        DisplayFlags.dcc = True
-        DisplayFlags.dcd = True
-        DisplayFlags.dcj = 1
-        DisplayFlags.dck = 1
+        DisplayFlags.ShowUnitWeight = True
+        DisplayFlags.ShowSaturatedUnitWeight = True
+        DisplayFlags.ShowFrictionAngle = True
+        DisplayFlags.LegendVerticalPosition = 1
+        DisplayFlags.LegendHorizontalPosition = 1
         Me.Button312.Visible = False
         Factors.Inizialized()
         Me.RibbonToggleButtonCalc2.Enabled = False
@@ -112,7 +112,7 @@ Partial Public Class MDIForm1
 
         Apri_config(My.Application.Info.DirectoryPath & "\config.cnf")
         RibbonCheckBoxSeismic2.Checked = ConfigFile.Settings.IsDrained
-        RibbonCheckBoxWind2.Checked = ConfigFile.Settings.bru
+        RibbonCheckBoxWind2.Checked = ConfigFile.Settings.ShowDimensions
         RibbonCheckBoxSnow2.Checked = ConfigFile.Settings.MaterialA <> 0
         RibbonToggleButtonToolbar2.Pressed = ConfigFile.Settings.MaterialB <> 0
         TextBox01.Text = ConfigFile.Settings.WidthStep
@@ -572,9 +572,9 @@ ERR1:
         End With
 
         With GeneralParams
-            .ddh = 0.5
-            .ddi = 6
-            .ddj = 0.25
+            .DepthMin = 0.5
+            .DepthMax = 6
+            .DepthStep = 0.25
             .WidthMin = 0.5
             .WidthMax = 6
             .WidthStep = 0.25
@@ -582,7 +582,7 @@ ERR1:
             ' These depend on Project, so this block must stay after the Project block. With Width
             ' 1 and Depth 0.7: Iterations 1, Steps 2.8, Ratio 0.1. Ratio is floored at 0.1, and
             ' Damping follows it.
-            .ddp = Project.B
+            .LateralMargin = Project.B
             .Steps = Project.D * 4
             .Ratio = Project.B * 0.1
             If .Ratio < 0.1 Then .Ratio = 0.1
@@ -599,12 +599,12 @@ ERR1:
         End With
 
         With SoilMaterials
-            .dbw.dbp = 0.11
-            .dbw.FontName = "time"
-            .Tertiary.dbp = 0.11
+            .LabelStyle.FontHeight = 0.11
+            .LabelStyle.FontName = "time"
+            .Tertiary.FontHeight = 0.11
             .Tertiary.FontName = "time"
-            .dbx.dbp = 0.11
-            .dbx.FontName = "time"
+            .DimensionStyle.FontHeight = 0.11
+            .DimensionStyle.FontName = "time"
         End With
 
         'AZZERO POSIZIONE DIAGRAMMA TEMPO SPOSTAMENTI E CONFRONTO SPOSTAMENTI

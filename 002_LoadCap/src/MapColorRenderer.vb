@@ -80,8 +80,8 @@ Module MapColorRenderer
 
             posx = X2 + stepi * 1.5 : posy = Y2
             ' Colour k covers LevelBounds(k-1) to LevelBounds(k), so the label shows the upper
-            ' value of its band, divided by dcu and followed by the dct unit text.
-            scala = Format(LevelBounds(k, 0) * drawmod / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "####0.00") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+            ' value of its band, divided by PressureFactor and followed by the PressureUnit unit text.
+            scala = Format(LevelBounds(k, 0) * drawmod / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "####0.00") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
             DrawingHelpers.DrawPrint(VarObjDest, scala, posx, posy, Math.Abs(stepi))
 
 
@@ -123,7 +123,7 @@ Module MapColorRenderer
         Dim ct1 As Int16
         Dim ct As Int16
 
-        ' Sampling runs at half the ddr and dds spacing. Each sample is divided by ddc before the
+        ' Sampling runs at half the ddr and dds spacing. Each sample is divided by LengthFactor before the
         ' triangle lookup.
         xpas = (ProjectState.GeneralParams.Ratio / 2.0) : ypas = (ProjectState.GeneralParams.Damping / 2.0)
 
@@ -133,24 +133,24 @@ Module MapColorRenderer
             For y = (MinY) To (MaxY) Step ypas
 
 
-                ProjectState.Triangulator.Dentro(x / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, y / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, ProjectState.Triangles, ct1)
+                ProjectState.Triangulator.Dentro(x / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, y / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, ProjectState.Triangles, ct1)
 
 
                 ' Only samples inside a triangle are coloured, using the Z interpolated on that
                 ' triangle.
                 If ct1 > 0 Then
 
-                    Z1 = ProjectState.Triangulator.Zp(x / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, y / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, ProjectState.Triangles(ct1).a.x, ProjectState.Triangles(ct1).a.y, ProjectState.Triangles(ct1).a.z, ProjectState.Triangles(ct1).b.x, ProjectState.Triangles(ct1).b.y, ProjectState.Triangles(ct1).b.z, ProjectState.Triangles(ct1).c.x, ProjectState.Triangles(ct1).c.y, ProjectState.Triangles(ct1).c.z)
+                    Z1 = ProjectState.Triangulator.Zp(x / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, y / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, ProjectState.Triangles(ct1).a.x, ProjectState.Triangles(ct1).a.y, ProjectState.Triangles(ct1).a.z, ProjectState.Triangles(ct1).b.x, ProjectState.Triangles(ct1).b.y, ProjectState.Triangles(ct1).b.z, ProjectState.Triangles(ct1).c.x, ProjectState.Triangles(ct1).c.y, ProjectState.Triangles(ct1).c.z)
 
                     SceltaLivelliCol(Z1, ct, LevelBounds, LevelCount)
                     If ct > 0 Then
 
                         ' These are the corners of a cell xpas by ypas, centred on the sample.
-                        X1 = (x - xpas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                        Y1 = (y + ypas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                        X1 = (x - xpas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+                        Y1 = (y + ypas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-                        X2 = (x + xpas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-                        Y2 = (y - ypas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                        X2 = (x + xpas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+                        Y2 = (y - ypas / 2.0) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
                         DrawingHelpers.DrawLine(VarObjDest, X1, Y1, X2, Y2, LevelColors(ct), Width:=1)
                     End If

@@ -3,9 +3,9 @@ Partial Friend Class ParameterChartControl
     Private Sub cmdok_Click(ByVal a As Object, ByVal b As System.EventArgs) Handles OkButton2.Click
         ' Val returns 0 for empty or unreadable text and stops at the first character it cannot
         ' read. A blank box therefore stores 0, and only the step fallbacks below replace it.
-        ProjectState.GeneralParams.ddh = Val(Replace(PrimaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.GeneralParams.ddi = Val(Replace(PrimaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.GeneralParams.ddj = Val(Replace(PrimaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
+        ProjectState.GeneralParams.DepthMin = Val(Replace(PrimaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
+        ProjectState.GeneralParams.DepthMax = Val(Replace(PrimaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
+        ProjectState.GeneralParams.DepthStep = Val(Replace(PrimaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
         ProjectState.GeneralParams.WidthMin = Val(Replace(SecondaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
         ProjectState.GeneralParams.WidthMax = Val(Replace(SecondaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
         ProjectState.GeneralParams.WidthStep = Val(Replace(SecondaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
@@ -14,7 +14,7 @@ Partial Friend Class ParameterChartControl
         ProjectState.Limits.ScaleStep = Val(Replace(TertiaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
         ' This is the inverse of the conversion in LoadDati, so reopening the panel shows the same
         ' figure.
-        ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(ValueBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+        ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(ValueBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
         ' A step of zero or less falls back to a quarter of the range, e.g. 0.5 to 8.5 gives 2. If
         ' the range is empty or reversed, it falls back to the project's l. If that is not
         ' positive either, it uses fixed limits.
@@ -31,12 +31,12 @@ Partial Friend Class ParameterChartControl
                 End If
             End If
         End If
-        If ProjectState.GeneralParams.ddj <= 0 Then
-            ProjectState.GeneralParams.ddj = (ProjectState.GeneralParams.ddi - ProjectState.GeneralParams.ddh) / 4
-            If ProjectState.GeneralParams.ddj <= 0 Then
-                ProjectState.GeneralParams.ddh = 0.5
-                ProjectState.GeneralParams.ddi = 6
-                ProjectState.GeneralParams.ddj = 0.5
+        If ProjectState.GeneralParams.DepthStep <= 0 Then
+            ProjectState.GeneralParams.DepthStep = (ProjectState.GeneralParams.DepthMax - ProjectState.GeneralParams.DepthMin) / 4
+            If ProjectState.GeneralParams.DepthStep <= 0 Then
+                ProjectState.GeneralParams.DepthMin = 0.5
+                ProjectState.GeneralParams.DepthMax = 6
+                ProjectState.GeneralParams.DepthStep = 0.5
             End If
         End If
         ' Only an exactly zero step triggers this fallback. A negative step is kept, and so is a
@@ -78,25 +78,25 @@ Partial Friend Class ParameterChartControl
         Dim EL As Label()
         EL = {TertiaryStepLabel2, TertiaryEndLabel2, TertiaryStartLabel2, SecondaryStepLabel2, SecondaryEndLabel2, SecondaryStartLabel2, PrimaryStepLabel2, PrimaryEndLabel2, PrimaryStartLabel2}
         For Each xx As Label In EL
-            xx.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+            xx.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
         Next
         ' Stored values are divided by LengthFactor to show them in the user's units.
-        PrimaryStartBox2.Text = ProjectState.GeneralParams.ddh / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        PrimaryEndBox2.Text = ProjectState.GeneralParams.ddi / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        PrimaryStepBox2.Text = ProjectState.GeneralParams.ddj / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        SecondaryStartBox2.Text = ProjectState.GeneralParams.WidthMin / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        SecondaryEndBox2.Text = ProjectState.GeneralParams.WidthMax / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        SecondaryStepBox2.Text = ProjectState.GeneralParams.WidthStep / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        TertiaryStartBox2.Text = ProjectState.Limits.ScaleStart / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        TertiaryEndBox2.Text = ProjectState.Limits.ScaleEnd / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        TertiaryStepBox2.Text = ProjectState.Limits.ScaleStep / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        ValueLabel2.Text = StringTable.GetString(70532) & ProjectState.UnitConversions(ProjectState.UserUnit).dcv & StringTable.GetString(70591)
+        PrimaryStartBox2.Text = ProjectState.GeneralParams.DepthMin / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        PrimaryEndBox2.Text = ProjectState.GeneralParams.DepthMax / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        PrimaryStepBox2.Text = ProjectState.GeneralParams.DepthStep / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        SecondaryStartBox2.Text = ProjectState.GeneralParams.WidthMin / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        SecondaryEndBox2.Text = ProjectState.GeneralParams.WidthMax / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        SecondaryStepBox2.Text = ProjectState.GeneralParams.WidthStep / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        TertiaryStartBox2.Text = ProjectState.Limits.ScaleStart / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        TertiaryEndBox2.Text = ProjectState.Limits.ScaleEnd / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        TertiaryStepBox2.Text = ProjectState.Limits.ScaleStep / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ValueLabel2.Text = StringTable.GetString(70532) & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & StringTable.GetString(70591)
         ' A zero annotation scale is treated as unset and becomes 18 in stored units.
         If ProjectState.GeneralParams.TotalLoad = 0 Then ProjectState.GeneralParams.TotalLoad = 18.0
-        ValueBox2.Text = Math.Round(ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcw, 2)
+        ValueBox2.Text = Math.Round(ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor, 2)
         ' The rounded value is parsed back and stored, so the stored scale always matches what the
         ' box shows to two decimals.
-        ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(ValueBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+        ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(ValueBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
         ' Only DrawingMode 1 selects SecondModeRadio2. Any other value selects FirstModeRadio2.
         If FoundationAnalysis.Project.DrawingMode = 1 Then SecondModeRadio2.Checked = True Else FirstModeRadio2.Checked = True
     End Sub

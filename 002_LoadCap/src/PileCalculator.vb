@@ -134,19 +134,19 @@ Module PileCalculator
         Dim px As Single
         Dim pz As Single
         Dim py As Single = QuotaY
-        ' Dividing by ddc turns stored lengths into drawing units, the same factor the form uses
+        ' Dividing by LengthFactor turns stored lengths into drawing units, the same factor the form uses
         ' for display.
-        Dim Raggio As Single = CSng(CurrentSurvey.Piles.Diameter * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Dim Raggio As Single = CSng(CurrentSurvey.Piles.Diameter * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Dim Colore As Integer = CurrentSurvey.Piles.Colour
         ' OffsetX is passed ByVal, so this shift stays inside the sub.
-        OffsetX += CurrentSurvey.Piles.FirstPositionX / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        Dim InizioZ As Single = CurrentSurvey.Piles.FirstPositionZ / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        OffsetX += CurrentSurvey.Piles.FirstPositionX / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        Dim InizioZ As Single = CurrentSurvey.Piles.FirstPositionZ / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         For J As Integer = 1 To nrZ
             ' Centres are moved by one radius so the edge of the first circle sits on the first
             ' position.
-            pz = InizioZ + Raggio + (J - 1) * CurrentSurvey.Piles.SpacingZ / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            pz = InizioZ + Raggio + (J - 1) * CurrentSurvey.Piles.SpacingZ / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             For K As Integer = 1 To nrX
-                px = OffsetX + Raggio + (K - 1) * CurrentSurvey.Piles.SpacingX / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                px = OffsetX + Raggio + (K - 1) * CurrentSurvey.Piles.SpacingX / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 Dim Cerchio As vdCircle = DrawingHelpers.DrawCircle(Disegno, px, py, pz, Raggio)
                 ' The circle lies in the XZ plane. The negative Thickness below extrudes it
                 ' against +Y, so the pile runs downward by its length.
@@ -157,7 +157,7 @@ Module PileCalculator
                 Cerchio.HatchProperties.FillColor.AlphaBlending = 100
                 Cerchio.HatchProperties.FillColor.SystemColor = Color.FromArgb(Colore)
                 Cerchio.PenColor.SystemColor = Color.FromArgb(Colore)
-                Cerchio.Thickness = -CurrentSurvey.Piles.Length / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                Cerchio.Thickness = -CurrentSurvey.Piles.Length / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             Next K
         Next J
     End Sub

@@ -45,7 +45,7 @@ Partial Class PostSeismicSettlementForm
 
     Grid(0, 0) = LookupTranslation(324, "Strato")
     Grid(0, 1) = LookupTranslation(0, "Coefficiente") & Chr(13) & "kPa"
-    Grid(0, 2) = LookupTranslation(0, "Dr") & Chr(13) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+    Grid(0, 2) = LookupTranslation(0, "Dr") & Chr(13) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
     Grid(0, 3) = LookupTranslation(326, "Materiale")
     Grid(0, 4) = LookupTranslation(990, "Energia dissipata") & Chr(13) & "%"
     Grid(0, 5) = LookupTranslation(989, "Smorzamento") & Chr(13) & "%"

@@ -211,8 +211,8 @@ Module ProjectState
                 PileCalculator.CurrentSurvey = New PileCalculator.FoundationSurvey(18.0F, New PileCalculator.PileGroup(0.6F, 12.0F, 1.0F, 1.0F, CType(1, PileCalculator.PileKind), Color.Gray.ToArgb(), False, 1.0F, 1.0F, 1.0F, 1.0F, 0.0F, 200.0F), False, 45.0F, 0.0F, "", New PileCalculator.WaterFlow(0.1F, 0.001F))
             End Try
 10:         FileClose(nFile)
-            If SoilMaterials.dbx.FontName = StringTable.erp(29448) Or SoilMaterials.dbx.FontName = "" Then
-                SoilMaterials.dbx.FontName = StringTable.erp(29492)
+            If SoilMaterials.DimensionStyle.FontName = StringTable.erp(29448) Or SoilMaterials.DimensionStyle.FontName = "" Then
+                SoilMaterials.DimensionStyle.FontName = StringTable.erp(29492)
             End If
             ' nRecords here is the layer group count, the last value read into it. Zero or less
             ' means the file held no groups.
@@ -286,28 +286,28 @@ Module ProjectState
             FoundationAnalysis.ConsolidationGrade = 2
         End If
         With SoilMaterials
-            If Len(.dbw.FontName) = 0 Then
-                .dbw.dbp = 0.1F
-                .dbw.FontName = StringTable.erp(32049)
+            If Len(.LabelStyle.FontName) = 0 Then
+                .LabelStyle.FontHeight = 0.1F
+                .LabelStyle.FontName = StringTable.erp(32049)
             End If
             If Len(.Tertiary.FontName) = 0 Then
-                .Tertiary.dbp = 0.1F
+                .Tertiary.FontHeight = 0.1F
                 .Tertiary.FontName = StringTable.erp(32049)
             End If
-            If Len(.dbx.FontName) = 0 Then
-                .dbx.dbp = 0.14F
-                .dbx.FontName = StringTable.erp(32049)
+            If Len(.DimensionStyle.FontName) = 0 Then
+                .DimensionStyle.FontHeight = 0.14F
+                .DimensionStyle.FontName = StringTable.erp(32049)
             End If
         End With
         With DisplayFlags
             ' A display set with all of these off or zero is taken as never saved and gets visible
             ' defaults.
-            If .dcb = False And .dcd = False And .dce = False And .dcj = 0 And .dck = 0 Then
-                .dcb = True
-                .dcd = True
-                .dce = True
-                .dcj = 1
-                .dck = 1
+            If .ShowUnitWeight = False And .ShowFrictionAngle = False And .ShowCohesion = False And .LegendVerticalPosition = 0 And .LegendHorizontalPosition = 0 Then
+                .ShowUnitWeight = True
+                .ShowFrictionAngle = True
+                .ShowCohesion = True
+                .LegendVerticalPosition = 1
+                .LegendHorizontalPosition = 1
             End If
         End With
         ' An all-off set of method flags for the active combination is treated as unset and
@@ -762,56 +762,56 @@ ErrHandler:
 
     ''' <summary>
     ''' Rows 1 to 3 follow the UnitUserE values and row 0 is never filled. Row 2 has every factor at
-    ''' 1, so its values show unchanged. Example from Init: a load of 98.0665 with UserUnit 1 is
-    ''' divided by Factor2 and shows as 1.
+    ''' 1, so its values show unchanged. Example from Init: a pressure of 98.0665 with UserUnit 1 is
+    ''' divided by PressureFactor and shows as 1.
     ''' </summary>
     Public Sub SetConversione()
-        UnitConversions(1).dcv = StringTable.erp(47954)
-        UnitConversions(1).dcw = 0.00980665F
-        UnitConversions(1).dcr = StringTable.erp(47453)
-        UnitConversions(1).dcs = 0.00980665F
-        UnitConversions(1).dct = StringTable.erp(47430)
-        UnitConversions(1).dcu = 98.0665F
+        UnitConversions(1).ForceUnit = StringTable.erp(47954)
+        UnitConversions(1).ForceFactor = 0.00980665F
+        UnitConversions(1).UnitWeightUnit = StringTable.erp(47453)
+        UnitConversions(1).UnitWeightFactor = 0.00980665F
+        UnitConversions(1).PressureUnit = StringTable.erp(47430)
+        UnitConversions(1).PressureFactor = 98.0665F
         UnitConversions(1).Label4 = StringTable.erp(47438)
         UnitConversions(1).Factor4 = 9806.65F
         UnitConversions(1).Label5 = StringTable.erp(47430)
         UnitConversions(1).Factor5 = 0.010197F
-        UnitConversions(1).ddb = StringTable.erp(47478)
-        UnitConversions(1).ddc = 1
-        UnitConversions(1).ddd = StringTable.erp(47466)
-        UnitConversions(1).dde = 1
+        UnitConversions(1).LengthUnit = StringTable.erp(47478)
+        UnitConversions(1).LengthFactor = 1
+        UnitConversions(1).SettlementUnit = StringTable.erp(47466)
+        UnitConversions(1).SettlementFactor = 1
         UnitConversions(1).Label8 = StringTable.erp(47471)
         UnitConversions(1).Factor8 = 1
-        UnitConversions(2).dcv = StringTable.erp(47468)
-        UnitConversions(2).dcw = 1
-        UnitConversions(2).dcr = StringTable.erp(47377)
-        UnitConversions(2).dcs = 1
-        UnitConversions(2).dct = StringTable.erp(47386)
-        UnitConversions(2).dcu = 1
+        UnitConversions(2).ForceUnit = StringTable.erp(47468)
+        UnitConversions(2).ForceFactor = 1
+        UnitConversions(2).UnitWeightUnit = StringTable.erp(47377)
+        UnitConversions(2).UnitWeightFactor = 1
+        UnitConversions(2).PressureUnit = StringTable.erp(47386)
+        UnitConversions(2).PressureFactor = 1
         UnitConversions(2).Label4 = StringTable.erp(47377)
         UnitConversions(2).Factor4 = 1
         UnitConversions(2).Label5 = StringTable.erp(47363)
         UnitConversions(2).Factor5 = 1
-        UnitConversions(2).ddb = StringTable.erp(47478)
-        UnitConversions(2).ddc = 1
-        UnitConversions(2).ddd = StringTable.erp(47466)
-        UnitConversions(2).dde = 1
+        UnitConversions(2).LengthUnit = StringTable.erp(47478)
+        UnitConversions(2).LengthFactor = 1
+        UnitConversions(2).SettlementUnit = StringTable.erp(47466)
+        UnitConversions(2).SettlementFactor = 1
         UnitConversions(2).Label8 = StringTable.erp(47471)
         UnitConversions(2).Factor8 = 1
-        UnitConversions(3).dcv = StringTable.erp(47367)
-        UnitConversions(3).dcw = 0.00444822F
-        UnitConversions(3).dcr = StringTable.erp(47371)
-        UnitConversions(3).dcs = 0.1571F
-        UnitConversions(3).dct = StringTable.erp(47411)
-        UnitConversions(3).dcu = 0.04788026F
+        UnitConversions(3).ForceUnit = StringTable.erp(47367)
+        UnitConversions(3).ForceFactor = 0.00444822F
+        UnitConversions(3).UnitWeightUnit = StringTable.erp(47371)
+        UnitConversions(3).UnitWeightFactor = 0.1571F
+        UnitConversions(3).PressureUnit = StringTable.erp(47411)
+        UnitConversions(3).PressureFactor = 0.04788026F
         UnitConversions(3).Label4 = StringTable.erp(47415)
         UnitConversions(3).Factor4 = 271.447F
         UnitConversions(3).Label5 = StringTable.erp(47578)
         UnitConversions(3).Factor5 = 0.00689476F
-        UnitConversions(3).ddb = StringTable.erp(42606)
-        UnitConversions(3).ddc = 0.3048F
-        UnitConversions(3).ddd = StringTable.erp(42515)
-        UnitConversions(3).dde = 2.54F
+        UnitConversions(3).LengthUnit = StringTable.erp(42606)
+        UnitConversions(3).LengthFactor = 0.3048F
+        UnitConversions(3).SettlementUnit = StringTable.erp(42515)
+        UnitConversions(3).SettlementFactor = 2.54F
         UnitConversions(3).Label8 = StringTable.erp(42515)
         UnitConversions(3).Factor8 = 25.4F
     End Sub
@@ -835,8 +835,8 @@ ErrHandler:
         If GeneralParams.FoundationPercent <= 0 Then
             GeneralParams.FoundationPercent = 50
         End If
-        If GeneralParams.ddp = 0 Then
-            GeneralParams.ddp = 2
+        If GeneralParams.LateralMargin = 0 Then
+            GeneralParams.LateralMargin = 2
         End If
         If GeneralParams.Steps = 0 Then
             GeneralParams.Steps = 10
@@ -877,11 +877,11 @@ ErrHandler:
             ' within Strata.
             If FoundationAnalysis.LoadCases(0).bzt > 0 And FoundationAnalysis.LoadCases(0).bzt <= UBound(FoundationAnalysis.LoadCases(0).Strata, 1) Then
                 ' UserUnit must be 1 to 3, since row 0 of UnitConversions is never filled.
-                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).dcu
+                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).PressureFactor
                 If dLoad > 0 Then
                     sText = FoundationAnalysis.LoadCases(0).bzu & StringTable.erp(42516)
                     sText = sText & HelpModule.LookupTranslation(945, StringTable.erp(42299)) & StringTable.erp(42453) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.erp(42516)
-                    sText = sText & HelpModule.LookupTranslation(128, StringTable.erp(42485)) & StringTable.erp(42375) & Format(dLoad, StringTable.erp(41289)) & StringTable.erp(42516) & UnitConversions(UserUnit).dct
+                    sText = sText & HelpModule.LookupTranslation(128, StringTable.erp(42485)) & StringTable.erp(42375) & Format(dLoad, StringTable.erp(41289)) & StringTable.erp(42516) & UnitConversions(UserUnit).PressureUnit
                     My.Forms.MDIForm1.TextBox3.Text = sText
                 End If
             End If
@@ -1163,9 +1163,9 @@ ErrHandler:
         Public IsEnabled As Boolean
         Public IsLocked As Boolean
         Public IsDefault As Boolean
-        Public dbp As Single
+        Public FontHeight As Single
         Public FontName As String
-        Public dbr As Integer
+        Public FontColor As Integer
         Public Cohesion As Single
         Public Kind As Short
         Public Note As String
@@ -1173,25 +1173,25 @@ ErrHandler:
     End Structure
 
     Public Structure MaterialSet
-        Public dbw As MaterialProps
-        Public dbx As MaterialProps
+        Public LabelStyle As MaterialProps
+        Public DimensionStyle As MaterialProps
         Public Tertiary As MaterialProps
         Public Extra As MaterialProps
         Public Fallback As MaterialProps
     End Structure
 
     Public Structure DisplayOptions
-        Public dcb As Boolean
-        Public dcc As Boolean
-        Public dcd As Boolean
-        Public dce As Boolean
-        Public dcf As Boolean
-        Public dcg As Boolean
-        Public dch As Boolean
-        Public dci As Boolean
-        Public dcj As Byte
-        Public dck As Byte
-        Public dcl As Boolean
+        Public ShowUnitWeight As Boolean
+        Public ShowSaturatedUnitWeight As Boolean
+        Public ShowFrictionAngle As Boolean
+        Public ShowCohesion As Boolean
+        Public ShowElasticModulus As Boolean
+        Public ShowOedometricModulus As Boolean
+        Public ShowPoissonRatio As Boolean
+        Public ShowSoilDescription As Boolean
+        Public LegendVerticalPosition As Byte
+        Public LegendHorizontalPosition As Byte
+        Public ShowUndrainedCohesion As Boolean
         Public ShowLegend As Boolean
         Public ShowNotes As Boolean
         Public LineWidth As Byte
@@ -1200,20 +1200,20 @@ ErrHandler:
     End Structure
 
     Public Structure UnitConversion
-        Public dcr As String
-        Public dcs As Single
-        Public dct As String
-        Public dcu As Single
-        Public dcv As String
-        Public dcw As Single
+        Public UnitWeightUnit As String
+        Public UnitWeightFactor As Single
+        Public PressureUnit As String
+        Public PressureFactor As Single
+        Public ForceUnit As String
+        Public ForceFactor As Single
         Public Label4 As String
         Public Factor4 As Single
         Public Label5 As String
         Public Factor5 As Single
-        Public ddb As String
-        Public ddc As Single
-        Public ddd As String
-        Public dde As Single
+        Public LengthUnit As String
+        Public LengthFactor As Single
+        Public SettlementUnit As String
+        Public SettlementFactor As Single
         Public Label8 As String
         Public Factor8 As Single
     End Structure
@@ -1223,15 +1223,15 @@ ErrHandler:
     ''' zero values with defaults.
     ''' </summary>
     Public Structure GeneralParameters
-        Public ddh As Single
-        Public ddi As Single
-        Public ddj As Single
+        Public DepthMin As Single
+        Public DepthMax As Single
+        Public DepthStep As Single
         Public WidthMin As Single
         Public WidthMax As Single
         Public WidthStep As Single
         Public TotalLoad As Single
         Public FoundationPercent As Single
-        Public ddp As Short
+        Public LateralMargin As Short
         Public Steps As Short
         Public Ratio As Single
         Public Damping As Single
@@ -1253,7 +1253,7 @@ ErrHandler:
     Public Structure ProfilePoint
         Public X As Single
         Public Y As Single
-        Public dec As String
+        Public TextContent As String
         Public Weight As Single
         Public Load As Single
         Public Unit As String

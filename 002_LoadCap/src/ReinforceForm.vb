@@ -54,19 +54,19 @@ Friend Class ReinforceForm
 
         ' Results are stored in internal units. Each value is divided by the matching factor of
         ' the user's unit before it is shown.
-        fc = ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        ft = ProjectState.UnitConversions(ProjectState.UserUnit).dcw
-        es = ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-        gammams = ProjectState.UnitConversions(ProjectState.UserUnit).dde
+        fc = ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ft = ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
+        es = ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+        gammams = ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
 
         Dim sgammams As String
 
-        sgammams = Chr(34) & ProjectState.UnitConversions(ProjectState.UserUnit).dcv & "" & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        sgammams = Chr(34) & ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & "" & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
         ' These writes change entry 3 of the shared conversion table for every later reader, not
         ' only for this dialog.
-        ProjectState.UnitConversions(3).ddd = "N/cm2"
-        ProjectState.UnitConversions(3).dde = 2.54
+        ProjectState.UnitConversions(3).SettlementUnit = "N/cm2"
+        ProjectState.UnitConversions(3).SettlementFactor = 2.54
 
         PreviewTextBox.Text = ""
         ' Rows start at 1, so row 0 of dia is never listed. Column 9 is shown as A s1 and column 8
@@ -75,9 +75,9 @@ Friend Class ReinforceForm
 
             PreviewTextBox.Text = PreviewTextBox.Text & Environment.NewLine & HelpModule.LookupTranslation(1082, "") & defbln & CStr(ReinforcementModule.CurrentData.dia(row, 1)) & Environment.NewLine &
                 HelpModule.LookupTranslation(711, "") & "A sl# = " & defbln & CStr(ReinforcementModule.CurrentData.dia(row, 2) / fc) & Environment.NewLine &
-                HelpModule.LookupTranslation(960, "") & "A tot wd# = " & defbln & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 3) / es, 3)) & defbln & ProjectState.UnitConversions(ProjectState.UserUnit).dct & Environment.NewLine &
-                HelpModule.LookupTranslation(998, "") & "aa#   = " & defbln & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 4) / es, 3)) & defbln & ProjectState.UnitConversions(ProjectState.UserUnit).dct & Environment.NewLine &
-                HelpModule.LookupTranslation(329, "") & "R sl# 1 = " & defbln & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 5) * 100 / gammams, 5)) & defbln & ProjectState.UnitConversions(ProjectState.UserUnit).ddd & Environment.NewLine &
+                HelpModule.LookupTranslation(960, "") & "A tot wd# = " & defbln & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 3) / es, 3)) & defbln & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & Environment.NewLine &
+                HelpModule.LookupTranslation(998, "") & "aa#   = " & defbln & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 4) / es, 3)) & defbln & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & Environment.NewLine &
+                HelpModule.LookupTranslation(329, "") & "R sl# 1 = " & defbln & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 5) * 100 / gammams, 5)) & defbln & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit & Environment.NewLine &
                 HelpModule.LookupTranslation(1083, "") & "h plc =" & defbln & Format(ReinforcementModule.CurrentData.dia(row, 6), "###,###,##0") & Environment.NewLine &
                 HelpModule.LookupTranslation(1084, "") & "h plc =" & defbln & Format(ReinforcementModule.CurrentData.dia(row, 7), "###,###,##0") & Environment.NewLine &
                 HelpModule.LookupTranslation(1085, "") & "A s1# = " & defbln & CStr(Math.Round(ReinforcementModule.CurrentData.dia(row, 9) / ft, 3)) & defbln & sgammams & Environment.NewLine &
@@ -137,14 +137,14 @@ Friend Class ReinforceForm
         End With
 
         ' Unit captions follow the user's unit system and must match the factors CaricaDati uses.
-        ValueUnitLabel1.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcv & "" & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        ResultUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcv & "" & ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        ValueUnitLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        ValueUnitLabel3.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        ValueUnitLabel4.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        AreaUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        ThirdUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        ValueUnitLabel5.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dcr
+        ValueUnitLabel1.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & "" & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        ResultUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ForceUnit & "" & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        ValueUnitLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        ValueUnitLabel3.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        ValueUnitLabel4.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        AreaUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        ThirdUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        ValueUnitLabel5.Text = ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit
 
         ' Inputs are loaded before outputs, and both come from the module's current data. Nothing
         ' is recalculated on load.
@@ -198,22 +198,22 @@ Friend Class ReinforceForm
 
     ''' <summary>
     ''' Fills the inputs from the shared data, dividing internal values by the user's unit factors.
-    ''' This is the inverse of SalvaDati. For example, with dcw = 2.54 a stored dhl of 25.4 shows as
+    ''' This is the inverse of SalvaDati. For example, with ForceFactor = 2.54 a stored dhl of 25.4 shows as
     ''' 10.
     ''' </summary>
     Public Sub CaricaDati()
-        AreaTextBox.Text = F2(ProjectState.Foundation.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcu)
+        AreaTextBox.Text = F2(ProjectState.Foundation.Length / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
         DescriptionTextBox.Text = ReinforcementModule.CurrentData.dhk
 
-        Value1TextBox.Text = F2(ReinforcementModule.CurrentData.dhl / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
-        Value2TextBox.Text = F2(ReinforcementModule.CurrentData.dhm / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
+        Value1TextBox.Text = F2(ReinforcementModule.CurrentData.dhl / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
+        Value2TextBox.Text = F2(ReinforcementModule.CurrentData.dhm / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
         Value3TextBox.Text = ReinforcementModule.CurrentData.dhn.ToString()
 
-        OptionCombo.Text = F2(ReinforcementModule.CurrentData.ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcw)
-        Value4TextBox.Text = F2(ReinforcementModule.CurrentData.dho / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Value5TextBox.Text = F2(ReinforcementModule.CurrentData.dhp / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Value6TextBox.Text = F2(ReinforcementModule.CurrentData.Extent / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Value7TextBox.Text = F2(ReinforcementModule.CurrentData.dhq / ProjectState.UnitConversions(ProjectState.UserUnit).dcs)
+        OptionCombo.Text = F2(ReinforcementModule.CurrentData.ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor)
+        Value4TextBox.Text = F2(ReinforcementModule.CurrentData.dho / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Value5TextBox.Text = F2(ReinforcementModule.CurrentData.dhp / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Value6TextBox.Text = F2(ReinforcementModule.CurrentData.Extent / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Value7TextBox.Text = F2(ReinforcementModule.CurrentData.dhq / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor)
         Value8TextBox.Text = F2(ReinforcementModule.CurrentData.dhr)
 
         ' dht holds a packed ARGB integer. A stored 0 gives an alpha of 0, which is a fully
@@ -228,30 +228,30 @@ Friend Class ReinforceForm
 
     ''' <summary>
     ''' Writes every input back into the shared data, turning display units into internal units by
-    ''' multiplying. Each factor must match the one CaricaDati divides by: dhl, dhm and dhs use dcw;
-    ''' dho, dhp and l use ddc; dhq uses dcs; dao uses dcu. dhn and dhr are stored unscaled.
+    ''' multiplying. Each factor must match the one CaricaDati divides by: dhl, dhm and dhs use ForceFactor;
+    ''' dho, dhp and l use LengthFactor; dhq uses UnitWeightFactor; dao uses PressureFactor. dhn and dhr are stored unscaled.
     ''' </summary>
     Public Sub SalvaDati()
         ReinforcementModule.CurrentData.dhk = DescriptionTextBox.Text
-        ReinforcementModule.CurrentData.dhl = AppUtilities.ValR(Value1TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
-        ReinforcementModule.CurrentData.dhm = AppUtilities.ValR(Value2TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+        ReinforcementModule.CurrentData.dhl = AppUtilities.ValR(Value1TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
+        ReinforcementModule.CurrentData.dhm = AppUtilities.ValR(Value2TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
         ' CShort rounds half to even, so 2.5 becomes 2. A value outside -32768..32767 is held to
         ' that range.
         ReinforcementModule.CurrentData.dhn = CShort(Math.Max(Short.MinValue, Math.Min(Short.MaxValue, AppUtilities.ValR(Value3TextBox.Text))))
 
-        ReinforcementModule.CurrentData.dho = AppUtilities.ValR(Value4TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        ReinforcementModule.CurrentData.dhp = AppUtilities.ValR(Value5TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        ReinforcementModule.CurrentData.Extent = AppUtilities.ValR(Value6TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        ReinforcementModule.CurrentData.dho = AppUtilities.ValR(Value4TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ReinforcementModule.CurrentData.dhp = AppUtilities.ValR(Value5TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ReinforcementModule.CurrentData.Extent = AppUtilities.ValR(Value6TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-        ReinforcementModule.CurrentData.dhq = AppUtilities.ValR(Value7TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+        ReinforcementModule.CurrentData.dhq = AppUtilities.ValR(Value7TextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
         ReinforcementModule.CurrentData.dhr = AppUtilities.ValR(Value8TextBox.Text)
 
-        ReinforcementModule.CurrentData.ElasticModulus = AppUtilities.ValR(OptionCombo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcw
+        ReinforcementModule.CurrentData.ElasticModulus = AppUtilities.ValR(OptionCombo.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
         ReinforcementModule.CurrentData.dht = ColorSwatch.BackColor.ToArgb()
 
         ReinforcementModule.CurrentData.dhu = FlagCheckBox.CheckState = CheckState.Checked
 
-        ProjectState.Foundation.Length = AppUtilities.ValR(AreaTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+        ProjectState.Foundation.Length = AppUtilities.ValR(AreaTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 
     End Sub
 

@@ -39,9 +39,9 @@ Module ReinforcementModule
         End If
         wedgeX = Nothing
         wedgeY = Nothing
-        profileStartX = FoundationAnalysis.Profile.bwl(1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        wedgeBaseX = FoundationAnalysis.Profile.bwl(3) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        wedgeBaseY = FoundationAnalysis.Profile.YCoordinates(4) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        profileStartX = FoundationAnalysis.Profile.bwl(1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        wedgeBaseX = FoundationAnalysis.Profile.bwl(3) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        wedgeBaseY = FoundationAnalysis.Profile.YCoordinates(4) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         SectionDrawer.Cunei_Coordinate(FoundationAnalysis.Project.B, wedgeBaseX, wedgeBaseY, wedgeX, wedgeY)
         ' The default extent is twice the wedge width. It is cut so its half does not pass the
         ' profile start. For example, width 3 gives 6, but a limit of 2 lowers it to 2.
@@ -124,14 +124,14 @@ Module ReinforcementModule
         With CurrentData
             ' Values are divided by the unit factor to return to drawing units. Row i then sits at
             ' StartOffset + (i-1)·Spacing below yy, matching the calculation.
-            Dim LineStepZ As Single = .dho / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            Dim LineStepX As Single = .dhp / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Dim LineStepZ As Single = .dho / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            Dim LineStepX As Single = .dhp / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             Dim PassoVMax As Single
-            PassoVMax = .Extent * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            PassoVMax = .Extent * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             Dim xplinto As Single
-            xplinto = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            xplinto = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             ' A zero extent falls back to half the footing width.
-            If PassoVMax = 0 Then PassoVMax = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            If PassoVMax = 0 Then PassoVMax = FoundationAnalysis.Project.B * 0.5 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             Dim xI As Single
             Dim yI As Single
             For i As Short = 1 To .dhn
@@ -180,7 +180,7 @@ Module ReinforcementModule
                 Next
 
                 ' This is the drawn bar thickness, 0.04 in calculation units.
-                Dim cd As Single = 0.04 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                Dim cd As Single = 0.04 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 With StructDisegno
                     Dim arrx() As Double = {xa, xaa, xaa, xa}
                     Dim arry() As Double = {ycubettoCa, ycubettoCa, ycubettoCa - cd, ycubettoCa - cd}

@@ -110,7 +110,7 @@ Module ReportPrinter
             text = UCase(Replace(LookupTranslation(293, ""), StringTable.erp(30437), StringTable.erp(30365))) & vbNewLine
             StampaF(tx, text, False, False, 0, 0)
             StampaF(tx, StringTable.erp(30343), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(762, StringTable.erp(30538)) & Formatta(ProjectState.Foundation.Footing.Thickness / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(30585), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(762, StringTable.erp(30538)) & Formatta(ProjectState.Foundation.Footing.Thickness / UnitConversions(UserUnit).PressureFactor, UnitConversions(UserUnit).PressureUnit) & StringTable.erp(30585), False, False, 0, 0)
             StampaF(tx, LookupTranslation(330, StringTable.erp(30607)) & StringTable.erp(29826) & Trasf(FoundationAnalysis.Project.bxb) & StringTable.erp(30585), False, False, 0, 0)
             lines(1) = LookupTranslation(829, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.MeanValue & StringTable.erp(30585)
             lines(2) = LookupTranslation(830, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.ReductionFactor & StringTable.erp(30585)
@@ -135,14 +135,14 @@ Module ReportPrinter
         ' Row 1 holds the headers and row layer+1 holds each layer; row 0 and column 0 stay empty.
         ' With 3 layers, rows 1 to 4 are used.
         Dim tab(FoundationAnalysis.LayerCount + 1, 12) As String
-        tab(1, 1) = LookupTranslation(490, StringTable.erp(29286)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).ddb, StringTable.erp(29188))
-        tab(1, 2) = LookupTranslation(491, StringTable.erp(29197)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).dcr, StringTable.erp(29188))
-        tab(1, 3) = LookupTranslation(492, StringTable.erp(29225)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).dcr, StringTable.erp(29188))
+        tab(1, 1) = LookupTranslation(490, StringTable.erp(29286)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).LengthUnit, StringTable.erp(29188))
+        tab(1, 2) = LookupTranslation(491, StringTable.erp(29197)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).UnitWeightUnit, StringTable.erp(29188))
+        tab(1, 3) = LookupTranslation(492, StringTable.erp(29225)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).UnitWeightUnit, StringTable.erp(29188))
         tab(1, 4) = LookupTranslation(493, StringTable.erp(32670)) & StringTable.erp(29301) & Bracket(Chr(176), StringTable.erp(29188))
-        tab(1, 5) = LookupTranslation(560, StringTable.erp(32703)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).dct, StringTable.erp(29188))
-        tab(1, 6) = LookupTranslation(868, StringTable.erp(31871)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).dct, StringTable.erp(29188))
-        tab(1, 7) = LookupTranslation(495, StringTable.erp(31770)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).dct, StringTable.erp(29188))
-        tab(1, 8) = LookupTranslation(496, StringTable.erp(31758)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).dct, StringTable.erp(29188))
+        tab(1, 5) = LookupTranslation(560, StringTable.erp(32703)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).PressureUnit, StringTable.erp(29188))
+        tab(1, 6) = LookupTranslation(868, StringTable.erp(31871)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).PressureUnit, StringTable.erp(29188))
+        tab(1, 7) = LookupTranslation(495, StringTable.erp(31770)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).PressureUnit, StringTable.erp(29188))
+        tab(1, 8) = LookupTranslation(496, StringTable.erp(31758)) & StringTable.erp(29301) & Bracket(UnitConversions(UserUnit).PressureUnit, StringTable.erp(29188))
         tab(1, 9) = LookupTranslation(497, StringTable.erp(31783))
         ' The header drops the last 11 characters of translation 343, so that translation must be
         ' at least 11 characters long or Left raises an error.
@@ -153,14 +153,14 @@ Module ReportPrinter
 
         For layer = 1 To FoundationAnalysis.LayerCount
             row = layer + 1
-            tab(row, 1) = TrasfNm(SoilData.Layer(layer).Thickness / UnitConversions(UserUnit).ddc)
-            tab(row, 2) = Format$(SoilData.Layer(layer).UnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(30829))
-            tab(row, 3) = Format$(SoilData.Layer(layer).SaturatedUnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(30829))
+            tab(row, 1) = TrasfNm(SoilData.Layer(layer).Thickness / UnitConversions(UserUnit).LengthFactor)
+            tab(row, 2) = Format$(SoilData.Layer(layer).UnitWeight / UnitConversions(UserUnit).UnitWeightFactor, StringTable.erp(30829))
+            tab(row, 3) = Format$(SoilData.Layer(layer).SaturatedUnitWeight / UnitConversions(UserUnit).UnitWeightFactor, StringTable.erp(30829))
             tab(row, 4) = TrasfNm(SoilData.Layer(layer).FrictionAngle)
-            tab(row, 5) = TrasfNm(SoilData.Layer(layer).Cohesion / UnitConversions(UserUnit).dcu)
-            tab(row, 6) = TrasfNm(SoilData.Layer(layer).UndrainedCohesion / UnitConversions(UserUnit).dcu)
-            tab(row, 7) = Format$(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).dcu, StringTable.erp(30829))
-            tab(row, 8) = Format$(SoilData.Layer(layer).dko / UnitConversions(UserUnit).dcu, StringTable.erp(30829))
+            tab(row, 5) = TrasfNm(SoilData.Layer(layer).Cohesion / UnitConversions(UserUnit).PressureFactor)
+            tab(row, 6) = TrasfNm(SoilData.Layer(layer).UndrainedCohesion / UnitConversions(UserUnit).PressureFactor)
+            tab(row, 7) = Format$(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).PressureFactor, StringTable.erp(30829))
+            tab(row, 8) = Format$(SoilData.Layer(layer).dko / UnitConversions(UserUnit).PressureFactor, StringTable.erp(30829))
             tab(row, 9) = TrasfNm(SoilData.Layer(layer).PoissonRatio)
             tab(row, 10) = Format$(SoilData.Layer(layer).dle, StringTable.erp(30732))
             tab(row, 11) = TrasfNm(SoilData.Layer(layer).dkp)
@@ -175,24 +175,24 @@ Module ReportPrinter
         Dim layer, row As Short
         ' Same row layout as Stampa_StratigrafiaS, with 10 columns.
         Dim tab(FoundationAnalysis.LayerCount + 1, 10) As String
-        tab(1, 1) = StringTable.erp(30765) & Bracket(UnitConversions(UserUnit).ddb, StringTable.erp(26077))
-        tab(1, 2) = StringTable.erp(26082) & Bracket(UnitConversions(UserUnit).dcr, StringTable.erp(26077))
-        tab(1, 3) = StringTable.erp(26005) & Bracket(UnitConversions(UserUnit).dcr, StringTable.erp(26077))
+        tab(1, 1) = StringTable.erp(30765) & Bracket(UnitConversions(UserUnit).LengthUnit, StringTable.erp(26077))
+        tab(1, 2) = StringTable.erp(26082) & Bracket(UnitConversions(UserUnit).UnitWeightUnit, StringTable.erp(26077))
+        tab(1, 3) = StringTable.erp(26005) & Bracket(UnitConversions(UserUnit).UnitWeightUnit, StringTable.erp(26077))
         tab(1, 4) = StringTable.erp(25420) & Bracket(Chr(176), StringTable.erp(26077))
-        tab(1, 5) = StringTable.erp(25360) & Bracket(UnitConversions(UserUnit).dct, StringTable.erp(26077))
-        tab(1, 6) = StringTable.erp(25373) & Bracket(UnitConversions(UserUnit).dct, StringTable.erp(26077))
+        tab(1, 5) = StringTable.erp(25360) & Bracket(UnitConversions(UserUnit).PressureUnit, StringTable.erp(26077))
+        tab(1, 6) = StringTable.erp(25373) & Bracket(UnitConversions(UserUnit).PressureUnit, StringTable.erp(26077))
         tab(1, 7) = StringTable.erp(25353) & Bracket(StringTable.erp(25399), StringTable.erp(26077))
         tab(1, 8) = StringTable.erp(25059)
         tab(1, 9) = StringTable.erp(25067)
         tab(1, 10) = StringTable.erp(25070)
         For layer = 1 To FoundationAnalysis.LayerCount
             row = layer + 1
-            tab(row, 1) = TrasfNm(SoilData.Layer(layer).Thickness / UnitConversions(UserUnit).ddc)
-            tab(row, 2) = TrasfNm(SoilData.Layer(layer).UnitWeight / UnitConversions(UserUnit).dcs)
-            tab(row, 3) = TrasfNm(SoilData.Layer(layer).SaturatedUnitWeight / UnitConversions(UserUnit).dcs)
+            tab(row, 1) = TrasfNm(SoilData.Layer(layer).Thickness / UnitConversions(UserUnit).LengthFactor)
+            tab(row, 2) = TrasfNm(SoilData.Layer(layer).UnitWeight / UnitConversions(UserUnit).UnitWeightFactor)
+            tab(row, 3) = TrasfNm(SoilData.Layer(layer).SaturatedUnitWeight / UnitConversions(UserUnit).UnitWeightFactor)
             tab(row, 4) = TrasfNm(SoilData.Layer(layer).FrictionAngle)
-            tab(row, 5) = TrasfNm(SoilData.Layer(layer).Cohesion / UnitConversions(UserUnit).dcu)
-            tab(row, 6) = TrasfNm(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).dcu)
+            tab(row, 5) = TrasfNm(SoilData.Layer(layer).Cohesion / UnitConversions(UserUnit).PressureFactor)
+            tab(row, 6) = TrasfNm(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).PressureFactor)
             tab(row, 7) = TrasfNm(SoilData.Layer(layer).AdhesionFactor)
             tab(row, 8) = TrasfNm(SoilData.Layer(layer).PoissonRatio)
             tab(row, 10) = SoilData.Layer(layer).dlb
@@ -212,32 +212,32 @@ Module ReportPrinter
         Dim tab(UBound(ProjectState.Layers) + 1, 9) As String
         tab(1, 1) = StringTable.erp(28270)
         tab(1, 2) = LookupTranslation(944, StringTable.erp(28180))
-        tab(1, 3) = LookupTranslation(762, StringTable.erp(28170)) & StringTable.erp(28265) & Bracket(UnitConversions(UserUnit).dct, StringTable.erp(28196))
-        tab(1, 4) = StringTable.erp(27850) & Bracket(UnitConversions(UserUnit).dcv, StringTable.erp(28196))
-        tab(1, 5) = StringTable.erp(27854) & Bracket(UnitConversions(UserUnit).dcv & Chr(183) & UnitConversions(UserUnit).ddb, StringTable.erp(28196))
-        tab(1, 6) = StringTable.erp(27889) & Bracket(UnitConversions(UserUnit).dcv & Chr(183) & UnitConversions(UserUnit).ddb, StringTable.erp(28196))
-        tab(1, 7) = StringTable.erp(27878) & Bracket(UnitConversions(UserUnit).dcv, StringTable.erp(28196))
-        tab(1, 8) = StringTable.erp(27881) & Bracket(UnitConversions(UserUnit).dcv, StringTable.erp(28196))
+        tab(1, 3) = LookupTranslation(762, StringTable.erp(28170)) & StringTable.erp(28265) & Bracket(UnitConversions(UserUnit).PressureUnit, StringTable.erp(28196))
+        tab(1, 4) = StringTable.erp(27850) & Bracket(UnitConversions(UserUnit).ForceUnit, StringTable.erp(28196))
+        tab(1, 5) = StringTable.erp(27854) & Bracket(UnitConversions(UserUnit).ForceUnit & Chr(183) & UnitConversions(UserUnit).LengthUnit, StringTable.erp(28196))
+        tab(1, 6) = StringTable.erp(27889) & Bracket(UnitConversions(UserUnit).ForceUnit & Chr(183) & UnitConversions(UserUnit).LengthUnit, StringTable.erp(28196))
+        tab(1, 7) = StringTable.erp(27878) & Bracket(UnitConversions(UserUnit).ForceUnit, StringTable.erp(28196))
+        tab(1, 8) = StringTable.erp(27881) & Bracket(UnitConversions(UserUnit).ForceUnit, StringTable.erp(28196))
         tab(1, 9) = LookupTranslation(924, StringTable.erp(28159))
         Dim factor As Single
         If UserUnit = ProjectState.UnitUserE.S_IMPERIALE Then
-            ' In imperial units the two moment columns divide by a fixed 0.001356 instead of dcw.
+            ' In imperial units the two moment columns divide by a fixed 0.001356 instead of ForceFactor.
             ' With cyg = 1 the cell shows 1 / 0.001356 ≈ 737.46, while the force columns still
-            ' divide by dcw.
+            ' divide by ForceFactor.
             factor = 0.001356
         Else
-            factor = UnitConversions(UserUnit).dcw
+            factor = UnitConversions(UserUnit).ForceFactor
         End If
         For index = 1 To UBound(ProjectState.Layers)
             row = index + 1
             tab(row, 1) = index
             tab(row, 2) = ProjectState.Layers(index).Caption
-            tab(row, 3) = Format$(ProjectState.Layers(index).Parameters.Ratio / UnitConversions(UserUnit).dcu, StringTable.erp(28134))
-            tab(row, 4) = Format$(ProjectState.Layers(index).Parameters.Length / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
+            tab(row, 3) = Format$(ProjectState.Layers(index).Parameters.Ratio / UnitConversions(UserUnit).PressureFactor, StringTable.erp(28134))
+            tab(row, 4) = Format$(ProjectState.Layers(index).Parameters.Length / UnitConversions(UserUnit).ForceFactor, StringTable.erp(28134))
             tab(row, 5) = Format$(ProjectState.Layers(index).Parameters.EccX / factor, StringTable.erp(28134))
             tab(row, 6) = Format$(ProjectState.Layers(index).Parameters.EccY / factor, StringTable.erp(28134))
-            tab(row, 7) = Format$(ProjectState.Layers(index).Parameters.OffsetValue / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
-            tab(row, 8) = Format$(ProjectState.Layers(index).Parameters.Slope / UnitConversions(UserUnit).dcw, StringTable.erp(28134))
+            tab(row, 7) = Format$(ProjectState.Layers(index).Parameters.OffsetValue / UnitConversions(UserUnit).ForceFactor, StringTable.erp(28134))
+            tab(row, 8) = Format$(ProjectState.Layers(index).Parameters.Slope / UnitConversions(UserUnit).ForceFactor, StringTable.erp(28134))
             ' cyk values 0 and 1 have translated labels; any other value shows a fixed fallback
             ' string.
             If ProjectState.Layers(index).Parameters.Kh = 0 Then
@@ -313,12 +313,12 @@ Module ReportPrinter
         text = LookupTranslation(952, StringTable.erp(37388)) & FoundationAnalysis.LoadCases(0).bzu & StringTable.erp(37391)
         text = text & LookupTranslation(945, StringTable.erp(37595)) & StringTable.erp(37348) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.erp(37391)
         text &= StringTable.erp(37391)
-        text = text & LookupTranslation(453, StringTable.erp(37353)) & StringTable.erp(37250) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
-        text = text & LookupTranslation(955, StringTable.erp(37311)) & StringTable.erp(40218) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.AdmissibleLoad / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
+        text = text & LookupTranslation(453, StringTable.erp(37353)) & StringTable.erp(37250) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
+        text = text & LookupTranslation(955, StringTable.erp(37311)) & StringTable.erp(40218) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.AdmissibleLoad / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
         ' Printed only when nonzero. byt is printed only when non-empty, and byv only when it is
         ' longer than 3 characters after trimming.
         If FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SettlementMax <> 0 Then
-            text = text & LookupTranslation(635, StringTable.erp(39667)) & StringTable.erp(34091) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SettlementMax / UnitConversions(UserUnit).dcu) & StringTable.erp(37305) & UnitConversions(UserUnit).dct & StringTable.erp(37391)
+            text = text & LookupTranslation(635, StringTable.erp(39667)) & StringTable.erp(34091) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SettlementMax / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
         End If
         If Len(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SafetyFactor) <> 0 Then
             text = text & LookupTranslation(947, StringTable.erp(34093)) & StringTable.erp(33313) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SafetyFactor & StringTable.erp(37391)
@@ -343,10 +343,10 @@ Module ReportPrinter
             StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
             InsertBookMark(tx, LookupTranslation(946, StringTable.erp(33447)) & StringTable.erp(33757) & FoundationAnalysis.LoadCases(caseIndex).bzu, 0)
             For layerIndex = 1 To UBound(FoundationAnalysis.LoadCases(caseIndex).Strata)
-                ' Stampa_Qlimite_Autore reads its entry from the shared FoundationAnalysis.bus,
+                ' Stampa_Qlimite_Autore reads its entry from the shared FoundationAnalysis.CurrentStratum,
                 ' not from a parameter, so the field must be set before each call. After the loop
                 ' it still holds the last entry of the last load case.
-                FoundationAnalysis.bus = FoundationAnalysis.LoadCases(caseIndex).Strata(layerIndex)
+                FoundationAnalysis.CurrentStratum = FoundationAnalysis.LoadCases(caseIndex).Strata(layerIndex)
                 caseName = FoundationAnalysis.LoadCases(caseIndex).bzu
                 Stampa_Qlimite_Autore(tx, criterion, caseName)
             Next
@@ -375,15 +375,15 @@ Module ReportPrinter
             If found = True Then
                 With ProjectState.Foundation.day(index).LoadStrip
                     StampaF(tx, StringTable.erp(33686), False, False, 0, 0)
-                    text = LookupTranslation(328, StringTable.erp(33668)) & index & StringTable.erp(32847) & Format$(.StripWidth / UnitConversions(UserUnit).dde, StringTable.erp(32888)) & StringTable.erp(32875) & UnitConversions(UserUnit).ddd & StringTable.erp(33686)
+                    text = LookupTranslation(328, StringTable.erp(33668)) & index & StringTable.erp(32847) & Format$(.StripWidth / UnitConversions(UserUnit).SettlementFactor, StringTable.erp(32888)) & StringTable.erp(32875) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(33686)
                     StampaF(tx, text, False, False, 0, 0)
                     ' Eleven rows: the header plus the 10 fixed points.
                     ReDim tab(11, 3)
-                    tab(1, 1) = LookupTranslation(329, StringTable.erp(32873)) & StringTable.erp(32791) & UnitConversions(UserUnit).ddd & StringTable.erp(32795)
+                    tab(1, 1) = LookupTranslation(329, StringTable.erp(32873)) & StringTable.erp(32791) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(32795)
                     tab(1, 2) = StringTable.erp(32793)
                     tab(1, 3) = LookupTranslation(330, StringTable.erp(32771)) & StringTable.erp(33686) & LookupTranslation(331, StringTable.erp(32773))
                     For point = 1 To 10
-                        tab(point + 1, 1) = Format$(.Xs(point) / UnitConversions(UserUnit).dde, StringTable.erp(32888))
+                        tab(point + 1, 1) = Format$(.Xs(point) / UnitConversions(UserUnit).SettlementFactor, StringTable.erp(32888))
                         ' The middle column is the step in tens, so point 1 gives 10 and point 10
                         ' gives 100.
                         tab(point + 1, 2) = point * 10
@@ -407,7 +407,7 @@ Module ReportPrinter
                 InsertBookMark(tx, text, 0)
                 StampaF(tx, text & StringTable.erp(32782), True, False, 0, 0)
                 StampaF(tx, StringTable.erp(32960), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(762, StringTable.erp(32896)) & Formatta(.Length / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(32782) & LookupTranslation(490, StringTable.erp(32947)) & Formatta(.Safety / UnitConversions(UserUnit).ddc, UnitConversions(UserUnit).ddb) & StringTable.erp(32782) & LookupTranslation(525, StringTable.erp(33177)) & Formatta(.Shear / UnitConversions(UserUnit).ddc, UnitConversions(UserUnit).ddb) & StringTable.erp(32782) & LookupTranslation(495, StringTable.erp(36383)) & Formatta(.Width / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(32782) & LookupTranslation(563, StringTable.erp(36592)) & Trasf(.Stress) & StringTable.erp(32782), False, False, 0, 0)
+                StampaF(tx, LookupTranslation(762, StringTable.erp(32896)) & Formatta(.Length / UnitConversions(UserUnit).PressureFactor, UnitConversions(UserUnit).PressureUnit) & StringTable.erp(32782) & LookupTranslation(490, StringTable.erp(32947)) & Formatta(.Safety / UnitConversions(UserUnit).LengthFactor, UnitConversions(UserUnit).LengthUnit) & StringTable.erp(32782) & LookupTranslation(525, StringTable.erp(33177)) & Formatta(.Shear / UnitConversions(UserUnit).LengthFactor, UnitConversions(UserUnit).LengthUnit) & StringTable.erp(32782) & LookupTranslation(495, StringTable.erp(36383)) & Formatta(.Width / UnitConversions(UserUnit).PressureFactor, UnitConversions(UserUnit).PressureUnit) & StringTable.erp(32782) & LookupTranslation(563, StringTable.erp(36592)) & Trasf(.Stress) & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, StringTable.erp(32960), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(146, StringTable.erp(36590)) & Trasf(.Cohesion) & StringTable.erp(32782), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(147, StringTable.erp(35347)) & Trasf(.Friction) & StringTable.erp(32782), False, False, 0, 0)
@@ -445,40 +445,40 @@ Module ReportPrinter
 
             StampaF(tx, StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, StringTable.erp(47013), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(762, StringTable.erp(46253)) & Formatta(ProjectState.Foundation.Length / UnitConversions(UserUnit).dcu, UnitConversions(UserUnit).dct) & StringTable.erp(47013), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(762, StringTable.erp(46253)) & Formatta(ProjectState.Foundation.Length / UnitConversions(UserUnit).PressureFactor, UnitConversions(UserUnit).PressureUnit) & StringTable.erp(47013), False, False, 0, 0)
             If FoundationAnalysis.Project.bxb > 0 Then
                 StampaF(tx, LookupTranslation(114, StringTable.erp(46400)) & Trasf(FoundationAnalysis.Project.bxb) & StringTable.erp(47013), False, False, 0, 0)
             End If
-            StampaF(tx, LookupTranslation(959, StringTable.erp(46458)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.Depth / UnitConversions(UserUnit).ddc, StringTable.erp(45523)) & StringTable.erp(46437) & UnitConversions(UserUnit).ddb & StringTable.erp(47013), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(959, StringTable.erp(46458)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.Depth / UnitConversions(UserUnit).LengthFactor, StringTable.erp(45523)) & StringTable.erp(46437) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, LookupTranslation(958, StringTable.erp(49005)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.Thickness, StringTable.erp(45523)) & StringTable.erp(46437) & Chr(176) & StringTable.erp(47013), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(611, StringTable.erp(48356)) & StringTable.erp(46437) & Math.Round(ProjectState.Foundation.Safety / UnitConversions(UserUnit).dde, 3) & StringTable.erp(46437) & UnitConversions(UserUnit).ddd & StringTable.erp(47013) & StringTable.erp(47013), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(611, StringTable.erp(48356)) & StringTable.erp(46437) & Math.Round(ProjectState.Foundation.Safety / UnitConversions(UserUnit).SettlementFactor, 3) & StringTable.erp(46437) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(47013) & StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, StringTable.erp(48258) & LookupTranslation(643, "") & StringTable.erp(48307) & LookupTranslation(646, "") & StringTable.erp(48308) & LookupTranslation(644, "") & StringTable.erp(47881) & LookupTranslation(645, "") & StringTable.erp(47923) & LookupTranslation(611, "") & StringTable.erp(47924), False, False, 0, 0)
 
             Dim tab(count + 1, 8) As String
 
             tab(1, 1) = LookupTranslation(324, StringTable.erp(47934))
-            tab(1, 2) = StringTable.erp(47918) & UnitConversions(UserUnit).ddb & StringTable.erp(48081)
-            tab(1, 3) = LookupTranslation(325, StringTable.erp(47219)) & StringTable.erp(47202) & UnitConversions(UserUnit).dct & StringTable.erp(48081)
-            tab(1, 4) = LookupTranslation(0, StringTable.erp(42541)) & StringTable.erp(47202) & UnitConversions(UserUnit).dct & StringTable.erp(48081)
+            tab(1, 2) = StringTable.erp(47918) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(48081)
+            tab(1, 3) = LookupTranslation(325, StringTable.erp(47219)) & StringTable.erp(47202) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(48081)
+            tab(1, 4) = LookupTranslation(0, StringTable.erp(42541)) & StringTable.erp(47202) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(48081)
             tab(1, 5) = LookupTranslation(326, StringTable.erp(42625))
-            tab(1, 6) = StringTable.erp(42637) & UnitConversions(UserUnit).ddd & StringTable.erp(48081)
-            tab(1, 7) = StringTable.erp(42680) & UnitConversions(UserUnit).ddd & StringTable.erp(48081)
-            tab(1, 8) = StringTable.erp(42658) & UnitConversions(UserUnit).ddd & StringTable.erp(48081)
+            tab(1, 6) = StringTable.erp(42637) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(48081)
+            tab(1, 7) = StringTable.erp(42680) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(48081)
+            tab(1, 8) = StringTable.erp(42658) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(48081)
             For index = 1 To count
                 tab(index + 1, 1) = ProjectState.Foundation.day(index).Direction
-                tab(index + 1, 2) = TrasfNm(ProjectState.Foundation.day(index).Magnitude / UnitConversions(UserUnit).ddc)
+                tab(index + 1, 2) = TrasfNm(ProjectState.Foundation.day(index).Magnitude / UnitConversions(UserUnit).LengthFactor)
                 ' Rounded to 3 places. The settlement columns 6 to 8 use 5 places.
-                tab(index + 1, 3) = Math.Round(ProjectState.Foundation.day(index).OffsetLoad / UnitConversions(UserUnit).dcu, 3)
-                tab(index + 1, 4) = Math.Round(ProjectState.Foundation.day(index).Spacing / UnitConversions(UserUnit).dcu, 3)
+                tab(index + 1, 3) = Math.Round(ProjectState.Foundation.day(index).OffsetLoad / UnitConversions(UserUnit).PressureFactor, 3)
+                tab(index + 1, 4) = Math.Round(ProjectState.Foundation.day(index).Spacing / UnitConversions(UserUnit).PressureFactor, 3)
                 tab(index + 1, 5) = ProjectState.Foundation.day(index).Label
-                tab(index + 1, 6) = Math.Round(ProjectState.Foundation.day(index).Area / UnitConversions(UserUnit).dde, 5)
+                tab(index + 1, 6) = Math.Round(ProjectState.Foundation.day(index).Area / UnitConversions(UserUnit).SettlementFactor, 5)
                 ' A czp of 0 prints a fixed placeholder string instead of a rounded value.
                 If ProjectState.Foundation.day(index).Ordinate = 0 Then
                     tab(index + 1, 7) = StringTable.erp(42343)
                 Else
-                    tab(index + 1, 7) = Math.Round(ProjectState.Foundation.day(index).Ordinate / UnitConversions(UserUnit).dde, 5)
+                    tab(index + 1, 7) = Math.Round(ProjectState.Foundation.day(index).Ordinate / UnitConversions(UserUnit).SettlementFactor, 5)
                 End If
-                tab(index + 1, 8) = Math.Round(ProjectState.Foundation.day(index).SlopeValue / UnitConversions(UserUnit).dde, 5)
+                tab(index + 1, 8) = Math.Round(ProjectState.Foundation.day(index).SlopeValue / UnitConversions(UserUnit).SettlementFactor, 5)
             Next
             TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
         End If
@@ -493,11 +493,11 @@ Module ReportPrinter
                 StampaF(tx, text & StringTable.erp(43555), True, False, 0, 0)
                 InsertBookMark(tx, LookupTranslation(957, StringTable.erp(42300)) & StringTable.erp(43552) & FoundationAnalysis.LoadCases(caseIndex).bzu, 0)
                 StampaF(tx, StringTable.erp(43556), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(776, StringTable.erp(43749)) & StringTable.erp(43655) & Math.Round(.Normal / UnitConversions(UserUnit).dcu, 2) & StringTable.erp(43655) & UnitConversions(UserUnit).dct & StringTable.erp(43555), False, False, 0, 0)
+                StampaF(tx, LookupTranslation(776, StringTable.erp(43749)) & StringTable.erp(43655) & Math.Round(.Normal / UnitConversions(UserUnit).PressureFactor, 2) & StringTable.erp(43655) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(43555), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(778, StringTable.erp(43653)) & StringTable.erp(43655) & .Shear & StringTable.erp(43655) & Chr(176) & StringTable.erp(43555), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(777, StringTable.erp(43691)) & StringTable.erp(43655) & .Span & StringTable.erp(43845) & StringTable.erp(43555), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(955, StringTable.erp(43411)) & StringTable.erp(43655) & Math.Round(.CoefficientX / UnitConversions(UserUnit).dcw, 2) & StringTable.erp(43655) & UnitConversions(UserUnit).dcv & StringTable.erp(43555), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(789, StringTable.erp(43396)) & StringTable.erp(43655) & Math.Round(.CoefficientY / UnitConversions(UserUnit).dcw, 2) & StringTable.erp(43655) & UnitConversions(UserUnit).dcv & StringTable.erp(43555), False, False, 0, 0)
+                StampaF(tx, LookupTranslation(955, StringTable.erp(43411)) & StringTable.erp(43655) & Math.Round(.CoefficientX / UnitConversions(UserUnit).ForceFactor, 2) & StringTable.erp(43655) & UnitConversions(UserUnit).ForceUnit & StringTable.erp(43555), False, False, 0, 0)
+                StampaF(tx, LookupTranslation(789, StringTable.erp(43396)) & StringTable.erp(43655) & Math.Round(.CoefficientY / UnitConversions(UserUnit).ForceFactor, 2) & StringTable.erp(43655) & UnitConversions(UserUnit).ForceUnit & StringTable.erp(43555), False, False, 0, 0)
                 ' Captions of 3 characters or fewer after trimming are left out, so short
                 ' placeholder notes do not print.
                 If Len(Trim(.Caption)) > 3 Then
@@ -510,23 +510,23 @@ Module ReportPrinter
 
     Public Sub Stampa_Qlimite_Autore(ByVal tx As TXTextControl.TextControl, ByRef criterion As String, ByRef caseName As String)
         Dim text As String
-        ' Works on the shared FoundationAnalysis.bus, which the caller must point at the entry to
+        ' Works on the shared FoundationAnalysis.CurrentStratum, which the caller must point at the entry to
         ' print; nothing in here changes it.
-        With FoundationAnalysis.bus
+        With FoundationAnalysis.CurrentStratum
             text = LookupTranslation(945, StringTable.erp(59374)) & StringTable.erp(61234) & .Description & StringTable.erp(61239) & criterion
             StampaF(tx, text & StringTable.erp(61244), False, False, 0, 0)
             InsertBookMark(tx, .Description & StringTable.erp(61239) & Parentesi(caseName), 0)
             StampaF(tx, StringTable.erp(61217), False, False, 0, 0)
             If .Stratum.UnitWeight > 0 Then
                 text = StringTable.erp(61244) & UCase(LookupTranslation(1119, StringTable.erp(61418))) & StringTable.erp(61244)
-                text &= StringTable.erp(61217) & LookupTranslation(491, StringTable.erp(59555)) & StringTable.erp(59736) & Format$(.Stratum.UnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).dcr & StringTable.erp(61244)
+                text &= StringTable.erp(61217) & LookupTranslation(491, StringTable.erp(59555)) & StringTable.erp(59736) & Format$(.Stratum.UnitWeight / UnitConversions(UserUnit).UnitWeightFactor, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).UnitWeightUnit & StringTable.erp(61244)
                 ' The second value is shown only when it is positive and differs from dkt, so an
                 ' equal pair prints once.
                 If (.Stratum.SaturatedUnitWeight > 0) AndAlso (.Stratum.SaturatedUnitWeight <> .Stratum.UnitWeight) Then
-                    text &= LookupTranslation(492, StringTable.erp(71528)) & StringTable.erp(59736) & Format$(.Stratum.SaturatedUnitWeight / UnitConversions(UserUnit).dcs, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).dcr & StringTable.erp(61244)
+                    text &= LookupTranslation(492, StringTable.erp(71528)) & StringTable.erp(59736) & Format$(.Stratum.SaturatedUnitWeight / UnitConversions(UserUnit).UnitWeightFactor, StringTable.erp(59742)) & StringTable.erp(59736) & UnitConversions(UserUnit).UnitWeightUnit & StringTable.erp(61244)
                 End If
                 text &= LookupTranslation(493, StringTable.erp(71645)) & StringTable.erp(59736) & TrasfNm(.Stratum.FrictionAngle) & StringTable.erp(59736) & Chr(176) & StringTable.erp(61244)
-                text &= LookupTranslation(560, StringTable.erp(71137)) & StringTable.erp(59736) & TrasfNm(.Stratum.Cohesion / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244)
+                text &= LookupTranslation(560, StringTable.erp(71137)) & StringTable.erp(59736) & TrasfNm(.Stratum.Cohesion / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(59736) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(61244)
                 StampaF(tx, text, False, False, 0, 0)
                 StampaF(tx, StringTable.erp(61217), False, False, 0, 0)
             End If
@@ -534,8 +534,8 @@ Module ReportPrinter
             ' The section prints when either value is nonzero.
             If (.Cohesion <> 0) Or (.Thickness <> 0) Then
                 text = StringTable.erp(61244) & UCase(LookupTranslation(1120, StringTable.erp(71067))) & StringTable.erp(61244)
-                text &= LookupTranslation(751, StringTable.erp(70223)) & StringTable.erp(59736) & .Cohesion / UnitConversions(UserUnit).ddc & StringTable.erp(59736) & UnitConversions(UserUnit).ddb & StringTable.erp(61244)
-                text &= LookupTranslation(752, StringTable.erp(70161)) & StringTable.erp(59736) & .Thickness / UnitConversions(UserUnit).ddc & StringTable.erp(59736) & UnitConversions(UserUnit).ddb & StringTable.erp(61244)
+                text &= LookupTranslation(751, StringTable.erp(70223)) & StringTable.erp(59736) & .Cohesion / UnitConversions(UserUnit).LengthFactor & StringTable.erp(59736) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(61244)
+                text &= LookupTranslation(752, StringTable.erp(70161)) & StringTable.erp(59736) & .Thickness / UnitConversions(UserUnit).LengthFactor & StringTable.erp(59736) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(61244)
                 StampaF(tx, text & StringTable.erp(61244), False, False, 0, 0)
             End If
             If (.LimitState.byq > 0) Then
@@ -643,8 +643,8 @@ Module ReportPrinter
                 If (.Profile(21) <> 0) Then
 
                     ' Index 21 is multiplied by 100 before unit conversion and rounded to 4
-                    ' places. With dde = 1, a value of 0.0123 prints as 1.23.
-                    text = LookupTranslation(1008, StringTable.erp(81729)) & StringTable.erp(59736) & Math.Round(.Profile(21) * 100 / UnitConversions(UserUnit).dde, 4) & StringTable.erp(59736) & UnitConversions(UserUnit).ddd & StringTable.erp(61244)
+                    ' places. With SettlementFactor = 1, a value of 0.0123 prints as 1.23.
+                    text = LookupTranslation(1008, StringTable.erp(81729)) & StringTable.erp(59736) & Math.Round(.Profile(21) * 100 / UnitConversions(UserUnit).SettlementFactor, 4) & StringTable.erp(59736) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(61244)
                     StampaF(tx, text, False, False, 0, 0)
                 End If
             End If
@@ -681,16 +681,16 @@ Module ReportPrinter
                     StampaF(tx, text, False, False, 0, 0)
                 End If
                 StampaF(tx, StringTable.erp(61244), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(1109, StringTable.erp(81795)) & StringTable.erp(81846) & Trasf(.Profile(28) / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
-                text = LookupTranslation(1109, StringTable.erp(81795)) & StringTable.erp(80980) & Trasf(.Profile(29) / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244)
+                StampaF(tx, LookupTranslation(1109, StringTable.erp(81795)) & StringTable.erp(81846) & Trasf(.Profile(28) / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(59736) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(61244), False, False, 0, 0)
+                text = LookupTranslation(1109, StringTable.erp(81795)) & StringTable.erp(80980) & Trasf(.Profile(29) / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(59736) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(61244)
                 StampaF(tx, text & StringTable.erp(61244), False, False, 0, 0)
-                StampaF(tx, LookupTranslation(1110, StringTable.erp(80960)) & StringTable.erp(80327) & Trasf(.Profile(31) / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
+                StampaF(tx, LookupTranslation(1110, StringTable.erp(80960)) & StringTable.erp(80327) & Trasf(.Profile(31) / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(59736) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(61244), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(1111, StringTable.erp(80377)) & StringTable.erp(80264) & Trasf(.Profile(30)) & StringTable.erp(61244), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(1112, StringTable.erp(80309)) & StringTable.erp(75345) & Trasf(.Profile(32)) & StringTable.erp(61244), False, False, 0, 0)
             End If
             StampaF(tx, StringTable.erp(61217), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(453, StringTable.erp(75342)) & Trasf(.LimitState.LimitPressure / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(955, StringTable.erp(75474)) & Trasf(.LimitState.AdmissibleLoad / UnitConversions(UserUnit).dcu) & StringTable.erp(59736) & UnitConversions(UserUnit).dct & StringTable.erp(61244), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(453, StringTable.erp(75342)) & Trasf(.LimitState.LimitPressure / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(59736) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(61244), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(955, StringTable.erp(75474)) & Trasf(.LimitState.AdmissibleLoad / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(59736) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(61244), False, False, 0, 0)
             If Len(Trim(.LimitState.VerificationText)) > 3 Then
                 StampaF(tx, StringTable.erp(61244) & LookupTranslation(948, StringTable.erp(75535)) & StringTable.erp(74823) & .LimitState.VerificationText & StringTable.erp(61244), False, False, 0, 0)
             End If
@@ -741,11 +741,11 @@ Module ReportPrinter
         ' so the conversion is exact. Row 1 is the header and rows 2 to count+1 are the layers.
         Dim tab(liquefiableCount + 1, 10) As String
         tab(1, 1) = LookupTranslation(324, "")
-        tab(1, 2) = LookupTranslation(807, "") & StringTable.erp(73920) & UnitConversions(UserUnit).ddb & StringTable.erp(73924)
+        tab(1, 2) = LookupTranslation(807, "") & StringTable.erp(73920) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(73924)
         tab(1, 3) = StringTable.erp(73930)
         tab(1, 4) = StringTable.erp(73933)
-        tab(1, 5) = StringTable.erp(73975) & UnitConversions(UserUnit).dct & StringTable.erp(73924)
-        tab(1, 6) = StringTable.erp(73976) & UnitConversions(UserUnit).dct & StringTable.erp(73924)
+        tab(1, 5) = StringTable.erp(73975) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(73924)
+        tab(1, 6) = StringTable.erp(73976) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(73924)
         tab(1, 7) = StringTable.erp(73952)
         tab(1, 8) = StringTable.erp(73958)
         tab(1, 9) = StringTable.erp(73877)
@@ -757,7 +757,7 @@ Module ReportPrinter
             If LiquefactionCalculator.Layers(layer).Depth > 0 Then
                 row += 1
                 tab(row, 1) = LiquefactionCalculator.Layers(layer).LayerIndex
-                tab(row, 2) = Format$(LiquefactionCalculator.Layers(layer).Depth / UnitConversions(UserUnit).ddc, StringTable.erp(73886))
+                tab(row, 2) = Format$(LiquefactionCalculator.Layers(layer).Depth / UnitConversions(UserUnit).LengthFactor, StringTable.erp(73886))
                 tab(row, 3) = Format$(LiquefactionCalculator.Layers(layer).Thickness, StringTable.erp(73886))
                 tab(row, 4) = Format$(LiquefactionCalculator.Layers(layer).MagnitudeScaling, StringTable.erp(73904))
                 tab(row, 5) = Format$(LiquefactionCalculator.Layers(layer).EffectiveStress * gravity, StringTable.erp(73904))
@@ -988,22 +988,22 @@ Module ReportPrinter
             ' With bxn = 1 both B and l print; any other value prints only B, under a different
             ' label.
             If FoundationAnalysis.Project.bxn = 1 Then
-                text = Trasf(FoundationAnalysis.Project.B / UnitConversions(UserUnit).ddc) & StringTable.erp(77168) & UnitConversions(UserUnit).ddb & StringTable.erp(77047)
+                text = Trasf(FoundationAnalysis.Project.B / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(102, "") & text, False, False, 0, 0)
 
-                text = Trasf(FoundationAnalysis.Project.l / UnitConversions(UserUnit).ddc) & StringTable.erp(77168) & UnitConversions(UserUnit).ddb & StringTable.erp(77047)
+                text = Trasf(FoundationAnalysis.Project.l / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(103, "") & text, False, False, 0, 0)
             Else
-                text = Trasf(FoundationAnalysis.Project.B / UnitConversions(UserUnit).ddc) & StringTable.erp(77168) & UnitConversions(UserUnit).ddb & StringTable.erp(77047)
+                text = Trasf(FoundationAnalysis.Project.B / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(690, "") & text, False, False, 0, 0)
             End If
 
-            text = Trasf(FoundationAnalysis.Project.D / UnitConversions(UserUnit).ddc) & StringTable.erp(77168) & UnitConversions(UserUnit).ddb & StringTable.erp(77047)
+            text = Trasf(FoundationAnalysis.Project.D / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
             StampaF(tx, LookupTranslation(108, "") & text, False, False, 0, 0)
             ' Numeric fields serve as conditions here, so each line appears only for a nonzero
             ' value.
             If FoundationAnalysis.Project.bwy Then
-                text = Trasf(FoundationAnalysis.Project.bwy / UnitConversions(UserUnit).ddc) & StringTable.erp(77168) & UnitConversions(UserUnit).ddb & StringTable.erp(77047)
+                text = Trasf(FoundationAnalysis.Project.bwy / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(109, "") & text, False, False, 0, 0)
             End If
             If FoundationAnalysis.Project.bxl Then
@@ -1015,7 +1015,7 @@ Module ReportPrinter
                 StampaF(tx, LookupTranslation(111, "") & text, False, False, 0, 0)
             End If
             If FoundationAnalysis.MinOffsetRight <> 0 Then
-                text = Trasf(FoundationAnalysis.MinOffsetRight / UnitConversions(UserUnit).ddc) & StringTable.erp(77168) & UnitConversions(UserUnit).ddb & StringTable.erp(77047)
+                text = Trasf(FoundationAnalysis.MinOffsetRight / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(729, StringTable.erp(77069)) & text, False, False, 0, 0)
 
             End If
@@ -1025,7 +1025,7 @@ Module ReportPrinter
             If FoundationAnalysis.Parameters.bwn Then
                 ' CInt requires this table string to parse as an integer, which is then used as a
                 ' translation id.
-                text = LookupTranslation(932, StringTable.erp(77102)) & StringTable.erp(77278) & LookupTranslation(CInt(StringTable.erp(77259)), StringTable.erp(77296)) & StringTable.erp(77168) & FoundationAnalysis.Parameters.bwn & StringTable.erp(77085) & FoundationAnalysis.Parameters.bwo / UnitConversions(UserUnit).ddc & StringTable.erp(77168) & UnitConversions(UserUnit).ddb & StringTable.erp(77047)
+                text = LookupTranslation(932, StringTable.erp(77102)) & StringTable.erp(77278) & LookupTranslation(CInt(StringTable.erp(77259)), StringTable.erp(77296)) & StringTable.erp(77168) & FoundationAnalysis.Parameters.bwn & StringTable.erp(77085) & FoundationAnalysis.Parameters.bwo / UnitConversions(UserUnit).LengthFactor & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, text, False, False, 0, 0)
             End If
             If (FoundationAnalysis.IsShallow Or FoundationAnalysis.UseTerzaghiCorrection) Then

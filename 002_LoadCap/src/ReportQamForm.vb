@@ -21,7 +21,7 @@ Partial Friend Class ReportQamForm
         If Len(StepCombo.Text) Then
 
             ' Val returns 0 for text that does not start with a number, and that value sets Lnull.
-            Comboli1 = Val(Replace(StepCombo.Text, StringTable.erp(21048), StringTable.erp(21222))) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Comboli1 = Val(Replace(StepCombo.Text, StringTable.erp(21048), StringTable.erp(21222))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             If Comboli1 = 0 Then Lnull = True Else Lnull = False
 
 
@@ -97,7 +97,7 @@ Partial Friend Class ReportQamForm
                 .ColWidth(C) = 100
             Next
 
-            .TextMatrix(0, 0) = StringTable.erp(21220) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.erp(21139)
+            .TextMatrix(0, 0) = StringTable.erp(21220) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & StringTable.erp(21139)
             If Lnull Then
                 str = StringTable.erp(20779)
             Else
@@ -106,25 +106,25 @@ Partial Friend Class ReportQamForm
             For C = 1 To CShort(CInt((ProjectState.GeneralParams.WidthMax - ProjectState.GeneralParams.WidthMin) / ProjectState.GeneralParams.WidthStep + 1))
                 TT = ProjectState.GeneralParams.WidthMin + ProjectState.GeneralParams.WidthStep * (C - 1)
 
-                .TextMatrix(0, C) = str & Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(24010))
+                .TextMatrix(0, C) = str & Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(24010))
 
             Next
 
             'E'ncessaria per la visualizzazione con select
             Select Case Piano
                 Case 0
-                    Me.Text = StringTable.erp(23283) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    Me.Text = StringTable.erp(23283) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
                 Case 1
-                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
 
                 Case 2
-                    Me.Text = StringTable.erp(23277) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    Me.Text = StringTable.erp(23277) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
                 Case 3
-                    Me.Text = StringTable.erp(23168) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    Me.Text = StringTable.erp(23168) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
                 Case 4
-                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    Me.Text = StringTable.erp(23292) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
                 Case 5
-                    Me.Text = StringTable.erp(23180) & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    Me.Text = StringTable.erp(23180) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
             End Select
             Progv = 0
             t2 = 0
@@ -133,23 +133,23 @@ Partial Friend Class ReportQamForm
             Next
             ' The deepest row stays two depth steps above the total layer thickness. For example,
             ' layers totalling 10 with passov 0.5 end the table at 9.
-            If ProjectState.GeneralParams.ddi >= t2 Then ProjectState.GeneralParams.ddi = t2 - 2 * ProjectState.GeneralParams.ddj
+            If ProjectState.GeneralParams.DepthMax >= t2 Then ProjectState.GeneralParams.DepthMax = t2 - 2 * ProjectState.GeneralParams.DepthStep
             ' The 0.000001 margin keeps the last depth. Single steps drift, so 0.5 plus five steps
             ' of 0.1 can land just above 1.0 and drop that row.
-            For TT = ProjectState.GeneralParams.ddh To ProjectState.GeneralParams.ddi + 0.000001 Step ProjectState.GeneralParams.ddj
+            For TT = ProjectState.GeneralParams.DepthMin To ProjectState.GeneralParams.DepthMax + 0.000001 Step ProjectState.GeneralParams.DepthStep
                 Progv = Progv + 1
                 ' Each row's depth is written into the project before CaricolimiteV runs for that
                 ' row.
                 FoundationAnalysis.Project.D = TT
-                .TextMatrix(Progv, 0) = Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(23202))
+                .TextMatrix(Progv, 0) = Format(TT / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(23202))
 
                 FoundationAnalysis.CaricolimiteV(Piano, Valori_Vert, comboli, Pass, 0, Lnull)
 
                 ' Index 0 of Valori_Vert is skipped, so result C lands in grid column C under the
                 ' width header with the same index.
                 For C = 1 To UBound(Valori_Vert)
-                    t2 = Valori_Vert(C) / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                    .TextMatrix(Progv, C) = Format(t2 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(23373))
+                    t2 = Valori_Vert(C) / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                    .TextMatrix(Progv, C) = Format(t2 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(23373))
                 Next
             Next
             .Redraw = True
@@ -241,7 +241,7 @@ ext:
             ProjectState.Limits.ScaleStep = 0.1
         End If
         For Comboi = ProjectState.Limits.ScaleStart To ProjectState.Limits.ScaleEnd Step ProjectState.Limits.ScaleStep
-            Me.StepCombo.Items.Add(Format(Comboi / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(22747)))
+            Me.StepCombo.Items.Add(Format(Comboi / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(22747)))
         Next
         Me.StepCombo.Items.Add(StringTable.erp(22748))
 
@@ -250,9 +250,9 @@ ext:
 
             FoundationAnalysis.CalcStrat()
             ' A zero step would divide by zero in the count checks below and in View_report.
-            If ProjectState.GeneralParams.WidthStep = 0 Or ProjectState.GeneralParams.ddj = 0 Then
+            If ProjectState.GeneralParams.WidthStep = 0 Or ProjectState.GeneralParams.DepthStep = 0 Then
                 ProjectState.GeneralParams.WidthStep = 0.1
-                ProjectState.GeneralParams.ddj = 0.1
+                ProjectState.GeneralParams.DepthStep = 0.1
 
             End If
 
@@ -264,7 +264,7 @@ ext:
             End If
 
 
-            If CShort((ProjectState.GeneralParams.ddi - ProjectState.GeneralParams.ddh) / ProjectState.GeneralParams.ddj + 1) <= 0 Then
+            If CShort((ProjectState.GeneralParams.DepthMax - ProjectState.GeneralParams.DepthMin) / ProjectState.GeneralParams.DepthStep + 1) <= 0 Then
                 MessageBox.Show(HelpModule.LookupTranslation(659, ""), StringTable.erp(22568), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 changed = True
                 Exit Sub

@@ -145,21 +145,21 @@ Module SectionDrawer
         ' profile must hold those points.
         If FoundationAnalysis.Project.D > 0 And FoundationAnalysis.ProfileIndex > 0 Then
             'disegna quote strato
-            w = AppUtilities.vb6_Format(FoundationAnalysis.Project.D / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(17016), "")
-            quota = ProjectState.SoilMaterials.dbx.dbp
-            ysuol = ConfigFile.Settings.bst + FoundationAnalysis.Parameters.bwn + quota
+            w = AppUtilities.vb6_Format(FoundationAnalysis.Project.D / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(17016), "")
+            quota = ProjectState.SoilMaterials.DimensionStyle.FontHeight
+            ysuol = ConfigFile.Settings.DimensionOffset + FoundationAnalysis.Parameters.bwn + quota
 
-            If ConfigFile.Settings.bru Then
+            If ConfigFile.Settings.ShowDimensions Then
                 'disegna quote terreno fondazione
                 DrawingHelpers.Quotag(drawing, puntx(FoundationAnalysis.ProfileIndex), punty(FoundationAnalysis.ProfileIndex),
                                       puntx(FoundationAnalysis.ProfileIndex), punty(FoundationAnalysis.ProfileIndex - 1), ysuol, quota, w, 2,
-                                      ProjectState.SoilMaterials.dbx.dbr, CSng(ProjectState.SoilMaterials.dbx.dbp), 2)
+                                      ProjectState.SoilMaterials.DimensionStyle.FontColor, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 2)
                 If FoundationAnalysis.Project.bxm > 0 Then
                     'disegna quote da quotare
                     w = Format((punty(FoundationAnalysis.ProfileIndex + 2) - punty(FoundationAnalysis.ProfileIndex + 1)) * scale, StringTable.erp(16908))
                     DrawingHelpers.Quotag(drawing, puntx(FoundationAnalysis.ProfileIndex + 1), punty(FoundationAnalysis.ProfileIndex + 1),
                                           puntx(FoundationAnalysis.ProfileIndex + 1), punty(FoundationAnalysis.ProfileIndex + 2), -2! * ysuol,
-                                          quota, w, 2, ProjectState.SoilMaterials.dbx.dbr, CSng(ProjectState.SoilMaterials.dbx.dbp), 2)
+                                          quota, w, 2, ProjectState.SoilMaterials.DimensionStyle.FontColor, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 2)
                 End If
             End If
         End If
@@ -182,25 +182,25 @@ Module SectionDrawer
             If np > 14 Then np = 1
             color = QBColor(np)
             prevZ = max_z
-            max_z = max_z - SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            w = AppUtilities.vb6_Format(SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(16870), "")
+            max_z = max_z - SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            w = AppUtilities.vb6_Format(SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(16870), "")
 
             If ConfigFile.Settings.IsDrained Then
                 'disegna quote da quotare
-                DrawingHelpers.Quotag(drawing, puntx(1), prevZ, puntx(1), max_z, 1!, 0.1, w, 2, ProjectState.SoilMaterials.dbx.dbr,
-                                      CSng(ProjectState.SoilMaterials.dbx.dbp), 2)
+                DrawingHelpers.Quotag(drawing, puntx(1), prevZ, puntx(1), max_z, 1!, 0.1, w, 2, ProjectState.SoilMaterials.DimensionStyle.FontColor,
+                                      CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 2)
             End If
         Next
 
         'disegno legenda
         If ConfigFile.Settings.MaterialA = 1 Then
-            Draw_Legenda(drawing, ProjectState.SoilMaterials.dbw.dbp)
+            Draw_Legenda(drawing, ProjectState.SoilMaterials.LabelStyle.FontHeight)
         End If
         'disegna falda acquifera
         Draw_Falda(drawing, puntx, punty, 1)
         'disegna fondazione
-        xfond = CSng(puntx(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + FoundationAnalysis.Parameters.bwn)
-        yfond = CSng(punty(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + FoundationAnalysis.Parameters.bwo)
+        xfond = CSng(puntx(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + FoundationAnalysis.Parameters.bwn)
+        yfond = CSng(punty(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + FoundationAnalysis.Parameters.bwo)
         If FoundationAnalysis.Project.B > 0 Then Draw_Fondazione(drawing, xfond, yfond, FoundationAnalysis.Project.B, scale, FoundationAnalysis.Project.bxe,
                                                                  FoundationAnalysis.Project.bxc, FoundationAnalysis.Project.bxr, FoundationAnalysis.Project.bxl,
                                                                  FoundationAnalysis.Project.bxs, FoundationAnalysis.Project.bxk)
@@ -231,11 +231,11 @@ Module SectionDrawer
                 ' of 5 picks point 2 and an upper bound of 7 picks point 4.
                 x1 = CSng(ProjectState.Curves(n).p(CInt(UBound(ProjectState.Curves(n).p) * 0.5)).x)
                 y1 = CSng(ProjectState.Curves(n).p(CInt(UBound(ProjectState.Curves(n).p) * 0.5)).y)
-                quot = ProjectState.Curves(n).q / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                quot = ProjectState.Curves(n).q / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 If ProjectState.GeneralParams.FlagEnabled = 1 Then
                     If quot > 0 Then
-                        ss = Format(quot, StringTable.erp(20258)) + ProjectState.UnitConversions(ProjectState.UserUnit).dct
-                        DrawingHelpers.DrawPrint(drawing, ss, CDbl(x1), CDbl(y1), dz1, CDbl(ProjectState.SoilMaterials.dbx.dbp), 0)
+                        ss = Format(quot, StringTable.erp(20258)) + ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+                        DrawingHelpers.DrawPrint(drawing, ss, CDbl(x1), CDbl(y1), dz1, CDbl(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 0)
 
                     End If
                 End If
@@ -260,11 +260,11 @@ Module SectionDrawer
                 MapColorRenderer.LegendY = FoundationAnalysis.Profile.YCoordinates(1) + 0.1
             End If
             MapColorRenderer.Draw_Map_Color(drawing, scale)
-            MapColorRenderer.DraWLegColor(drawing, ProjectState.SoilMaterials.dbx.dbp, scale)
+            MapColorRenderer.DraWLegColor(drawing, ProjectState.SoilMaterials.DimensionStyle.FontHeight, scale)
         End If
         '=================================================
         'disegna testi
-        quota = 1 / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        quota = 1 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         For k = 1 To UBound(GraphRenderer.SeriesList)
             GraphRenderer.Draw(drawing, CSng(GraphRenderer.SeriesList(k).Min), CSng(GraphRenderer.SeriesList(k).Max), 4 * quota,
                                GraphRenderer.SeriesList(k).Spacing * quota, GraphRenderer.SeriesList(k).Points, GraphRenderer.SeriesList(k).Index,
@@ -274,19 +274,19 @@ Module SectionDrawer
         Draw_Testi(drawing, scale)
         '----------------------------------------------------
         'disegna simboli nodi
-        If FoundationAnalysis.Profile.PointCount > 0 And FoundationAnalysis.btn Then Draw_Node(drawing)
+        If FoundationAnalysis.Profile.PointCount > 0 And FoundationAnalysis.ShowProfileNodes Then Draw_Node(drawing)
         Dim ptx(4) As Double, pty(4) As Double
         Dim px1!, py1!, px2!, py2!
-        drawing.TextHeightValue = ProjectState.SoilMaterials.dbx.dbp
+        drawing.TextHeightValue = ProjectState.SoilMaterials.DimensionStyle.FontHeight
         ' A surcharge block is drawn only with a positive thickness and a non-zero load. Block 1
         ' lies left of profile point 2, with Weight as its gap and Breadth as its width: bwl(2) =
-        ' 5, Weight = 100, Breadth = 200 and ddc = 100 span x from 2 to 4.
+        ' 5, Weight = 100, Breadth = 200 and LengthFactor = 100 span x from 2 to 4.
         If FoundationAnalysis.buf(1).LayerThickness > 0 And FoundationAnalysis.buf(1).Load <> 0 Then
             'disegna simbolo 1
-            px1! = FoundationAnalysis.Profile.bwl(2) - (FoundationAnalysis.buf(1).Weight + FoundationAnalysis.buf(1).Breadth) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            py1! = FoundationAnalysis.Profile.YCoordinates(2) - FoundationAnalysis.buf(1).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            px2! = FoundationAnalysis.Profile.bwl(2) - FoundationAnalysis.buf(1).Weight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            py2! = py1! + FoundationAnalysis.buf(1).LayerThickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            px1! = FoundationAnalysis.Profile.bwl(2) - (FoundationAnalysis.buf(1).Weight + FoundationAnalysis.buf(1).Breadth) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            py1! = FoundationAnalysis.Profile.YCoordinates(2) - FoundationAnalysis.buf(1).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            px2! = FoundationAnalysis.Profile.bwl(2) - FoundationAnalysis.buf(1).Weight / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            py2! = py1! + FoundationAnalysis.buf(1).LayerThickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             ptx(1) = px1!
             pty(1) = py1!
             ptx(2) = px1!
@@ -307,9 +307,9 @@ Module SectionDrawer
         End If
         If FoundationAnalysis.buf(2).LayerThickness > 0 And FoundationAnalysis.buf(2).Load <> 0 Then
             ' disegna simbolo 2
-            px1! = FoundationAnalysis.Profile.bwl(5) + FoundationAnalysis.buf(2).Weight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            py1! = FoundationAnalysis.Profile.YCoordinates(2) - FoundationAnalysis.buf(2).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            px2! = FoundationAnalysis.Profile.bwl(5) + (FoundationAnalysis.buf(2).Weight + FoundationAnalysis.buf(2).Breadth) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            px1! = FoundationAnalysis.Profile.bwl(5) + FoundationAnalysis.buf(2).Weight / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            py1! = FoundationAnalysis.Profile.YCoordinates(2) - FoundationAnalysis.buf(2).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            px2! = FoundationAnalysis.Profile.bwl(5) + (FoundationAnalysis.buf(2).Weight + FoundationAnalysis.buf(2).Breadth) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             py2! = FoundationAnalysis.Profile.YCoordinates(2) + FoundationAnalysis.buf(2).LayerThickness
             ptx(1) = px1!
             pty(1) = py1!
@@ -358,7 +358,7 @@ Module SectionDrawer
         If k < 0 Then Exit Sub
         k3 = FoundationAnalysis.ProfileIndex + 2
         'Calcola la quota della falda con la correzione inserita dall'utente
-        x2 = punty(k) - SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        x2 = punty(k) - SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' When the water is above that point, shade from the level down to the ground profile.
         ' Polygon slot 0 is the left end of the level, followed by every profile point.
         If SoilData.FoundationLayer.WaterDepth < 0 Then
@@ -438,8 +438,8 @@ Module SectionDrawer
         End If
         coc = x2
         'disegno triangolo falda
-        w = Format(SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(19851))
-        Call Draw_Triangolo(drawing, quota, coc, w, CSng(ProjectState.SoilMaterials.dbx.dbp), colo)
+        w = Format(SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(19851))
+        Call Draw_Triangolo(drawing, quota, coc, w, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), colo)
 
         ' memorizzo la posizione della quota
         ProjectState.SeismicPoints(1).X = CSng(puntx(1))
@@ -453,7 +453,7 @@ Module SectionDrawer
 #Region "Disegna cunei"
     ''' <summary>
     ''' Fills x(1..5) and y(1..5) with the same five wedge points that Draw_Cunei draws, without
-    ''' drawing them. width and layer thicknesses are used as given, with no ddc conversion.
+    ''' drawing them. width and layer thicknesses are used as given, with no LengthFactor conversion.
     ''' </summary>
     Public Sub Cunei_Coordinate(ByRef width As Single, ByRef baseX As Single, ByRef baseY As Single, ByRef x As Single(),
                                 ByRef y As Single())
@@ -506,7 +506,7 @@ Module SectionDrawer
         Dim as1(5) As Single, as2(5) As Single
         ' width arrives in model units and is turned into drawing units here. It is ByVal, so the
         ' caller's value is untouched.
-        width /= ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        width /= ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' calcola il valore dell'angolo in corrispodenza della
         ' profondita D riferita al piano di imposta della fondazione
         Somma = 0
@@ -516,7 +516,7 @@ Module SectionDrawer
         ' 1.00 select layer 2.
         For k = 1 To FoundationAnalysis.LayerCount
 
-            Somma += SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            Somma += SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
             If Math.Round(Somma, 2) > Math.Round(FoundationAnalysis.Project.D, 2) Then Exit For
         Next
@@ -587,7 +587,7 @@ Module SectionDrawer
 #Region "Disegna Fondazione"
     ''' <summary>
     ''' Builds the outline in model units, optionally rotates it about (baseX, baseY), converts it
-    ''' by ddc, fills it and adds dimensions. Under On Error Resume Next a failing statement is
+    ''' by LengthFactor, fills it and adds dimensions. Under On Error Resume Next a failing statement is
     ''' skipped and drawing goes on. Types: 1 is a stepped block; 2 and 5 a block with sloped
     ''' shoulders or a survey shape; 3 and 4 a rectangle, with a pile circle for 4.
     ''' </summary>
@@ -616,16 +616,16 @@ Module SectionDrawer
         ' x1 and y1 are heights, not coordinates: y1 (baseWidth) is the first rise above the base
         ' and x1 (thickness) the second.
         x1 = thickness : y1 = baseWidth
-        cod = 4 * ProjectState.SoilMaterials.dbx.dbp : y2 = 2 * ProjectState.SoilMaterials.dbx.dbp
+        cod = 4 * ProjectState.SoilMaterials.DimensionStyle.FontHeight : y2 = 2 * ProjectState.SoilMaterials.DimensionStyle.FontHeight
         If ConfigFile.Settings.brv And foundationType = 2 Then
-            x2 = -ProjectState.SoilMaterials.dbx.dbp * 12
+            x2 = -ProjectState.SoilMaterials.DimensionStyle.FontHeight * 12
         Else
-            x2 = -ProjectState.SoilMaterials.dbx.dbp
+            x2 = -ProjectState.SoilMaterials.DimensionStyle.FontHeight
         End If
-        x2 = -ConfigFile.Settings.bst
-        ' cod and x2 both equal -bst at this point; x2 changes sign before the dimensions.
+        x2 = -ConfigFile.Settings.DimensionOffset
+        ' cod and x2 both equal -DimensionOffset at this point; x2 changes sign before the dimensions.
         cod = x2
-        attr = ProjectState.SoilMaterials.dbx.dbr
+        attr = ProjectState.SoilMaterials.DimensionStyle.FontColor
         ' With txtsiz = 0 the base line lies exactly on baseY.
         txtsiz = 0
         'discrimina il tipo di fondazione da disegnare
@@ -701,7 +701,7 @@ Module SectionDrawer
             vis(2, 1) = CSng(-Math.Sin(tht))
             vis(2, 2) = CSng(Math.Cos(tht))
             ' Points are shifted to the footing origin, multiplied by vis and shifted back, so the
-            ' rotation centre is (baseX, baseY). This happens in model units, before the ddc
+            ' rotation centre is (baseX, baseY). This happens in model units, before the LengthFactor
             ' conversion.
             For j = 1 To dxtb
                 'calcoliamo le coordinate
@@ -714,8 +714,8 @@ Module SectionDrawer
         ' From here the outline is in drawing units, while the dimension labels still print the
         ' model-unit arguments.
         For m = 1 To ptx.GetUpperBound(0)
-            ptx(m) /= ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            pty(m) /= ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            ptx(m) /= ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            pty(m) /= ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Next
         ' Vertices exposes the final outline in drawing units, 1-based.
         ReDim Vertices(dxtb)
@@ -730,55 +730,55 @@ Module SectionDrawer
         If PileCalculator.CurrentSurvey.Piles.IsActive Then Call PileCalculator.Draw_Pali(drawing, CSng(ptx(0)), pty(0))
         ' disegnare una linea per coprire la zona interna tra il quadrato ed il plinto di fondazione
         If FoundationAnalysis.Parameters.elast = 1 And angle = 0 Then
-            DrawingHelpers.DrawLine(drawing, ptx(1) - FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, CSng(pty(1)),
-                                    ptx(2) + FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc,
-                                    pty(2) - FoundationAnalysis.Parameters.bwo / ProjectState.UnitConversions(ProjectState.UserUnit).ddc,
+            DrawingHelpers.DrawLine(drawing, ptx(1) - FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, CSng(pty(1)),
+                                    ptx(2) + FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor,
+                                    pty(2) - FoundationAnalysis.Parameters.bwo / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor,
                                     FoundationAnalysis.Parameters.bwp, StringTable.erp(19179), Width:=1)
         End If
         'disegna le quotature della fondazione
         x2 = -x2
-        If ConfigFile.Settings.bru Then
+        If ConfigFile.Settings.ShowDimensions Then
             Select Case foundationType
                 Case 1
                     'plinto
                     If visiblePart > 0 Then
                         ccc = Format(visiblePart, StringTable.erp(19396))
-                        DrawingHelpers.Quotag(drawing, ptx(8), pty(6), ptx(7), pty(6), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                        DrawingHelpers.Quotag(drawing, ptx(8), pty(6), ptx(7), pty(6), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                     End If
                     ' disegna quota inferiore
                     If (width - hiddenPart - visiblePart) > 0 Then ccc = Format(width - hiddenPart - visiblePart, StringTable.erp(19396))
                     If hiddenPart > 0 Then
                         ccc = Format(hiddenPart, StringTable.erp(19396))
-                        DrawingHelpers.Quotag(drawing, ptx(5), pty(6), ptx(3), pty(6), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                        DrawingHelpers.Quotag(drawing, ptx(5), pty(6), ptx(3), pty(6), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                     End If
                     If thickness > 0 Then
                         ccc = Format(thickness, StringTable.erp(19396))
-                        DrawingHelpers.Quotag(drawing, ptx(2), pty(3), ptx(2), pty(5), cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                        DrawingHelpers.Quotag(drawing, ptx(2), pty(3), ptx(2), pty(5), cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                     End If
 
                 Case 2, 5
                     If foundationType = 5 And PileCalculator.CurrentSurvey.IsFreeform Then
-                        DrawingHelpers.Quotag(drawing, ptx(1), pty(1), ptx(2), pty(2), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
-                        DrawingHelpers.Quotag(drawing, ptx(2), pty(2), ptx(3), pty(3), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
-                        DrawingHelpers.Quotag(drawing, ptx(3), pty(3), ptx(4), pty(3), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
-                        DrawingHelpers.Quotag(drawing, ptx(1), pty(1), ptx(1), pty(2), -cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                        DrawingHelpers.Quotag(drawing, ptx(1), pty(1), ptx(2), pty(2), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
+                        DrawingHelpers.Quotag(drawing, ptx(2), pty(2), ptx(3), pty(3), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
+                        DrawingHelpers.Quotag(drawing, ptx(3), pty(3), ptx(4), pty(3), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
+                        DrawingHelpers.Quotag(drawing, ptx(1), pty(1), ptx(1), pty(2), -cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                     Else
                         'disegna quotature
                         If visiblePart > 0 Then
                             ccc = Format(visiblePart, StringTable.erp(19396))
-                            DrawingHelpers.Quotag(drawing, ptx(6), pty(5), ptx(5), pty(5), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                            DrawingHelpers.Quotag(drawing, ptx(6), pty(5), ptx(5), pty(5), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                         End If
                         If (width - hiddenPart - visiblePart) > 0 Then
                             ccc = Format(width - hiddenPart - visiblePart, StringTable.erp(19396))
-                            DrawingHelpers.Quotag(drawing, ptx(5), pty(5), ptx(4), pty(5), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                            DrawingHelpers.Quotag(drawing, ptx(5), pty(5), ptx(4), pty(5), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                         End If
                         If hiddenPart > 0 Then
                             ccc = Format(hiddenPart, StringTable.erp(19396))
-                            DrawingHelpers.Quotag(drawing, ptx(4), pty(5), ptx(3), pty(5), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                            DrawingHelpers.Quotag(drawing, ptx(4), pty(5), ptx(3), pty(5), x2, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                         End If
                         If thickness > 0 Then
                             ccc = Format(thickness, StringTable.erp(19396))
-                            DrawingHelpers.Quotag(drawing, ptx(2), pty(3), ptx(2), pty(5), cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 1)
+                            DrawingHelpers.Quotag(drawing, ptx(2), pty(3), ptx(2), pty(5), cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 1)
                         End If
                     End If
             End Select
@@ -786,11 +786,11 @@ Module SectionDrawer
             If baseWidth > 0 Then
 
                 ccc = Format(baseWidth, StringTable.erp(19396))
-                DrawingHelpers.Quotag(drawing, ptx(2), pty(3), ptx(2), pty(2), cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 2)
+                DrawingHelpers.Quotag(drawing, ptx(2), pty(3), ptx(2), pty(2), cod, y2, ccc, 2, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 2)
                 ' The width dimension for the rectangle types appears only when baseWidth > 0.
                 If foundationType = 3 Or foundationType = 4 Then
                     ccc = Format(width, StringTable.erp(19396))
-                    DrawingHelpers.Quotag(drawing, ptx(1), pty(3), ptx(2), pty(3), cod, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.dbx.dbp), 2)
+                    DrawingHelpers.Quotag(drawing, ptx(1), pty(3), ptx(2), pty(3), cod, y2, ccc, 1, attr, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 2)
                 End If
             End If
 
@@ -832,7 +832,7 @@ Module SectionDrawer
                 ' Each text box runs from (X, Y) to (X + Load, Y + Weight): the text stands on Y.
                 xEnd = .X + .Load
                 yEnd = .Y + .Weight
-                DrawingHelpers.Text_Rect(drawing, .dec, .X, .Y, xEnd, yEnd, .Angle, .Index, 0)
+                DrawingHelpers.Text_Rect(drawing, .TextContent, .X, .Y, xEnd, yEnd, .Angle, .Index, 0)
                 ProjectState.Profiles(k).Load = xEnd - .X
                 ProjectState.Profiles(k).Weight = yEnd - .Y
             End With
@@ -947,9 +947,9 @@ Module SectionDrawer
         pz2 = (puntx(1) + puntx(FoundationAnalysis.Profile.PointCount)) * 0.5
         For i1 = 1 To FoundationAnalysis.LayerCount
             pend = ProjectState.MathHelper.Rad(SoilData.Layer(i1).WaterDepth)
-            ' pz1 moves down one layer thickness per pass, converted by ddc, so it is the bottom
-            ' level of layer i1. Starting at 10 with dky = 250 and ddc = 100 it becomes 7.5.
-            pz1 -= SoilData.Layer(i1).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            ' pz1 moves down one layer thickness per pass, converted by LengthFactor, so it is the bottom
+            ' level of layer i1. Starting at 10 with dky = 250 and LengthFactor = 100 it becomes 7.5.
+            pz1 -= SoilData.Layer(i1).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             px1 = puntx(1) : py1 = pz1 - pz2 * Math.Tan(pend)
             px2 = puntx(FoundationAnalysis.Profile.PointCount) : py2 = pz1 + pz2 * Math.Tan(pend)
             ' Slot 0 of zx, zy and sn is never filled; crossings start at index 1.
@@ -1066,9 +1066,9 @@ errore_malfunzionamento:
     Public Sub Draw_Node(ByRef drawing As DrawingHelper, Optional ByRef scale As Single = 1 / 1)
         Dim k As Short, j As Short, a1 As Single
         Dim px!, py!, px2!, py2!
-        ' Each node is one diagonal stroke reaching a quarter of the text height to each side: dbp
+        ' Each node is one diagonal stroke reaching a quarter of the text height to each side: FontHeight
         ' = 0.2 gives 0.05.
-        a1 = ProjectState.SoilMaterials.dbx.dbp / 4
+        a1 = ProjectState.SoilMaterials.DimensionStyle.FontHeight / 4
         ' This includes the extra placement point that CreaMatemp adds to each slice.
         For k = 1 To UBound(ProjectState.ProfileSlices)
             For j = 1 To UBound(ProjectState.ProfileSlices(k).Points)
@@ -1094,9 +1094,9 @@ errore_malfunzionamento:
         'disegna  legenda
         If textHeight <= 0 Or textHeight > 20 Then textHeight = 0.25
         Dim x As Single = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
-        If ProjectState.DisplayFlags.dck = 1 Then
+        If ProjectState.DisplayFlags.LegendHorizontalPosition = 1 Then
             x = FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)
-        ElseIf ProjectState.DisplayFlags.dck = 2 Then
+        ElseIf ProjectState.DisplayFlags.LegendHorizontalPosition = 2 Then
             x = (FoundationAnalysis.Profile.bwl(1) + (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount))) / 2
         End If
         Dim y As Single = FoundationAnalysis.Profile.YCoordinates(2), t As Single = textHeight
@@ -1107,77 +1107,77 @@ errore_malfunzionamento:
         Dim cndx As Int16, riga As Int16 = 0
         For cndx = 1 To FoundationAnalysis.LayerCount
             riga = 0
-            somma += SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            ' dcj picks the vertical anchor. Modes 0 and 1 step down by the previous layer's
+            somma += SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            ' LegendVerticalPosition picks the vertical anchor. Modes 0 and 1 step down by the previous layer's
             ' thickness (layer top; the first pass reads dkg(0)). Mode 2 centres the block in the
             ' layer, and mode 3 steps by the current thickness (layer bottom).
-            Select Case ProjectState.DisplayFlags.dcj
+            Select Case ProjectState.DisplayFlags.LegendVerticalPosition
                 Case 0, 1
-                    y -= SoilData.Layer(cndx - 1).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                    y -= SoilData.Layer(cndx - 1).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 Case 2
                     ' Each True flag negates to 1, so ct counts how many of these seven flags are
-                    ' on; dcc and dcl are not among them.
-                    Dim ct As Int16 = Math.Abs(-ProjectState.DisplayFlags.dcb + -ProjectState.DisplayFlags.dce + -ProjectState.DisplayFlags.dci +
-                                               -ProjectState.DisplayFlags.dcg + -ProjectState.DisplayFlags.dcf + -ProjectState.DisplayFlags.dcd +
-                                               -ProjectState.DisplayFlags.dch)
+                    ' on; ShowSaturatedUnitWeight and ShowUndrainedCohesion are not among them.
+                    Dim ct As Int16 = Math.Abs(-ProjectState.DisplayFlags.ShowUnitWeight + -ProjectState.DisplayFlags.ShowCohesion + -ProjectState.DisplayFlags.ShowSoilDescription +
+                                               -ProjectState.DisplayFlags.ShowOedometricModulus + -ProjectState.DisplayFlags.ShowElasticModulus + -ProjectState.DisplayFlags.ShowFrictionAngle +
+                                               -ProjectState.DisplayFlags.ShowPoissonRatio)
                     ' Layer centre plus half the block height. For a 2 m layer under a 1 m layer,
                     ' somma = 3 and the anchor is top - 2. Three lines of height 0.25 then raise
                     ' it by 0.375.
-                    y = FoundationAnalysis.Profile.YCoordinates(2) - somma + 0.5 * SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc + ct * t * 0.5
+                    y = FoundationAnalysis.Profile.YCoordinates(2) - somma + 0.5 * SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + ct * t * 0.5
                 Case 3
-                    y -= SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                    y -= SoilData.Layer(cndx).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             End Select
             ' The first printed line sits at y. riga counts the lines already printed for this
             ' layer and restarts for each layer.
-            If ProjectState.DisplayFlags.dcb = True Then
-                ccc = StringTable.erp(29945) + Format(SoilData.Layer(cndx).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(29932)) +
-                      ProjectState.UnitConversions(ProjectState.UserUnit).dcr
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+            If ProjectState.DisplayFlags.ShowUnitWeight = True Then
+                ccc = StringTable.erp(29945) + Format(SoilData.Layer(cndx).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor, StringTable.erp(29932)) +
+                      ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcc And SoilData.Layer(cndx).SaturatedUnitWeight > 0 Then
-                ccc = StringTable.erp(29855) + Format(SoilData.Layer(cndx).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(29932)) +
-                      ProjectState.UnitConversions(ProjectState.UserUnit).dcr
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+            If ProjectState.DisplayFlags.ShowSaturatedUnitWeight And SoilData.Layer(cndx).SaturatedUnitWeight > 0 Then
+                ccc = StringTable.erp(29855) + Format(SoilData.Layer(cndx).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor, StringTable.erp(29932)) +
+                      ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcd And SoilData.Layer(cndx).FrictionAngle > 0 Then
+            If ProjectState.DisplayFlags.ShowFrictionAngle And SoilData.Layer(cndx).FrictionAngle > 0 Then
                 ccc = StringTable.erp(29836) + CStr(SoilData.Layer(cndx).FrictionAngle) + StringTable.erp(30180)
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dce Then
-                ccc = StringTable.erp(30188) + Format(SoilData.Layer(cndx).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
-                      ProjectState.UnitConversions(ProjectState.UserUnit).dct
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+            If ProjectState.DisplayFlags.ShowCohesion Then
+                ccc = StringTable.erp(30188) + Format(SoilData.Layer(cndx).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(29017)) +
+                      ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcl Then
-                ccc = StringTable.erp(28998) + Format(SoilData.Layer(cndx).UndrainedCohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
-                      ProjectState.UnitConversions(ProjectState.UserUnit).dct
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+            If ProjectState.DisplayFlags.ShowUndrainedCohesion Then
+                ccc = StringTable.erp(28998) + Format(SoilData.Layer(cndx).UndrainedCohesion / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(29017)) +
+                      ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcf And SoilData.Layer(cndx).ElasticModulus > 0 Then
-                ccc = StringTable.erp(24795) + Format(SoilData.Layer(cndx).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
-                      ProjectState.UnitConversions(ProjectState.UserUnit).dct
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+            If ProjectState.DisplayFlags.ShowElasticModulus And SoilData.Layer(cndx).ElasticModulus > 0 Then
+                ccc = StringTable.erp(24795) + Format(SoilData.Layer(cndx).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(29017)) +
+                      ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dcg And SoilData.Layer(cndx).dko > 0 Then
-                ccc = StringTable.erp(24798) + Format(SoilData.Layer(cndx).dko / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(29017)) +
-                      ProjectState.UnitConversions(ProjectState.UserUnit).dct
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+            If ProjectState.DisplayFlags.ShowOedometricModulus And SoilData.Layer(cndx).dko > 0 Then
+                ccc = StringTable.erp(24798) + Format(SoilData.Layer(cndx).dko / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(29017)) +
+                      ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dch And SoilData.Layer(cndx).PoissonRatio > 0 Then
+            If ProjectState.DisplayFlags.ShowPoissonRatio And SoilData.Layer(cndx).PoissonRatio > 0 Then
                 ccc = StringTable.erp(28527) + Format(SoilData.Layer(cndx).PoissonRatio, StringTable.erp(29017))
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, (textHeight), ProjectState.SoilMaterials.dbw.dbr)
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, (textHeight), ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.dci And Len(SoilData.Layer(cndx).dlb) > 0 Then
+            If ProjectState.DisplayFlags.ShowSoilDescription And Len(SoilData.Layer(cndx).dlb) > 0 Then
                 ccc = StringTable.erp(28447) + SoilData.Layer(cndx).dlb
-                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.dbw.dbr)
+                Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
         Next

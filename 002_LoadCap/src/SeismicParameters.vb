@@ -335,8 +335,8 @@ Module SeismicParameters
                 Case 2 : npr = StringTable.AppoggioLngStr(24976)
                 Case 3 : npr = StringTable.AppoggioLngStr(25013)
                     pr = StringTable.AppoggioLngStr(25021) & Formats(.WallHeight) & StringTable.AppoggioLngStr(28286) _
-                        & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.AppoggioLngStr(27765)
-                    pr2 = StringTable.AppoggioLngStr(27771) & Formats(.UseCoefficient) & StringTable.AppoggioLngStr(28286) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.AppoggioLngStr(27765)
+                        & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & StringTable.AppoggioLngStr(27765)
+                    pr2 = StringTable.AppoggioLngStr(27771) & Formats(.UseCoefficient) & StringTable.AppoggioLngStr(28286) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & StringTable.AppoggioLngStr(27765)
                     ' This value is joined directly instead of going through Formats, so it prints
                     ' with the default number conversion.
                     t2 = StringTable.AppoggioLngStr(27664) & .StateLimits(1).HorizontalCoefficient & StringTable.AppoggioLngStr(19197)

@@ -5,7 +5,7 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
         Dim i As Short
         i = Val(Mid$(CombinationComboBox.Text, 3, 6))
         If i <= UBound(ProjectState.Layers) Then
-            PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
         End If
     End Sub
 
@@ -17,13 +17,13 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
 
         HeaderLabel.Text = HelpModule.LookupTranslation(944, "Pressione al piano di posa")
 
-        UpperUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        DepthUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        UpperUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        DepthUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
 
-        LoadUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        ModulusUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        TopUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        BottomUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        LoadUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        ModulusUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        TopUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        BottomUnitLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
         Call HelpModule.Translate_TranslateForm(Me)
 
         ' This runs before the list is built, because the list reads each layer's Result.
@@ -36,7 +36,7 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
                     Dim s As String
                     ' Only layers with Status 1 are listed, so an item's position can differ from
                     ' its layer number once any layer is skipped.
-                    s = "NV" & i & "; " & ProjectState.Layers(i).Caption & "; " & HelpModule.LookupTranslation(768, "P=") & " " & Format(ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.00") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    s = "NV" & i & "; " & ProjectState.Layers(i).Caption & "; " & HelpModule.LookupTranslation(768, "P=") & " " & Format(ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "0.00") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
                     .Items.Add(s)
                 End If
             Next i
@@ -48,7 +48,7 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
                 .SelectedIndex = ProjectState.Foundation.Count
                 i = Val(Mid$(.Text, 3, 6))
                 If i <= UBound(ProjectState.Layers) Then
-                    PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                    PressureTextBox.Text = ProjectState.Layers(i).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 End If
             End If
 
@@ -75,20 +75,20 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
             If .Length = 0 Then .Length = 0
             ' A saved nonzero Length replaces the pressure just filled from the selected
             ' combination.
-            If .Length Then Me.PressureTextBox.Text = .Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            If .Length Then Me.PressureTextBox.Text = .Length / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 
 
-            Me.ModulusTextBox.Text = .Width / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            Me.ModulusTextBox.Text = .Width / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 
             ' This is the last fallback when the soil default is also not positive.
             If .Stress <= 0 Then .Stress = 0.25
             Me.RatioComboBox.Text = .Stress
 
 
-            Me.DepthTextBox.Text = AppUtilities.ValR(CStr(.Shear)) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            Me.LoadTextBox.Text = AppUtilities.ValR(CStr(.Safety)) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            Me._resultUpperTextBox2.Text = Format(.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
-            Me._resultLowerTextBox2.Text = Format(.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
+            Me.DepthTextBox.Text = AppUtilities.ValR(CStr(.Shear)) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            Me.LoadTextBox.Text = AppUtilities.ValR(CStr(.Safety)) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            Me._resultUpperTextBox2.Text = Format(.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "0.00")
+            Me._resultLowerTextBox2.Text = Format(.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "0.00")
 
         End With
         'End Primo cedimento
@@ -117,8 +117,8 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
             ' their text.
             If .Width > 0 And .Length > 0 Then
                 ClassSettl.Cedimenti_Immediati(SoilData.Layer(1).UnitWeight, FoundationAnalysis.Project.D, dn, ProjectState.Foundation.Footing.Length, .Safety, ProjectState.Foundation.Footing.Width, vL1, .Shear, FoundationAnalysis.Project.D, vL2, .Stress, .Depth, .Eccentricity, .Cohesion, .Friction, .Density, .WaterLevel, .Surcharge, .Moment)
-                Me._resultUpperTextBox2.Text = Format(ProjectState.Foundation.Footing.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
-                Me._resultLowerTextBox2.Text = Format(ProjectState.Foundation.Footing.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
+                Me._resultUpperTextBox2.Text = Format(ProjectState.Foundation.Footing.Eccentricity / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "0.00")
+                Me._resultLowerTextBox2.Text = Format(ProjectState.Foundation.Footing.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "0.00")
             End If
         End With
 
@@ -129,13 +129,13 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
         With ProjectState.Foundation.Footing
             ' Values are stored in internal units. Display divides by the conversion factor and
             ' saving multiplies by it, so a factor of 10 shows a stored 100 as 10.
-            .Length = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-            .Width = AppUtilities.ValR(Me.ModulusTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            .Length = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            .Width = AppUtilities.ValR(Me.ModulusTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             .Stress = AppUtilities.ValR(Me.RatioComboBox.Text)
             ' CDbl raises on empty or non-numeric text, so these two boxes must hold a number
             ' before saving.
-            .Shear = AppUtilities.ValR(CStr(CDbl(Me.DepthTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc))
-            .Safety = AppUtilities.ValR(CStr(CDbl(Me.LoadTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc))
+            .Shear = AppUtilities.ValR(CStr(CDbl(Me.DepthTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor))
+            .Safety = AppUtilities.ValR(CStr(CDbl(Me.LoadTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor))
 
         End With
     End Sub
@@ -151,8 +151,8 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
         SalvaDati()
 
         ' The stored results come from the two-decimal display text, so they carry that rounding.
-        ProjectState.Foundation.Footing.Eccentricity = AppUtilities.ValR(Me._resultUpperTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        ProjectState.Foundation.Footing.Depth = AppUtilities.ValR(Me._resultLowerTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        ProjectState.Foundation.Footing.Eccentricity = AppUtilities.ValR(Me._resultUpperTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.Foundation.Footing.Depth = AppUtilities.ValR(Me._resultLowerTextBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
         Me.Close()
     End Sub

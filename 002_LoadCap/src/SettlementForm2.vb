@@ -47,8 +47,8 @@ Friend Class SettlementForm2
         If cvgs_Modificato Then Exit Sub
         FoundationAnalysis.SchmertmannMode = SchmertmannCombo.SelectedIndex
 
-        Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-        Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+        Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
         ProjectState.Foundation.Shear = ProjectState.Foundation.Load + Me.LuceDist * Math.Cos(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         ProjectState.Foundation.Stress = ProjectState.Foundation.Moment + Me.LuceDist * Math.Sin(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
@@ -71,8 +71,8 @@ Friend Class SettlementForm2
             Case 159
                 PushOk_Click(OkButton, New System.EventArgs())
             Case CommandCalcola, CommandMenuaScelta, CommandMenuaDistanza
-                Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
                 ' The point is the centre plus the distance along the angle. Load and Moment hold
                 ' the centre set by the last CalcoloCedimentoXY. With centre (3, 1), distance 2
@@ -131,9 +131,9 @@ Friend Class SettlementForm2
         Dim Angolo As String
         Profondita = System.Math.Round(ProjectState.Foundation.Depth, 2)
         Angolo = CStr(CShort(System.Math.Round(ProjectState.Foundation.Thickness))) & "°"
-        Me.DistanceTextBox.Text = CStr(Profondita / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Me.DistanceTextBox.Text = CStr(Profondita / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Me.AngleTextBox.Text = Angolo
-        Me.PressureTextBox.Text = Format(ProjectState.Foundation.Length / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.00")
+        Me.PressureTextBox.Text = Format(ProjectState.Foundation.Length / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "0.00")
     End Sub
 
     Sub LoadCedimentiStrato()
@@ -141,19 +141,19 @@ Friend Class SettlementForm2
         On Error GoTo ResumeErrore
         For j = 1 To UBound(ProjectState.Foundation.day)
             Me.StrataGrid(j, 1) = ProjectState.Foundation.day(j).Direction
-            Me.StrataGrid(j, 2) = ProjectState.Foundation.day(j).Magnitude / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            Me.StrataGrid(j, 3) = ProjectState.Foundation.day(j).OffsetLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-            Me.StrataGrid(j, 4) = ProjectState.Foundation.day(j).Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            Me.StrataGrid(j, 2) = ProjectState.Foundation.day(j).Magnitude / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            Me.StrataGrid(j, 3) = ProjectState.Foundation.day(j).OffsetLoad / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            Me.StrataGrid(j, 4) = ProjectState.Foundation.day(j).Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             Me.StrataGrid(j, 5) = ProjectState.Foundation.day(j).Label
-            Me.StrataGrid(j, 6) = ProjectState.Foundation.day(j).Area / ProjectState.UnitConversions(ProjectState.UserUnit).dde
-            Me.StrataGrid(j, 7) = ProjectState.Foundation.day(j).Ordinate / ProjectState.UnitConversions(ProjectState.UserUnit).dde
-            Me.StrataGrid(j, 8) = ProjectState.Foundation.day(j).SlopeValue / ProjectState.UnitConversions(ProjectState.UserUnit).dde
+            Me.StrataGrid(j, 6) = ProjectState.Foundation.day(j).Area / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            Me.StrataGrid(j, 7) = ProjectState.Foundation.day(j).Ordinate / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            Me.StrataGrid(j, 8) = ProjectState.Foundation.day(j).SlopeValue / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
         Next j
 
         ' After the loop j is one past the last layer, so the total lands on the row below the
         ' layers, the row CalcolaCedimentiCaricaGriglia colours as totals.
-        Me.StrataGrid(j, 8) = System.Math.Round(ProjectState.Foundation.Safety / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 5)
-        Me.SummaryLabel.Text = HelpModule.LookupTranslation(611) & Chr(9) & "(" & Me.StrataGrid(j, 8) & Chr(9) & Chr(253) & "s = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).ddd & ")"
+        Me.StrataGrid(j, 8) = System.Math.Round(ProjectState.Foundation.Safety / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 5)
+        Me.SummaryLabel.Text = HelpModule.LookupTranslation(611) & Chr(9) & "(" & Me.StrataGrid(j, 8) & Chr(9) & Chr(253) & "s = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit & ")"
         Exit Sub
 ResumeErrore:
         ' On any error Foundation.day is cut to index 0 only, so later loops from 1 to UBound do
@@ -249,7 +249,7 @@ ResumeErrore:
                 ' Only layers with cyw.cyk = 1 are offered. Each entry's text starts with its
                 ' index in brackets.
                 If ProjectState.Layers(n).Parameters.Kh = 1 Then
-                    s = "[" & n & "] " & ProjectState.Layers(n).Caption & " " & HelpModule.LookupTranslation(768) & " " & Format(ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.000") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+                    s = "[" & n & "] " & ProjectState.Layers(n).Caption & " " & HelpModule.LookupTranslation(768) & " " & Format(ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "0.000") & " " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
                     .Items.Add(s)
                 End If
             Next n
@@ -260,28 +260,28 @@ ResumeErrore:
                 If ProjectState.Foundation.Count <= 0 Or ProjectState.Foundation.Count >= Me.CombinationCombo.Items.Count Then ProjectState.Foundation.Count = 0
                 Me.CombinationCombo.SelectedIndex = ProjectState.Foundation.Count
                 n = CShort(Val(Mid(Me.CombinationCombo.Text, 2, 6)))
-                Me.PressureTextBox.Text = ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                Me.PressureTextBox.Text = ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
         End With
         Me.Text = HelpModule.LookupTranslation(639)
-        Me.HelpMenuItem.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-        Me.CopyMenuItem.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        Me.HelpMenuItem.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+        Me.CopyMenuItem.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
 
         GridHelpers.Flex_HeaderGriglia(Me.StrataGrid, C1.Win.FlexGrid.TextAlignEnum.CenterTop, 90)
         Me.StrataGrid(0, 1) = HelpModule.LookupTranslation(634)
-        Me.StrataGrid(0, 2) = HelpModule.LookupTranslation(636) & vbCrLf & "(" & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & ")"
-        Me.StrataGrid(0, 3) = HelpModule.LookupTranslation(635) & "(" & Chr(253) & Chr(116) & " = " & ProjectState.UnitConversions(ProjectState.UserUnit).dct & ")"
-        Me.StrataGrid(0, 4) = HelpModule.LookupTranslation(646) & "(" & Chr(253) & Chr(115) & " = " & ProjectState.UnitConversions(ProjectState.UserUnit).dct & ")"
+        Me.StrataGrid(0, 2) = HelpModule.LookupTranslation(636) & vbCrLf & "(" & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & ")"
+        Me.StrataGrid(0, 3) = HelpModule.LookupTranslation(635) & "(" & Chr(253) & Chr(116) & " = " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & ")"
+        Me.StrataGrid(0, 4) = HelpModule.LookupTranslation(646) & "(" & Chr(253) & Chr(115) & " = " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & ")"
         Me.StrataGrid(0, 5) = HelpModule.LookupTranslation(326) 'Materiale
-        Me.StrataGrid(0, 6) = HelpModule.LookupTranslation(644) & vbCrLf & "(" & Chr(145) & ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ddd) & ")"
-        Me.StrataGrid(0, 7) = HelpModule.LookupTranslation(645) & vbCrLf & "(" & Chr(145) & ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ddd) & ")"
-        Me.StrataGrid(0, 8) = HelpModule.LookupTranslation(611) & vbCrLf & "(" & Chr(145) & ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).ddd) & ")"
+        Me.StrataGrid(0, 6) = HelpModule.LookupTranslation(644) & vbCrLf & "(" & Chr(145) & ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit) & ")"
+        Me.StrataGrid(0, 7) = HelpModule.LookupTranslation(645) & vbCrLf & "(" & Chr(145) & ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit) & ")"
+        Me.StrataGrid(0, 8) = HelpModule.LookupTranslation(611) & vbCrLf & "(" & Chr(145) & ProjectState.Parentesi(ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit) & ")"
 
         GridHelpers.Flex_HeaderGriglia(Me.DecorsoGrid, C1.Win.FlexGrid.TextAlignEnum.CenterTop, 50)
         Me.DecorsoGrid(0, 1) = HelpModule.LookupTranslation(610)
-        Me.DecorsoGrid(0, 2) = HelpModule.LookupTranslation(611) & Chr(9) & "/S = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).ddd
-        Me.DecorsoGrid(0, 3) = HelpModule.LookupTranslation(612) & Chr(9) & "/S = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).ddd
+        Me.DecorsoGrid(0, 2) = HelpModule.LookupTranslation(611) & Chr(9) & "/S = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit
+        Me.DecorsoGrid(0, 3) = HelpModule.LookupTranslation(612) & Chr(9) & "/S = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit
         Me.DecorsoGrid(0, 4) = HelpModule.LookupTranslation(677)
         Me.DecorsoGrid(0, 5) = HelpModule.LookupTranslation(613) & Chr(9) & "(" & Chr(253) & Chr(115) & " = " & HelpModule.LookupTranslation(614) & ")"
 
@@ -291,7 +291,7 @@ ResumeErrore:
         ScPosYman = -4
         Call FoundationAnalysis.CalcStrat()
         LunUp = 0
-        LunDw = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        LunDw = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' ScQuota and ScPosYmin are the section width and height with 2 * bwn added. ScQuota is
         ' passed as ds to every calculation, so a value of zero or less stops CalcoloCedimentoXY.
         ScQuota = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
@@ -395,13 +395,13 @@ ResumeErrore:
 
         For s = 1 To UBound(ProjectState.Foundation.day)
             ProjectState.Foundation.day(s).Direction = CShort(StrataGrid(s, 1))
-            ProjectState.Foundation.day(s).Magnitude = AppUtilities.ValR((StrataGrid(s, 2))) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            ProjectState.Foundation.day(s).OffsetLoad = AppUtilities.ValR(StrataGrid(s, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-            ProjectState.Foundation.day(s).Spacing = AppUtilities.ValR(StrataGrid(s, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            ProjectState.Foundation.day(s).Magnitude = AppUtilities.ValR((StrataGrid(s, 2))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            ProjectState.Foundation.day(s).OffsetLoad = AppUtilities.ValR(StrataGrid(s, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            ProjectState.Foundation.day(s).Spacing = AppUtilities.ValR(StrataGrid(s, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             ProjectState.Foundation.day(s).Label = Trim(StrataGrid(s, 5))
-            ProjectState.Foundation.day(s).Area = AppUtilities.ValR(StrataGrid(s, 6)) * ProjectState.UnitConversions(ProjectState.UserUnit).dde
-            ProjectState.Foundation.day(s).Ordinate = AppUtilities.ValR(StrataGrid(s, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).dde
-            ProjectState.Foundation.day(s).SlopeValue = AppUtilities.ValR(StrataGrid(s, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).dde
+            ProjectState.Foundation.day(s).Area = AppUtilities.ValR(StrataGrid(s, 6)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            ProjectState.Foundation.day(s).Ordinate = AppUtilities.ValR(StrataGrid(s, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            ProjectState.Foundation.day(s).SlopeValue = AppUtilities.ValR(StrataGrid(s, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
         Next s
 
         For s = 1 To nlstratisenzamod
@@ -439,12 +439,12 @@ ResumeErrore:
                     altezza = FoundationAnalysis.Project.bxs + PileCalculator.CurrentSurvey.BaseUpper + FoundationAnalysis.Project.bxk
                 End If
                 ' For bxe = 5 the centre X is bwl(1) plus half the summed band widths in altezza.
-                .Load = (FoundationAnalysis.Profile.bwl(1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + altezza * 0.5)
+                .Load = (FoundationAnalysis.Profile.bwl(1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + altezza * 0.5)
             Else
                 ' Load and Moment are the centre of the drawn section. X is the profile start plus
-                ' half of B + 2 * bwn, and Y is half of l + 2 * bwn. With ddc = 1, bwl = 1, B + 2
+                ' half of B + 2 * bwn, and Y is half of l + 2 * bwn. With LengthFactor = 1, bwl = 1, B + 2
                 ' * bwn = 4 and l + 2 * bwn = 2, the centre is (3, 1).
-                .Load = (FoundationAnalysis.Profile.bwl(sc) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn) * 0.5)
+                .Load = (FoundationAnalysis.Profile.bwl(sc) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn) * 0.5)
             End If
             .Moment = (FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn) * 0.5
             .Shear = p1X
@@ -475,15 +475,15 @@ ResumeErrore:
         Dim tx As Double
         Dim ty As Double
 
-        Dim TextHeight As Double = ProjectState.SoilMaterials.dbx.dbp
+        Dim TextHeight As Double = ProjectState.SoilMaterials.DimensionStyle.FontHeight
 
         Call Drawer.dwCLS()
-        ' Drawing is in display units, so section sizes are divided by ddc.
-        BaseV = (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        HeightV = (FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        ' Drawing is in display units, so section sizes are divided by LengthFactor.
+        BaseV = (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        HeightV = (FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Numero = Format(BaseV, "0.00")
 
-        Dim Y2 As Single = (FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Dim Y2 As Single = (FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 
         sc = FoundationAnalysis.ProfileIndex
         sc1 = FoundationAnalysis.ProfileIndex + 1
@@ -500,7 +500,7 @@ ResumeErrore:
             Dim pt3 As Single
             Dim pt4 As Single
             Dim x1, x2, x3, x4 As Single
-            pt1 = ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            pt1 = ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             If PileCalculator.CurrentSurvey.IsFreeform Then
                 pt2 = (PileCalculator.CurrentSurvey.Vertices(2).X - PileCalculator.CurrentSurvey.Vertices(1).X) / pt1
                 pt3 = (PileCalculator.CurrentSurvey.Vertices(3).X - PileCalculator.CurrentSurvey.Vertices(2).X) / pt1
@@ -551,7 +551,7 @@ ResumeErrore:
         Drawer.DwLine(tt, (HeightV * 0.25), tt, (HeightV * 0.75), RGB(0, 0, 0)).LineType = Drawer.CurrentDocument.LineTypes.DPIDash
         Drawer.DwLine((tt - ttt * 0.25), (HeightV * 0.5), (tt + ttt * 0.25), (HeightV * 0.5), RGB(0, 0, 0)).LineType = Drawer.CurrentDocument.LineTypes.DPIDash
         If FoundationAnalysis.Project.bxe = 4 Then
-            Dim sc9 As Single = ((FoundationAnalysis.Project.B * 0.5) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+            Dim sc9 As Single = ((FoundationAnalysis.Project.B * 0.5) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
             ' A circle of radius B / 2 touching the section's left edge and base.
             Call Drawer.dwCircle(FoundationAnalysis.Profile.bwl(sc) + sc9, sc9, sc9, 0, RGB(255, 255, 0), 0)
         End If
@@ -609,25 +609,25 @@ ResumeErrore:
                     Call SettlementModule.Cedimento_Edometrico(d, ScCXm, ds, FoundationAnalysis.Project.D, Me.ScPosYmin, ScTXX2, LunUp, LunDw, XX, YY, ScTXX1)
                     With Me.StrataGrid
                         Me.StrataGrid(c1, 1) = CStr(J)
-                        Me.StrataGrid(c1, 2) = Format(ScCXm / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
-                        Me.StrataGrid(c1, 3) = Format(ScTXX1 / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.00")
-                        Me.StrataGrid(c1, 4) = Format(ScTXX2 / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, "0.00")
+                        Me.StrataGrid(c1, 2) = Format(ScCXm / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "0.00")
+                        Me.StrataGrid(c1, 3) = Format(ScTXX1 / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "0.00")
+                        Me.StrataGrid(c1, 4) = Format(ScTXX2 / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "0.00")
                         Me.StrataGrid(c1, 5) = HelpModule.LookupTranslation(675)
-                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.bwg / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
-                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
-                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
+                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.bwg / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
                     End With
                 ElseIf SoilData.Layer(J).ElasticModulus > 0 Then
                     Call FoundationAnalysis.Cedimenti_Schmertmann(d, FoundationAnalysis.Project.bxb, Me.ScPosYmin, ds, ScCXm, FoundationAnalysis.Settlement)
                     With Me.StrataGrid
                         Me.StrataGrid(c1, 1) = CStr(J)
-                        Me.StrataGrid(c1, 2) = Format(ScCXm / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, "0.00")
+                        Me.StrataGrid(c1, 2) = Format(ScCXm / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "0.00")
                         Me.StrataGrid(c1, 3) = ""
                         Me.StrataGrid(c1, 4) = ""
                         Me.StrataGrid(c1, 5) = HelpModule.LookupTranslation(1093)
-                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.SettlementElastic / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
-                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
-                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
+                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.SettlementElastic / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
                     End With
                 Else
                     ' A layer with neither method is set to zero so TotXX does not add the bwi
@@ -655,8 +655,8 @@ ResumeErrore:
             ' scan in CalcolaCaricaCedimenti relies on.
             c1 = c1 + 1
             GridHelpers.Flex_AssegnaColore(StrataGrid, c1, 1, c1, .Cols.Count - 1, System.Drawing.Color.Green, System.Drawing.Color.White)
-            Me.StrataGrid(c1, 8) = Math.Round(Me.TotXX / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 2)
-            Me.SummaryLabel.Text = HelpModule.LookupTranslation(1092) & Chr(9) & "(" & Me.StrataGrid(c1, 8) & Chr(9) & Chr(253) & "s = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).ddd & ")"
+            Me.StrataGrid(c1, 8) = Math.Round(Me.TotXX / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+            Me.SummaryLabel.Text = HelpModule.LookupTranslation(1092) & Chr(9) & "(" & Me.StrataGrid(c1, 8) & Chr(9) & Chr(253) & "s = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit & ")"
         End With
         CalcolaCedimentiCaricaGriglia = CStr(Me.TotXX)
         Exit Function
@@ -738,7 +738,7 @@ errore:
 
     Private Sub VD_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles DrawingControl.MouseDown
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Left Then
-            ProjectState.Foundation.Length = AppUtilities.ValR((Me.PressureTextBox.Text)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            ProjectState.Foundation.Length = AppUtilities.ValR((Me.PressureTextBox.Text)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
             ' No drag starts while the load is zero or less, so MouseMove never calculates.
             If ProjectState.Foundation.Length <= 0 Then Exit Sub
@@ -779,7 +779,7 @@ errore:
 
         MDIForm1.TextBox2.Text = CStr(Math.Round(FlPositX, 2)) & "" & CStr(Math.Round(FlPositY, 2))
 
-        ProjectState.Foundation.Length = AppUtilities.ValR((Me.PressureTextBox.Text)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+        ProjectState.Foundation.Length = AppUtilities.ValR((Me.PressureTextBox.Text)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
         FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
         MDIForm1.Label1.Text = "" & CStr(ProjectState.Foundation.Length) & "" & CStr(FoundationAnalysis.Project.bxb)
 
@@ -796,21 +796,21 @@ errore:
             FoundationAnalysis.ConsolidationGrade = 2
         End If
 
-        ' Cursor coordinates are in display units. Multiplying by ddc gives the units that
+        ' Cursor coordinates are in display units. Multiplying by LengthFactor gives the units that
         ' Foundation and the calculations use.
-        Dim px As Single = (FlPositX * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        Dim py As Single = (FlPositY * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        Dim px As Single = (FlPositX * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Dim py As Single = (FlPositY * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 
         ' Runs the full calculation on every move during a drag. It also sets the Load and Moment
         ' used for the line start below, so it must come first.
         Call Me.CalcolaCaricaCedimenti(ProjectState.Foundation.Length, px, py, Me.ScQuota)
 
-        cvgs_Line1.StartPoint = New gPoint(ProjectState.Foundation.Load / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, ProjectState.Foundation.Moment / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        cvgs_Line1.StartPoint = New gPoint(ProjectState.Foundation.Load / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, ProjectState.Foundation.Moment / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         cvgs_Line1.EndPoint = New gPoint(FlPositX, FlPositY)
         cvgs_Line1.Update()
-        Dim sLOC As String : sLOC = Math.Round(ProjectState.Foundation.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, 2).ToString
+        Dim sLOC As String : sLOC = Math.Round(ProjectState.Foundation.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, 2).ToString
         Dim Angolo As Short : Angolo = CShort(Math.Round(ProjectState.Foundation.Thickness))
-        Dim Testo As String = cvgs_TransAngX0 & "; d = " & sLOC & " ; a = " & Angolo & "" & Math.Round(ProjectState.Foundation.Safety / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 5) & "" & ProjectState.UnitConversions(ProjectState.UserUnit).ddd
+        Dim Testo As String = cvgs_TransAngX0 & "; d = " & sLOC & " ; a = " & Angolo & "" & Math.Round(ProjectState.Foundation.Safety / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 5) & "" & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit
         Me.DrawingControl.ActiveDocument.ToolTipText = Testo
         Me.DrawingControl.ActiveDocument.Redraw(True)
 
@@ -828,14 +828,14 @@ errore:
             ' The permanent line is drawn only when the total settlement is positive.
             If ProjectState.Foundation.Safety > 0 Then
 
-                cvgs_Line = DrawingHelpers.VDLine(Me.DrawingControl.ActiveDocument, CSng(ProjectState.Foundation.Load / ProjectState.UnitConversions(ProjectState.UserUnit).ddc), CSng(ProjectState.Foundation.Moment / ProjectState.UnitConversions(ProjectState.UserUnit).ddc), CSng(Me.cvgs_MouseX), CSng(Me.cvgs_MouseY))
+                cvgs_Line = DrawingHelpers.VDLine(Me.DrawingControl.ActiveDocument, CSng(ProjectState.Foundation.Load / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor), CSng(ProjectState.Foundation.Moment / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor), CSng(Me.cvgs_MouseX), CSng(Me.cvgs_MouseY))
 
-                Dim sLOC As String : sLOC = CStr(Math.Round(ProjectState.Foundation.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, 2)) & ""
+                Dim sLOC As String : sLOC = CStr(Math.Round(ProjectState.Foundation.Depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, 2)) & ""
                 Dim Angolo As Short : Angolo = CShort(Math.Round(ProjectState.Foundation.Thickness))
                 cvgs_Line.FadeEffect = 255
                 cvgs_Line.Label = ""
 
-                cvgs_Line.ToolTip = cvgs_TransAngX0 & "" & sLOC & "" & Angolo & "" & Math.Round(ProjectState.Foundation.Safety / ProjectState.UnitConversions(ProjectState.UserUnit).dde, 5) & "" & ProjectState.UnitConversions(ProjectState.UserUnit).ddd
+                cvgs_Line.ToolTip = cvgs_TransAngX0 & "" & sLOC & "" & Angolo & "" & Math.Round(ProjectState.Foundation.Safety / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 5) & "" & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit
                 cvgs_Line.LineWeight = VectorDraw.Professional.Constants.VdConstLineWeight.LW_120
                 cvgs_Line.Update()
             End If
@@ -860,12 +860,12 @@ errore:
     Private Sub ControlComboCombinazioni_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CombinationCombo.SelectedIndexChanged
         Dim n As Integer = CInt(Val(Mid(Me.CombinationCombo.Text, 2, 6)))
         ' The guard keeps an index read from the text within Layers.
-        If n <= UBound(ProjectState.Layers) Then Me.PressureTextBox.Text = CStr(Math.Round(ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, 3))
+        If n <= UBound(ProjectState.Layers) Then Me.PressureTextBox.Text = CStr(Math.Round(ProjectState.Layers(n).Parameters.Ratio / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, 3))
     End Sub
 
     Private Sub RicalcolaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecalculateMenuItem.Click
-        Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-        Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        Me.LuceX = AppUtilities.ValR(Me.PressureTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+        Me.LuceDist = AppUtilities.ValR(Me.DistanceTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
         ProjectState.Foundation.Shear = ProjectState.Foundation.Load + Me.LuceDist * Math.Cos(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         ProjectState.Foundation.Stress = ProjectState.Foundation.Moment + Me.LuceDist * Math.Sin(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))

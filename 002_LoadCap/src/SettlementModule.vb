@@ -81,7 +81,7 @@ Module SettlementModule
             ' A strip adds load only when both LayerThickness and Load are positive; otherwise its
             ' increment stays 0.
             If .LayerThickness > 0 And .Load > 0 Then
-                offset = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc - .Weight - .Breadth
+                offset = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor - .Weight - .Breadth
                 surchargeBreadth = .Breadth
                 surchargeHeight = .Height
                 surchargeUnit = .Unit
@@ -93,7 +93,7 @@ Module SettlementModule
         'Caustica negativa
         With FoundationAnalysis.buf(2)
             If .LayerThickness > 0 And .Load > 0 Then
-                offset = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex + 1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + .Weight
+                offset = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex + 1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + .Weight
                 surchargeBreadth = .Breadth
                 surchargeHeight = .Height
                 surchargeUnit = .Unit

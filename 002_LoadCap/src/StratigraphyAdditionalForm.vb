@@ -52,10 +52,10 @@ Partial Friend Class StratigraphyAdditionalForm
 				Exit Sub
 			End If
 
-			' Values 3 and 7 are stored multiplied by dcu and shown divided by it, so with dcu 10
+			' Values 3 and 7 are stored multiplied by PressureFactor and shown divided by it, so with PressureFactor 10
 			' a typed 2 is saved as 20 and shows as 2 again.
-			value3 = Valr(txtValue3.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-			value7 = Valr(txtValue7.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+			value3 = Valr(txtValue3.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+			value7 = Valr(txtValue7.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 			' Field order here must match the indices CaricaDati reads back: values 0 to 7, then
 			' the author index.
 			.Description = txtValue0.Text & StringTable.erp(50415) & txtValue1.Text & StringTable.erp(50415) & txtValue2.Text & StringTable.erp(50415) & value3 & StringTable.erp(50415) & txtValue4.Text & StringTable.erp(50415) & txtValue5.Text & StringTable.erp(50415) & txtValue6.Text & StringTable.erp(50415) & value7 & StringTable.erp(50415) & cmbAutore.SelectedIndex
@@ -105,8 +105,8 @@ Partial Friend Class StratigraphyAdditionalForm
 			.Items.Add(StringTable.erp(51880))
 		End With
 
-		lblUnit3.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
-		lblUnit7.Text = ProjectState.UnitConversions(ProjectState.UserUnit).dct
+		lblUnit3.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
+		lblUnit7.Text = ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
 
 		With cmbRif
 			.Items.Clear()
@@ -147,13 +147,13 @@ Partial Friend Class StratigraphyAdditionalForm
 				txtValue0.Text = parts(0)
 				txtValue1.Text = parts(1)
 				txtValue2.Text = parts(2)
-				txtValue3.Text = Valr(parts(3)) / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+				txtValue3.Text = Valr(parts(3)) / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 				txtValue4.Text = parts(4)
 				txtValue5.Text = parts(5)
 				' A zero or missing value 6 falls back to the layer's dlc.
 				parts(6) = IIf(Valr(parts(6)) = 0, SoilData.Stratigraphies(profileIndex).Layers(layerIndex).SptBlows, parts(6))
 				txtValue6.Text = parts(6)
-				txtValue7.Text = Valr(parts(7)) / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+				txtValue7.Text = Valr(parts(7)) / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 				cmbAutore.SelectedIndex = Val(parts(8))
 			End If
 

@@ -44,9 +44,9 @@ Partial Friend Class StratigraphyForm
 
         LoadGrid_FG3(aa)
 
-        UnitLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        SourceLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
-        SampleLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).ddb
+        UnitLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        SourceLabel2.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
+        SampleLabel.Text = ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
         Dim myCap() As XmlConfigReader.Stratum = Nothing
 
@@ -111,17 +111,17 @@ Partial Friend Class StratigraphyForm
                 ' Grid values are in the user's units, and the factor converts them for storage.
                 ' For example, 2 entered with a factor of 1000 is stored as 2000. Friction angle
                 ' is stored unconverted.
-                .Layers(j).Thickness = AppUtilities.ValR(Grid2(j, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                .Layers(j).Thickness = AppUtilities.ValR(Grid2(j, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                 ' A blank, zero or negative thickness is stored as 3.
                 If .Layers(j).Thickness <= 0 Then .Layers(j).Thickness = 3
 
-                .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
-                .Layers(j).SaturatedUnitWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
+                .Layers(j).SaturatedUnitWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
                 .Layers(j).FrictionAngle = AppUtilities.ValR(Grid2(j, 6))
-                .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .Layers(j).UndrainedCohesion = AppUtilities.ValR(Grid2(j, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .Layers(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .Layers(j).UndrainedCohesion = AppUtilities.ValR(Grid2(j, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .Layers(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 ' The grid description is used only when the layer has none, so an existing
                 ' description is never overwritten.
                 If .Layers(j).Description Is Nothing Then .Layers(j).Description = CStr(Grid2(j, 11))
@@ -152,10 +152,10 @@ Partial Friend Class StratigraphyForm
                         Grid2(j, 4) = 2000
                         Grid2(j, 5) = 2150
                     End If
-                    .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
-                    .Layers(j).SaturatedUnitWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                    .Layers(j).UnitWeight = AppUtilities.ValR(Grid2(j, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
+                    .Layers(j).SaturatedUnitWeight = AppUtilities.ValR(Grid2(j, 5)) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
                     Grid2(j, 7) = 0
-                    .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                    .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                     SoilData.Layer(j).FrictionAngle = 32
                     If ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits Then
                         Grid2(j, 9) = 25000
@@ -164,8 +164,8 @@ Partial Friend Class StratigraphyForm
                         Grid2(j, 9) = 400
                         Grid2(j, 10) = 400
                     End If
-                    SoilData.Layer(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
-                    .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                    SoilData.Layer(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                    .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 Next
             End If
 

@@ -288,14 +288,14 @@ Partial Friend Class StratigraphyForm
 
             Grid2.Item(0, 2) = StringTable.GetString(49345)
 
-            Grid2.Item(0, 3) = HelpModule.LookupTranslation(490, StringTable.GetString(51405)) & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & StringTable.GetString(51436)
-            Grid2.Item(0, 4) = StringTable.GetString(62333) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.GetString(51436)
-            Grid2.Item(0, 5) = StringTable.GetString(62378) & HelpModule.LookupTranslation(586, "") & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.GetString(51436)
+            Grid2.Item(0, 3) = HelpModule.LookupTranslation(490, StringTable.GetString(51405)) & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & StringTable.GetString(51436)
+            Grid2.Item(0, 4) = StringTable.GetString(62333) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & StringTable.GetString(51436)
+            Grid2.Item(0, 5) = StringTable.GetString(62378) & HelpModule.LookupTranslation(586, "") & StringTable.GetString(51426) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & StringTable.GetString(51436)
             Grid2.Item(0, 6) = StringTable.GetString(61523)
-            Grid2.Item(0, 7) = StringTable.GetString(64520) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
-            Grid2.Item(0, 8) = StringTable.GetString(63798) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
-            Grid2.Item(0, 9) = StringTable.GetString(63954) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
-            Grid2.Item(0, 10) = StringTable.GetString(63967) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
+            Grid2.Item(0, 7) = StringTable.GetString(64520) & ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit & StringTable.GetString(51436)
+            Grid2.Item(0, 8) = StringTable.GetString(63798) & ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit & StringTable.GetString(51436)
+            Grid2.Item(0, 9) = StringTable.GetString(63954) & ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit & StringTable.GetString(51436)
+            Grid2.Item(0, 10) = StringTable.GetString(63967) & ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit & StringTable.GetString(51436)
             Grid2.Item(0, 11) = HelpModule.LookupTranslation(504, StringTable.GetString(63940))
             Grid2.Item(0, 12) = HelpModule.LookupTranslation(680, StringTable.GetString(63992))
             Grid2.Item(0, 13) = HelpModule.LookupTranslation(1146, StringTable.GetString(63978))
@@ -346,10 +346,10 @@ Partial Friend Class StratigraphyForm
 
         End With
 
-        NoteLabel.Text = NoteLabel.Text & StringTable.GetString(58887) & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & StringTable.GetString(51436)
+        NoteLabel.Text = NoteLabel.Text & StringTable.GetString(58887) & ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit & StringTable.GetString(51436)
 
         ' Values are stored in base units and divided by the unit factor only for display.
-        ValueTextBox.Text = FoundationAnalysis.State.bvo / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+        ValueTextBox.Text = FoundationAnalysis.State.bvo / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
 
         DescriptionTextBox.Text = FoundationAnalysis.State.bvp
 
@@ -384,9 +384,9 @@ Partial Friend Class StratigraphyForm
             FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 4
         End If
 
-        CodeBox.Text = FoundationAnalysis.SlopeGeometry.SlopeLengthRight / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        DescriptionBox.Text = FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        NameBox.Text = SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        CodeBox.Text = FoundationAnalysis.SlopeGeometry.SlopeLengthRight / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        DescriptionBox.Text = FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        NameBox.Text = SoilData.FoundationLayer.WaterDepth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
     End Sub
 

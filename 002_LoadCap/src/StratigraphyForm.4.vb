@@ -446,21 +446,21 @@ Partial Friend Class StratigraphyForm
                         Case 3
                             ' Stored values are divided by the current unit's factors, so the grid
                             ' shows values in user units.
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(59572))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(59572))
                         Case 4
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor, StringTable.erp(59660))
                         Case 5
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor, StringTable.erp(59660))
                         Case 6
                             Grid2.Item(irow, icol) = .Layers(irow).FrictionAngle
                         Case 7
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(59660))
                         Case 8
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).UndrainedCohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).UndrainedCohesion / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(59660))
                         Case 9
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(59660))
                         Case 10
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).dko / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).dko / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(59660))
                         Case 11
                             Grid2.Item(irow, icol) = .Layers(irow).Description
                         Case 12

@@ -86,7 +86,7 @@ Partial Friend Class StratigraphyForm
         SoilData.dke.dkl = AppUtilities.ValR(NotesBox.Text)
         ' A zero, negative or unreadable factor falls back to 1.
         If SoilData.dke.dkl <= 0 Then SoilData.dke.dkl = 1
-        FoundationAnalysis.State.bvo = AppUtilities.ValR(ValueTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        FoundationAnalysis.State.bvo = AppUtilities.ValR(ValueTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         FoundationAnalysis.State.bvp = AppUtilities.ValR(DescriptionTextBox.Text)
         FoundationAnalysis.State.bvq = AppUtilities.ValR(NameTextBox.Text)
         Dim iPeriodoselezionato As Short
@@ -98,14 +98,14 @@ Partial Friend Class StratigraphyForm
         ReDim SoilData.Layer(SoilData.Stratigraphies(iPeriodoselezionato).Layers.GetUpperBound(0))
         Array.Copy(SoilData.Stratigraphies(iPeriodoselezionato).Layers, SoilData.Layer, SoilData.Layer.Length)
 
-        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(CodeBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(DescriptionBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(CodeBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(DescriptionBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 
         ' The 4 by 4 default applies only when both dimensions are zero or less; if one is
         ' positive, the other is kept as entered.
         If FoundationAnalysis.SlopeGeometry.SlopeLengthLeft <= 0 And FoundationAnalysis.SlopeGeometry.SlopeLengthRight <= 0 Then FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 4 : FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = 4
 
-        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(NameBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+        SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(NameBox.Text * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Me.Close()
     End Sub
 
@@ -268,8 +268,8 @@ Partial Friend Class StratigraphyForm
 
             ' The modulus headers are rebuilt after every edit so that they always show the
             ' current unit.
-            Grid2(0, 9) = StringTable.erp(73371) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.erp(73349)
-            Grid2(0, 10) = StringTable.erp(73395) & ProjectState.UnitConversions(ProjectState.UserUnit).dct & StringTable.erp(73349)
+            Grid2(0, 9) = StringTable.erp(73371) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & StringTable.erp(73349)
+            Grid2(0, 10) = StringTable.erp(73395) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & StringTable.erp(73349)
         Catch ex As Exception
             ' Errors are shown on the main form's status label and not raised again.
             My.Forms.MDIForm1.TextBox3.Text = ex.Message

@@ -84,12 +84,12 @@ Inherits System.Windows.Forms.Form
 
             .Item(0, 1) = "N" & ChrW(176)
             .Item(0, 2) = "Type"
-            .Item(0, 3) = "Thk" & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & "]"
-            .Item(0, 4) = "Gam" & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & "]"
-            .Item(0, 5) = "Fi " & vbCrLf & LookupTranslation(586) & vbCrLf & " [" & ProjectState.UnitConversions(ProjectState.UserUnit).dcr & "]"
+            .Item(0, 3) = "Thk" & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & "]"
+            .Item(0, 4) = "Gam" & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit & "]"
+            .Item(0, 5) = "Fi " & vbCrLf & LookupTranslation(586) & vbCrLf & " [" & ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightUnit & "]"
             .Item(0, 6) = "cu "
-            .Item(0, 7) = "Cu " & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).dct & "]"
-            .Item(0, 8) = "Su" & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).dct & "]"
+            .Item(0, 7) = "Cu " & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & "]"
+            .Item(0, 8) = "Su" & vbCrLf & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & "]"
             .Item(0, 9) = "Dr"
             .Item(0, 10) = "E " & vbCrLf & " [MPa]"
             .Item(0, 11) = "Gw " & vbCrLf & " [MN/m3]"
@@ -105,10 +105,10 @@ Inherits System.Windows.Forms.Form
             .Cols(2).ComboList = ComboListRetini
         End With
 
-        Me.ThicknessLabel.Text = Me.ThicknessLabel.Text & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct & "):"
-        ' The value is divided by dcu here and multiplied by dcu on OK, so it round-trips
+        Me.ThicknessLabel.Text = Me.ThicknessLabel.Text & " " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & "):"
+        ' The value is divided by PressureFactor here and multiplied by PressureFactor on OK, so it round-trips
         ' unchanged.
-        Me.DensityTextBox.Text = FoundationAnalysis.State.bvo / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+        Me.DensityTextBox.Text = FoundationAnalysis.State.bvo / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
         Me.WeightTextBox.Text = FoundationAnalysis.State.bvp
         Me.DepthTextBox.Text = FoundationAnalysis.State.bvq
 
@@ -411,14 +411,14 @@ Inherits System.Windows.Forms.Form
                     Select Case riga
                         Case 1 : Grid.Item(Rig, riga) = Rig
                         ' Values are stored in base units and divided by the UnitConversions
-                        ' factors for display. CmdOk_Click multiplies by the same factors (ddc,
-                        ' dcs, dcu), so each pair must stay inverse.
-                        Case 3 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).ddc, StringTable.erp(47911))
-                        Case 4 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(47911))
-                        Case 5 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).dcs, StringTable.erp(47911))
+                        ' factors for display. CmdOk_Click multiplies by the same factors (LengthFactor,
+                        ' UnitWeightFactor, PressureFactor), so each pair must stay inverse.
+                        Case 3 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(47911))
+                        Case 4 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).UnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor, StringTable.erp(47911))
+                        Case 5 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).SaturatedUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor, StringTable.erp(47911))
                         Case 6 : .Item(Rig, riga) = SoilData.Layer(Rig).FrictionAngle
-                        Case 7 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(47911))
-                        Case 8 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).dcu, StringTable.erp(47911))
+                        Case 7 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).Cohesion / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(47911))
+                        Case 8 : .Item(Rig, riga) = Format(SoilData.Layer(Rig).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(47911))
                         Case 9 : .Item(Rig, riga) = SoilData.Layer(Rig).AdhesionFactor
                         Case 10 : .Item(Rig, riga) = SoilData.Layer(Rig).PoissonRatio
                         Case 11 : Grid.Col = riga : Grid.Row = Rig
@@ -502,17 +502,17 @@ Inherits System.Windows.Forms.Form
 
                     Select Case Colonna
                         Case 3
-                            SoilData.Layer(Rig).Thickness = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+                            SoilData.Layer(Rig).Thickness = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
                         Case 4
-                            SoilData.Layer(Rig).UnitWeight = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                            SoilData.Layer(Rig).UnitWeight = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
                         Case 5
-                            SoilData.Layer(Rig).SaturatedUnitWeight = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcs
+                            SoilData.Layer(Rig).SaturatedUnitWeight = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
                         Case 6
                             SoilData.Layer(Rig).FrictionAngle = ValR(Grid.Item(Rig, Colonna))
                         Case 7
-                            SoilData.Layer(Rig).Cohesion = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                            SoilData.Layer(Rig).Cohesion = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                         Case 8
-                            SoilData.Layer(Rig).ElasticModulus = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+                            SoilData.Layer(Rig).ElasticModulus = ValR(Grid.Item(Rig, Colonna)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                         Case 9
                             SoilData.Layer(Rig).AdhesionFactor = ValR(Grid.Item(Rig, Colonna))
                         Case 10
@@ -558,7 +558,7 @@ Inherits System.Windows.Forms.Form
 
         Call My.Forms.DrawingForm.Canvas_Paint_Refresh()
 
-        FoundationAnalysis.State.bvo = ValR(DensityTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+        FoundationAnalysis.State.bvo = ValR(DensityTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
         FoundationAnalysis.State.bvp = ValR(WeightTextBox.Text)
         FoundationAnalysis.State.bvq = ValR(DepthTextBox.Text)
 

@@ -40,8 +40,8 @@ Module StressCalculator
         Dim CF() As CoordXYZ
 
         ' Unset margins are defaulted and written back for later calls. For example, B = 2 gives
-        ' ddp = 2 and ddq = 10.
-        If (ProjectState.GeneralParams.ddp <= 0) Then ProjectState.GeneralParams.ddp = FoundationAnalysis.Project.B
+        ' LateralMargin = 2 and ddq = 10.
+        If (ProjectState.GeneralParams.LateralMargin <= 0) Then ProjectState.GeneralParams.LateralMargin = FoundationAnalysis.Project.B
         If (ProjectState.GeneralParams.Steps <= 0) Then ProjectState.GeneralParams.Steps = 5 * FoundationAnalysis.Project.B
 
         ' Steps are held at 0.1 or more to bound the point count. With ddq = 10 and dds = 0.1
@@ -54,13 +54,13 @@ Module StressCalculator
         ' Depth starts at 0.05, so no grid row lies on the loaded surface.
         Zmin = 0.05F
         Zmax = ProjectState.GeneralParams.Steps 'zmax
-        ' For example, with xPuntoCarico = 0, ddp = 2, B = 2 and bwn = 0 the range is -2 to 4.
+        ' For example, with xPuntoCarico = 0, LateralMargin = 2, B = 2 and bwn = 0 the range is -2 to 4.
         ' With bwn = 0.5 it is -2.5 to 5.
-        PuntoDistanzaMin = xPuntoCarico - ProjectState.GeneralParams.ddp - FoundationAnalysis.Parameters.bwn
+        PuntoDistanzaMin = xPuntoCarico - ProjectState.GeneralParams.LateralMargin - FoundationAnalysis.Parameters.bwn
         If FoundationAnalysis.Parameters.bwn = 0 Then
-            PuntoDistanzaMax = xPuntoCarico + ProjectState.GeneralParams.ddp + FoundationAnalysis.Project.B
+            PuntoDistanzaMax = xPuntoCarico + ProjectState.GeneralParams.LateralMargin + FoundationAnalysis.Project.B
         Else
-            PuntoDistanzaMax = xPuntoCarico + FoundationAnalysis.Project.B + FoundationAnalysis.Parameters.bwn * 2 + ProjectState.GeneralParams.ddp
+            PuntoDistanzaMax = xPuntoCarico + FoundationAnalysis.Project.B + FoundationAnalysis.Parameters.bwn * 2 + ProjectState.GeneralParams.LateralMargin
         End If
 
         ' Element 0 stays at its default value. Every loop below starts at 1.
@@ -86,7 +86,7 @@ Module StressCalculator
 
         With FoundationAnalysis.buf(1)
             If .LayerThickness > 0 And .Load > 0 Then
-                xPuntoCarico = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc - .Weight - .Breadth
+                xPuntoCarico = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor - .Weight - .Breadth
                 pLoad = .Breadth
                 bLoad = .Height
                 aLoad = .Unit
@@ -111,7 +111,7 @@ Module StressCalculator
 
         With FoundationAnalysis.buf(2)
             If .LayerThickness > 0 And .Load > 0 Then
-                xPuntoCarico = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex + 1) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc + .Weight
+                xPuntoCarico = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex + 1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + .Weight
                 pLoad = .Breadth
                 bLoad = .Height
                 aLoad = .Unit
@@ -170,7 +170,7 @@ Tensioni_B_err:
 #Disable Warning IDE1006 ' Stili di denominazione
     ''' <summary>
     ''' Builds the stress grid and triangulates it into contour curves. It then divides triangle and
-    ''' curve x/y by ddc, undoing the ddc scaling applied to K0 and K1.
+    ''' curve x/y by LengthFactor, undoing the LengthFactor scaling applied to K0 and K1.
     ''' </summary>
     Public Sub Genera_bulbi(p As Single,
                             ByRef Z0 As Single, ByRef At As Single, ByRef div As Single)
@@ -187,8 +187,8 @@ Tensioni_B_err:
         VisualBx = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
         VisualLx = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
 
-        K0 = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-        K1 = FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+        K0 = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        K1 = FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' Both branches narrow the width by 2|Z0|. With VisualBx = 3 and Z0 = -0.5, the width is 2
         ' at K0 + 1. At goes in as ni and p as alfa.
         If (Z0 < 0) Then
@@ -220,21 +220,21 @@ Tensioni_B_err:
 
         ' Triangles start at 1, curves at 0 and curve points at 1. Only x and y are rescaled.
         For v = 1 To UBound(ProjectState.Triangles)
-            ProjectState.Triangles(v).a.x = (ProjectState.Triangles(v).a.x) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            ProjectState.Triangles(v).a.y = (ProjectState.Triangles(v).a.y) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            ProjectState.Triangles(v).a.x = (ProjectState.Triangles(v).a.x) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            ProjectState.Triangles(v).a.y = (ProjectState.Triangles(v).a.y) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            ProjectState.Triangles(v).b.x = (ProjectState.Triangles(v).b.x) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            ProjectState.Triangles(v).b.y = (ProjectState.Triangles(v).b.y) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            ProjectState.Triangles(v).b.x = (ProjectState.Triangles(v).b.x) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            ProjectState.Triangles(v).b.y = (ProjectState.Triangles(v).b.y) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            ProjectState.Triangles(v).c.x = (ProjectState.Triangles(v).c.x) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
-            ProjectState.Triangles(v).c.y = (ProjectState.Triangles(v).c.y) / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            ProjectState.Triangles(v).c.x = (ProjectState.Triangles(v).c.x) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            ProjectState.Triangles(v).c.y = (ProjectState.Triangles(v).c.y) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Next
 
         For v = 0 To UBound(ProjectState.Curves)
             NC = UBound(ProjectState.Curves(v).p)
             For i = 1 To NC
-                ProjectState.Curves(v).p(i).x = (ProjectState.Curves(v).p(i).x / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
-                ProjectState.Curves(v).p(i).y = (ProjectState.Curves(v).p(i).y / ProjectState.UnitConversions(ProjectState.UserUnit).ddc)
+                ProjectState.Curves(v).p(i).x = (ProjectState.Curves(v).p(i).x / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+                ProjectState.Curves(v).p(i).y = (ProjectState.Curves(v).p(i).y / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
             Next
         Next
 

@@ -200,10 +200,10 @@ Partial Class TensionForm
         End If
 
         For Ip = 1 To k
-            pntBack(Ip, 1) = mTensione(Ip).Tension / ProjectState.UnitConversions(ProjectState.UserUnit).dcu
+            pntBack(Ip, 1) = mTensione(Ip).Tension / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             ' Depth is negated so the chart draws it downward, then converted to the user's length
             ' unit.
-            pntBack(Ip, 2) = -mTensione(Ip).Position * Iq / ProjectState.UnitConversions(ProjectState.UserUnit).ddc
+            pntBack(Ip, 2) = -mTensione(Ip).Position * Iq / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Next Ip
         ' GraphTension fills from index 1 and leaves row 0 at zero, so row 0 copies row 1;
         ' otherwise the plotted area would start at the origin, as AddSeries reads every row from
@@ -211,7 +211,7 @@ Partial Class TensionForm
         pntBack(0, 1) = pntBack(1, 1)
         pntBack(0, 2) = pntBack(1, 2)
 
-        TitoloGlobale = Space(6) & HelpModule.LookupTranslation(616, "") & " " & labelx & " " & HelpModule.LookupTranslation(762, "su") & " " & ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).dcu & " " & ProjectState.UnitConversions(ProjectState.UserUnit).dct
+        TitoloGlobale = Space(6) & HelpModule.LookupTranslation(616, "") & " " & labelx & " " & HelpModule.LookupTranslation(762, "su") & " " & ProjectState.GeneralParams.TotalLoad / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor & " " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
 
         FlexChart.Series.Clear()
         FlexChart.ChartType = C1.Chart.ChartType.Area
@@ -222,8 +222,8 @@ Partial Class TensionForm
         'Configure axis X
         FlexChart.AxisX.Min = 0.01
         FlexChart.Header.Content = TitoloGlobale
-        FlexChart.AxisX.Title = "Pressione " & ProjectState.UnitConversions(ProjectState.UserUnit).dct & "760_2"
-        FlexChart.AxisY.Title = "Profondità " & ProjectState.UnitConversions(ProjectState.UserUnit).ddb & "760_2"
+        FlexChart.AxisX.Title = "Pressione " & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit & "760_2"
+        FlexChart.AxisY.Title = "Profondità " & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit & "760_2"
         FlexChart.ToolTip.Content = "823"
 
         Call ChartHelpers.CorreggiDesign(FlexChart)
