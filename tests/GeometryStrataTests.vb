@@ -138,12 +138,12 @@ Public Class GeometryStrataTests
         Dim main As MDIForm1 = TwoLayers().MdiParent
         ' The program's own database path (built from hidden strings at start); two soils in it.
         Dim path As String = ItemStore.DatabasePath
-        ReDim ItemStore.tu(2)
+        ReDim ItemStore.Soils(2)
         FoundationAnalysis.LayerCount = 1
         ReDim SoilData.Layer(1)
         SoilData.Layer(1).dkq = 2
-        ItemStore.tu(1).ua = "Sand" : ItemStore.tu(1).tw = 1 : ItemStore.tu(1).ud = 33
-        ItemStore.tu(2).ua = "Clay" : ItemStore.tu(2).tw = 2 : ItemStore.tu(2).ud = 22
+        ItemStore.Soils(1).SoilDescription = "Sand" : ItemStore.Soils(1).SoilId = 1 : ItemStore.Soils(1).InternalFrictionAngle = 33
+        ItemStore.Soils(2).SoilDescription = "Clay" : ItemStore.Soils(2).SoilId = 2 : ItemStore.Soils(2).InternalFrictionAngle = 22
         Try
             BoxCloser.Start()
             Dim form As ImageDropForm = LoadCap.My.MyProject.Forms.ImageDropForm
@@ -154,11 +154,11 @@ Public Class GeometryStrataTests
             ' OK also hands the soil linked to a layer (dkq = tw) to that layer.
             Assert.Equal("Clay", SoilData.Layer(1).dlb)
             Assert.Equal(22.0F, SoilData.Layer(1).FrictionAngle)
-            ReDim ItemStore.tu(0)
+            ReDim ItemStore.Soils(0)
             main.LoadDataBaseMateriali()
-            Assert.Equal(2, UBound(ItemStore.tu))
-            Assert.Equal({"Sand", "Clay"}, {ItemStore.tu(1).ua, ItemStore.tu(2).ua})
-            Assert.Equal({33.0F, 22.0F}, {ItemStore.tu(1).ud, ItemStore.tu(2).ud})
+            Assert.Equal(2, UBound(ItemStore.Soils))
+            Assert.Equal({"Sand", "Clay"}, {ItemStore.Soils(1).SoilDescription, ItemStore.Soils(2).SoilDescription})
+            Assert.Equal({33.0F, 22.0F}, {ItemStore.Soils(1).InternalFrictionAngle, ItemStore.Soils(2).InternalFrictionAngle})
         Finally
             File.Delete(path)
         End Try

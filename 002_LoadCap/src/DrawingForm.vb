@@ -1023,7 +1023,7 @@ err_Open_Prova_Penetrometrica:
     End Sub
 
     Public Sub databaseterreni()
-        If UBound(ItemStore.tu) > 0 Then
+        If UBound(ItemStore.Soils) > 0 Then
             My.Forms.ImageDropForm.ShowDialog()
             Mostra_Pane(588)
         Else

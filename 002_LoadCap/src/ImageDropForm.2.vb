@@ -13,11 +13,11 @@ Partial Friend Class ImageDropForm
             LandTree.Nodes.Clear()
             .Nodes.Add(StringTable.erp(48744), HelpModule.LookupTranslation(596, StringTable.erp(48656))).NodeFont = New System.Drawing.Font(LandTree.Font, System.Drawing.FontStyle.Bold)
             .Nodes(StringTable.erp(48744)).Nodes.Add(StringTable.erp(48670), HelpModule.LookupTranslation(553, ""))
-            ' Soils start at index 1, so entry 0 of ItemStore.tu never appears in the tree. Each
+            ' Soils start at index 1, so entry 0 of ItemStore.Soils never appears in the tree. Each
             ' child key is the prefix plus j, which ties the node to its array index.
-            For j = 1 To UBound(ItemStore.tu)
+            For j = 1 To UBound(ItemStore.Soils)
                 chiave = StringTable.erp(48646) & CStr(j)
-                .Nodes(StringTable.erp(48744)).Nodes(StringTable.erp(48670)).Nodes.Add(chiave, ItemStore.tu(j).ty)
+                .Nodes(StringTable.erp(48744)).Nodes(StringTable.erp(48670)).Nodes.Add(chiave, ItemStore.Soils(j).SoilCode)
             Next j
             .Nodes(StringTable.erp(48744)).Expand()
             .Nodes(StringTable.erp(48744)).Nodes(StringTable.erp(48670)).Expand()
@@ -32,38 +32,38 @@ Partial Friend Class ImageDropForm
     Private Sub VisualizzaDatiNodo(ByVal nodo As TreeNode)
         Dim v As Integer, t As String
         t = Strings.Left(nodo.Name, 2)
-        ' The node name is a two-character prefix followed by the soil's index in ItemStore.tu.
+        ' The node name is a two-character prefix followed by the soil's index in ItemStore.Soils.
         ' For a name of two prefix characters plus "12", Val reads 12. Every handler below relies
         ' on this, so keys must keep a prefix of exactly two characters.
         v = Val((Strings.Right(nodo.Name, Len(nodo.Name) - 2)))
-        With ItemStore.tu(v)
+        With ItemStore.Soils(v)
             ' Only soil nodes, identified by their prefix, fill the fields. The root and group
             ' nodes fall through and leave the fields as they were.
             If t = StringTable.erp(48651) Then      'nodo terreno
-                CodeTextBox.Text = .ty                      'codice titolo
-                RqdTextBox.Text = .um                      'rqd
-                CrTextBox.Text = .uj      'coesione efficace con micropali
-                RrTextBox.Text = .ui     'rapporto di aderienza
-                CvTextBox.Text = .uo      'modulo
-                CsTextBox.Text = .un      'coesione efficace
-                EdTextBox.Text = .uh       'Costante dielettrica
-                DescriptionTextBox.Text = .ua                        'Descrizione
-                GammaTextBox.Text = Format(.ub, StringTable.erp(48652))  'Peso Specifico
-                GammaSatTextBox.Text = Format(.uc, StringTable.erp(48652))      'Peso in immersione
-                FiTextBox.Text = CStr(.ud)         'Angolo di attrito
-                CTextBox.Text = Format(.ue, StringTable.erp(48652))    'Coesione drenata
-                CuTextBox.Text = Format(.uf, StringTable.erp(48652))    'Coesione non drenata
-                EyTextBox.Text = Format(.ug, StringTable.erp(48652))         'Ey
-                PoissonTextBox.Text = CStr(.ul)          'poisson
-                E0TextBox.Text = CStr(.us)          'Mohr
+                CodeTextBox.Text = .SoilCode                      'codice titolo
+                RqdTextBox.Text = .Rqd                      'rqd
+                CrTextBox.Text = .CompressionRatio      'coesione efficace con micropali
+                RrTextBox.Text = .RecompressionRatio     'rapporto di aderienza
+                CvTextBox.Text = .ConsolidationCoefficient      'modulo
+                CsTextBox.Text = .CreepCoefficient      'coesione efficace
+                EdTextBox.Text = .OedometricModulus       'Costante dielettrica
+                DescriptionTextBox.Text = .SoilDescription                        'Descrizione
+                GammaTextBox.Text = Format(.NaturalUnitWeight, StringTable.erp(48652))  'Peso Specifico
+                GammaSatTextBox.Text = Format(.SatUnitWeight, StringTable.erp(48652))      'Peso in immersione
+                FiTextBox.Text = CStr(.InternalFrictionAngle)         'Angolo di attrito
+                CTextBox.Text = Format(.DrainedCohesion, StringTable.erp(48652))    'Coesione drenata
+                CuTextBox.Text = Format(.UndrainedStrength, StringTable.erp(48652))    'Coesione non drenata
+                EyTextBox.Text = Format(.YoungModulus, StringTable.erp(48652))         'Ey
+                PoissonTextBox.Text = CStr(.Poisson)          'poisson
+                E0TextBox.Text = CStr(.InitialVoidRatio)          'Mohr
                 IplTextBox.Text = CStr(.Ipl)          'Rigidita  
-                GTextBox.Text = Format(.uu, StringTable.erp(48652))          'Dr
+                GTextBox.Text = Format(.ShearModulus, StringTable.erp(48652))          'Dr
                 CcTextBox.Text = .Cc         'bib1
-                AlfaTextBox.Text = .vb            'bib2
+                AlfaTextBox.Text = .AlphaFactor            'bib2
                 OcrTextBox.Text = .Ocr           'google
                 ' Only the values 1 and 2 are mapped. Any other value leaves the combo's previous
                 ' selection in place.
-                Select Case .up                      'tessitura
+                Select Case .CompressibilityMode                      'tessitura
                     Case 1
                         RifCombo.SelectedIndex = 0
                     Case 2
@@ -73,7 +73,7 @@ Partial Friend Class ImageDropForm
 
                 ' Only soil types 1 to 3 are mapped. Any other value leaves the previous selection
                 ' showing.
-                Select Case .tz
+                Select Case .SoilType
                     Case 1
                         SoilTypeComboBox.SelectedIndex = 0
                     Case 2
@@ -84,13 +84,13 @@ Partial Friend Class ImageDropForm
 
                 End Select
 
-                ' A texture file takes precedence over the colour. The colour in ur is shown only
-                ' when the path in uq does not exist.
-                If System.IO.File.Exists(.uq) Then
-                    CaricaImmagine(.uq)
+                ' A texture file takes precedence over the colour. The colour in SoilColor is shown only
+                ' when the path in TexturePath does not exist.
+                If System.IO.File.Exists(.TexturePath) Then
+                    CaricaImmagine(.TexturePath)
                 Else
                     DropPicture.Image = Nothing
-                    DropPicture.BackColor = ColorTranslator.FromOle(.ur)
+                    DropPicture.BackColor = ColorTranslator.FromOle(.SoilColor)
                 End If
             End If
         End With
@@ -106,21 +106,21 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub Picture1_LostFocus()
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        ItemStore.tu(_currentIndex).uq = ""
+        ItemStore.Soils(_currentIndex).TexturePath = ""
     End Sub
     '-----------------------------------------------------------
     Private Sub Pic_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DropPicture.Click
 
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
         Dim cldg As Windows.Forms.ColorDialog = New ColorDialog
-        cldg.Color = ColorTranslator.FromOle(ItemStore.tu(_currentIndex).ur)
+        cldg.Color = ColorTranslator.FromOle(ItemStore.Soils(_currentIndex).SoilColor)
         If cldg.ShowDialog() <> DialogResult.OK Then Exit Sub
         DropPicture.Image = Nothing
-        ' uq is cleared so the chosen colour is shown from now on. Otherwise an existing texture
+        ' TexturePath is cleared so the chosen colour is shown from now on. Otherwise an existing texture
         ' file would still win when the data is displayed.
-        ItemStore.tu(_currentIndex).uq = ""
-        With ItemStore.tu(_currentIndex)
-            .ur = ColorTranslator.ToOle(cldg.Color)
+        ItemStore.Soils(_currentIndex).TexturePath = ""
+        With ItemStore.Soils(_currentIndex)
+            .SoilColor = ColorTranslator.ToOle(cldg.Color)
         End With
         DropPicture.BackColor = cldg.Color
 
@@ -158,8 +158,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtc_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .ue = ParseNumber(CTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .DrainedCohesion = ParseNumber(CTextBox.Text)
         End With
     End Sub
     Private Sub Txtcodice_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CodeTextBox.TextChanged
@@ -178,7 +178,7 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub Txtcodice_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CodeTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        ItemStore.tu(_currentIndex).ty = CodeTextBox.Text
+        ItemStore.Soils(_currentIndex).SoilCode = CodeTextBox.Text
     End Sub
     Private Sub txtcr_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CrTextBox.Enter
 
@@ -188,8 +188,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtcr_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CrTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .uj = ParseNumber(CrTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .CompressionRatio = ParseNumber(CrTextBox.Text)
         End With
     End Sub
     Private Sub txtcs_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CsTextBox.Enter
@@ -200,8 +200,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtcs_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CsTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .un = ParseNumber(CsTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .CreepCoefficient = ParseNumber(CsTextBox.Text)
         End With
     End Sub
     Private Sub txtcu_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CuTextBox.Enter
@@ -212,8 +212,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtcu_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CuTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .uf = ParseNumber(CuTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .UndrainedStrength = ParseNumber(CuTextBox.Text)
         End With
     End Sub
     Private Sub txtcv_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CvTextBox.Enter
@@ -224,8 +224,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtcv_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CvTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .uo = ParseNumber(CvTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .ConsolidationCoefficient = ParseNumber(CvTextBox.Text)
         End With
     End Sub
     Private Sub Txtdescrizione_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DescriptionTextBox.TextChanged
@@ -246,7 +246,7 @@ Partial Friend Class ImageDropForm
     Private Sub Txtdescrizione_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DescriptionTextBox.Leave
         Dim indice As Int16
         indice = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        ItemStore.tu(indice).ua = DescriptionTextBox.Text
+        ItemStore.Soils(indice).SoilDescription = DescriptionTextBox.Text
 
     End Sub
     Private Sub txted_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EdTextBox.Enter
@@ -257,8 +257,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txted_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EdTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .uh = ParseNumber(EdTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .OedometricModulus = ParseNumber(EdTextBox.Text)
         End With
     End Sub
     Private Sub txtey_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EyTextBox.Enter
@@ -269,8 +269,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtey_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles EyTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .ug = ParseNumber(EyTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .YoungModulus = ParseNumber(EyTextBox.Text)
         End With
     End Sub
     Private Sub txtfi_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FiTextBox.Enter
@@ -281,8 +281,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtfi_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FiTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .ud = ParseNumber(FiTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .InternalFrictionAngle = ParseNumber(FiTextBox.Text)
         End With
     End Sub
     Private Sub txtgamma_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GammaTextBox.Enter
@@ -297,8 +297,8 @@ Partial Friend Class ImageDropForm
         ' unchanged, while the other fields store 0.
         If IsNumeric(GammaTextBox.Text) Then
             _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-            With ItemStore.tu(_currentIndex)
-                .ub = ParseNumber(GammaTextBox.Text)
+            With ItemStore.Soils(_currentIndex)
+                .NaturalUnitWeight = ParseNumber(GammaTextBox.Text)
             End With
         End If
 
@@ -311,8 +311,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtgammas_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GammaSatTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .uc = ParseNumber(GammaSatTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .SatUnitWeight = ParseNumber(GammaSatTextBox.Text)
         End With
     End Sub
     Private Sub txtpoisson_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PoissonTextBox.Enter
@@ -323,8 +323,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtpoisson_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PoissonTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .ul = ParseNumber(PoissonTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .Poisson = ParseNumber(PoissonTextBox.Text)
         End With
     End Sub
     Private Sub txtrqd_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RqdTextBox.Enter
@@ -335,8 +335,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtrqd_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RqdTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .um = ParseNumber((RqdTextBox.Text))
+        With ItemStore.Soils(_currentIndex)
+            .Rqd = ParseNumber((RqdTextBox.Text))
         End With
     End Sub
     Private Sub txtrr_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RrTextBox.Enter
@@ -347,8 +347,8 @@ Partial Friend Class ImageDropForm
     End Sub
     Private Sub txtrr_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RrTextBox.Leave
         _currentIndex = CInt(Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))))
-        With ItemStore.tu(_currentIndex)
-            .ui = ParseNumber(RrTextBox.Text)
+        With ItemStore.Soils(_currentIndex)
+            .RecompressionRatio = ParseNumber(RrTextBox.Text)
         End With
     End Sub
     '=========================================================================
@@ -360,19 +360,19 @@ Partial Friend Class ImageDropForm
 
         ' The new soil is appended after the current last entry. ReDim Preserve keeps the existing
         ' entries.
-        c = UBound(ItemStore.tu) + 1
-        ReDim Preserve ItemStore.tu(c)
+        c = UBound(ItemStore.Soils) + 1
+        ReDim Preserve ItemStore.Soils(c)
         testo = Replace(HelpModule.LookupTranslation(233, StringTable.erp(48067)), StringTable.erp(42616), "")    'nuovo terreno
-        ItemStore.tu(c).ua = testo
+        ItemStore.Soils(c).SoilDescription = testo
 
-        ' tw is the number that layers use to find their soil (matched against dkq when saving).
-        ' It starts at 100 + c and is raised above every existing tw, so it is never shared.
-        ' Moving entries on delete copies tw along, so layer links survive the shift.
-        ItemStore.tu(c).tw = 100 + c      'nome progressivo del terreno
+        ' SoilId is the number that layers use to find their soil (matched against dkq when saving).
+        ' It starts at 100 + c and is raised above every existing SoilId, so it is never shared.
+        ' Moving entries on delete copies SoilId along, so layer links survive the shift.
+        ItemStore.Soils(c).SoilId = 100 + c      'nome progressivo del terreno
         For k = 1 To c - 1
-            If ItemStore.tu(k).tw >= ItemStore.tu(c).tw Then ItemStore.tu(c).tw = ItemStore.tu(k).tw + 1
+            If ItemStore.Soils(k).SoilId >= ItemStore.Soils(c).SoilId Then ItemStore.Soils(c).SoilId = ItemStore.Soils(k).SoilId + 1
         Next k
-        ItemStore.tu(c).ty = testo
+        ItemStore.Soils(c).SoilCode = testo
         RinfrescaAlbero(LandTree)
     End Sub
     '=========================================================================
@@ -383,15 +383,15 @@ Partial Friend Class ImageDropForm
 
         ' This uses the last clicked node kept in _defaultNode, not LandTree.SelectedNode.
         _currentIndex = CInt(Val((Strings.Right(_defaultNode.Name, Len(_defaultNode.Name) - 2))))
-        j = UBound(ItemStore.tu)
+        j = UBound(ItemStore.Soils)
 
         ' Every later soil moves down one slot before the array shrinks. With an upper bound of 5
         ' and soil 2 deleted, entries 3..5 move to 2..4 and the bound becomes 4. Node keys go
         ' stale until the tree is rebuilt below.
         For i = _currentIndex To j - 1
-            ItemStore.tu(i) = ItemStore.tu(i + 1)
+            ItemStore.Soils(i) = ItemStore.Soils(i + 1)
         Next i
-        ReDim Preserve ItemStore.tu(j - 1)
+        ReDim Preserve ItemStore.Soils(j - 1)
 
         RinfrescaAlbero(LandTree)
     End Sub
@@ -402,20 +402,20 @@ Partial Friend Class ImageDropForm
         Dim hFile As Short, i As Short, J As Object, j1 As Boolean, a As Short
 
         hFile = FreeFile()
-        a = UBound(ItemStore.tu)
+        a = UBound(ItemStore.Soils)
 
         For i = 1 To a
-            With ItemStore.tu(i)
+            With ItemStore.Soils(i)
                 ' The user-unit conversion factors are applied before the file write and the layer
                 ' copy. Both therefore receive the converted values, and the values in
-                ' ItemStore.tu stay converted afterwards.
-                .ub *= ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor       'peso unita
-                .uc *= ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor        'peso efficace
-                .uf *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       'coesione
-                .ue *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       ' coesione Drenata
-                .uh *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       ' costante
-                .ug *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor        'ey 
-                .uu *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       'Derivata angolo 
+                ' ItemStore.Soils stay converted afterwards.
+                .NaturalUnitWeight *= ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor       'peso unita
+                .SatUnitWeight *= ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor        'peso efficace
+                .UndrainedStrength *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       'coesione
+                .DrainedCohesion *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       ' coesione Drenata
+                .OedometricModulus *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       ' costante
+                .YoungModulus *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor        'ey 
+                .ShearModulus *= ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor       'Derivata angolo 
             End With
         Next i
         RinfrescaAlbero(LandTree)
@@ -423,7 +423,7 @@ Partial Friend Class ImageDropForm
         ' reader must read them in the same order.
         FileOpen(hFile, ItemStore.DatabasePath, OpenMode.Binary, OpenAccess.Write)
         FilePut(hFile, a)
-        FilePut(hFile, ItemStore.tu)
+        FilePut(hFile, ItemStore.Soils)
         FileClose(hFile)
 
         'Metto i dati Nella struttura principale
@@ -435,35 +435,35 @@ Partial Friend Class ImageDropForm
                     ' untouched.
                     If .dkq > 0 Then
 
-                        For J = 1 To UBound(ItemStore.tu)
+                        For J = 1 To UBound(ItemStore.Soils)
                             ' Every soil is scanned with no early exit. If several soils share the
-                            ' same tw, the last match wins.
-                            If .dkq = ItemStore.tu(J).tw Then
+                            ' same SoilId, the last match wins.
+                            If .dkq = ItemStore.Soils(J).SoilId Then
                                 j1 = True
-                                .dlb = ItemStore.tu(J).ua
-                                .UnitWeight = ItemStore.tu(J).ub
-                                .SaturatedUnitWeight = ItemStore.tu(J).uc
-                                .FrictionAngle = ItemStore.tu(J).ud
-                                .Cohesion = ItemStore.tu(J).ue
-                                .UndrainedCohesion = ItemStore.tu(J).uf
-                                .ElasticModulus = ItemStore.tu(J).ug
-                                .dko = ItemStore.tu(J).uh
-                                .PoissonRatio = ItemStore.tu(J).ul
-                                .dkr = ItemStore.tu(J).ur
-                                .dkp = ItemStore.tu(J).un
-                                .dla = ItemStore.tu(J).uq
+                                .dlb = ItemStore.Soils(J).SoilDescription
+                                .UnitWeight = ItemStore.Soils(J).NaturalUnitWeight
+                                .SaturatedUnitWeight = ItemStore.Soils(J).SatUnitWeight
+                                .FrictionAngle = ItemStore.Soils(J).InternalFrictionAngle
+                                .Cohesion = ItemStore.Soils(J).DrainedCohesion
+                                .UndrainedCohesion = ItemStore.Soils(J).UndrainedStrength
+                                .ElasticModulus = ItemStore.Soils(J).YoungModulus
+                                .dko = ItemStore.Soils(J).OedometricModulus
+                                .PoissonRatio = ItemStore.Soils(J).Poisson
+                                .dkr = ItemStore.Soils(J).SoilColor
+                                .dkp = ItemStore.Soils(J).CreepCoefficient
+                                .dla = ItemStore.Soils(J).TexturePath
                                 ' RQD is stored as a percentage and handed to the layer as a
                                 ' fraction: 75 becomes 0.75.
-                                .AdhesionFactor = (ItemStore.tu(J).um / 100)
-                                .dkz = ItemStore.tu(J).ui
-                                .dlg = ItemStore.tu(J).uj
-                                .dlh = ItemStore.tu(J).up
-                                .dle = ItemStore.tu(J).uo
+                                .AdhesionFactor = (ItemStore.Soils(J).Rqd / 100)
+                                .dkz = ItemStore.Soils(J).RecompressionRatio
+                                .dlg = ItemStore.Soils(J).CompressionRatio
+                                .dlh = ItemStore.Soils(J).CompressibilityMode
+                                .dle = ItemStore.Soils(J).ConsolidationCoefficient
 
                                 ' These six values are packed into one string with a fixed
-                                ' separator. Code that splits dlj depends on this order: vc, us,
-                                ' ut, uu, va, vb.
-                                .Description = ItemStore.tu(J).Ocr & StringTable.erp(42594) & CStr(ItemStore.tu(J).us) & StringTable.erp(42594) & CStr(ItemStore.tu(J).Ipl) & StringTable.erp(42594) & CStr(ItemStore.tu(J).uu) & StringTable.erp(42594) & ItemStore.tu(J).Cc & StringTable.erp(42594) & ItemStore.tu(J).vb
+                                ' separator. Code that splits Description depends on this order: Ocr,
+                                ' InitialVoidRatio, Ipl, ShearModulus, Cc, AlphaFactor.
+                                .Description = ItemStore.Soils(J).Ocr & StringTable.erp(42594) & CStr(ItemStore.Soils(J).InitialVoidRatio) & StringTable.erp(42594) & CStr(ItemStore.Soils(J).Ipl) & StringTable.erp(42594) & CStr(ItemStore.Soils(J).ShearModulus) & StringTable.erp(42594) & ItemStore.Soils(J).Cc & StringTable.erp(42594) & ItemStore.Soils(J).AlphaFactor
 
 
                             End If
@@ -529,18 +529,18 @@ Partial Friend Class ImageDropForm
     End Sub
 
     Private Sub LV_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs)
-        ' The item Tag holds the texture's file path. Storing it in uq makes the texture override
+        ' The item Tag holds the texture's file path. Storing it in TexturePath makes the texture override
         ' the soil's colour.
         If System.IO.File.Exists(RetiniList.FocusedItem.Tag) Then
             CaricaImmagine(RetiniList.FocusedItem.Tag)
             '     Aggiunto il 27.09.10
             Dim j As Double
             j = Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2)))
-            ItemStore.tu(j).uq = RetiniList.FocusedItem.Tag
+            ItemStore.Soils(j).TexturePath = RetiniList.FocusedItem.Tag
             ' Part of the item text is removed and the rest becomes the soil description, shown
             ' and stored at once.
             DescriptionTextBox.Text = Replace(RetiniList.FocusedItem.Text, StringTable.erp(42722), "")
-            ItemStore.tu(j).ua = DescriptionTextBox.Text
+            ItemStore.Soils(j).SoilDescription = DescriptionTextBox.Text
         End If
     End Sub
 
@@ -552,9 +552,9 @@ Partial Friend Class ImageDropForm
             '     Aggiunto il 27.09.10
             Dim j As Double
             j = Val((Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2)))
-            ItemStore.tu(j).uq = RetiniList.FocusedItem.Tag
+            ItemStore.Soils(j).TexturePath = RetiniList.FocusedItem.Tag
             DescriptionTextBox.Text = Replace(RetiniList.FocusedItem.Text, StringTable.erp(42725), "")
-            ItemStore.tu(j).ua = DescriptionTextBox.Text
+            ItemStore.Soils(j).SoilDescription = DescriptionTextBox.Text
         End If
     End Sub
 End Class

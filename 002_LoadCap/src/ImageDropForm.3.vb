@@ -39,16 +39,16 @@ Partial Friend Class ImageDropForm
             e.Effect = DragDropEffects.Copy
 
 
-            ' The node name minus its first two characters, read by Val, is the ItemStore.tu
+            ' The node name minus its first two characters, read by Val, is the ItemStore.Soils
             ' index.
             Dim CR As Double = Val(Microsoft.VisualBasic.Strings.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
-            ItemStore.tu(CInt(CR)).uq = im
+            ItemStore.Soils(CInt(CR)).TexturePath = im
 
 
             DescriptionTextBox.Text = clc.Text
 
-            ItemStore.tu(CInt(CR)).ua = Me.DescriptionTextBox.Text
+            ItemStore.Soils(CInt(CR)).SoilDescription = Me.DescriptionTextBox.Text
             ' ImageKey "imgMat12" gives code "12".
             CodeTextBox.Text = Replace(clc.ImageKey, "imgMat", "", 1, -1, CompareMethod.Binary)
         End If

@@ -36,7 +36,7 @@ Partial Friend Class ImageDropForm
 
         ' The combo is 0-based and the stored code is 1-based. With no selection (-1), 0 is
         ' stored.
-        ItemStore.tu(_currentIndex).Consolidation = ConsolidazCombo.SelectedIndex + 1
+        ItemStore.Soils(_currentIndex).Consolidation = ConsolidazCombo.SelectedIndex + 1
     End Sub
 
     Private Sub cmbrif_SelectedIndexChanged(a As Object, b As EventArgs) Handles RifCombo.SelectedIndexChanged
@@ -47,7 +47,7 @@ Partial Friend Class ImageDropForm
 
         ' The stored reference code is SelectedIndex + 1. The label switching below handles only
         ' indexes 0 and 1, so any other index leaves the labels unchanged.
-        ItemStore.tu(_currentIndex).up = RifCombo.SelectedIndex + 1
+        ItemStore.Soils(_currentIndex).CompressibilityMode = RifCombo.SelectedIndex + 1
 
         Select Case RifCombo.SelectedIndex
             Case 0
@@ -85,7 +85,7 @@ Partial Friend Class ImageDropForm
                 UnitLabel9.Enabled = False
                 CaptionLabel9.Enabled = True
                 ConsolidazCombo.Enabled = True
-                ItemStore.tu(_currentIndex).tz = 1
+                ItemStore.Soils(_currentIndex).SoilType = 1
             Case 1
                 CaptionLabel9.Enabled = True
                 CaptionLabel10.Enabled = False
@@ -96,7 +96,7 @@ Partial Friend Class ImageDropForm
                 CaptionLabel7.Enabled = False
                 UnitLabel9.Enabled = False
                 ConsolidazCombo.Enabled = False
-                ItemStore.tu(_currentIndex).tz = 2
+                ItemStore.Soils(_currentIndex).SoilType = 2
             Case 2
                 CaptionLabel10.Enabled = False
                 CaptionLabel4.Enabled = False
@@ -105,7 +105,7 @@ Partial Friend Class ImageDropForm
                 CaptionLabel6.Enabled = False
                 CaptionLabel7.Enabled = False
                 ConsolidazCombo.Enabled = False
-                ItemStore.tu(_currentIndex).tz = 3
+                ItemStore.Soils(_currentIndex).SoilType = 3
         End Select
 
     End Sub
@@ -158,16 +158,16 @@ Partial Friend Class ImageDropForm
         Dim I As Short
         ' The loop starts at 1, so Layers(0) is never converted. Each load divides every stored
         ' value once by the user-unit factor. With a factor of 10, a stored 180 shows as 18.
-        For I = 1 To UBound(ItemStore.tu)
-            With ItemStore.tu(I)
-                .ub = .ub / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
-                .uc = .uc / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
-                .uf = .uf / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                .ue = .ue / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                .uh = .uh / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                .ug = .ug / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+        For I = 1 To UBound(ItemStore.Soils)
+            With ItemStore.Soils(I)
+                .NaturalUnitWeight = .NaturalUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
+                .SatUnitWeight = .SatUnitWeight / ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
+                .UndrainedStrength = .UndrainedStrength / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .DrainedCohesion = .DrainedCohesion / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .OedometricModulus = .OedometricModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .YoungModulus = .YoungModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 ' G is scaled by the stress factor, the same as the stress parameters.
-                .uu = .uu / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .ShearModulus = .ShearModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End With
         Next
         RinfrescaAlbero(LandTree)
@@ -213,9 +213,9 @@ Partial Friend Class ImageDropForm
         ' any other entry writes the formatted text layout.
         If [tO].FilterIndex = 1 Then
             FileOpen(NumF, NomeFile, OpenMode.Output)
-            For I = 1 To UBound(ItemStore.tu)
-                With ItemStore.tu(I)
-                    Select Case .tz
+            For I = 1 To UBound(ItemStore.Soils)
+                With ItemStore.Soils(I)
+                    Select Case .SoilType
                         Case 1
                             DESC_LAY = HelpModule.LookupTranslation(597, StringTable.GetString(33631))
                         Case 2
@@ -225,9 +225,9 @@ Partial Friend Class ImageDropForm
                     End Select
                     ' The field order fixes the column layout of the delimited file. Changing the
                     ' order shifts every column after it.
-                    Rigo = .ty & StringTable.GetString(36434) & .ua & StringTable.GetString(36434) & DESC_LAY & StringTable.GetString(36434) & .ub & StringTable.GetString(36434) & .uc & StringTable.GetString(36434) & .ud & StringTable.GetString(36434) & .ue & StringTable.GetString(36434) & .uf _
-                        & StringTable.GetString(36434) & .ug & StringTable.GetString(36434) & .ui & StringTable.GetString(36434) & .Ocr & StringTable.GetString(36434) & .ul & StringTable.GetString(36434) & .uj & StringTable.GetString(36434) &
-                         .um & StringTable.GetString(36434) & .un & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .uu & StringTable.GetString(36434) & .Cc & StringTable.GetString(36434) & .uo & StringTable.GetString(36434) & .Param8
+                    Rigo = .SoilCode & StringTable.GetString(36434) & .SoilDescription & StringTable.GetString(36434) & DESC_LAY & StringTable.GetString(36434) & .NaturalUnitWeight & StringTable.GetString(36434) & .SatUnitWeight & StringTable.GetString(36434) & .InternalFrictionAngle & StringTable.GetString(36434) & .DrainedCohesion & StringTable.GetString(36434) & .UndrainedStrength _
+                        & StringTable.GetString(36434) & .YoungModulus & StringTable.GetString(36434) & .RecompressionRatio & StringTable.GetString(36434) & .Ocr & StringTable.GetString(36434) & .Poisson & StringTable.GetString(36434) & .CompressionRatio & StringTable.GetString(36434) &
+                         .Rqd & StringTable.GetString(36434) & .CreepCoefficient & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .ShearModulus & StringTable.GetString(36434) & .Cc & StringTable.GetString(36434) & .ConsolidationCoefficient & StringTable.GetString(36434) & .Param8
 
                     PrintLine(NumF, Rigo)
                 End With
@@ -239,27 +239,27 @@ Partial Friend Class ImageDropForm
             ' Header written once, before the first layer block.
             PrintLine(NumF, StringTable.GetString(36338))
 
-            For I = 1 To UBound(ItemStore.tu)
-                With ItemStore.tu(I)
+            For I = 1 To UBound(ItemStore.Soils)
+                With ItemStore.Soils(I)
 
-                    PrintLine(NumF, StringTable.GetString(35528) & .tz & StringTable.GetString(35248) & .ty & StringTable.GetString(35261) & .ua & StringTable.GetString(46677))
-                    PrintLine(NumF, StringTable.GetString(46682) & .ub & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46618) & .uc & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46814) & .ue & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46958) & .uf & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45652) & .ug & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45594) & .ui & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(35528) & .SoilType & StringTable.GetString(35248) & .SoilCode & StringTable.GetString(35261) & .SoilDescription & StringTable.GetString(46677))
+                    PrintLine(NumF, StringTable.GetString(46682) & .NaturalUnitWeight & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46618) & .SatUnitWeight & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46814) & .DrainedCohesion & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46958) & .UndrainedStrength & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45652) & .YoungModulus & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45594) & .RecompressionRatio & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45614) & .Ocr & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45798) & .uh & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45897) & .uj & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(46062) & .ul & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45143) & .um & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45157) & .un & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45091) & .us & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45798) & .OedometricModulus & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45897) & .CompressionRatio & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(46062) & .Poisson & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45143) & .Rqd & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45157) & .CreepCoefficient & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45091) & .InitialVoidRatio & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45308) & .Ipl & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45236) & .uu & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45236) & .ShearModulus & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45387) & .Cc & StringTable.GetString(46615))
-                    PrintLine(NumF, StringTable.GetString(45315) & .uo & StringTable.GetString(46615))
+                    PrintLine(NumF, StringTable.GetString(45315) & .ConsolidationCoefficient & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45526) & .Param8 & StringTable.GetString(46615))
                     PrintLine(NumF, StringTable.GetString(45542))
                 End With
@@ -276,7 +276,7 @@ Partial Friend Class ImageDropForm
 
         ' The text is assigned with an implicit conversion rather than ParseNumber. With a numeric
         ' target, text that is not a number raises a conversion error.
-        ItemStore.tu(_currentIndex).vb = AlfaTextBox.Text
+        ItemStore.Soils(_currentIndex).AlphaFactor = AlfaTextBox.Text
 
     End Sub
 
@@ -284,7 +284,7 @@ Partial Friend Class ImageDropForm
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
         ' The text is converted implicitly, the same as for Alfa.
-        ItemStore.tu(_currentIndex).Cc = CcTextBox.Text
+        ItemStore.Soils(_currentIndex).Cc = CcTextBox.Text
     End Sub
 
     Private Sub TB_E0_Leave(a As Object, b As EventArgs) Handles E0TextBox.Leave
@@ -292,26 +292,26 @@ Partial Friend Class ImageDropForm
 
         ' The doubled parentheses pass the text by value, so ParseNumber cannot write back to the
         ' control.
-        ItemStore.tu(_currentIndex).us = ParseNumber((E0TextBox.Text))
+        ItemStore.Soils(_currentIndex).InitialVoidRatio = ParseNumber((E0TextBox.Text))
     End Sub
 
     Private Sub TB_G_Leave(a As Object, b As EventArgs) Handles GTextBox.Leave
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
-        ItemStore.tu(_currentIndex).uu = ParseNumber((GTextBox.Text))
+        ItemStore.Soils(_currentIndex).ShearModulus = ParseNumber((GTextBox.Text))
     End Sub
 
     Private Sub TB_IPL_Leave(a As Object, b As EventArgs) Handles IplTextBox.Leave
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
-        ItemStore.tu(_currentIndex).Ipl = ParseNumber((IplTextBox.Text))
+        ItemStore.Soils(_currentIndex).Ipl = ParseNumber((IplTextBox.Text))
     End Sub
 
     Private Sub TB_OCR_Leave(a As Object, b As EventArgs) Handles OcrTextBox.Leave
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))
 
         ' The text is converted implicitly, the same as for Alfa.
-        ItemStore.tu(_currentIndex).Ocr = OcrTextBox.Text
+        ItemStore.Soils(_currentIndex).Ocr = OcrTextBox.Text
     End Sub
 
     Private Sub Trv_MouseUp(a As Object, b As System.Windows.Forms.MouseEventArgs) Handles LandTree.MouseUp

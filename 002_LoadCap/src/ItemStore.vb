@@ -6,42 +6,42 @@
 Module ItemStore
 
     Public Structure SoilRecord
-        Public tw As Integer
+        Public SoilId As Integer
         Public Consolidation As Short
-        Public ty As String
-        Public tz As Short
-        Public ua As String
-        Public ub As Single
-        Public uc As Single
-        Public ud As Single
-        Public ue As Single
-        Public uf As Single
-        Public ug As Single
-        Public uh As Single
-        Public ui As Single
-        Public uj As Single
+        Public SoilCode As String
+        Public SoilType As Short
+        Public SoilDescription As String
+        Public NaturalUnitWeight As Single
+        Public SatUnitWeight As Single
+        Public InternalFrictionAngle As Single
+        Public DrainedCohesion As Single
+        Public UndrainedStrength As Single
+        Public YoungModulus As Single
+        Public OedometricModulus As Single
+        Public RecompressionRatio As Single
+        Public CompressionRatio As Single
         Public Param8 As Single
-        Public ul As Single
-        Public um As Single
-        Public un As Single
-        Public uo As Single
-        Public up As Short
-        Public uq As String
-        Public ur As Integer
-        Public us As Single
+        Public Poisson As Single
+        Public Rqd As Single
+        Public CreepCoefficient As Single
+        Public ConsolidationCoefficient As Single
+        Public CompressibilityMode As Short
+        Public TexturePath As String
+        Public SoilColor As Integer
+        Public InitialVoidRatio As Single
         Public Ipl As Single
-        Public uu As Single
+        Public ShearModulus As Single
         Public uv As Single
         Public uw As Single
         Public ux As Single
         Public uy As Single
         Public uz As Single
         Public Cc As String
-        Public vb As String
+        Public AlphaFactor As String
         Public Ocr As String
     End Structure
 
-    Public tu() As SoilRecord
+    Public Soils() As SoilRecord
     ''' <summary>
     ''' Path of the database file in use.
     ''' </summary>

@@ -426,7 +426,7 @@ Partial Public Class MDIForm1
             If File.Exists(pathSource) Then File.Copy(pathSource, ItemStore.DatabasePath)
         End If
         ' If neither the local nor the shipped file exists, Items keeps a single default element.
-        ReDim ItemStore.tu(0)
+        ReDim ItemStore.Soils(0)
         If File.Exists(ItemStore.DatabasePath) Then
             Dim Lun As Short = FreeFile()
             Dim dim1 As Short
@@ -434,8 +434,8 @@ Partial Public Class MDIForm1
             ' The file starts with a Short count. ReDim to that bound gives count plus one
             ' elements, and FileGet then reads that many records in one call.
             FileGet(Lun, dim1)
-            ReDim ItemStore.tu(dim1)
-            FileGet(Lun, ItemStore.tu)
+            ReDim ItemStore.Soils(dim1)
+            FileGet(Lun, ItemStore.Soils)
             FileClose(Lun)
         End If
     End Sub

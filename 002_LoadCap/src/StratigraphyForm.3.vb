@@ -304,8 +304,8 @@ Partial Friend Class StratigraphyForm
             ' The map is cleared before it is refilled, because ListDictionary.Add throws on a key
             ' that is already present; keys are the item indices from 1.
             _columnDataMap.Clear()
-            For i = 1 To UBound(ItemStore.tu)
-                Key = ItemStore.tu(i).ty & StringTable.GetString(63895) & ItemStore.tu(i).ub.ToString & StringTable.GetString(63895) & ItemStore.tu(i).ud.ToString
+            For i = 1 To UBound(ItemStore.Soils)
+                Key = ItemStore.Soils(i).SoilCode & StringTable.GetString(63895) & ItemStore.Soils(i).NaturalUnitWeight.ToString & StringTable.GetString(63895) & ItemStore.Soils(i).InternalFrictionAngle.ToString
                 _columnDataMap.Add(i, Key)
             Next
 

@@ -199,38 +199,38 @@ Partial Friend Class StratigraphyForm
             lastIndex = SoilData.Stratigraphies(period).Layers.GetUpperBound(0)
             ' The layer array grows and keeps its contents when the row lies past its current end.
             If row > lastIndex Then ReDim Preserve SoilData.Stratigraphies(period).Layers(row)
-            SoilData.Stratigraphies(period).Layers(row).dkq = ItemStore.tu(soilType).tw
-            SoilData.Stratigraphies(period).Layers(row).dlb = ItemStore.tu(soilType).ua
-            SoilData.Stratigraphies(period).Layers(row).dkp = ItemStore.tu(soilType).un
-            SoilData.Stratigraphies(period).Layers(row).dkz = ItemStore.tu(soilType).ui
-            SoilData.Stratigraphies(period).Layers(row).dlg = ItemStore.tu(soilType).uj
-            SoilData.Stratigraphies(period).Layers(row).Description = ItemStore.tu(soilType).Ocr & StringTable.erp(70136) & ItemStore.tu(soilType).us & StringTable.erp(70136) & ItemStore.tu(soilType).Ipl & StringTable.erp(70136) & ItemStore.tu(soilType).uu & StringTable.erp(70136) & ItemStore.tu(soilType).Cc & StringTable.erp(70136) & ItemStore.tu(soilType).vb
+            SoilData.Stratigraphies(period).Layers(row).dkq = ItemStore.Soils(soilType).SoilId
+            SoilData.Stratigraphies(period).Layers(row).dlb = ItemStore.Soils(soilType).SoilDescription
+            SoilData.Stratigraphies(period).Layers(row).dkp = ItemStore.Soils(soilType).CreepCoefficient
+            SoilData.Stratigraphies(period).Layers(row).dkz = ItemStore.Soils(soilType).RecompressionRatio
+            SoilData.Stratigraphies(period).Layers(row).dlg = ItemStore.Soils(soilType).CompressionRatio
+            SoilData.Stratigraphies(period).Layers(row).Description = ItemStore.Soils(soilType).Ocr & StringTable.erp(70136) & ItemStore.Soils(soilType).InitialVoidRatio & StringTable.erp(70136) & ItemStore.Soils(soilType).Ipl & StringTable.erp(70136) & ItemStore.Soils(soilType).ShearModulus & StringTable.erp(70136) & ItemStore.Soils(soilType).Cc & StringTable.erp(70136) & ItemStore.Soils(soilType).AlphaFactor
             If ProjectState.UserUnit = ProjectState.UnitUserE.S_TECNICO Then
                 ' For S_TECNICO, unit weights are multiplied by 101.9716 and the other values by
                 ' 0.01019716, then rounded to 2 decimals; 18 becomes 1835.49.
-                grid(row, 4) = Math.Round(ItemStore.tu(soilType).ub * 101.9716, 2)
-                grid(row, 5) = Math.Round(ItemStore.tu(soilType).uc * 101.9716, 2)
-                grid(row, 7) = Math.Round(ItemStore.tu(soilType).ue * 0.01019716, 2)
-                grid(row, 8) = Math.Round(ItemStore.tu(soilType).uf * 0.01019716, 2)
-                grid(row, 9) = Math.Round(ItemStore.tu(soilType).ug * 0.01019716, 2)
-                grid(row, 10) = Math.Round(ItemStore.tu(soilType).uh * 0.01019716, 2)
+                grid(row, 4) = Math.Round(ItemStore.Soils(soilType).NaturalUnitWeight * 101.9716, 2)
+                grid(row, 5) = Math.Round(ItemStore.Soils(soilType).SatUnitWeight * 101.9716, 2)
+                grid(row, 7) = Math.Round(ItemStore.Soils(soilType).DrainedCohesion * 0.01019716, 2)
+                grid(row, 8) = Math.Round(ItemStore.Soils(soilType).UndrainedStrength * 0.01019716, 2)
+                grid(row, 9) = Math.Round(ItemStore.Soils(soilType).YoungModulus * 0.01019716, 2)
+                grid(row, 10) = Math.Round(ItemStore.Soils(soilType).OedometricModulus * 0.01019716, 2)
             ElseIf ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits Then
-                grid(row, 4) = Math.Round(ItemStore.tu(soilType).ub, 2)
-                grid(row, 5) = Math.Round(ItemStore.tu(soilType).uc, 2)
-                grid(row, 7) = Math.Round(ItemStore.tu(soilType).ue, 2)
-                grid(row, 8) = Math.Round(ItemStore.tu(soilType).uf, 2)
-                grid(row, 9) = Math.Round(ItemStore.tu(soilType).ug, 2)
-                grid(row, 10) = Math.Round(ItemStore.tu(soilType).uh, 2)
+                grid(row, 4) = Math.Round(ItemStore.Soils(soilType).NaturalUnitWeight, 2)
+                grid(row, 5) = Math.Round(ItemStore.Soils(soilType).SatUnitWeight, 2)
+                grid(row, 7) = Math.Round(ItemStore.Soils(soilType).DrainedCohesion, 2)
+                grid(row, 8) = Math.Round(ItemStore.Soils(soilType).UndrainedStrength, 2)
+                grid(row, 9) = Math.Round(ItemStore.Soils(soilType).YoungModulus, 2)
+                grid(row, 10) = Math.Round(ItemStore.Soils(soilType).OedometricModulus, 2)
             End If
             ' The friction angle is written in every unit system and is not rounded; columns 4, 5
             ' and 7 to 10 are left as they were for any other unit system.
-            grid(row, 6) = ItemStore.tu(soilType).ud
+            grid(row, 6) = ItemStore.Soils(soilType).InternalFrictionAngle
             ' A texture that exists goes on a white background; otherwise the row gets a random
             ' colour and no texture.
-            If IO.File.Exists(ItemStore.tu(soilType).uq) Then
-                grid(row, 13) = ItemStore.tu(soilType).ty
-                grid(row, 14) = ItemStore.tu(soilType).uq
-                GridHelpers.Flex_Set_RetinoColore(grid, row, 12, Color.White, ItemStore.tu(soilType).uq)
+            If IO.File.Exists(ItemStore.Soils(soilType).TexturePath) Then
+                grid(row, 13) = ItemStore.Soils(soilType).SoilCode
+                grid(row, 14) = ItemStore.Soils(soilType).TexturePath
+                GridHelpers.Flex_Set_RetinoColore(grid, row, 12, Color.White, ItemStore.Soils(soilType).TexturePath)
             Else
                 GridHelpers.Flex_Set_RetinoColore(grid, row, 12, AppUtilities.RandomColor, "")
             End If

@@ -96,8 +96,8 @@ Inherits System.Windows.Forms.Form
             .Item(0, 12) = LookupTranslation(578)
             ComboListRetini = ""
             ' The loop starts at index 1, so element 0 of tu never appears in the type combo.
-            For i = 1 To UBound(ItemStore.tu)
-                myStr = "<span def='" & i & "' col=" & ItemStore.tu(i).ua & " ref='" & ItemStore.tu(i).ub & "' >" & ItemStore.tu(i).ud & "</span>"
+            For i = 1 To UBound(ItemStore.Soils)
+                myStr = "<span def='" & i & "' col=" & ItemStore.Soils(i).SoilDescription & " ref='" & ItemStore.Soils(i).NaturalUnitWeight & "' >" & ItemStore.Soils(i).InternalFrictionAngle & "</span>"
                 ComboListRetini = ComboListRetini & myStr
             Next i
 

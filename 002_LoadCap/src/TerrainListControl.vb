@@ -4,17 +4,17 @@ Partial Friend Class TerrainListControl
 
 
     ''' <summary>
-    ''' Slot 0 of ItemStore.tu is skipped; the list gets the soils with a name. The combo holds the
+    ''' Slot 0 of ItemStore.Soils is skipped; the list gets the soils with a name. The combo holds the
     ''' layer numbers, filled when a layer is chosen.
     ''' </summary>
     Public Sub LoadDati()
         TerrainList.Items.Clear()
         IndexComboBox.Items.Clear()
         Dim i As Integer
-        For i = 1 To UBound(ItemStore.tu)
+        For i = 1 To UBound(ItemStore.Soils)
 
-            If Not ItemStore.tu(i).ty Is Nothing Then
-                TerrainList.Items.Add(ItemStore.tu(i).ty)
+            If Not ItemStore.Soils(i).SoilCode Is Nothing Then
+                TerrainList.Items.Add(ItemStore.Soils(i).SoilCode)
             End If
 
         Next
@@ -46,11 +46,11 @@ Partial Friend Class TerrainListControl
             Return
         End If
 
-        ' List position is read as the named soil of ItemStore.tu shown at that position.
+        ' List position is read as the named soil of ItemStore.Soils shown at that position.
         Dim z As Int16 = 0
         Dim n As Integer = -1
-        For k As Integer = 1 To UBound(ItemStore.tu)
-            If Not ItemStore.tu(k).ty Is Nothing Then
+        For k As Integer = 1 To UBound(ItemStore.Soils)
+            If Not ItemStore.Soils(k).SoilCode Is Nothing Then
                 n += 1
                 If n = TerrainList.SelectedIndex Then
                     z = CShort(k)
@@ -66,12 +66,12 @@ Partial Friend Class TerrainListControl
                 ' With bxt 1 a soil with tz 3 is refused; with bxt 2, tz 1 or 2.
                 Select Case FoundationAnalysis.Project.bxt
                     Case 1
-                        If ItemStore.tu(z).tz = 3 Then
+                        If ItemStore.Soils(z).SoilType = 3 Then
                             MessageBox.Show(HelpModule.LookupTranslation(607, "") + vbCrLf + HelpModule.LookupTranslation(608, ""), TitleMsgbox, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Return
                         End If
                     Case 2
-                        If ItemStore.tu(z).tz = 1 Or ItemStore.tu(z).tz = 2 Then
+                        If ItemStore.Soils(z).SoilType = 1 Or ItemStore.Soils(z).SoilType = 2 Then
                             MessageBox.Show(HelpModule.LookupTranslation(607, "") + vbCrLf + HelpModule.LookupTranslation(608, ""), TitleMsgbox, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Return
                         End If
@@ -82,27 +82,27 @@ Partial Friend Class TerrainListControl
                 ' Past the last layer nothing is copied and no message shows.
                 If Indice <= SoilData.Layer.GetUpperBound(0) Then
                     With SoilData.Layer(Indice)
-                        .dkq = ItemStore.tu(z).tw
-                        .dlb = ItemStore.tu(z).ua
-                        .UnitWeight = ItemStore.tu(z).ub
-                        .SaturatedUnitWeight = ItemStore.tu(z).uc
-                        .FrictionAngle = ItemStore.tu(z).ud
-                        .Cohesion = ItemStore.tu(z).ue
-                        .UndrainedCohesion = ItemStore.tu(z).uf
-                        .ElasticModulus = ItemStore.tu(z).ug
-                        .dko = ItemStore.tu(z).uh
-                        .PoissonRatio = ItemStore.tu(z).ul
-                        .dkr = ItemStore.tu(z).ur
-                        .dkp = ItemStore.tu(z).un
-                        .dla = ItemStore.tu(z).uq
+                        .dkq = ItemStore.Soils(z).SoilId
+                        .dlb = ItemStore.Soils(z).SoilDescription
+                        .UnitWeight = ItemStore.Soils(z).NaturalUnitWeight
+                        .SaturatedUnitWeight = ItemStore.Soils(z).SatUnitWeight
+                        .FrictionAngle = ItemStore.Soils(z).InternalFrictionAngle
+                        .Cohesion = ItemStore.Soils(z).DrainedCohesion
+                        .UndrainedCohesion = ItemStore.Soils(z).UndrainedStrength
+                        .ElasticModulus = ItemStore.Soils(z).YoungModulus
+                        .dko = ItemStore.Soils(z).OedometricModulus
+                        .PoissonRatio = ItemStore.Soils(z).Poisson
+                        .dkr = ItemStore.Soils(z).SoilColor
+                        .dkp = ItemStore.Soils(z).CreepCoefficient
+                        .dla = ItemStore.Soils(z).TexturePath
                         ' Divided by 100, so 35 is stored as 0.35.
-                        .AdhesionFactor = ItemStore.tu(z).um / 100
-                        .dkz = ItemStore.tu(z).ui
-                        .dlg = ItemStore.tu(z).uj
-                        .dlh = ItemStore.tu(z).up
-                        ' Six fields tab-joined in the order vc, us, ut, uu, va, vb.
-                        .Description = ItemStore.tu(z).Ocr + vbTab + CStr(ItemStore.tu(z).us) + vbTab + CStr(ItemStore.tu(z).Ipl) + vbTab + CStr(ItemStore.tu(z).uu) + vbTab + ItemStore.tu(z).Cc + vbTab + ItemStore.tu(z).vb
-                        .dle = ItemStore.tu(z).uo
+                        .AdhesionFactor = ItemStore.Soils(z).Rqd / 100
+                        .dkz = ItemStore.Soils(z).RecompressionRatio
+                        .dlg = ItemStore.Soils(z).CompressionRatio
+                        .dlh = ItemStore.Soils(z).CompressibilityMode
+                        ' Six fields tab-joined in the order Ocr, InitialVoidRatio, Ipl, ShearModulus, Cc, AlphaFactor.
+                        .Description = ItemStore.Soils(z).Ocr + vbTab + CStr(ItemStore.Soils(z).InitialVoidRatio) + vbTab + CStr(ItemStore.Soils(z).Ipl) + vbTab + CStr(ItemStore.Soils(z).ShearModulus) + vbTab + ItemStore.Soils(z).Cc + vbTab + ItemStore.Soils(z).AlphaFactor
+                        .dle = ItemStore.Soils(z).ConsolidationCoefficient
 
                     End With
                 End If
