@@ -24,7 +24,7 @@ Public Class DifferentialSettlementTests
         ' One clay layer 6 m (γ 18, M 5000), water deep below.
         FoundationAnalysis.LayerCount = 1
         ReDim SoilData.Layer(1)
-        SoilData.Layer(1).Thickness = 6 : SoilData.Layer(1).UnitWeight = 18 : SoilData.Layer(1).SaturatedUnitWeight = 18 : SoilData.Layer(1).dko = 5000
+        SoilData.Layer(1).Thickness = 6 : SoilData.Layer(1).UnitWeight = 18 : SoilData.Layer(1).SaturatedUnitWeight = 18 : SoilData.Layer(1).OedometricModulus = 5000
         SoilData.FoundationLayer.WaterDepth = 100
         ReDim SoilData.Stratigraphies(1)
         SoilData.Stratigraphies(1).LayerCount = 1

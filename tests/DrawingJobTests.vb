@@ -29,7 +29,7 @@ Public Class DrawingJobTests
             SoilData.Layer(k).SaturatedUnitWeight = 20 + k
             SoilData.Layer(k).FrictionAngle = 28 + k
             SoilData.Layer(k).Cohesion = k
-            SoilData.Layer(k).dlb = ""
+            SoilData.Layer(k).FormationName = ""
         Next
         ReDim ProjectState.Layers(0)
         ReDim SectionDrawer.Vertices(0)

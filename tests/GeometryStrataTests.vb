@@ -141,7 +141,7 @@ Public Class GeometryStrataTests
         ReDim ItemStore.Soils(2)
         FoundationAnalysis.LayerCount = 1
         ReDim SoilData.Layer(1)
-        SoilData.Layer(1).dkq = 2
+        SoilData.Layer(1).SoilId = 2
         ItemStore.Soils(1).SoilDescription = "Sand" : ItemStore.Soils(1).SoilId = 1 : ItemStore.Soils(1).InternalFrictionAngle = 33
         ItemStore.Soils(2).SoilDescription = "Clay" : ItemStore.Soils(2).SoilId = 2 : ItemStore.Soils(2).InternalFrictionAngle = 22
         Try
@@ -151,8 +151,8 @@ Public Class GeometryStrataTests
             form.ConfirmButton.PerformClick()
             BoxCloser.Stop()
             Assert.True(File.Exists(path))
-            ' OK also hands the soil linked to a layer (dkq = tw) to that layer.
-            Assert.Equal("Clay", SoilData.Layer(1).dlb)
+            ' OK also hands the soil linked to a layer (SoilId = tw) to that layer.
+            Assert.Equal("Clay", SoilData.Layer(1).FormationName)
             Assert.Equal(22.0F, SoilData.Layer(1).FrictionAngle)
             ReDim ItemStore.Soils(0)
             main.LoadDataBaseMateriali()

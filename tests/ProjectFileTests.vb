@@ -86,7 +86,7 @@ Public Class ProjectFileTests
         Dim tail As String = TempFile()
         Dim n As Integer = FreeFile()
         FileOpen(n, tail, OpenMode.Binary, OpenAccess.Write)
-        FilePut(n, SoilData.dke)
+        FilePut(n, SoilData.HatchLegend)
         FilePut(n, ProjectState.Factors)
         FilePut(n, MeshGeometry.CurrentState.Input)
         FilePut(n, FoundationAnalysis.UseShapeFactors)

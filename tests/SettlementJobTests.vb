@@ -30,8 +30,8 @@ Public Class SettlementJobTests
         For i As Integer = 1 To layers.Length
             SoilData.Layer(i).Thickness = layers(i - 1)(0)
             SoilData.Layer(i).UnitWeight = layers(i - 1)(1)
-            SoilData.Layer(i).dko = layers(i - 1)(2)
-            SoilData.Layer(i).dlh = 1
+            SoilData.Layer(i).OedometricModulus = layers(i - 1)(2)
+            SoilData.Layer(i).CompressibilityMode = 1
             SoilData.Layer(i).PoissonRatio = 0.3
             SoilData.Layer(i).FrictionAngle = 30
         Next

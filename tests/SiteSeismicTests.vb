@@ -30,7 +30,7 @@ Public Class SiteSeismicTests
                 .FrictionAngle = 32
                 .SptBlows = blows(i)
                 .AdhesionFactor = 5
-                .dld = 2
+                .SoilType = 2
                 .Description = "1;60;0;100;0.1;-1;" & blows(i) & ";0;0"
             End With
         Next

@@ -235,11 +235,11 @@ ErrAnalisi:
                 _layerBottomPressure(i) = .Layers(i).UnitWeight
                 _layerThickness(i) = .Layers(i).Thickness
                 _layerDepth(i) = .Layers(i).WaterDepth
-                _layerLoadRatio(i) = .Layers(i).dkp
+                _layerLoadRatio(i) = .Layers(i).CreepCoefficient
                 ' The elastic modulus is the fallback whenever the oedometric modulus is zero or
                 ' negative.
-                If .Layers(i).dko > 0 Then
-                    _layerModulus(i) = .Layers(i).dko
+                If .Layers(i).OedometricModulus > 0 Then
+                    _layerModulus(i) = .Layers(i).OedometricModulus
                 Else
                     _layerModulus(i) = .Layers(i).ElasticModulus
                 End If

@@ -24,12 +24,12 @@ Module DataExchangeModule
     End Structure
 
     Public Structure HatchFile
-        Public elq As Single
+        Public WaterTableDepth As Single
         Public B As Single
         Public D As Single
-        Public elr As Single
-        Public els As Single
-        Public elt() As HatchEntry
+        Public LeftSlopeLength As Single
+        Public RightSlopeLength As Single
+        Public LayerEntries() As HatchEntry
     End Structure
 
     Public Sub DataExcangeSave(ByRef fileName As String)

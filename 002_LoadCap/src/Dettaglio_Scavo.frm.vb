@@ -126,7 +126,7 @@ Partial Class CedimentDiffForm
 
                     sopra = sopra + SoilData.Stratigraphies(k).Layers(j).Thickness
 
-                    _viewer.DwRect(MeshGeometry.CurrentState.Aree(i).UnitWeight, MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Aree(i).Cohesion - sopra, MeshGeometry.CurrentState.Aree(i).FrictionAngle, MeshGeometry.CurrentState.Aree(i).Depth, SoilData.Stratigraphies(k).Layers(j).Thickness, SoilData.Stratigraphies(k).Layers(j).dkr, SoilData.Stratigraphies(k).Layers(j).dla, 0)
+                    _viewer.DwRect(MeshGeometry.CurrentState.Aree(i).UnitWeight, MeshGeometry.CurrentState.Aree(i).SaturatedUnitWeight, MeshGeometry.CurrentState.Aree(i).Cohesion - sopra, MeshGeometry.CurrentState.Aree(i).FrictionAngle, MeshGeometry.CurrentState.Aree(i).Depth, SoilData.Stratigraphies(k).Layers(j).Thickness, SoilData.Stratigraphies(k).Layers(j).LayerColor, SoilData.Stratigraphies(k).Layers(j).TexturePath, 0)
                 Next
             Next
         End If

@@ -113,7 +113,7 @@ Friend Class DrawingForm
     ''' first, as in Disegno_Load.
     ''' </summary>
     Public Sub InizializzaMatrici()
-        ReDim SoilData.dke.dkj(0)
+        ReDim SoilData.HatchLegend.HatchColors(0)
         Dim group As New PileCalculator.PileGroup(0.6F, 12.0F, 1.0F, 1.0F, 1, Color.Gray.ToArgb(), False, 1.0F, 1.0F, 1.0F, 1.0F, 0.0F, 200.0F)
         PileCalculator.CurrentSurvey = New PileCalculator.FoundationSurvey(18.0F, group, False, 45.0F, 0.0F, "", New PileCalculator.WaterFlow(0.1F, 0.001F))
         With ProjectState.Accelerogram
@@ -639,7 +639,7 @@ err_Canvas_Paint_Refresh:
             ' at y1 = -0.5 gives 0.5 on top and 1.5 below.
             FoundationAnalysis.LayerCount = FoundationAnalysis.LayerCount + 1
             ReDim Preserve SoilData.Layer(FoundationAnalysis.LayerCount)
-            ReDim Preserve SoilData.dke.dkj(FoundationAnalysis.LayerCount)
+            ReDim Preserve SoilData.HatchLegend.HatchColors(FoundationAnalysis.LayerCount)
             SoilData.Layer(A + 1) = SoilData.Layer(A)
             SoilData.Layer(A).Thickness = (X - y1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             SoilData.Layer(A + 1).Thickness = (y1 - n1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
@@ -834,19 +834,19 @@ err_Canvas_Paint_Refresh:
                     ReDim Preserve SoilData.Layer(NumTmp)
                     SoilData.Layer(NumTmp).Thickness = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(14335)
-                    SoilData.Layer(NumTmp).dla = Trim(Temp_Valore)
+                    SoilData.Layer(NumTmp).TexturePath = Trim(Temp_Valore)
                 Case StringTable.erp(14315)
                     ' CInt throws on text that is not a number; the handler then shows the error
                     ' and Resume Next carries on with the following statement.
-                    SoilData.Layer(NumTmp).dkr = CInt(Temp_Valore)
+                    SoilData.Layer(NumTmp).LayerColor = CInt(Temp_Valore)
                 Case StringTable.erp(14236)
-                    ' File code 2 maps to dld 1, codes 1 and 3 to dld 2; any other code leaves dld
+                    ' File code 2 maps to SoilType 1, codes 1 and 3 to SoilType 2; any other code leaves SoilType
                     ' as it was.
                     Select Case Val(CStr(Val(Temp_Valore)))
                         Case 2
-                            SoilData.Layer(NumTmp).dld = 1
+                            SoilData.Layer(NumTmp).SoilType = 1
                         Case 1, 3
-                            SoilData.Layer(NumTmp).dld = 2
+                            SoilData.Layer(NumTmp).SoilType = 2
                     End Select
                 Case StringTable.erp(12924)
                     SoilData.Layer(NumTmp).SptBlows = CShort(Val(Temp_Valore))
@@ -864,11 +864,11 @@ err_Canvas_Paint_Refresh:
                 Case StringTable.erp(13209)
                     SoilData.Layer(NumTmp).ElasticModulus = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(13188)
-                    SoilData.Layer(NumTmp).dko = AppUtilities.ValR(Temp_Valore)
+                    SoilData.Layer(NumTmp).OedometricModulus = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(15915)
                     SoilData.Layer(NumTmp).PoissonRatio = AppUtilities.ValR(Temp_Valore)
                 Case StringTable.erp(16085)
-                    SoilData.Layer(NumTmp).dlb = Temp_Valore
+                    SoilData.Layer(NumTmp).FormationName = Temp_Valore
             End Select
         End While
 
@@ -881,12 +881,12 @@ err_Canvas_Paint_Refresh:
             C = C + SoilData.Layer(i).Thickness
             ' And binds tighter than Or, so a layer gets a generated colour when it has no image
             ' file and no colour, or whenever there are more than 20 layers.
-            If IO.File.Exists(SoilData.Layer(i).dla) = False And SoilData.Layer(i).dkr = 0 Or FoundationAnalysis.LayerCount > 20 Then
+            If IO.File.Exists(SoilData.Layer(i).TexturePath) = False And SoilData.Layer(i).LayerColor = 0 Or FoundationAnalysis.LayerCount > 20 Then
                 ' Generated colours step by layer: A = 2 * i capped at 255, so layer 3 becomes
                 ' RGB(200, 249, 6) and every layer from 128 on gets RGB(200, 0, 255).
                 A = CShort(i * 2)
                 If A > 255 Then A = 255
-                SoilData.Layer(i).dkr = RGB(200, 255 - A, A)
+                SoilData.Layer(i).LayerColor = RGB(200, 255 - A, A)
             End If
         Next
         'Lettura forature eseguite contemporaneamente alla piezometrica
@@ -1155,7 +1155,7 @@ err_Open_Prova_Penetrometrica:
             WriteLine(1, PileCalculator.CurrentSurvey.FrictionAngle)
             WriteLine(1, PileCalculator.CurrentSurvey.Cohesion)
             WriteLine(1, 0)
-            ' In this branch colours are written as OLE colours; the other branch writes dkr as
+            ' In this branch colours are written as OLE colours; the other branch writes LayerColor as
             ' stored.
             WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(FoundationAnalysis.Project.bww)))
             WriteLine(1, "")
@@ -1167,11 +1167,11 @@ err_Open_Prova_Penetrometrica:
                 WriteLine(1, SoilData.Layer(K).FrictionAngle)
                 WriteLine(1, SoilData.Layer(K).Cohesion)
                 WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
-                WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(SoilData.Layer(K).dkr)))
-                If SoilData.Layer(K).dla Is Nothing Then SoilData.Layer(K).dla = ""
-                WriteLine(1, SoilData.Layer(K).dla)
-                If SoilData.Layer(K).dlb Is Nothing Then SoilData.Layer(K).dlb = ""
-                WriteLine(1, SoilData.Layer(K).dlb)
+                WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(SoilData.Layer(K).LayerColor)))
+                If SoilData.Layer(K).TexturePath Is Nothing Then SoilData.Layer(K).TexturePath = ""
+                WriteLine(1, SoilData.Layer(K).TexturePath)
+                If SoilData.Layer(K).FormationName Is Nothing Then SoilData.Layer(K).FormationName = ""
+                WriteLine(1, SoilData.Layer(K).FormationName)
             Next
         Else
 
@@ -1182,11 +1182,11 @@ err_Open_Prova_Penetrometrica:
                 WriteLine(1, SoilData.Layer(K).FrictionAngle)
                 WriteLine(1, SoilData.Layer(K).Cohesion)
                 WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
-                WriteLine(1, SoilData.Layer(K).dkr)
-                If SoilData.Layer(K).dla Is Nothing Then SoilData.Layer(K).dla = ""
-                WriteLine(1, SoilData.Layer(K).dla)
-                If SoilData.Layer(K).dlb Is Nothing Then SoilData.Layer(K).dlb = ""
-                WriteLine(1, SoilData.Layer(K).dlb)
+                WriteLine(1, SoilData.Layer(K).LayerColor)
+                If SoilData.Layer(K).TexturePath Is Nothing Then SoilData.Layer(K).TexturePath = ""
+                WriteLine(1, SoilData.Layer(K).TexturePath)
+                If SoilData.Layer(K).FormationName Is Nothing Then SoilData.Layer(K).FormationName = ""
+                WriteLine(1, SoilData.Layer(K).FormationName)
 
             Next
         End If
@@ -1420,7 +1420,7 @@ err_Open_Prova_Penetrometrica:
             FileClose(TempFile)
 
             ' The single layer gets a fixed colour, and its dli and dky are copied into dkf.
-            SoilData.Layer(1).dkr = &HC0FFC0
+            SoilData.Layer(1).LayerColor = &HC0FFC0
             With SoilData.FoundationLayer
                 .PoissonRatio = SoilData.Layer(1).PoissonRatio
                 .Thickness = SoilData.Layer(1).Thickness

@@ -1186,7 +1186,7 @@ L3:
 
         For j As Short = 1 To LayerCount
             thick = SoilData.Layer(j).Thickness
-            cv = SoilData.Layer(j).dle
+            cv = SoilData.Layer(j).ConsolidationCoefficient
             ' Layers with no positive cv keep zero progress and time.
             If cv > 0.0! Then
                 k = 1

@@ -365,7 +365,7 @@ Partial Friend Class ImageDropForm
         testo = Replace(HelpModule.LookupTranslation(233, StringTable.erp(48067)), StringTable.erp(42616), "")    'nuovo terreno
         ItemStore.Soils(c).SoilDescription = testo
 
-        ' SoilId is the number that layers use to find their soil (matched against dkq when saving).
+        ' SoilId is the number that layers use to find their soil (matched against SoilId when saving).
         ' It starts at 100 + c and is raised above every existing SoilId, so it is never shared.
         ' Moving entries on delete copies SoilId along, so layer links survive the shift.
         ItemStore.Soils(c).SoilId = 100 + c      'nome progressivo del terreno
@@ -431,34 +431,34 @@ Partial Friend Class ImageDropForm
             For i = 1 To FoundationAnalysis.LayerCount
                 j1 = 0
                 With SoilData.Layer(i)
-                    ' A layer with dkq of 0 or less is not linked to any soil and is left
+                    ' A layer with SoilId of 0 or less is not linked to any soil and is left
                     ' untouched.
-                    If .dkq > 0 Then
+                    If .SoilId > 0 Then
 
                         For J = 1 To UBound(ItemStore.Soils)
                             ' Every soil is scanned with no early exit. If several soils share the
                             ' same SoilId, the last match wins.
-                            If .dkq = ItemStore.Soils(J).SoilId Then
+                            If .SoilId = ItemStore.Soils(J).SoilId Then
                                 j1 = True
-                                .dlb = ItemStore.Soils(J).SoilDescription
+                                .FormationName = ItemStore.Soils(J).SoilDescription
                                 .UnitWeight = ItemStore.Soils(J).NaturalUnitWeight
                                 .SaturatedUnitWeight = ItemStore.Soils(J).SatUnitWeight
                                 .FrictionAngle = ItemStore.Soils(J).InternalFrictionAngle
                                 .Cohesion = ItemStore.Soils(J).DrainedCohesion
                                 .UndrainedCohesion = ItemStore.Soils(J).UndrainedStrength
                                 .ElasticModulus = ItemStore.Soils(J).YoungModulus
-                                .dko = ItemStore.Soils(J).OedometricModulus
+                                .OedometricModulus = ItemStore.Soils(J).OedometricModulus
                                 .PoissonRatio = ItemStore.Soils(J).Poisson
-                                .dkr = ItemStore.Soils(J).SoilColor
-                                .dkp = ItemStore.Soils(J).CreepCoefficient
-                                .dla = ItemStore.Soils(J).TexturePath
+                                .LayerColor = ItemStore.Soils(J).SoilColor
+                                .CreepCoefficient = ItemStore.Soils(J).CreepCoefficient
+                                .TexturePath = ItemStore.Soils(J).TexturePath
                                 ' RQD is stored as a percentage and handed to the layer as a
                                 ' fraction: 75 becomes 0.75.
                                 .AdhesionFactor = (ItemStore.Soils(J).Rqd / 100)
-                                .dkz = ItemStore.Soils(J).RecompressionRatio
-                                .dlg = ItemStore.Soils(J).CompressionRatio
-                                .dlh = ItemStore.Soils(J).CompressibilityMode
-                                .dle = ItemStore.Soils(J).ConsolidationCoefficient
+                                .RecompressionRatio = ItemStore.Soils(J).RecompressionRatio
+                                .CompressionRatio = ItemStore.Soils(J).CompressionRatio
+                                .CompressibilityMode = ItemStore.Soils(J).CompressibilityMode
+                                .ConsolidationCoefficient = ItemStore.Soils(J).ConsolidationCoefficient
 
                                 ' These six values are packed into one string with a fixed
                                 ' separator. Code that splits Description depends on this order: Ocr,
@@ -471,11 +471,11 @@ Partial Friend Class ImageDropForm
                         ' The layer's soil no longer exists, so the link is dropped and the main
                         ' fields are reset. 16777215 is &HFFFFFF, white as an OLE colour.
                         If j1 = False Then
-                            .dkq = 0
-                            .dkr = 16777215     'color
+                            .SoilId = 0
+                            .LayerColor = 16777215     'color
                             .UnitWeight = 0
                             .Cohesion = 0
-                            .dlb = ""
+                            .FormationName = ""
                         End If
                     End If
 

@@ -98,9 +98,9 @@ Module LiquefactionCalculator
             ElseIf Dr <= 5 Then
                 cnr = qc1 + 0
             End If
-            ' The cycle ratios, FS and label are computed only when all five conditions hold; dld
+            ' The cycle ratios, FS and label are computed only when all five conditions hold; SoilType
             ' must equal 2 here, which the form's version does not require.
-            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And SoilData.Layer(indice).dld = 2 And FoundationAnalysis.Project.bxf <> 0 And act_SVR > SoilData.FoundationLayer.WaterDepth Then
+            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And SoilData.Layer(indice).SoilType = 2 And FoundationAnalysis.Project.bxf <> 0 And act_SVR > SoilData.FoundationLayer.WaterDepth Then
                 nl = act_SVR
                 Siga_max = FoundationAnalysis.Project.bxf
 

@@ -460,7 +460,7 @@ ERR1:
 
                     FoundationAnalysis.LayerCount = FoundationAnalysis.LayerCount + 1
                     ReDim Preserve SoilData.Layer(FoundationAnalysis.LayerCount)
-                    SoilData.Layer(FoundationAnalysis.LayerCount).dlb = (linea(2)) 'Nome Della Formazione
+                    SoilData.Layer(FoundationAnalysis.LayerCount).FormationName = (linea(2)) 'Nome Della Formazione
 
                     ' Val always reads a dot as the decimal separator, whatever the culture, and
                     ' returns 0 for text that does not start with a number.
@@ -546,7 +546,7 @@ ERR1:
         End With
 
         With SoilData.Layer(1)
-            .dlh = 2
+            .CompressibilityMode = 2
             .FrictionAngle = 25
             .Thickness = 2
             .UndrainedCohesion = 25
@@ -554,17 +554,17 @@ ERR1:
             .SaturatedUnitWeight = 19
             .ElasticModulus = 29700
             .WaterDepth = 0
-            .dko = 29700
+            .OedometricModulus = 29700
             .PoissonRatio = 0.45
-            .dkr = 10941172
-            .dle = 0.5
+            .LayerColor = 10941172
+            .ConsolidationCoefficient = 0.5
         End With
 
         SoilData.Layer(2) = SoilData.Layer(1)
         SoilData.Layer(3) = SoilData.Layer(1)
 
-        SoilData.Layer(2).dkr = 10905060
-        SoilData.Layer(3).dkr = 10905181
+        SoilData.Layer(2).LayerColor = 10905060
+        SoilData.Layer(3).LayerColor = 10905181
 
         With SoilData.FoundationLayer
             .PoissonRatio = 0.3

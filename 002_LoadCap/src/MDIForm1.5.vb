@@ -156,7 +156,7 @@ Partial Public Class MDIForm1
                 ' hatch patterns.
                 irs = SoilData.Stratigraphies(1).Layers.GetUpperBound(0)
                 For i As Integer = 1 To irs
-                    AppoDir = SoilData.Stratigraphies(1).Layers(i).dla
+                    AppoDir = SoilData.Stratigraphies(1).Layers(i).TexturePath
                     If IO.File.Exists(AppoDir) Then
                         If Path.GetExtension(AppoDir) = StringTable.GetString(82306) Then
                             AppoDir = AppoDir.Replace(StringTable.GetString(82306), StringTable.GetString(82309))
@@ -272,7 +272,7 @@ Partial Public Class MDIForm1
             Dim startPath As Integer = SoilData.Stratigraphies(1).Layers.GetUpperBound(0)
             Dim AppoDir As String
             For i As Integer = 1 To startPath
-                AppoDir = SoilData.Stratigraphies(1).Layers(i).dla
+                AppoDir = SoilData.Stratigraphies(1).Layers(i).TexturePath
                 If File.Exists(AppoDir) Then
                     If Path.GetExtension(AppoDir) = StringTable.GetString(85561) Then
                         AppoDir = AppoDir.Replace(StringTable.GetString(85561), StringTable.GetString(85564))

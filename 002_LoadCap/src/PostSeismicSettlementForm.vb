@@ -252,9 +252,9 @@ Partial Class PostSeismicSettlementForm
       SeismicModule.Layers(i).Category = Tipo
       SeismicModule.Layers(i).Name = SoilData.Layer(i).Description
 
-      If SoilData.Layer(i).dld = 1 Then
+      If SoilData.Layer(i).SoilType = 1 Then
         SeismicModule.Layers(i).LayerIndex = 1
-      ElseIf SoilData.Layer(i).dld = 2 Then
+      ElseIf SoilData.Layer(i).SoilType = 2 Then
         SeismicModule.Layers(i).LayerIndex = 0
       End If
 

@@ -181,7 +181,7 @@ Module ProjectState
             ' values they held before the load. A new field belongs after the last of these, in
             ' its own Try block, and at the same place in Scrive_Dati.
             Try
-                FileGet(nFile, Global.SoilData.dke)
+                FileGet(nFile, Global.SoilData.HatchLegend)
             Catch ex As Exception
                 GoTo 10
             End Try
@@ -505,7 +505,7 @@ ErrHandler:
             FilePut(nFile, FoundationAnalysis.SchmertmannMode)
             FilePut(nFile, Accelerogram)
             FilePut(nFile, FoundationAnalysis.CaseCode)
-            FilePut(nFile, Global.SoilData.dke)
+            FilePut(nFile, Global.SoilData.HatchLegend)
             FilePut(nFile, Factors)
             FilePut(nFile, MeshGeometry.CurrentState.Input)
             FilePut(nFile, FoundationAnalysis.UseShapeFactors)

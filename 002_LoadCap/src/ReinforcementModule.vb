@@ -248,7 +248,7 @@ Module ReinforcementModule
             End If
             ' The oedometric modulus is preferred, with Young's modulus as the fallback. A layer
             ' where both are zero adds nothing.
-            caps = CSng(IIf(SoilData.Layer(i).dko > 0, SoilData.Layer(i).dko, SoilData.Layer(i).ElasticModulus))
+            caps = CSng(IIf(SoilData.Layer(i).OedometricModulus > 0, SoilData.Layer(i).OedometricModulus, SoilData.Layer(i).ElasticModulus))
             If caps > 0 Then
                 settleValue = settleValue + deltaSigma * Dm / caps
                 strainSum = strainSum + deltaSigma / caps

@@ -160,11 +160,11 @@ Module ReportPrinter
             tab(row, 5) = TrasfNm(SoilData.Layer(layer).Cohesion / UnitConversions(UserUnit).PressureFactor)
             tab(row, 6) = TrasfNm(SoilData.Layer(layer).UndrainedCohesion / UnitConversions(UserUnit).PressureFactor)
             tab(row, 7) = Format$(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).PressureFactor, StringTable.erp(30829))
-            tab(row, 8) = Format$(SoilData.Layer(layer).dko / UnitConversions(UserUnit).PressureFactor, StringTable.erp(30829))
+            tab(row, 8) = Format$(SoilData.Layer(layer).OedometricModulus / UnitConversions(UserUnit).PressureFactor, StringTable.erp(30829))
             tab(row, 9) = TrasfNm(SoilData.Layer(layer).PoissonRatio)
-            tab(row, 10) = Format$(SoilData.Layer(layer).dle, StringTable.erp(30732))
-            tab(row, 11) = TrasfNm(SoilData.Layer(layer).dkp)
-            tab(row, 12) = SoilData.Layer(layer).dlb
+            tab(row, 10) = Format$(SoilData.Layer(layer).ConsolidationCoefficient, StringTable.erp(30732))
+            tab(row, 11) = TrasfNm(SoilData.Layer(layer).CreepCoefficient)
+            tab(row, 12) = SoilData.Layer(layer).FormationName
         Next
         ' The table colour is the module-level tableColor set in Stampa_Relazione, so this must
         ' run after it.
@@ -195,7 +195,7 @@ Module ReportPrinter
             tab(row, 6) = TrasfNm(SoilData.Layer(layer).ElasticModulus / UnitConversions(UserUnit).PressureFactor)
             tab(row, 7) = TrasfNm(SoilData.Layer(layer).AdhesionFactor)
             tab(row, 8) = TrasfNm(SoilData.Layer(layer).PoissonRatio)
-            tab(row, 10) = SoilData.Layer(layer).dlb
+            tab(row, 10) = SoilData.Layer(layer).FormationName
         Next
         TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
     End Sub

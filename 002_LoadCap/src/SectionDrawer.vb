@@ -123,20 +123,20 @@ Module SectionDrawer
         Dim dz1 As Double
         Dim quota!
 
-        ' Grow dkj so a pattern index can be read for every layer; Preserve keeps the existing
+        ' Grow HatchColors so a pattern index can be read for every layer; Preserve keeps the existing
         ' entries.
-        If UBound(SoilData.dke.dkj) < FoundationAnalysis.LayerCount Then
-            ReDim Preserve SoilData.dke.dkj(FoundationAnalysis.LayerCount)
+        If UBound(SoilData.HatchLegend.HatchColors) < FoundationAnalysis.LayerCount Then
+            ReDim Preserve SoilData.HatchLegend.HatchColors(FoundationAnalysis.LayerCount)
         End If
         'calcolo coordinate terreno -fondazione e disegno dello strato
         CreaMatemp(puntx, punty, scale)
         '
         For k = 1 To UBound(SoilData.Layer)
-            m = SoilData.Layer(k).dkr
+            m = SoilData.Layer(k).LayerColor
             ' These two stored values are not used as colours. A pale shade that varies with the
             ' layer replaces them: layer 10 gets RGB(190, 255, 10). k < 199 keeps the red part at
             ' least 2.
-            If (SoilData.Layer(k).dkr = -2147483643 Or SoilData.Layer(k).dkr = 0) AndAlso k < 199 Then
+            If (SoilData.Layer(k).LayerColor = -2147483643 Or SoilData.Layer(k).LayerColor = 0) AndAlso k < 199 Then
                 m = RGB(200 - k, 255, k)
             End If
             RiempiStrato(drawing, k, m)
@@ -874,9 +874,9 @@ Module SectionDrawer
             lg += 1
         Next ls
         Dim kindex As Integer = -1
-        ' A layer without an entry in dkj gets -1 instead of an error.
+        ' A layer without an entry in HatchColors gets -1 instead of an error.
         Try
-            kindex = SoilData.dke.dkj(layer)
+            kindex = SoilData.HatchLegend.HatchColors(layer)
         Catch ex As Exception
             kindex = -1
 
@@ -885,9 +885,9 @@ Module SectionDrawer
         Dim streng As String = ""
         ' The pattern file is used only when its path is set and the file exists; otherwise the
         ' layer gets a solid fill in color.
-        If Len(SoilData.Layer(layer).dla) > 0 And IO.File.Exists(SoilData.Layer(layer).dla) Then
-            streng = SoilData.Layer(layer).dla
-            DrawingHelpers.DrawPoly(drawing, ptx, pty, color, 0, DrawingHelpers.PolyFillStyle.DefaultPattern, streng, 0, True, kindex, SoilData.dke.dkl)
+        If Len(SoilData.Layer(layer).TexturePath) > 0 And IO.File.Exists(SoilData.Layer(layer).TexturePath) Then
+            streng = SoilData.Layer(layer).TexturePath
+            DrawingHelpers.DrawPoly(drawing, ptx, pty, color, 0, DrawingHelpers.PolyFillStyle.DefaultPattern, streng, 0, True, kindex, SoilData.HatchLegend.PatternScale)
             Exit Sub
         End If
 
@@ -1164,8 +1164,8 @@ errore_malfunzionamento:
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.ShowOedometricModulus And SoilData.Layer(cndx).dko > 0 Then
-                ccc = StringTable.erp(24798) + Format(SoilData.Layer(cndx).dko / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(29017)) +
+            If ProjectState.DisplayFlags.ShowOedometricModulus And SoilData.Layer(cndx).OedometricModulus > 0 Then
+                ccc = StringTable.erp(24798) + Format(SoilData.Layer(cndx).OedometricModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(29017)) +
                       ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
@@ -1175,8 +1175,8 @@ errore_malfunzionamento:
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, (textHeight), ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If
-            If ProjectState.DisplayFlags.ShowSoilDescription And Len(SoilData.Layer(cndx).dlb) > 0 Then
-                ccc = StringTable.erp(28447) + SoilData.Layer(cndx).dlb
+            If ProjectState.DisplayFlags.ShowSoilDescription And Len(SoilData.Layer(cndx).FormationName) > 0 Then
+                ccc = StringTable.erp(28447) + SoilData.Layer(cndx).FormationName
                 Call DrawingHelpers.DrawPrint(drawing, ccc, x, y + riga * textHeight * i1, textHeight, ProjectState.SoilMaterials.LabelStyle.FontColor)
                 riga += 1
             End If

@@ -604,8 +604,8 @@ ResumeErrore:
                 c1 = c1 + 1
 
                 ' The oedometric branch is tested first, so it wins over Schmertmann whenever bxt
-                ' = 1 and dko > 0 or dlh = 2.
-                If FoundationAnalysis.Project.bxt = 1 And (SoilData.Layer(J).dko > 0 Or SoilData.Layer(J).dlh = 2) Then
+                ' = 1 and OedometricModulus > 0 or CompressibilityMode = 2.
+                If FoundationAnalysis.Project.bxt = 1 And (SoilData.Layer(J).OedometricModulus > 0 Or SoilData.Layer(J).CompressibilityMode = 2) Then
                     Call SettlementModule.Cedimento_Edometrico(d, ScCXm, ds, FoundationAnalysis.Project.D, Me.ScPosYmin, ScTXX2, LunUp, LunDw, XX, YY, ScTXX1)
                     With Me.StrataGrid
                         Me.StrataGrid(c1, 1) = CStr(J)
@@ -669,7 +669,7 @@ errore:
 
     ''' <summary>
     ''' Fills Cedim and TempoC with ten points of settlement against time for layer ii. ReDim
-    ''' replaces the caller's arrays, so when dle is zero or less both come back as all zeros. Index
+    ''' replaces the caller's arrays, so when ConsolidationCoefficient is zero or less both come back as all zeros. Index
     ''' 0 is never filled.
     ''' </summary>
     Sub Decorso_Cedimenti_T(ByRef ii As Short, ByRef EdoC As Single, ByRef Cedim() As Single, ByRef TempoC() As Single)
@@ -689,13 +689,13 @@ errore:
         ReDim Cedim(10)
         ReDim TempoC(10)
         StratoC = SoilData.Layer(ii).Thickness
-        StratoK = SoilData.Layer(ii).dle
+        StratoK = SoilData.Layer(ii).ConsolidationCoefficient
         If StratoK > 0 Then
             For i = 1 To 10
                 ' Cedim(i) is Vari(i) percent of EdoC. EdoC = 3 gives 0.3 at 10 and 1.5 at 50.
                 Cedim(i) = EdoC * Vari(i) / 100
-                ' Thickness times 100 is squared, multiplied by ValP and divided by dle, then
-                ' divided by the 86400 seconds in a day. Thickness 2 and dle 0.01 at 50 give 0.196
+                ' Thickness times 100 is squared, multiplied by ValP and divided by ConsolidationCoefficient, then
+                ' divided by the 86400 seconds in a day. Thickness 2 and ConsolidationCoefficient 0.01 at 50 give 0.196
                 ' * 200^2 / 0.01 / 86400 ≈ 9.07.
                 TempoC(i) = CSng(ValP(i) * (StratoC * 100) ^ 2 / StratoK / 3600 / 24)
             Next i

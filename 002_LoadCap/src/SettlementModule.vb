@@ -52,7 +52,7 @@ Module SettlementModule
             depth = foundationDepth + thickness * 0.5
 
         End If
-        creepCoeff = SoilData.Layer(layerIndex).dkp
+        creepCoeff = SoilData.Layer(layerIndex).CreepCoefficient
         verticalStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, depth, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
         depthBelowBase = depth - FoundationAnalysis.Project.D
         baseStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.D, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
@@ -118,19 +118,19 @@ Module SettlementModule
                 End If
                 'calcolo del modulo edometrico
                 Dim compressionRatio As Single
-                If SoilData.Layer(layerIndex).dlh = 1 Then
-                    compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).dko)
-                ElseIf SoilData.Layer(layerIndex).dlh = 2 Then
+                If SoilData.Layer(layerIndex).CompressibilityMode = 1 Then
+                    compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).OedometricModulus)
+                ElseIf SoilData.Layer(layerIndex).CompressibilityMode = 2 Then
                     If soilKind = StringTable.erp(18152) Then ' 0<n<1
-                        compressionRatio = SoilData.Layer(layerIndex).dlg
+                        compressionRatio = SoilData.Layer(layerIndex).CompressionRatio
                     ElseIf soilKind = StringTable.erp(18065) Then '1<n<9
-                        compressionRatio = SoilData.Layer(layerIndex).dkz
+                        compressionRatio = SoilData.Layer(layerIndex).RecompressionRatio
                     Else
-                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).dko)
+                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).OedometricModulus)
                     End If
                 Else
-                    If SoilData.Layer(layerIndex).dko > 0 Then
-                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).dko)
+                    If SoilData.Layer(layerIndex).OedometricModulus > 0 Then
+                        compressionRatio = (verticalStress + stressIncrement) / (0.435 * SoilData.Layer(layerIndex).OedometricModulus)
                     Else
                         compressionRatio = 0
                     End If
@@ -154,13 +154,13 @@ Module SettlementModule
             Case 2
                 'calcolo del modulo elastico equivalente
                 For k = 1 To UBound(SoilData.Layer)
-                    elasticModuli(k) = SoilData.Layer(k).dko
+                    elasticModuli(k) = SoilData.Layer(k).OedometricModulus
                 Next
                 If PileCalculator.CurrentSurvey.Piles.IsActive = True Then
                     elasticModuli = PileCalculator.CalcoloElasticitaEquivale(elasticModuli)
                 End If
                 'calcolo cedimenti
-                If SoilData.Layer(layerIndex).dko > 0 Then
+                If SoilData.Layer(layerIndex).OedometricModulus > 0 Then
                     ' Example: increment 50, thickness 2 and modulus 10000 give 0.01, shown as 1
                     ' after scaling.
                     FoundationAnalysis.Settlement.bwg = stressIncrement * thickness / elasticModuli(layerIndex)

@@ -12,10 +12,10 @@ Namespace Global
         ''' record, so Array.Copy moves layers between them.
         ''' </summary>
         Public Structure SoilLayer
-            Public dko As Single
-            Public dkp As Single
-            Public dkq As Integer
-            Public dkr As Integer
+            Public OedometricModulus As Single
+            Public CreepCoefficient As Single
+            Public SoilId As Integer
+            Public LayerColor As Integer
             Public FrictionAngle As Single
             Public UnitWeight As Single
             Public SaturatedUnitWeight As Single
@@ -24,15 +24,15 @@ Namespace Global
             Public ElasticModulus As Single
             Public WaterDepth As Single
             Public Thickness As Single
-            Public dkz As Single
-            Public dla As String
-            Public dlb As String
+            Public RecompressionRatio As Single
+            Public TexturePath As String
+            Public FormationName As String
             Public SptBlows As Short
-            Public dld As Short
-            Public dle As Single
+            Public SoilType As Short
+            Public ConsolidationCoefficient As Single
             Public AdhesionFactor As Single
-            Public dlg As Single
-            Public dlh As Short
+            Public CompressionRatio As Single
+            Public CompressibilityMode As Short
             Public PoissonRatio As Single
             Public Description As String
         End Structure
@@ -51,14 +51,14 @@ Namespace Global
         ''' The hatch legend: one colour per layer from index 1 and the hatch scale.
         ''' </summary>
         Public Structure LayerLegend
-            Public dkj() As Integer
+            Public HatchColors() As Integer
             Public dkk As Single
-            Public dkl As Single
+            Public PatternScale As Single
             Public dkm As Single
             Public dkn As Single
         End Structure
 
-        Public dke As LayerLegend
+        Public HatchLegend As LayerLegend
         Public FoundationLayer As SoilLayer
         Public Layer() As SoilLayer
         ''' <summary>

@@ -36,18 +36,18 @@ Partial Friend Class StratigraphyAdditionalForm
 
 		With SoilData.Stratigraphies(profileIndex).Layers(layerIndex)
 
-			.dkp = Valr(txtRef1.Text)
-			.dle = Valr(txtRef2.Text)
-			.dkz = Valr(txtRef3.Text)
-			.dlg = Valr(txtRef4.Text)
+			.CreepCoefficient = Valr(txtRef1.Text)
+			.ConsolidationCoefficient = Valr(txtRef2.Text)
+			.RecompressionRatio = Valr(txtRef3.Text)
+			.CompressionRatio = Valr(txtRef4.Text)
 
 
 			' Combo index 0 or 1 becomes mode 1 or 2; no selection gives 0, which is forced to 1.
-			.dlh = cmbRif.SelectedIndex + 1
-			If (.dlh <> 1) And (.dlh <> 2) Then .dlh = 1
+			.CompressibilityMode = cmbRif.SelectedIndex + 1
+			If (.CompressibilityMode <> 1) And (.CompressibilityMode <> 2) Then .CompressibilityMode = 1
 			' Mode 2 needs value 3 or 4; the form then stays open, although values 1 to 4 are
 			' already written to the layer.
-			If .dlh = 2 And .dkz = 0 And .dlg = 0 Then
+			If .CompressibilityMode = 2 And .RecompressionRatio = 0 And .CompressionRatio = 0 Then
 				MessageBox.Show(HelpModule.LookupTranslation(669, ""), StringTable.erp(50286), MessageBoxButtons.OK, MessageBoxIcon.Information)
 				Exit Sub
 			End If
@@ -125,14 +125,14 @@ Partial Friend Class StratigraphyAdditionalForm
 
 		Dim parts() As String
 		With SoilData.Stratigraphies(profileIndex).Layers(layerIndex)
-			txtRef1.Text = .dkp
-			txtRef2.Text = .dle
-			txtRef3.Text = .dkz
-			txtRef4.Text = .dlg
+			txtRef1.Text = .CreepCoefficient
+			txtRef2.Text = .ConsolidationCoefficient
+			txtRef3.Text = .RecompressionRatio
+			txtRef4.Text = .CompressionRatio
 
-			If .dlh = 1 Then
+			If .CompressibilityMode = 1 Then
 				cmbRif.SelectedIndex = 0
-			ElseIf .dlh = 2 Then
+			ElseIf .CompressibilityMode = 2 Then
 				cmbRif.SelectedIndex = 1
 			Else
 				cmbRif.SelectedIndex = 0

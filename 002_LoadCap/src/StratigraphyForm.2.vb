@@ -70,9 +70,9 @@ Partial Friend Class StratigraphyForm
                 ' AuxType changes only when column 5 matches one of the two translated texts.
                 ' Otherwise it keeps its previous value.
                 If Grid3(j, 5) = HelpModule.LookupTranslation(597, "") Then
-                    .Layers(j).dld = 1
+                    .Layers(j).SoilType = 1
                 ElseIf Grid3(j, 5) = HelpModule.LookupTranslation(598, "") Then
-                    .Layers(j).dld = 2
+                    .Layers(j).SoilType = 2
                 End If
 
                 .Layers(j).PoissonRatio = AppUtilities.ValR(Grid3(j, 6))
@@ -105,7 +105,7 @@ Partial Friend Class StratigraphyForm
             ' The legend colour array is rebuilt without Preserve and starts empty.
             ReDim Preserve .Layers(.LayerCount)
 
-            ReDim SoilData.dke.dkj(.LayerCount)
+            ReDim SoilData.HatchLegend.HatchColors(.LayerCount)
 
             For j = 1 To .LayerCount
                 ' Grid values are in the user's units, and the factor converts them for storage.
@@ -121,22 +121,22 @@ Partial Friend Class StratigraphyForm
                 .Layers(j).Cohesion = AppUtilities.ValR(Grid2(j, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 .Layers(j).UndrainedCohesion = AppUtilities.ValR(Grid2(j, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 .Layers(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                .Layers(j).OedometricModulus = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 ' The grid description is used only when the layer has none, so an existing
                 ' description is never overwritten.
                 If .Layers(j).Description Is Nothing Then .Layers(j).Description = CStr(Grid2(j, 11))
-                .Layers(j).dkr = GridHelpers.Flex_Get_Colore(Grid2, j, 12).ToArgb
-                .Layers(j).dlb = Grid2(j, 14)
+                .Layers(j).LayerColor = GridHelpers.Flex_Get_Colore(Grid2, j, 12).ToArgb
+                .Layers(j).FormationName = Grid2(j, 14)
                 ' The hatch path is kept only if the file exists at save time. Otherwise it is
                 ' cleared.
                 If File.Exists(Grid2(j, 15)) Then
-                    .Layers(j).dla = Trim(Grid2(j, 15))
+                    .Layers(j).TexturePath = Trim(Grid2(j, 15))
                 Else
-                    .Layers(j).dla = ""
+                    .Layers(j).TexturePath = ""
                 End If
-                SoilData.dke.dkj(j) = GridHelpers.Flex_Get_Colore(Grid2, j, 13).ToArgb
+                SoilData.HatchLegend.HatchColors(j) = GridHelpers.Flex_Get_Colore(Grid2, j, 13).ToArgb
                 ' A colour of -1 is replaced by a random colour in OLE form.
-                If SoilData.dke.dkj(j) = -1 Then SoilData.dke.dkj(j) = ColorTranslator.ToOle(AppUtilities.RandomColor())
+                If SoilData.HatchLegend.HatchColors(j) = -1 Then SoilData.HatchLegend.HatchColors(j) = ColorTranslator.ToOle(AppUtilities.RandomColor())
             Next
 
             If _isDirty Then
@@ -165,7 +165,7 @@ Partial Friend Class StratigraphyForm
                         Grid2(j, 10) = 400
                     End If
                     SoilData.Layer(j).ElasticModulus = AppUtilities.ValR(Grid2(j, 9)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-                    .Layers(j).dko = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                    .Layers(j).OedometricModulus = AppUtilities.ValR(Grid2(j, 10)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                 Next
             End If
 
@@ -173,8 +173,8 @@ Partial Friend Class StratigraphyForm
                 ' When a hatch file has one extension, the file with the same path but the other
                 ' extension is loaded into the drawing. A load error puts that path on the
                 ' clipboard instead of being raised.
-                If Path.GetExtension(.Layers(j).dla) = StringTable.GetString(50676) Then
-                    Mess = .Layers(j).dla.Replace(StringTable.GetString(50676), StringTable.GetString(50661))
+                If Path.GetExtension(.Layers(j).TexturePath) = StringTable.GetString(50676) Then
+                    Mess = .Layers(j).TexturePath.Replace(StringTable.GetString(50676), StringTable.GetString(50661))
                     If File.Exists(Mess) Then
                         Try
                             My.Forms.DrawingForm.DrawingCanvas.ActiveDocument.HatchPatterns.Load(Mess, True)

@@ -201,11 +201,11 @@ Partial Friend Class StratigraphyForm
         _toolTip = New ToolTip
 
         ' The offset is kept at least 1 before it is shown.
-        If SoilData.dke.dkl <= 0 Then
-            SoilData.dke.dkl = 1
+        If SoilData.HatchLegend.PatternScale <= 0 Then
+            SoilData.HatchLegend.PatternScale = 1
         End If
 
-        NotesBox.Text = SoilData.dke.dkl
+        NotesBox.Text = SoilData.HatchLegend.PatternScale
 
         Dim infoTip As New ToolTip()
         infoTip.SetToolTip(InfoLabel, HelpModule.LookupTranslation(896, StringTable.GetString(49166)))
@@ -259,14 +259,14 @@ Partial Friend Class StratigraphyForm
             FoundationAnalysis.LayerCount = 1
             SoilData.Layer = New SoilData.SoilLayer(1) {}
             SoilData.Layer(1).FrictionAngle = 30
-            SoilData.Layer(1).dkr = ColorTranslator.ToOle(Color.Yellow)
+            SoilData.Layer(1).LayerColor = ColorTranslator.ToOle(Color.Yellow)
             SoilData.Layer(1).UnitWeight = 19
             SoilData.Layer(1).ElasticModulus = 10000
             SoilData.Layer(1).SaturatedUnitWeight = 21
             SoilData.Layer(1).Description = ""
-            SoilData.Layer(1).dld = 1
+            SoilData.Layer(1).SoilType = 1
             SoilData.Layer(1).Thickness = 6
-            SoilData.Layer(1).dkq = 20
+            SoilData.Layer(1).SoilId = 20
         End If
 
         SoilData.Stratigraphies(SoilData.CurrentIndex).LayerCount = FoundationAnalysis.LayerCount

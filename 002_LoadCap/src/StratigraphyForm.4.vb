@@ -18,12 +18,12 @@ Partial Friend Class StratigraphyForm
 
         Dim i As Integer, intNrEle As Integer
 
-        ' Element 0 of elt is never read; layers start at 1.
-        intNrEle = UBound(DataExchangeModule.CurrentData.elt)
+        ' Element 0 of LayerEntries is never read; layers start at 1.
+        intNrEle = UBound(DataExchangeModule.CurrentData.LayerEntries)
 
         For i = 1 To intNrEle
 
-            With DataExchangeModule.CurrentData.elt(i)
+            With DataExchangeModule.CurrentData.LayerEntries(i)
 
                 ' Column 1 holds the layer number. Other routines find the last layer as the row
                 ' before the first row whose column 1 is empty or 0.
@@ -112,20 +112,20 @@ Partial Friend Class StratigraphyForm
             End If
         Next
 
-        DataExchangeModule.CurrentData.elq = SoilData.FoundationLayer.WaterDepth
+        DataExchangeModule.CurrentData.WaterTableDepth = SoilData.FoundationLayer.WaterDepth
 
         DataExchangeModule.CurrentData.B = FoundationAnalysis.Project.B
         DataExchangeModule.CurrentData.D = FoundationAnalysis.Project.D
 
-        DataExchangeModule.CurrentData.elr = FoundationAnalysis.SlopeGeometry.SlopeLengthLeft
-        DataExchangeModule.CurrentData.els = FoundationAnalysis.SlopeGeometry.SlopeLengthRight
+        DataExchangeModule.CurrentData.LeftSlopeLength = FoundationAnalysis.SlopeGeometry.SlopeLengthLeft
+        DataExchangeModule.CurrentData.RightSlopeLength = FoundationAnalysis.SlopeGeometry.SlopeLengthRight
 
-        ' elt is resized to the layer count, and element 0 stays unused.
-        ReDim Preserve DataExchangeModule.CurrentData.elt(intLastRow)
+        ' LayerEntries is resized to the layer count, and element 0 stays unused.
+        ReDim Preserve DataExchangeModule.CurrentData.LayerEntries(intLastRow)
 
         For i = 1 To intLastRow
 
-            With DataExchangeModule.CurrentData.elt(i)
+            With DataExchangeModule.CurrentData.LayerEntries(i)
 
                 .OffsetX = AppUtilities.ValR(Grid2.Item(i, 3))
                 .OffsetY = AppUtilities.ValR(Grid2.Item(i, 4))
@@ -411,10 +411,10 @@ Partial Friend Class StratigraphyForm
 
                 Grid3.Item(i, 4) = .Layers(i).SptBlows
 
-                ' A dld value other than 1 or 2 leaves column 5 blank.
-                If .Layers(i).dld = 1 Then
+                ' A SoilType value other than 1 or 2 leaves column 5 blank.
+                If .Layers(i).SoilType = 1 Then
                     Grid3.Item(i, 5) = HelpModule.LookupTranslation(597, "")
-                ElseIf .Layers(i).dld = 2 Then
+                ElseIf .Layers(i).SoilType = 2 Then
                     Grid3.Item(i, 5) = HelpModule.LookupTranslation(598, "")
                 End If
 
@@ -460,21 +460,21 @@ Partial Friend Class StratigraphyForm
                         Case 9
                             Grid2.Item(irow, icol) = Format(.Layers(irow).ElasticModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(59660))
                         Case 10
-                            Grid2.Item(irow, icol) = Format(.Layers(irow).dko / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(59660))
+                            Grid2.Item(irow, icol) = Format(.Layers(irow).OedometricModulus / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, StringTable.erp(59660))
                         Case 11
                             Grid2.Item(irow, icol) = .Layers(irow).Description
                         Case 12
-                            ' A dkr of 0 means no colour, so the cell keeps its default look.
-                            If SoilData.Stratigraphies(iGeo).Layers(irow).dkr <> 0 Then
-                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 12, Drawing.Color.FromArgb(.Layers(irow).dkr), "")
+                            ' A LayerColor of 0 means no colour, so the cell keeps its default look.
+                            If SoilData.Stratigraphies(iGeo).Layers(irow).LayerColor <> 0 Then
+                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 12, Drawing.Color.FromArgb(.Layers(irow).LayerColor), "")
                             End If
 
                         Case 13
                             Dim IndexColore As Integer = -1
-                            ' If the dkj lookup fails for this row, the index stays -1, which
+                            ' If the HatchColors lookup fails for this row, the index stays -1, which
                             ' FromArgb turns into opaque white.
                             Try
-                                IndexColore = SoilData.dke.dkj(irow)
+                                IndexColore = SoilData.HatchLegend.HatchColors(irow)
 
                             Catch ex As Exception
                                 IndexColore = -1
@@ -482,13 +482,13 @@ Partial Friend Class StratigraphyForm
 
                             ' A texture is shown only if its file exists, and its path is also
                             ' kept in column 15.
-                            If File.Exists(.Layers(irow).dla) Then
-                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 13, Drawing.Color.FromArgb(IndexColore), .Layers(irow).dla)
-                                Grid2.Item(irow, 15) = .Layers(irow).dla
+                            If File.Exists(.Layers(irow).TexturePath) Then
+                                Call GridHelpers.Flex_Set_RetinoColore(Grid2, irow, 13, Drawing.Color.FromArgb(IndexColore), .Layers(irow).TexturePath)
+                                Grid2.Item(irow, 15) = .Layers(irow).TexturePath
                             End If
 
                         Case 14
-                            Grid2.Item(irow, icol) = .Layers(irow).dlb
+                            Grid2.Item(irow, icol) = .Layers(irow).FormationName
                     End Select
                 Next
 
@@ -576,9 +576,9 @@ Partial Friend Class StratigraphyForm
 
             ' Example: 0.5 becomes about 49.03.
             SoilData.Layer(irecord).ElasticModulus = el * 98.0665 'E
-            SoilData.Layer(irecord).dko = coes * 98.0665 'c
-            SoilData.Layer(irecord).dla = descrizione
-            SoilData.Layer(irecord).dkr = presenzafalda
+            SoilData.Layer(irecord).OedometricModulus = coes * 98.0665 'c
+            SoilData.Layer(irecord).TexturePath = descrizione
+            SoilData.Layer(irecord).LayerColor = presenzafalda
 
         Loop
         FileClose(intFile)

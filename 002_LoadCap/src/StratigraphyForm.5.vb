@@ -83,9 +83,9 @@ Partial Friend Class StratigraphyForm
         ' its own target unchanged.
         On Error Resume Next
         ProjectState.IsSeismic = True
-        SoilData.dke.dkl = AppUtilities.ValR(NotesBox.Text)
+        SoilData.HatchLegend.PatternScale = AppUtilities.ValR(NotesBox.Text)
         ' A zero, negative or unreadable factor falls back to 1.
-        If SoilData.dke.dkl <= 0 Then SoilData.dke.dkl = 1
+        If SoilData.HatchLegend.PatternScale <= 0 Then SoilData.HatchLegend.PatternScale = 1
         FoundationAnalysis.State.bvo = AppUtilities.ValR(ValueTextBox.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         FoundationAnalysis.State.bvp = AppUtilities.ValR(DescriptionTextBox.Text)
         FoundationAnalysis.State.bvq = AppUtilities.ValR(NameTextBox.Text)
@@ -199,11 +199,11 @@ Partial Friend Class StratigraphyForm
             lastIndex = SoilData.Stratigraphies(period).Layers.GetUpperBound(0)
             ' The layer array grows and keeps its contents when the row lies past its current end.
             If row > lastIndex Then ReDim Preserve SoilData.Stratigraphies(period).Layers(row)
-            SoilData.Stratigraphies(period).Layers(row).dkq = ItemStore.Soils(soilType).SoilId
-            SoilData.Stratigraphies(period).Layers(row).dlb = ItemStore.Soils(soilType).SoilDescription
-            SoilData.Stratigraphies(period).Layers(row).dkp = ItemStore.Soils(soilType).CreepCoefficient
-            SoilData.Stratigraphies(period).Layers(row).dkz = ItemStore.Soils(soilType).RecompressionRatio
-            SoilData.Stratigraphies(period).Layers(row).dlg = ItemStore.Soils(soilType).CompressionRatio
+            SoilData.Stratigraphies(period).Layers(row).SoilId = ItemStore.Soils(soilType).SoilId
+            SoilData.Stratigraphies(period).Layers(row).FormationName = ItemStore.Soils(soilType).SoilDescription
+            SoilData.Stratigraphies(period).Layers(row).CreepCoefficient = ItemStore.Soils(soilType).CreepCoefficient
+            SoilData.Stratigraphies(period).Layers(row).RecompressionRatio = ItemStore.Soils(soilType).RecompressionRatio
+            SoilData.Stratigraphies(period).Layers(row).CompressionRatio = ItemStore.Soils(soilType).CompressionRatio
             SoilData.Stratigraphies(period).Layers(row).Description = ItemStore.Soils(soilType).Ocr & StringTable.erp(70136) & ItemStore.Soils(soilType).InitialVoidRatio & StringTable.erp(70136) & ItemStore.Soils(soilType).Ipl & StringTable.erp(70136) & ItemStore.Soils(soilType).ShearModulus & StringTable.erp(70136) & ItemStore.Soils(soilType).Cc & StringTable.erp(70136) & ItemStore.Soils(soilType).AlphaFactor
             If ProjectState.UserUnit = ProjectState.UnitUserE.S_TECNICO Then
                 ' For S_TECNICO, unit weights are multiplied by 101.9716 and the other values by

@@ -364,7 +364,7 @@ Inherits System.Windows.Forms.Form
             Input(Numfile, ft)
 
             ' The array is resized to each new count, so it ends at exactly NLayer entries. Fields
-            ' the file does not carry (dlf, dli, dlb) are left at their defaults for new entries.
+            ' the file does not carry (dlf, dli, FormationName) are left at their defaults for new entries.
             ReDim Preserve SoilData.Layer(NLayer)
             ' Type is divided by 100, so 250 becomes 2.5. The weights are scaled by 0.00980665, so
             ' 1800 becomes about 17.652.
@@ -381,9 +381,9 @@ Inherits System.Windows.Forms.Form
             End If
 
             SoilData.Layer(NLayer).ElasticModulus = k * 98.0665
-            SoilData.Layer(NLayer).dko = gamsat * 98.0665
-            SoilData.Layer(NLayer).dla = tpe
-            SoilData.Layer(NLayer).dkr = ft
+            SoilData.Layer(NLayer).OedometricModulus = gamsat * 98.0665
+            SoilData.Layer(NLayer).TexturePath = tpe
+            SoilData.Layer(NLayer).LayerColor = ft
         End While
 
         FileClose(Numfile)
@@ -423,21 +423,21 @@ Inherits System.Windows.Forms.Form
                         Case 10 : .Item(Rig, riga) = SoilData.Layer(Rig).PoissonRatio
                         Case 11 : Grid.Col = riga : Grid.Row = Rig
 
-                            ' A texture path in dla takes precedence over the plain colour. A dkr
+                            ' A texture path in TexturePath takes precedence over the plain colour. A LayerColor
                             ' of 0 leaves the cell unstyled.
-                            If Len(SoilData.Layer(Rig).dla) > 0 Then
-                                Call Flex_Set_RetinoColore(Grid, Rig, riga, Color.White, SoilData.Layer(Rig).dla)
-                                .Item(Rig, 13) = SoilData.Layer(Rig).dla
+                            If Len(SoilData.Layer(Rig).TexturePath) > 0 Then
+                                Call Flex_Set_RetinoColore(Grid, Rig, riga, Color.White, SoilData.Layer(Rig).TexturePath)
+                                .Item(Rig, 13) = SoilData.Layer(Rig).TexturePath
                             Else
                                 .Item(Rig, 13) = ""
-                                If SoilData.Layer(Rig).dkr <> 0 Then
+                                If SoilData.Layer(Rig).LayerColor <> 0 Then
                                     ' Forcing the alpha byte to FF makes the stored RGB opaque.
                                     ' For example, &H00FF0000 becomes opaque red.
-                                    Call Flex_Set_RetinoColore(Grid, Rig, riga, Color.FromArgb(SoilData.Layer(Rig).dkr Or &HFF000000), "")
+                                    Call Flex_Set_RetinoColore(Grid, Rig, riga, Color.FromArgb(SoilData.Layer(Rig).LayerColor Or &HFF000000), "")
                                 End If
                             End If
                         Case 12
-                            .Item(Rig, riga) = SoilData.Layer(Rig).dlb
+                            .Item(Rig, riga) = SoilData.Layer(Rig).FormationName
                     End Select
                 Next riga
             Next Rig
@@ -520,15 +520,15 @@ Inherits System.Windows.Forms.Form
                         Case 11
                             .Row = Rig : .Col = Colonna
                             ' A non-empty column 13 means the row uses a texture file. Otherwise
-                            ' the cell colour is saved as ARGB and dla is cleared.
+                            ' the cell colour is saved as ARGB and TexturePath is cleared.
                             If Len(Grid.Item(Rig, 13)) > 0 Then
-                                SoilData.Layer(Rig).dla = Trim(Grid.Item(Rig, 13))
+                                SoilData.Layer(Rig).TexturePath = Trim(Grid.Item(Rig, 13))
                             Else
-                                SoilData.Layer(Rig).dkr = Flex_Get_Colore(Grid, Rig, 11).ToArgb
-                                SoilData.Layer(Rig).dla = ""
+                                SoilData.Layer(Rig).LayerColor = Flex_Get_Colore(Grid, Rig, 11).ToArgb
+                                SoilData.Layer(Rig).TexturePath = ""
                             End If
                         Case 12
-                            SoilData.Layer(Rig).dlb = Grid.Item(Rig, Colonna)
+                            SoilData.Layer(Rig).FormationName = Grid.Item(Rig, Colonna)
                     End Select
 
                 Next Colonna

@@ -82,27 +82,27 @@ Partial Friend Class TerrainListControl
                 ' Past the last layer nothing is copied and no message shows.
                 If Indice <= SoilData.Layer.GetUpperBound(0) Then
                     With SoilData.Layer(Indice)
-                        .dkq = ItemStore.Soils(z).SoilId
-                        .dlb = ItemStore.Soils(z).SoilDescription
+                        .SoilId = ItemStore.Soils(z).SoilId
+                        .FormationName = ItemStore.Soils(z).SoilDescription
                         .UnitWeight = ItemStore.Soils(z).NaturalUnitWeight
                         .SaturatedUnitWeight = ItemStore.Soils(z).SatUnitWeight
                         .FrictionAngle = ItemStore.Soils(z).InternalFrictionAngle
                         .Cohesion = ItemStore.Soils(z).DrainedCohesion
                         .UndrainedCohesion = ItemStore.Soils(z).UndrainedStrength
                         .ElasticModulus = ItemStore.Soils(z).YoungModulus
-                        .dko = ItemStore.Soils(z).OedometricModulus
+                        .OedometricModulus = ItemStore.Soils(z).OedometricModulus
                         .PoissonRatio = ItemStore.Soils(z).Poisson
-                        .dkr = ItemStore.Soils(z).SoilColor
-                        .dkp = ItemStore.Soils(z).CreepCoefficient
-                        .dla = ItemStore.Soils(z).TexturePath
+                        .LayerColor = ItemStore.Soils(z).SoilColor
+                        .CreepCoefficient = ItemStore.Soils(z).CreepCoefficient
+                        .TexturePath = ItemStore.Soils(z).TexturePath
                         ' Divided by 100, so 35 is stored as 0.35.
                         .AdhesionFactor = ItemStore.Soils(z).Rqd / 100
-                        .dkz = ItemStore.Soils(z).RecompressionRatio
-                        .dlg = ItemStore.Soils(z).CompressionRatio
-                        .dlh = ItemStore.Soils(z).CompressibilityMode
+                        .RecompressionRatio = ItemStore.Soils(z).RecompressionRatio
+                        .CompressionRatio = ItemStore.Soils(z).CompressionRatio
+                        .CompressibilityMode = ItemStore.Soils(z).CompressibilityMode
                         ' Six fields tab-joined in the order Ocr, InitialVoidRatio, Ipl, ShearModulus, Cc, AlphaFactor.
                         .Description = ItemStore.Soils(z).Ocr + vbTab + CStr(ItemStore.Soils(z).InitialVoidRatio) + vbTab + CStr(ItemStore.Soils(z).Ipl) + vbTab + CStr(ItemStore.Soils(z).ShearModulus) + vbTab + ItemStore.Soils(z).Cc + vbTab + ItemStore.Soils(z).AlphaFactor
-                        .dle = ItemStore.Soils(z).ConsolidationCoefficient
+                        .ConsolidationCoefficient = ItemStore.Soils(z).ConsolidationCoefficient
 
                     End With
                 End If
