@@ -12,7 +12,7 @@ Public Class BearingJobTests
         Assert.True(Math.Abs(actual - expected) <= relative * Math.Abs(expected) + 0.000001, $"expected {expected}, got {actual}")
     End Sub
 
-    ' One layer 10 m thick; rectangular footing (shape 1) B = L = 2, D = 1; drained soil (bxt 1);
+    ' One layer 10 m thick; rectangular footing (shape 1) B = L = 2, D = 1; drained soil (GroundType 1);
     ' one combination with partial factors 1.
     Private Shared Sub SetUpSand(Optional phi As Single = 30, Optional c As Single = 0, Optional cu As Single = 0)
         ProjectState.SetConversione()
@@ -27,7 +27,7 @@ Public Class BearingJobTests
         SoilData.FoundationLayer = New SoilData.SoilLayer
         FoundationAnalysis.Project = New FoundationAnalysis.ProjectData2
         With FoundationAnalysis.Project
-            .B = 2 : .l = 2 : .D = 1 : .bxe = 1 : .bxp = 1 : .bxt = 1 : .bwz = 1 : .bxf = 1.8F
+            .B = 2 : .l = 2 : .D = 1 : .FoundationTypology = 1 : .DrainageType = 1 : .GroundType = 1 : .EmbedmentType = 1 : .PeakGroundAcceleration = 1.8F
         End With
         FoundationAnalysis.State = New FoundationAnalysis.FoundationState
         FoundationAnalysis.EffectiveWidth = 1
@@ -89,12 +89,12 @@ Public Class BearingJobTests
         Check(6, 539.69, 250) ' Meyerhof-Hanna
         ' With a 0.25 m widening every combination has the design pressure of the widened 2.5 × 2.5 base: 1000/6.25 = 160.
         SetUpSand()
-        FoundationAnalysis.Parameters.bwn = 0.25
+        FoundationAnalysis.Parameters.BlindingOverhang = 0.25
         ReDim Preserve ProjectState.Layers(2)
         ProjectState.Layers(2) = ProjectState.Layers(1)
         ProjectState.Layers(2).Caption = "C2"
         Calculate()
-        FoundationAnalysis.Parameters.bwn = 0
+        FoundationAnalysis.Parameters.BlindingOverhang = 0
         Near(160, FoundationAnalysis.LoadCases(1).Strata(2).LimitState.SettlementMax)
         Near(160, FoundationAnalysis.LoadCases(2).Strata(2).LimitState.SettlementMax)
     End Sub
@@ -113,7 +113,7 @@ Public Class BearingJobTests
     <Fact>
     Public Sub UndrainedClayGivesTheCuBasedResult()
         SetUpSand(0, 0, 50)
-        FoundationAnalysis.Project.bxp = 2
+        FoundationAnalysis.Project.DrainageType = 2
         Calculate()
         ' undrained: φ = 0, the layer's cu = 50 is the cohesion of every method, q = γsat·D = 20.
         ' Hansen by hand: (π + 2)·cu·(1 + 0.2 B/L + 0.4 D/B) + q = 5.14·50·1.4 + 20 = 379.8
@@ -133,7 +133,7 @@ Public Class BearingJobTests
         With SoilData.Layer(1)
             .UnitWeight = 24 : .SaturatedUnitWeight = 24 : .ElasticModulus = 1000000 : .PoissonRatio = 0.25F : .AdhesionFactor = 1
         End With
-        FoundationAnalysis.Project.bxt = 2
+        FoundationAnalysis.Project.GroundType = 2
         FoundationAnalysis.UseDepthFactors = True : FoundationAnalysis.UseSoilLayers = True
         Calculate()
         ' rock (ground type 2), c = 100, φ = 35, γ = 24, RQD 1: Zienkiewicz first, then Terzaghi's rock method
@@ -220,7 +220,7 @@ Public Class BearingJobTests
     <Fact>
     Public Sub BulbGridStressIsBoussinesqs()
         SetUpSand()
-        FoundationAnalysis.Project.bxu = 1
+        FoundationAnalysis.Project.StressMethod = 1
         ProjectState.GeneralParams.LateralMargin = 2 : ProjectState.GeneralParams.Steps = 4
         ProjectState.GeneralParams.Ratio = 0.5 : ProjectState.GeneralParams.Damping = 0.5
         ' footing 2 m wide from x = 0, 2 m long, cut at half its length; pressure 100 kPa

@@ -20,7 +20,7 @@ Public Class DifferentialSettlementTests
         FoundationAnalysis.Project.B = 2
         FoundationAnalysis.Project.l = 2
         FoundationAnalysis.Project.D = 1
-        FoundationAnalysis.Project.bxu = 1
+        FoundationAnalysis.Project.StressMethod = 1
         ' One clay layer 6 m (γ 18, M 5000), water deep below.
         FoundationAnalysis.LayerCount = 1
         ReDim SoilData.Layer(1)

@@ -22,7 +22,7 @@ Public Class DrawingJobTests
             ProjectState.LevelBlocks(k).Levels(2).Y = ys(k) + 0.5F
         Next
         FoundationAnalysis.LayerCount = 2
-        FoundationAnalysis.Project.bxe = 1
+        FoundationAnalysis.Project.FoundationTypology = 1
         ReDim SoilData.Layer(2)
         For k As Integer = 1 To 2
             SoilData.Layer(k).UnitWeight = 18 + k
@@ -45,7 +45,7 @@ Public Class DrawingJobTests
     Public Sub OptionsPaneApplySetsTheFlagsAndTheRedrawAddsTheirLegendTexts()
         Dim f As DrawingForm = ShownDrawingForm()
         ' A two-layer project and its ground profile, as the geometry commands build it; the legend is on.
-        FoundationAnalysis.Project.bxe = 1
+        FoundationAnalysis.Project.FoundationTypology = 1
         FoundationAnalysis.Project.B = 2
         FoundationAnalysis.Project.l = 3
         FoundationAnalysis.Project.D = 1.2F

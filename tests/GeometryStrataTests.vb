@@ -50,7 +50,7 @@ Public Class GeometryStrataTests
         Assert.Equal(2.5F * Ddc, FoundationAnalysis.Project.B, 3)
         Assert.Equal(4.0F * Ddc, FoundationAnalysis.Project.l, 3)
         Assert.Equal(1.2F * Ddc, FoundationAnalysis.Project.D, 3)
-        Assert.Equal(2S, FoundationAnalysis.Project.bxe)
+        Assert.Equal(2S, FoundationAnalysis.Project.FoundationTypology)
     End Sub
 
     <Fact>
@@ -77,7 +77,7 @@ Public Class GeometryStrataTests
         form.Close()
         BoxCloser.Stop()
         Assert.Empty(BoxCloser.Boxes)
-        Assert.Equal({10.0, 2.0, 20.0, 2.0}, {FoundationAnalysis.Project.B, FoundationAnalysis.Project.bxr, FoundationAnalysis.Project.l, FoundationAnalysis.Project.bxs}.Select(Function(v) Math.Round(v / Ddc, 3)))
+        Assert.Equal({10.0, 2.0, 20.0, 2.0}, {FoundationAnalysis.Project.B, FoundationAnalysis.Project.UpperHeight, FoundationAnalysis.Project.l, FoundationAnalysis.Project.SetbackLeft}.Select(Function(v) Math.Round(v / Ddc, 3)))
         With PileCalculator.CurrentSurvey
             Assert.Equal(30.0F, .FrictionAngle)
             Assert.Equal({6.0, 0.6, 12.0, 1.5}, {.BaseUpper, .Piles.Diameter, .Piles.Length, .Piles.SpacingX}.Select(Function(v) Math.Round(v / Ddc, 3)))

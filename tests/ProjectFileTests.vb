@@ -19,7 +19,7 @@ Public Class ProjectFileTests
     Private Shared Sub SmallProject()
         DrawingBoard()
         FoundationAnalysis.Project.ProjectName = "Two layers"
-        FoundationAnalysis.Project.bxe = 1
+        FoundationAnalysis.Project.FoundationTypology = 1
         FoundationAnalysis.Project.FoundationKind = 1
         FoundationAnalysis.Project.B = 2
         FoundationAnalysis.Project.l = 3
@@ -45,7 +45,7 @@ Public Class ProjectFileTests
 
     Private Shared Sub AssertSmallProject()
         Assert.Equal("Two layers", FoundationAnalysis.Project.ProjectName)
-        Assert.Equal(1S, FoundationAnalysis.Project.bxe)
+        Assert.Equal(1S, FoundationAnalysis.Project.FoundationTypology)
         Assert.Equal(2.0F, FoundationAnalysis.Project.B)
         Assert.Equal(3.0F, FoundationAnalysis.Project.l)
         Assert.Equal(1.2F, FoundationAnalysis.Project.D)
@@ -116,7 +116,7 @@ Public Class ProjectFileTests
         Assert.Equal(1.0F, FoundationAnalysis.Project.B)
         Assert.Equal(1.0F, FoundationAnalysis.Project.l)
         Assert.Equal(0.7F, FoundationAnalysis.Project.D)
-        Assert.Equal(1S, FoundationAnalysis.Project.bxe)
+        Assert.Equal(1S, FoundationAnalysis.Project.FoundationTypology)
         Assert.Equal("formation", FoundationAnalysis.Project.ProjectName)
         Assert.Equal(3, UBound(SoilData.Stratigraphies(1).Layers))
         Assert.True(ProjectState.IsSeismic)

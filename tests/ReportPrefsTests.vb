@@ -5,7 +5,7 @@ Imports Xunit
 ' reaching its header, and the preferences: units and the preference page's registry values.
 Public Class ReportPrefsTests
 
-    ' A two-layer site (single stratigraphy list, bxt = 2) whose calculation stored two methods for one combination.
+    ' A two-layer site (single stratigraphy list, GroundType = 2) whose calculation stored two methods for one combination.
     Private Shared Sub TwoLayerProject()
         ProjectState.SetConversione()
         ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits
@@ -13,12 +13,12 @@ Public Class ReportPrefsTests
         ' a new project's defaults, as the program sets them (two combinations, empty result arrays)
         ReDim ProjectState.Layers(0)
         ProjectState.CompatibilitaVersioni()
-        FoundationAnalysis.Project.bxe = 1
-        FoundationAnalysis.Project.bxt = 2
+        FoundationAnalysis.Project.FoundationTypology = 1
+        FoundationAnalysis.Project.GroundType = 2
         FoundationAnalysis.Project.bxn = 1
         FoundationAnalysis.Project.B = 2
         FoundationAnalysis.Project.D = 1
-        FoundationAnalysis.Parameters.bwn = 0
+        FoundationAnalysis.Parameters.BlindingOverhang = 0
         FoundationAnalysis.LayerCount = 2
         ReDim Global.SoilData.Layer(2)
         Global.SoilData.Layer(1).Thickness = 3
@@ -29,8 +29,8 @@ Public Class ReportPrefsTests
         Global.SoilData.Layer(2).FrictionAngle = 33
         ReDim FoundationAnalysis.LoadCases(1)
         For c As Integer = 0 To 1
-            FoundationAnalysis.LoadCases(c).bzu = "C1"
-            FoundationAnalysis.LoadCases(c).bzt = 1
+            FoundationAnalysis.LoadCases(c).CaseLabel = "C1"
+            FoundationAnalysis.LoadCases(c).GoverningStratum = 1
             ReDim FoundationAnalysis.LoadCases(c).Strata(2)
             For m As Integer = 1 To 2
                 With FoundationAnalysis.LoadCases(c).Strata(m)

@@ -68,8 +68,8 @@ Public Class RibbonCommandTests
 
         FoundationAnalysis.LayerCount = 3
         FoundationAnalysis.Project.B = 1
-        FoundationAnalysis.Project.bxt = 1
-        FoundationAnalysis.Project.bxe = 3
+        FoundationAnalysis.Project.GroundType = 1
+        FoundationAnalysis.Project.FoundationTypology = 3
         main.Updatecontrol(main.MainRibbon)
         Assert.True(main.Button34.Enabled)
         Assert.True(main.InsertLayerButton.Enabled)

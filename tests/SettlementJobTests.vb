@@ -21,9 +21,9 @@ Public Class SettlementJobTests
         FoundationAnalysis.Project.B = 2
         FoundationAnalysis.Project.l = 2
         FoundationAnalysis.Project.D = d
-        FoundationAnalysis.Project.bxu = 1
-        FoundationAnalysis.Project.bxb = 0
-        FoundationAnalysis.Parameters.bwn = 0
+        FoundationAnalysis.Project.StressMethod = 1
+        FoundationAnalysis.Project.SettlementTime = 0
+        FoundationAnalysis.Parameters.BlindingOverhang = 0
         SoilData.FoundationLayer.WaterDepth = 100
         FoundationAnalysis.LayerCount = CShort(layers.Length)
         ReDim SoilData.Layer(layers.Length)
@@ -95,7 +95,7 @@ Public Class SettlementJobTests
             Dim depth As Single = mid - SoilData.Layer(j).Thickness * 0.5F
             Dim dsig, sv As Single
             SettlementModule.Cedimento_Edometrico(q, depth, b, d, l, dsig, 0, 0, x, y, sv)
-            total += FoundationAnalysis.Settlement.bwg
+            total += FoundationAnalysis.Settlement.SettlementOedometric
         Next
         ' By hand: net pressure 150 − 18·1 = 132.
         ' Layer 1, the part below the base (1 m) at z = 0.5 below it: σ'v = 18·1.5 = 27, Δσ = 132·4·I(2, 2).
@@ -104,14 +104,14 @@ Public Class SettlementJobTests
         ' Layer 2, 4 m at its middle, z = 3 below the base: σ'v = 36 + 19·2 = 74, Δσ = 132·4·I(1/3, 1/3).
         Dim ds2 = 132 * 4 * Newmark(1 / 3, 1 / 3)
         Dim s2 = 4 * (74 + ds2) / (0.435 * 8000) * Math.Log10((74 + ds2) / 74)
-        ' bwg is in centimetres
+        ' SettlementOedometric is in centimetres
         Near((s1 + s2) * 100, total, 0.001)
-        ' The elastic method with no time given (bxb 0) adds no creep.
+        ' The elastic method with no time given (SettlementTime 0) adds no creep.
         FoundationAnalysis.ConsolidationGrade = 2
         Dim dsig2, sv2 As Single
         SettlementModule.Cedimento_Edometrico(q, 1, b, d, l, dsig2, 0, 0, x, y, sv2)
-        Assert.Equal(0.0F, FoundationAnalysis.Settlement.bwj)
-        Assert.Equal(FoundationAnalysis.Settlement.bwg, FoundationAnalysis.Settlement.bwi)
+        Assert.Equal(0.0F, FoundationAnalysis.Settlement.SettlementCreep)
+        Assert.Equal(FoundationAnalysis.Settlement.SettlementOedometric, FoundationAnalysis.Settlement.SettlementFinal)
     End Sub
 
     <Fact>

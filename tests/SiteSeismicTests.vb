@@ -17,7 +17,7 @@ Public Class SiteSeismicTests
         FoundationAnalysis.Project.B = 2
         FoundationAnalysis.Project.l = 2
         FoundationAnalysis.Project.D = 1
-        FoundationAnalysis.Project.bxf = 0.25
+        FoundationAnalysis.Project.PeakGroundAcceleration = 0.25
         FoundationAnalysis.LayerCount = 3
         ReDim Global.SoilData.Layer(3)
         Dim thickness() As Single = {0, 2, 3, 5}
@@ -103,7 +103,7 @@ Public Class SiteSeismicTests
             Assert.Equal(total * 1000.0, CDbl(f.Grid(4, 13)), 1)
         End Using
         ' A type 1 layer with no blow count gets the message that it can't be computed, not an infinite settlement.
-        FoundationAnalysis.State.bvv = 5
+        FoundationAnalysis.State.EarthquakeMagnitude = 5
         Dim silt As New SeismicModule.LayerData With {.Category = 1, .Stress = 2.4515, .Modulus = 100, .Pressure = 15, .Depth = 3.5}
         SeismicModule.CalcoloDeformazionePostSismica(silt, 1)
         Assert.Equal(0.0, CDbl(silt.Settlement))
@@ -137,10 +137,10 @@ Public Class SiteSeismicTests
 
     Private Shared Sub EmptyProjectForGeneralData()
         ProjectState.Factors.Inizialized()
-        FoundationAnalysis.Project.bxt = 1
-        FoundationAnalysis.State.bvx = 0
-        FoundationAnalysis.State.bvw = 0
-        FoundationAnalysis.State.bvl = 1
+        FoundationAnalysis.Project.GroundType = 1
+        FoundationAnalysis.State.SeismicAnalysisType = 0
+        FoundationAnalysis.State.NgammaReducedPhi = 0
+        FoundationAnalysis.State.UnitDepthFactors = 1
         FoundationAnalysis.CaseCode = 0
         SeismicParameters.WorkingRecord.Latitude = 0
         SeismicParameters.WorkingRecord.Longitude = 0
@@ -164,10 +164,10 @@ Public Class SiteSeismicTests
         Assert.Equal("Via Roma 1, Siena", SeismicParameters.WorkingRecord.ckl)
         Assert.Equal(43.3186, SeismicParameters.WorkingRecord.Latitude, 4)
         Assert.Equal(11.3306, SeismicParameters.WorkingRecord.Longitude, 4)
-        Assert.Equal(0.25F, FoundationAnalysis.Project.bxf)
+        Assert.Equal(0.25F, FoundationAnalysis.Project.PeakGroundAcceleration)
         Assert.Equal(0.06, SeismicParameters.WorkingRecord.HorizontalSeismicCoefficient, 5)
         Assert.Equal(0.03, SeismicParameters.WorkingRecord.VerticalSeismicCoefficient, 5)
-        Assert.Equal(2, CInt(FoundationAnalysis.Project.bxt))
+        Assert.Equal(2, CInt(FoundationAnalysis.Project.GroundType))
     End Sub
 
     <Fact>
@@ -175,7 +175,7 @@ Public Class SiteSeismicTests
         EmptyProjectForGeneralData()
         ' start from zeros, so that every copied factor shows
         ReDim ProjectState.Factors.StepFactors(2)
-        ReDim ProjectState.Factors.cwx(4)
+        ReDim ProjectState.Factors.ResistanceFactors(4)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "loadcap-site-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "TEST.db"), Path.Combine(folder, "TEST.db"))
@@ -188,8 +188,8 @@ Public Class SiteSeismicTests
             f.StandardCombo.SelectedIndex = 0
         End Using
         Dim k = ProjectState.Factors
-        Assert.Equal("TEST", k.cwz)
-        Assert.Equal(0, k.cxa)
+        Assert.Equal("TEST", k.StandardName)
+        Assert.Equal(0, k.StandardIndex)
         Assert.Equal("GEO_M", ProjectState.NormativeCode.GM_M.Codice)
         ' GEO_M: G 1/1, FI 1/1.25, C 1/1.25, CU 1/1.4
         Assert.Equal({1.0F, 1.0F}, {k.StepFactors(1).Ground, k.StepFactors(2).Ground})
@@ -197,13 +197,13 @@ Public Class SiteSeismicTests
         Assert.Equal({1.0F, 1.25F}, {k.StepFactors(1).Cohesion, k.StepFactors(2).Cohesion})
         Assert.Equal({1.0F, 1.4F}, {k.StepFactors(1).Load, k.StepFactors(2).Load})
         ' GR_SF: BC R1..R4 = 1|1.2, 1.8|1.8, 2.3|2.3, 1|1; SLID R1..R4 = 1, 1.1, 1.1, 1
-        Assert.Equal({1.0F, 1.2F}, {k.cwx(1).First.cwj, k.cwx(1).First.cwk})
-        Assert.Equal({1.8F, 1.8F}, {k.cwx(2).First.cwj, k.cwx(2).First.cwk})
-        Assert.Equal({2.3F, 2.3F}, {k.cwx(3).First.cwj, k.cwx(3).First.cwk})
-        Assert.Equal({1.0F, 1.0F}, {k.cwx(4).First.cwj, k.cwx(4).First.cwk})
-        Assert.Equal({1.0F, 1.0F}, {k.cwx(1).Second.cwj, k.cwx(1).Second.cwk})
-        Assert.Equal({1.1F, 1.1F}, {k.cwx(2).Second.cwj, k.cwx(2).Second.cwk})
-        Assert.Equal({1.1F, 1.1F}, {k.cwx(3).Second.cwj, k.cwx(3).Second.cwk})
-        Assert.Equal({1.0F, 1.0F}, {k.cwx(4).Second.cwj, k.cwx(4).Second.cwk})
+        Assert.Equal({1.0F, 1.2F}, {k.ResistanceFactors(1).First.cwj, k.ResistanceFactors(1).First.cwk})
+        Assert.Equal({1.8F, 1.8F}, {k.ResistanceFactors(2).First.cwj, k.ResistanceFactors(2).First.cwk})
+        Assert.Equal({2.3F, 2.3F}, {k.ResistanceFactors(3).First.cwj, k.ResistanceFactors(3).First.cwk})
+        Assert.Equal({1.0F, 1.0F}, {k.ResistanceFactors(4).First.cwj, k.ResistanceFactors(4).First.cwk})
+        Assert.Equal({1.0F, 1.0F}, {k.ResistanceFactors(1).Second.cwj, k.ResistanceFactors(1).Second.cwk})
+        Assert.Equal({1.1F, 1.1F}, {k.ResistanceFactors(2).Second.cwj, k.ResistanceFactors(2).Second.cwk})
+        Assert.Equal({1.1F, 1.1F}, {k.ResistanceFactors(3).Second.cwj, k.ResistanceFactors(3).Second.cwk})
+        Assert.Equal({1.0F, 1.0F}, {k.ResistanceFactors(4).Second.cwj, k.ResistanceFactors(4).Second.cwk})
     End Sub
 End Class

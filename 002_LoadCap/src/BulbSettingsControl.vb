@@ -93,9 +93,9 @@ Friend Class BulbSettingsControl
 		End If
 
 		' Any other DrawMode leaves both radio buttons as they were.
-		If FoundationAnalysis.Project.bxu = 1 Then
+		If FoundationAnalysis.Project.StressMethod = 1 Then
 			RdoModeA.Checked = True
-		ElseIf FoundationAnalysis.Project.bxu = 2 Then
+		ElseIf FoundationAnalysis.Project.StressMethod = 2 Then
 			RdoModeB.Checked = True
 		End If
 
@@ -135,12 +135,12 @@ Friend Class BulbSettingsControl
 		ProjectState.GeneralParams.Mode = Val(TxtCover.Text)
 
 		If ChkFlagEnabled.Checked Then ProjectState.GeneralParams.FlagEnabled = 1 Else ProjectState.GeneralParams.FlagEnabled = 0
-		If (RdoModeA.Checked) Then FoundationAnalysis.Project.bxu = 1
-		If (RdoModeB.Checked) Then FoundationAnalysis.Project.bxu = 2
+		If (RdoModeA.Checked) Then FoundationAnalysis.Project.StressMethod = 1
+		If (RdoModeB.Checked) Then FoundationAnalysis.Project.StressMethod = 2
 		' DrawMode 0 means neither option was chosen; the first mode is used and shown.
-		If (FoundationAnalysis.Project.bxu = 0) Then
+		If (FoundationAnalysis.Project.StressMethod = 0) Then
 			'imposto tensioni estreme
-			FoundationAnalysis.Project.bxu = 1
+			FoundationAnalysis.Project.StressMethod = 1
 			RdoModeA.Checked = True
 		End If
 
@@ -182,7 +182,7 @@ Friend Class BulbSettingsControl
 
 
 		Dim ccc As Single
-		ccc = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Area, Peso, por)
+		ccc = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.EmbedmentHeight, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Area, Peso, por)
 
 		Dim qn As Single
 		' Net load is the total minus the ground term, e.g. 18 - 5 = 13; bulbs need it above zero.

@@ -136,7 +136,7 @@ Partial Friend Class CedimentDiffForm
 
                 dZ = X0 - Alpha 'Determino l'ingombro di ciascuna tensione concentrata
                 If dZ > 0 Then
-                    sig0var = ProjectState.FootingStress.VerticalPressureBoussinesq(L, D, ff, ffh, dZ, Xi, Yi, FoundationAnalysis.Project.bxu, DeltaZt)
+                    sig0var = ProjectState.FootingStress.VerticalPressureBoussinesq(L, D, ff, ffh, dZ, Xi, Yi, FoundationAnalysis.Project.StressMethod, DeltaZt)
                     ' Each footprint adds its stress times CF, its load net of W0. Only points
                     ' with a positive dZ contribute.
                     IncrementoTensione3d = IncrementoTensione3d + sig0var * CF 'Sommo gli effetti di tutte le tensioni concentrate
@@ -174,9 +174,9 @@ Partial Friend Class CedimentDiffForm
         ReDim ProjectState.Points(0)
 
         ' Only distributions 1 and 2 are handled; any other value is reset to 1.
-        If FoundationAnalysis.Project.bxu <> 1 And FoundationAnalysis.Project.bxu <> 2 Then
+        If FoundationAnalysis.Project.StressMethod <> 1 And FoundationAnalysis.Project.StressMethod <> 2 Then
             MessageBox.Show(HelpModule.LookupTranslation(654, ""), StringTable.GetString(34828), MessageBoxButtons.OK, MessageBoxIcon.Information)
-            FoundationAnalysis.Project.bxu = 1
+            FoundationAnalysis.Project.StressMethod = 1
 
         End If
 
@@ -218,7 +218,7 @@ Partial Friend Class CedimentDiffForm
                         ' y is measured downward from the footprint's level.
                         ProjectState.Points(NodeIndex).y = Z0 - ZZ
                         ' The load width passed is half of H0.
-                        ProjectState.Points(NodeIndex).z = ProjectState.FootingStress.VerticalPressureBoussinesq(XDes, H0, xx, H0 * BarWidth, ZZ, Xsin, 0, FoundationAnalysis.Project.bxu, DeltaZt)
+                        ProjectState.Points(NodeIndex).z = ProjectState.FootingStress.VerticalPressureBoussinesq(XDes, H0, xx, H0 * BarWidth, ZZ, Xsin, 0, FoundationAnalysis.Project.StressMethod, DeltaZt)
 
                     Next xx
 

@@ -12,7 +12,7 @@ Partial Friend Class CedimentDiffForm
         ' From here on, a failing statement in Load is skipped and the remaining setup still runs.
         On Error Resume Next
         ' Any mode other than 1 or 2 is reset to 1.
-        If FoundationAnalysis.Project.bxu <> 1 And FoundationAnalysis.Project.bxu <> 2 Then FoundationAnalysis.Project.bxu = 1
+        If FoundationAnalysis.Project.StressMethod <> 1 And FoundationAnalysis.Project.StressMethod <> 2 Then FoundationAnalysis.Project.StressMethod = 1
         CopyMenuItem2.Text = LookupTranslation(215, erp(44318))
         PasteMenuItem2.Text = LookupTranslation(216, erp(43081))
 
@@ -72,7 +72,7 @@ Partial Friend Class CedimentDiffForm
                     .FrictionAngle = FoundationAnalysis.Project.B
                     .Depth = FoundationAnalysis.Project.l
                     ' BaseDepth is the foundation depth plus the base thickness.
-                    .Altezza = FoundationAnalysis.Project.D + FoundationAnalysis.Project.bxc
+                    .Altezza = FoundationAnalysis.Project.D + FoundationAnalysis.Project.BaseHeight
                     ' Uses Areas(1), so the area block above must run first. The value is half the
                     ' gap between the two sizes: B = 2 gives an area of 8, so (8 - 2) * 0.5 = 3.
                     .UnitWeight = (MeshGeometry.CurrentState.Aree(1).FrictionAngle - FoundationAnalysis.Project.B) * 0.5
@@ -82,7 +82,7 @@ Partial Friend Class CedimentDiffForm
                     .Modulus = ColorTranslator.ToOle(Color.Blue)
                     .SoilName = erp(53733)
                     ' Flag is set only for foundation type 4. Otherwise it keeps its default.
-                    If FoundationAnalysis.Project.bxe = 4 Then .Flag = 1
+                    If FoundationAnalysis.Project.FoundationTypology = 4 Then .Flag = 1
                 End With
             End If
         End With

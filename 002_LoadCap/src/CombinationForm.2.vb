@@ -44,13 +44,13 @@ Partial Friend Class CombinationForm
                 FoundationAnalysis.CalcStrat()
 
                 ' Unit weight is density times 9.8, so a density of 1.9 gives 18.62.
-                Dim strGAMMAD As Single = FoundationAnalysis.Project.bxf * 9.8 'gamma terreno da usare nel calcolo
+                Dim strGAMMAD As Single = FoundationAnalysis.Project.PeakGroundAcceleration * 9.8 'gamma terreno da usare nel calcolo
                 Dim strGAMMAFINITADOWN As Single = ProjectState.ScaleFactor
                 ' Widening is added on both sides; B 2 with widening 0.25 gives BL 2.5. LL is
                 ' built the same way.
-                Dim BL As Single = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
+                Dim BL As Single = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang
                 Dim DL As Single = FoundationAnalysis.Project.D
-                Dim LL As Single = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+                Dim LL As Single = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang
                 Dim i As Integer
                 ' Layer arrays are sized to the layer upper bound and filled from index 1,
                 ' matching the 1-based layer data. Index 0 stays 0.
@@ -64,10 +64,10 @@ Partial Friend Class CombinationForm
                     layerUndrained(i) = SoilData.Layer(i).UndrainedCohesion
                 Next
 
-                cdrGamma = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, DL, layerThickness, layerGamma, layerGammaSat)
+                cdrGamma = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.EmbedmentHeight, SoilData.FoundationLayer.WaterDepth, DL, layerThickness, layerGamma, layerGammaSat)
                 ' When WaterDepth is negative and DrainageType is 2, the unit weight used by every
                 ' method is raised by 10 per unit of |WaterDepth|; WaterDepth −1.5 adds 15.
-                If (SoilData.FoundationLayer.WaterDepth < 0 And (FoundationAnalysis.Project.bxp = 2)) Then
+                If (SoilData.FoundationLayer.WaterDepth < 0 And (FoundationAnalysis.Project.DrainageType = 2)) Then
                     cdrGamma += Math.Abs((SoilData.FoundationLayer.WaterDepth)) * 10
                 End If
 
@@ -88,7 +88,7 @@ Partial Friend Class CombinationForm
                 ' the clamps run. The bearing factor becomes 1/DefaultResistance (0.5 gives 2),
                 ' the material factors go back to 1, and ResistancePercent takes MinResistance as
                 ' a percentage (0.4 gives 40).
-                If ProjectState.Factors.cwz.Contains(StringTable.GetString(30206)) Then
+                If ProjectState.Factors.StandardName.Contains(StringTable.GetString(30206)) Then
                     ' DefaultResistance is forced to 1 when it is zero or negative, so the
                     ' reciprocal taken in the loop cannot divide by zero.
                     If ResistanceTables.DefaultResistance <= 0 Then ResistanceTables.DefaultResistance = 1
@@ -104,8 +104,8 @@ Partial Friend Class CombinationForm
 
                 For indexispz = 1 To ProjectState.Layers.GetUpperBound(0)
 
-                    BL = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
-                    LL = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+                    BL = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang
+                    LL = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang
 
                     ' A zero or negative partial factor is replaced with 1 because each one is a
                     ' divisor below: design cohesion, design friction angle and admissible load.
@@ -134,7 +134,7 @@ Partial Friend Class CombinationForm
                         qtmx = Math.Abs(ProjectState.Layers(indexispz).Parameters.EccX / ProjectState.Layers(indexispz).Parameters.Length)
                         qtmy = Math.Abs(ProjectState.Layers(indexispz).Parameters.EccY / ProjectState.Layers(indexispz).Parameters.Length)
 
-                        If FoundationAnalysis.Project.bxe = 4 Then
+                        If FoundationAnalysis.Project.FoundationTypology = 4 Then
                             ' Gross circular area πB²/4 (B 2 gives 3.14). It is used only as the
                             ' reference for the half-area note below.
                             ar = Math.PI * FoundationAnalysis.Project.B ^ 2 / 4
@@ -181,7 +181,7 @@ Partial Friend Class CombinationForm
                         ' plus the survey self weight over B for shape 5. The effective area is
                         ' gross and both eccentricities stay 0.
                         Di = ProjectState.Layers(indexispz).Parameters.Ratio
-                        If (FoundationAnalysis.Project.bxe = 5) And PileCalculator.CurrentSurvey.IsChecked Then
+                        If (FoundationAnalysis.Project.FoundationTypology = 5) And PileCalculator.CurrentSurvey.IsChecked Then
                             PileCalculator.RilevatoPesoProprio(selfWeight, selfLoad, selfNormal, selfShear)
                             Di = Di + (selfLoad / (FoundationAnalysis.Project.B * 1))
                         End If
@@ -207,7 +207,7 @@ Partial Friend Class CombinationForm
                     ' components.
                     horizontalLoad = Math.Sqrt(ProjectState.Layers(indexispz).Parameters.OffsetValue ^ 2 + ProjectState.Layers(indexispz).Parameters.Slope ^ 2)
 
-                    If FoundationAnalysis.Project.bxp = 2 Then
+                    If FoundationAnalysis.Project.DrainageType = 2 Then
                         ' Design cohesion for punching and for every method comes from the base
                         ' layer's Cohesion. It is divided by UndrainedFactor when DrainageType is
                         ' 2 and by CohesionFactor otherwise; 20 / 1.25 gives 16.
@@ -235,7 +235,7 @@ Partial Friend Class CombinationForm
                         ProjectState.BearingSoil.Punzonamento(cdrGamma, d, PunzonamentoNyc, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.Project.D, BL, FoundationAnalysis.Project.l, FoundationAnalysis.LoadCases(indexArrayLimite).IsActive, FoundationAnalysis.LoadCases(indexArrayLimite).Factor, FoundationAnalysis.LoadCases(indexArrayLimite).Factor2)
                         Dim lcdrPunzVerific As Single = ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale
                         Dim lcdrPunzVerifiPunzonamento As Single
-                        If FoundationAnalysis.Project.bxp = 2 Then
+                        If FoundationAnalysis.Project.DrainageType = 2 Then
                             lcdrPunzVerifiPunzonamento = ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali
                         Else
                             lcdrPunzVerifiPunzonamento = ProjectState.Layers(indexispz).Geometry.Sisma
@@ -248,7 +248,7 @@ Partial Friend Class CombinationForm
 
                         Dim PunzonamentoGeom, cdrSlittamentoGeom As Single
                         Dim baseLength, Domega As Single
-                        If FoundationAnalysis.Project.bxe = 5 Then
+                        If FoundationAnalysis.Project.FoundationTypology = 5 Then
                             ' For shape 5 the check is made per unit length: LL and the effective
                             ' area use a length of 1. No transverse force goes to the sliding
                             ' check.
@@ -292,7 +292,7 @@ Partial Friend Class CombinationForm
                             cdrSlittamentoGeom = ProjectState.Layers(indexispz).Parameters.OffsetValue
                             Slittamento = ProjectState.Layers(indexispz).Parameters.Slope
                         End If
-                        CollassoSlittamento(PunzonamentoGeom, lcdrPunzVerific, lcdrPunzVerifiPunzonamento, lcdrPunzVerifiRiaffioramento, cdrSlittamentoGeom, Slittamento, qtmy, qtmx, SoilData.Layer(1).FrictionAngle, FoundationAnalysis.State.SlidingShear, SoilData.Layer(1).UnitWeight, FoundationAnalysis.State.SlidingNormal, FoundationAnalysis.State.ResistancePercent, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientX, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientY, FoundationAnalysis.LoadCases(indexArrayLimite).Details.SafetyFactor, FoundationAnalysis.LoadCases(indexArrayLimite).Details.IsValid, co, BL, LL, FoundationAnalysis.Project.bxp, areaEff, baseFriction, baseAdhesion)
+                        CollassoSlittamento(PunzonamentoGeom, lcdrPunzVerific, lcdrPunzVerifiPunzonamento, lcdrPunzVerifiRiaffioramento, cdrSlittamentoGeom, Slittamento, qtmy, qtmx, SoilData.Layer(1).FrictionAngle, FoundationAnalysis.State.SlidingShear, SoilData.Layer(1).UnitWeight, FoundationAnalysis.State.SlidingNormal, FoundationAnalysis.State.ResistancePercent, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientX, FoundationAnalysis.LoadCases(indexArrayLimite).Details.CoefficientY, FoundationAnalysis.LoadCases(indexArrayLimite).Details.SafetyFactor, FoundationAnalysis.LoadCases(indexArrayLimite).Details.IsValid, co, BL, LL, FoundationAnalysis.Project.DrainageType, areaEff, baseFriction, baseAdhesion)
                         ' Height receives the friction angle and Slope the unit weight of layer 1.
                         ' Readers of Details must take these fields with those meanings.
                         FoundationAnalysis.LoadCases(indexArrayLimite).Details.Height = SoilData.Layer(1).FrictionAngle
@@ -311,16 +311,16 @@ Partial Friend Class CombinationForm
                         ' itself is never filled here.
                         ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(0)
 
-                        FoundationAnalysis.LoadCases(indexArrayLimite).bzu = ProjectState.Layers(indexispz).Caption
+                        FoundationAnalysis.LoadCases(indexArrayLimite).CaseLabel = ProjectState.Layers(indexispz).Caption
 
                         ' GroundType 1 runs the soil methods and 2 the rock methods. Any other
                         ' value adds no strata beyond slot 0.
-                        If FoundationAnalysis.Project.bxt = 1 Then
+                        If FoundationAnalysis.Project.GroundType = 1 Then
                             ' Richards runs only when Kh is positive, the combination is drained,
                             ' SeismicMode is 1 and the design friction angle is positive.
                             ' Otherwise the Hansen group runs in its place. The conditions use
                             ' And, so all of them are evaluated.
-                            If FoundationAnalysis.State.bvy > 0 And FoundationAnalysis.DrainedCondition And FoundationAnalysis.State.bvx = 1 And d > 0 Then
+                            If FoundationAnalysis.State.SeismicKh > 0 And FoundationAnalysis.DrainedCondition And FoundationAnalysis.State.SeismicAnalysisType = 1 And d > 0 Then
                                 '-------------- metodo di Richards
                                 Dim outter As Integer
                                 ' Each method appends one slot at upper bound + 1, so the first
@@ -328,7 +328,7 @@ Partial Friend Class CombinationForm
                                 ' of these blocks.
                                 outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                 ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                ProjectState.BearingRichards.A_Richards(FoundationAnalysis.BearingPressure, cdrGamma, d, PunzonamentoNyc, BL, DL, Di, strGAMMAD, strGAMMAFINITADOWN, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, Limit, Pes_YD1)
+                                ProjectState.BearingRichards.A_Richards(FoundationAnalysis.BearingPressure, cdrGamma, d, PunzonamentoNyc, BL, DL, Di, strGAMMAD, strGAMMAFINITADOWN, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, Limit, Pes_YD1)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(32183)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
@@ -369,7 +369,7 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Hansen(cdrGamma, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, criticalLabel, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmx, qtmy, verticalLoad, horizontalLoad, FoundationAnalysis.Project.bxl, BL, LL, DL, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Hansen(cdrGamma, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.UnitDepthFactors, criticalLabel, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmx, qtmy, verticalLoad, horizontalLoad, FoundationAnalysis.Project.BaseInclination, BL, LL, DL, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31308)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
@@ -399,7 +399,7 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Terzaghi(cdrGamma, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.bvx, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, PunzonamentoNyc, d, BL, FoundationAnalysis.BearingPressure, DL, LL, FoundationAnalysis.Project.bxn, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Terzaghi(cdrGamma, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, PunzonamentoNyc, d, BL, FoundationAnalysis.BearingPressure, DL, LL, FoundationAnalysis.Project.bxn, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31331)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
@@ -432,7 +432,7 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Meyerhof(cdrGamma, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, criticalLabel, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.bxl, BL, LL, DL, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Meyerhof(cdrGamma, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.UnitDepthFactors, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, criticalLabel, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.BaseInclination, BL, LL, DL, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31235)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
@@ -462,7 +462,7 @@ Partial Friend Class CombinationForm
                                     Dim outter As Integer
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                    ProjectState.BearingSoil.A_Vesic(cdrGamma, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, criticalLabel, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.Project.bxl, BL, LL, FoundationAnalysis.Project.D, Limit, Pes_YD1)
+                                    ProjectState.BearingSoil.A_Vesic(cdrGamma, FoundationAnalysis.Project.FoundationTypology, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.UnitDepthFactors, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, criticalLabel, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmy, qtmx, verticalLoad, horizontalLoad, FoundationAnalysis.Project.BaseInclination, BL, LL, FoundationAnalysis.Project.D, Limit, Pes_YD1)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31285)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
@@ -493,7 +493,7 @@ Partial Friend Class CombinationForm
                                     outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                     ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
 
-                                    ProjectState.BearingSoil.A_Brich_Hansen_Ec8(cdrGamma, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmy, qtmx, verticalLoad, ProjectState.Layers(indexispz).Parameters.OffsetValue, ProjectState.Layers(indexispz).Parameters.Slope, FoundationAnalysis.Project.bxl, BL, LL, DL, Limit, Pes_YD1, 0)
+                                    ProjectState.BearingSoil.A_Brich_Hansen_Ec8(cdrGamma, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.UnitDepthFactors, PunzonamentoNyc, d, FoundationAnalysis.Project.bxn, qtmy, qtmx, verticalLoad, ProjectState.Layers(indexispz).Parameters.OffsetValue, ProjectState.Layers(indexispz).Parameters.Slope, FoundationAnalysis.Project.BaseInclination, BL, LL, DL, Limit, Pes_YD1, 0)
                                     limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31450)
                                     FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
@@ -526,7 +526,7 @@ Partial Friend Class CombinationForm
                                 Dim outter As Integer
                                 outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                 ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                ProjectState.BearingSoil.A_Meyerhof_Hanna(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, layerThickness, layerGamma, layerGammaSat, layerPhi, layerCohesion, layerUndrained, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.Project.D, Limit, ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale, ProjectState.Layers(indexispz).Geometry.Sisma, ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali, Pes_YD1)
+                                ProjectState.BearingSoil.A_Meyerhof_Hanna(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, layerThickness, layerGamma, layerGammaSat, layerPhi, layerCohesion, layerUndrained, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.Project.D, Limit, ProjectState.Layers(indexispz).Geometry.PesoProprioStrutturale, ProjectState.Layers(indexispz).Geometry.Sisma, ProjectState.Layers(indexispz).Geometry.PermanentiStrutturali, Pes_YD1)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31378)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = 0
@@ -550,13 +550,13 @@ Partial Friend Class CombinationForm
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).LimitState.AdmissibleLoad = limitResult.LimitPressure / ProjectState.Layers(indexispz).Geometry.PsiMax(1)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Profile = Pes_YD1
                             End If
-                        ElseIf FoundationAnalysis.Project.bxt = 2 Then '<- ROCCIA
+                        ElseIf FoundationAnalysis.Project.GroundType = 2 Then '<- ROCCIA
 
                             If FoundationAnalysis.UseDepthFactors Then
                                 Dim outter As Integer
                                 outter = FoundationAnalysis.LoadCases(indexArrayLimite).Strata.GetUpperBound(0) + 1
                                 ReDim Preserve FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter)
-                                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, fractureLabel, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, LL, BL, PunzonamentoNyc, d, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Limit, Pes_YD1)
+                                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.State.SeismicAnalysisType, fractureLabel, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.D, FoundationAnalysis.Project.EmbedmentHeight, LL, BL, PunzonamentoNyc, d, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Limit, Pes_YD1)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(31608)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d
@@ -589,7 +589,7 @@ Partial Friend Class CombinationForm
                                 ' fractureLabel is refreshed from the same lookup before this
                                 ' call.
                                 fractureLabel = HelpModule.LookupTranslation(1030, StringTable.GetString(30066))
-                                ProjectState.BearingRock.Terzaghi_Roccia(cdrGamma, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, False, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, LL, BL, PunzonamentoNyc, fractureLabel, d, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Limit, Pes_YD1, crt, 0, 0)
+                                ProjectState.BearingRock.Terzaghi_Roccia(cdrGamma, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.D, FoundationAnalysis.Project.EmbedmentHeight, False, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, LL, BL, PunzonamentoNyc, fractureLabel, d, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Limit, Pes_YD1, crt, 0, 0)
                                 limitResult = FoundationAnalysis.LimiteConvert(Limit)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Description = StringTable.GetString(26560)
                                 FoundationAnalysis.LoadCases(indexArrayLimite).Strata(outter).Stratum.FrictionAngle = d

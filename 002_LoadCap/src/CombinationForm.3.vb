@@ -35,14 +35,14 @@ Partial Class CombinationForm
             ' triggers the message. The edited value is left in the cell; the message only warns.
             If (ValRT <> 0 And ValRL <> 0) Then
                 RisAtt = Math.Abs(ValRT / ValRL)
-                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang
                 If (LungFaseScelta - (2 * RisAtt) <= 0) Then
                     MessageBox.Show(HelpModule.LookupTranslation(940, StringTable.GetString(39244)) & StringTable.GetString(39182) & Format(RisAtt, StringTable.GetString(39217)) & Environment.NewLine & HelpModule.LookupTranslation(941, StringTable.GetString(39220)) & Format(LungFaseScelta, StringTable.GetString(39217)), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
             End If
         ElseIf C = 6 Then 'Dim 2 larghezza
-            Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
+            Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang
             ValRT = AppUtilities.ValR(Convert.ToString(SecondGrid.Item(R, C)))
             ValRL = AppUtilities.ValR(Convert.ToString(SecondGrid.Item(R, 4)))
 
@@ -65,8 +65,8 @@ Partial Class CombinationForm
             End If
 
             If Ok = 1 Then
-                Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
-                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+                Largh = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang
+                LungFaseScelta = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang
 
                 ' The pressure is recomputed only when column 3 holds zero or non-numeric text, so
                 ' a value the user typed is kept. The call passes columns 6, 5 and 4 in that
@@ -111,12 +111,12 @@ Partial Class CombinationForm
             ' With CodeIndex 0 the check cannot be cleared: it is forced back to checked and
             ' TitleText is shown. With CodeIndex 5 the check state chooses column 8: 2.3 when
             ' unchecked, 1.8 when checked.
-            If FoundationAnalysis.State.bvx = 0.0 Then
+            If FoundationAnalysis.State.SeismicAnalysisType = 0.0 Then
                 DetailGrid.SetCellCheck(DetailGrid.Row, 2, C1.Win.FlexGrid.CheckEnum.Checked)
 
                 MessageBox.Show(TitleText, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
-            If FoundationAnalysis.State.bvx = 5.0 Then
+            If FoundationAnalysis.State.SeismicAnalysisType = 5.0 Then
 
                 If DetailGrid.GetCellCheck(DetailGrid.Row, 2) = C1.Win.FlexGrid.CheckEnum.Unchecked Then
                     DetailGrid.Item(DetailGrid.Row, 8) = CStr(2.3)
@@ -155,7 +155,7 @@ Partial Class CombinationForm
 
             For i As Integer = 1 To FoundationAnalysis.LoadCases.GetUpperBound(0)
 
-                MainGrid.Item(i, 1) = FoundationAnalysis.LoadCases(i).bzu
+                MainGrid.Item(i, 1) = FoundationAnalysis.LoadCases(i).CaseLabel
 
                 ValS = Math.Round(FoundationAnalysis.LoadCases(i).Details.Normal / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, 2)
 
@@ -230,7 +230,7 @@ Partial Class CombinationForm
 
                 k += 1
 
-                QlimOutGrid.Item(k, 1) = FoundationAnalysis.LoadCases(i).bzu
+                QlimOutGrid.Item(k, 1) = FoundationAnalysis.LoadCases(i).CaseLabel
 
                 For n = 1 To FoundationAnalysis.LoadCases(i).Strata.GetUpperBound(0)
                     k += 1
@@ -303,7 +303,7 @@ Partial Class CombinationForm
             ' Slot 0 is set to the governing case, and its Count is set to the governing stratum
             ' index. The summary below reads both.
             FoundationAnalysis.LoadCases(0) = FoundationAnalysis.LoadCases(RifS)
-            FoundationAnalysis.LoadCases(0).bzt = kb
+            FoundationAnalysis.LoadCases(0).GoverningStratum = kb
 
             ' All cells are reset to white first so a highlight from an earlier fill does not
             ' remain.
@@ -326,11 +326,11 @@ Partial Class CombinationForm
             If (FoundationAnalysis.LoadCases.GetUpperBound(0) > 0) Then
                 ' Count must fall between 1 and the stratum upper bound before it is used as an
                 ' index. The status text is written only for a positive limit pressure.
-                If FoundationAnalysis.LoadCases(0).bzt > 0 And FoundationAnalysis.LoadCases(0).bzt <= FoundationAnalysis.LoadCases(0).Strata.GetUpperBound(0) Then
-                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+                If FoundationAnalysis.LoadCases(0).GoverningStratum > 0 And FoundationAnalysis.LoadCases(0).GoverningStratum <= FoundationAnalysis.LoadCases(0).Strata.GetUpperBound(0) Then
+                    L21 = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
                     If L21 > 0 Then
-                        StringCalc = New StringBuilder(FoundationAnalysis.LoadCases(0).bzu & StringTable.GetString(33149))
-                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(945, StringTable.GetString(33050)) & StringTable.GetString(33027) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.GetString(33149))
+                        StringCalc = New StringBuilder(FoundationAnalysis.LoadCases(0).CaseLabel & StringTable.GetString(33149))
+                        StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(945, StringTable.GetString(33050)) & StringTable.GetString(33027) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).Description & StringTable.GetString(33149))
                         StringCalc = New StringBuilder(StringCalc.ToString() & HelpModule.LookupTranslation(128, StringTable.GetString(36453)) & StringTable.GetString(36390) & Format(L21, StringTable.GetString(34392)) & StringTable.GetString(33149) & ProjectState.UnitConversions(ProjectState.UserUnit).PressureUnit)
                         My.Forms.MDIForm1.TextBox3.Text = StringCalc.ToString
                     End If
@@ -385,7 +385,7 @@ Partial Class CombinationForm
             'Coefficienti 
             DetailGrid.Item(i, 1) = Convert.ToString(i)
 
-            If FoundationAnalysis.State.bvx <> 0 Then
+            If FoundationAnalysis.State.SeismicAnalysisType <> 0 Then
                 If ProjectState.Layers(i).Geometry.Cs = 1 Or ProjectState.Layers(i).Geometry.Cs = 2 Then
                     DetailGrid.SetCellCheck(i, 2, ProjectState.Layers(i).Geometry.Cs)
                 End If

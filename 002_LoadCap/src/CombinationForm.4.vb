@@ -251,7 +251,7 @@ Partial Friend Class CombinationForm
       For J = 1 To n
         scarto1 = Convert.ToString(SecondGrid(J, 2)).ToUpper
         If scarto1.IndexOf("G1") >= 0 Or scarto1.IndexOf("G (PERMANENTI)") >= 0 Then
-          FoundationAnalysis.State.bvx = 3
+          FoundationAnalysis.State.SeismicAnalysisType = 3
           DetailGrid(0, 2) = HelpModule.LookupTranslation(950, "Attenzione: Impostato il tipo di suolo a D") & Environment.NewLine & ProjectState.Parentesi("Verificare analisi batter variabile con la profondità")
         End If
       Next J
@@ -297,7 +297,7 @@ Partial Friend Class CombinationForm
         End If
       Next J
 
-      If FoundationAnalysis.State.bvx = 1 And FoundationAnalysis.State.PermanentLoad = 0 Then
+      If FoundationAnalysis.State.SeismicAnalysisType = 1 And FoundationAnalysis.State.PermanentLoad = 0 Then
         MessageBox.Show("Le azioni non sono definite correttamente (Manca G1?)", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
       End If
 
@@ -397,7 +397,7 @@ Partial Friend Class CombinationForm
   ''' </summary>
   Public Sub GoSub_ADDFG22(I As Integer, DiscreccaG As Integer, DiscreccaK As Double, DKx0 As Double, DKy0 As Double, gamma0 As Double, gammaSfav_Sta As Double, gammaSfav_Sism As Double, gammaSfav_A As Double, psi0 As Double)
     DetailGrid(I, 1) = CStr(I)
-    If FoundationAnalysis.State.bvx <> 0 Then
+    If FoundationAnalysis.State.SeismicAnalysisType <> 0 Then
       If DiscreccaK = 1 Then
         DetailGrid.SetCellCheck(I, 2, C1.Win.FlexGrid.CheckEnum.Checked)
       Else

@@ -27,9 +27,9 @@ Partial Friend Class CombinationForm
 
         HelpModule.Translate_TranslateForm(Me)
 
-        ' With bxe = 5 the logo row collapses to zero height and SecondGrid columns 4 to 8 are
+        ' With FoundationTypology = 5 the logo row collapses to zero height and SecondGrid columns 4 to 8 are
         ' hidden. Any other value restores both.
-        If FoundationAnalysis.Project.bxe = 5 Then
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
             LayoutPanel.RowStyles.Item(0).Height = 0.0
             For i = 4 To 8
                 SecondGrid.Cols(i).Visible = False
@@ -47,10 +47,10 @@ Partial Friend Class CombinationForm
         Width = 994
 
         ' A missing setting is defaulted here, otherwise the Contains call below would throw.
-        If ProjectState.Factors.cwz Is Nothing Then ProjectState.Factors.cwz = StringTable.erp(42824)
-        If ProjectState.Factors.cwz.Contains(StringTable.erp(42864)) Then
+        If ProjectState.Factors.StandardName Is Nothing Then ProjectState.Factors.StandardName = StringTable.erp(42824)
+        If ProjectState.Factors.StandardName.Contains(StringTable.erp(42864)) Then
             ModelDropDown.Visible = False
-            TitleLabel.Text = ProjectState.Factors.cwz
+            TitleLabel.Text = ProjectState.Factors.StandardName
             ResistanceFactorCombo.DropDownStyle = ComboBoxStyle.DropDownList
             ResistanceFactorSlidingCombo.DropDownStyle = ComboBoxStyle.DropDownList
 
@@ -191,9 +191,9 @@ Partial Friend Class CombinationForm
 
 
         Dim dt As String = ""
-        ' For bxe values outside 0 to 5, dt stays empty and the column 2 header gets an empty
+        ' For FoundationTypology values outside 0 to 5, dt stays empty and the column 2 header gets an empty
         ' parenthesis.
-        Select Case FoundationAnalysis.State.bvx
+        Select Case FoundationAnalysis.State.SeismicAnalysisType
             Case 0
                 dt =
                     HelpModule.LookupTranslation(1028, StringTable.erp(43882))
@@ -327,11 +327,11 @@ Partial Friend Class CombinationForm
 
         End If
 
-        ' Only values 1 and 2 update the checks. Any other bxp keeps the designer's check states.
-        If FoundationAnalysis.Project.bxp = 1 Then
+        ' Only values 1 and 2 update the checks. Any other DrainageType keeps the designer's check states.
+        If FoundationAnalysis.Project.DrainageType = 1 Then
             DrainedConditionItem.CheckState = CheckState.Checked
             UndrainedConditionItem.CheckState = CheckState.Unchecked
-        ElseIf FoundationAnalysis.Project.bxp = 2 Then
+        ElseIf FoundationAnalysis.Project.DrainageType = 2 Then
             DrainedConditionItem.CheckState = CheckState.Unchecked
             UndrainedConditionItem.CheckState = CheckState.Checked
         End If
@@ -412,33 +412,33 @@ Partial Friend Class CombinationForm
     ''' caption is refreshed.
     ''' </summary>
     Private Sub CondizioneDrenata_Click(ByVal a As Object, ByVal b As EventArgs) Handles DrainedConditionItem.Click
-        FoundationAnalysis.Project.bxp = 1
+        FoundationAnalysis.Project.DrainageType = 1
         DrainedConditionItem.CheckState = CheckState.Checked
         UndrainedConditionItem.CheckState = CheckState.Unchecked
         OpzioniAnalisiText()
     End Sub
 
     ''' <summary>
-    ''' This mirrors CondizioneDrenata_Click with bxp = 2.
+    ''' This mirrors CondizioneDrenata_Click with DrainageType = 2.
     ''' </summary>
     Private Sub CondizioneNonDrenataToolStripMenuItem_Click(ByVal a As Object, ByVal b As EventArgs) Handles UndrainedConditionItem.Click
-        FoundationAnalysis.Project.bxp = 2
+        FoundationAnalysis.Project.DrainageType = 2
         UndrainedConditionItem.CheckState = CheckState.Checked
         DrainedConditionItem.CheckState = CheckState.Unchecked
         OpzioniAnalisiText()
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the ToolsDropDown caption from the current bxp. Values other than 1 or 2 add no
+    ''' Rebuilds the ToolsDropDown caption from the current DrainageType. Values other than 1 or 2 add no
     ''' suffix.
     ''' </summary>
     Public Sub OpzioniAnalisiText()
 
         Dim s As String = ""
 
-        If FoundationAnalysis.Project.bxp = 1 Then
+        If FoundationAnalysis.Project.DrainageType = 1 Then
             s = StringTable.erp(55902)
-        ElseIf FoundationAnalysis.Project.bxp = 2 Then
+        ElseIf FoundationAnalysis.Project.DrainageType = 2 Then
             s = StringTable.erp(55933)
         End If
         ToolsDropDown.Text = HelpModule.LookupTranslation(485, "") & s

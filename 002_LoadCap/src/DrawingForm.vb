@@ -135,16 +135,16 @@ Friend Class DrawingForm
             FoundationAnalysis.Project.B = 0
             FoundationAnalysis.Project.ProjectName = ""
             ConfigFile.Settings.DimensionOffset = 0.4
-            FoundationAnalysis.Project.bxe = 1
-            FoundationAnalysis.Project.bxp = 1
+            FoundationAnalysis.Project.FoundationTypology = 1
+            FoundationAnalysis.Project.DrainageType = 1
             FoundationAnalysis.MinOffsetLeft = 0
             FoundationAnalysis.SlopeAngle = 0
             FoundationAnalysis.MinOffsetRight = 0
-            FoundationAnalysis.Project.bxm = 0
-            FoundationAnalysis.Project.bxl = 0
-            FoundationAnalysis.State.bvy = 0
-            FoundationAnalysis.State.bwa = 0
-            FoundationAnalysis.Project.bxf = 0
+            FoundationAnalysis.Project.GroundInclination = 0
+            FoundationAnalysis.Project.BaseInclination = 0
+            FoundationAnalysis.State.SeismicKh = 0
+            FoundationAnalysis.State.SeismicKv = 0
+            FoundationAnalysis.Project.PeakGroundAcceleration = 0
             ProjectState.ScaleFactor = 0
             FoundationAnalysis.SlopeAngle = 0
             My.Forms.MDIForm1.AggioraStatusSisma()
@@ -154,7 +154,7 @@ Friend Class DrawingForm
             ReDim ProjectState.Layers(0)
             ReDim FoundationAnalysis.LoadCases(0)
             ReDim FoundationAnalysis.LoadCases(0).Strata(0)
-            ReDim ProjectState.Foundation.day(0)
+            ReDim ProjectState.Foundation.LayerSettlements(0)
             ReDim LiquefactionCalculator.Layers(0)
             ReDim ProjectState.Triangles(0)
             ReDim ProjectState.Curves(0)
@@ -187,7 +187,7 @@ Friend Class DrawingForm
             FoundationAnalysis.Project.B = 0
             FoundationAnalysis.Project.l = 0
             SoilData.FoundationLayer.WaterDepth = 0
-            FoundationAnalysis.Project.bxt = 1
+            FoundationAnalysis.Project.GroundType = 1
             FoundationAnalysis.UseGroundwater = False
             FoundationAnalysis.UseFriction = False
             FoundationAnalysis.UseSeismicLoad = False
@@ -1146,8 +1146,8 @@ err_Open_Prova_Penetrometrica:
         WriteLine(1, StringTable.erp(14508))
         WriteLine(1, StringTable.erp(14702))
         'Muro
-        If FoundationAnalysis.Project.bxe = 5 Then
-            ' With bxe 5 one extra material is written before the layers, so the count is one more
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
+            ' With FoundationTypology 5 one extra material is written before the layers, so the count is one more
             ' than LayerCount.
             WriteLine(1, FoundationAnalysis.LayerCount + 1)
             WriteLine(1, PileCalculator.CurrentSurvey.SpecificWeight)
@@ -1157,7 +1157,7 @@ err_Open_Prova_Penetrometrica:
             WriteLine(1, 0)
             ' In this branch colours are written as OLE colours; the other branch writes LayerColor as
             ' stored.
-            WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(FoundationAnalysis.Project.bww)))
+            WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(FoundationAnalysis.Project.FoundationColor)))
             WriteLine(1, "")
             If PileCalculator.CurrentSurvey.Description Is Nothing Then PileCalculator.CurrentSurvey.Description = ""
             WriteLine(1, PileCalculator.CurrentSurvey.Description)
@@ -1198,7 +1198,7 @@ err_Open_Prova_Penetrometrica:
         WriteLine(1, ProjectState.SeismicPoints(1).X, ProjectState.SeismicPoints(1).Y)
         WriteLine(1, ProjectState.SeismicPoints(2).X, ProjectState.SeismicPoints(2).Y)
         WriteLine(1, StringTable.erp(14603))
-        If FoundationAnalysis.Project.bxe = 5 AndAlso PileCalculator.CurrentSurvey.IsFreeform = False Then
+        If FoundationAnalysis.Project.FoundationTypology = 5 AndAlso PileCalculator.CurrentSurvey.IsFreeform = False Then
             ' The reversed array replaces SectionDrawer.Vertices, so every export of a
             ' non-freeform wall reverses the stored order again; Salva_File_Gfas does the same.
             SectionDrawer.Vertices = InvertiPoligono(SectionDrawer.Vertices)
@@ -1221,7 +1221,7 @@ err_Open_Prova_Penetrometrica:
         Dim fg(5) As ProjectState.AxisValues
         ' The wall line starts at the first point of level 0 and continues through wall vertices 1
         ' to 4, so Vertices needs at least four points after index 0.
-        If FoundationAnalysis.Project.bxe = 5 Then
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
             fg(1).X = ProjectState.LevelBlocks(0).Levels(1).X
             fg(1).Y = ProjectState.LevelBlocks(0).Levels(1).Y
             fg(2).X = SectionDrawer.Vertices(1).X
@@ -1244,7 +1244,7 @@ err_Open_Prova_Penetrometrica:
             Next IK1
         End If
         WriteLine(1, StringTable.erp(9608))
-        If FoundationAnalysis.Project.bxe = 5 Then
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
             WriteLine(1, UBound(fg))
             For IK1 = 1 To CShort(UBound(fg))
                 WriteLine(1, fg(IK1).X, fg(1).X)
@@ -1303,7 +1303,7 @@ err_Open_Prova_Penetrometrica:
 
         ' **************** Intestazione del file
         WriteLine(Temp_File, StringTable.erp(8965), "", "", "")
-        If FoundationAnalysis.Project.bxe = 5 Then
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
             If PileCalculator.CurrentSurvey.IsFreeform = False Then
                 SectionDrawer.Vertices = InvertiPoligono(SectionDrawer.Vertices)
             End If
@@ -1392,7 +1392,7 @@ err_Open_Prova_Penetrometrica:
                         FoundationAnalysis.Project.D = AppUtilities.ValR(ValTemp)
 
                     Case 4
-                        FoundationAnalysis.Project.bxl = CShort(Val(ValTemp))
+                        FoundationAnalysis.Project.BaseInclination = CShort(Val(ValTemp))
 
                     Case 5
                         FoundationAnalysis.State.GeometryAlt.Offset = AppUtilities.ValR(ValTemp)

@@ -69,8 +69,8 @@ Partial Public Class FRM_RILEVATO
             ' If any conversion in this block throws, the exception is swallowed. The fields after
             ' the failing one keep their previous values, and the rest of the method still runs.
             FoundationAnalysis.Project.B = AppUtilities.ValR(Me.Text_Base_Inferiore.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-            FoundationAnalysis.Project.bxc = 0.0#
-            FoundationAnalysis.Project.bxr = AppUtilities.ValR(Me.Text_Altezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            FoundationAnalysis.Project.BaseHeight = 0.0#
+            FoundationAnalysis.Project.UpperHeight = AppUtilities.ValR(Me.Text_Altezza.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
             PileCalculator.CurrentSurvey.Vertices(1).X = AppUtilities.ValR(Me.TB_CoordV1x.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             PileCalculator.CurrentSurvey.Vertices(1).Y = AppUtilities.ValR(Me.TB_CoordV1y.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
@@ -115,7 +115,7 @@ Partial Public Class FRM_RILEVATO
             ' This runs after the freeform override, so in freeform mode Reserved2 holds the
             ' computed V1–V4 distance, not the typed lower base.
             .Reserved2 = FoundationAnalysis.Project.B
-            .Reserved1 = FoundationAnalysis.Project.bxr
+            .Reserved1 = FoundationAnalysis.Project.UpperHeight
             .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).UnitWeightFactor
             .Hydraulics.Flow = AppUtilities.ValR(Me.Tb_Portata.Text)
             .Description = Me.TbDescrizione.Text
@@ -198,7 +198,7 @@ Partial Public Class FRM_RILEVATO
 
 
         '**SETTAGGIO DEGI ATTRIBUTI
-        FoundationAnalysis.Project.bww = Me.ColoreFondazPicture.BackColor.ToArgb()
+        FoundationAnalysis.Project.FoundationColor = Me.ColoreFondazPicture.BackColor.ToArgb()
         FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(Me.Text1_13.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(Me.Text1_14.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' The default of 4.0 applies only when both are non-positive. If just one is non-positive,
@@ -212,14 +212,14 @@ Partial Public Class FRM_RILEVATO
         ' This is the horizontal offset of each sloping side of a symmetric trapezoid. For
         ' example, B = 10 and BaseUpper = 6 give 2 per side. In freeform mode B is the V1–V4
         ' distance while BaseUpper still comes from the text box.
-        FoundationAnalysis.Project.bxs = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
-        FoundationAnalysis.Project.bxk = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.SetbackLeft = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.SetbackRight = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
 
         FoundationAnalysis.Project.D = 0.0#
         ' Reserved3 is treated as radians and converted to degrees here. For example, 0.5 rad
         ' gives about 28.65°. In trapezoid mode it is 0, so the angle is 0.
-        FoundationAnalysis.Project.bxl = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
-        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.bxl
+        FoundationAnalysis.Project.BaseInclination = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
+        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.BaseInclination
         '**DATI SPINTE
         If SoilData.FoundationLayer.FrictionAngle <= 0.0# Then SoilData.FoundationLayer.FrictionAngle = 20.0#
         FoundationAnalysis.Project.npSpinta = 5
@@ -231,12 +231,12 @@ Partial Public Class FRM_RILEVATO
             Return mess
         End If
         '**Falda
-        FoundationAnalysis.Parameters.bwn = 0.0#
-        FoundationAnalysis.Parameters.bwo = 0.0#
+        FoundationAnalysis.Parameters.BlindingOverhang = 0.0#
+        FoundationAnalysis.Parameters.BlindingThickness = 0.0#
         FoundationAnalysis.Parameters.elast = 1
-        If FoundationAnalysis.Parameters.bwn = 0.0# AndAlso FoundationAnalysis.Parameters.bwo = 0.0# Then FoundationAnalysis.Parameters.elast = 0
+        If FoundationAnalysis.Parameters.BlindingOverhang = 0.0# AndAlso FoundationAnalysis.Parameters.BlindingThickness = 0.0# Then FoundationAnalysis.Parameters.elast = 0
         ' Zero is treated as unset, so a stored value of 0 is replaced by green.
-        If FoundationAnalysis.Parameters.bwp = 0 Then FoundationAnalysis.Parameters.bwp = RGB(0, 255, 0)
+        If FoundationAnalysis.Parameters.BlindingColor = 0 Then FoundationAnalysis.Parameters.BlindingColor = RGB(0, 255, 0)
 
         ' The water table level is stored here, but UseGroundwater is set to False just below.
         SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(Me.TxtFalda.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
@@ -256,8 +256,8 @@ Partial Public Class FRM_RILEVATO
         '**calcolo dimensioni dalle quote del poligono
         Try
             FoundationAnalysis.Project.B = AppUtilities.ValR(Me.Text_Base_Inferiore.Text)
-            FoundationAnalysis.Project.bxc = 0.0#
-            FoundationAnalysis.Project.bxr = AppUtilities.ValR(Me.Text_Altezza.Text)
+            FoundationAnalysis.Project.BaseHeight = 0.0#
+            FoundationAnalysis.Project.UpperHeight = AppUtilities.ValR(Me.Text_Altezza.Text)
 
             PileCalculator.CurrentSurvey.Vertices(1).X = AppUtilities.ValR(Me.TB_CoordV1x.Text)
             PileCalculator.CurrentSurvey.Vertices(1).Y = AppUtilities.ValR(Me.TB_CoordV1y.Text)
@@ -292,7 +292,7 @@ Partial Public Class FRM_RILEVATO
         With PileCalculator.CurrentSurvey
             .BaseUpper = AppUtilities.ValR(Me.Text_Base_Superiore.Text)
             .Reserved2 = FoundationAnalysis.Project.B
-            .Reserved1 = FoundationAnalysis.Project.bxr
+            .Reserved1 = FoundationAnalysis.Project.UpperHeight
             .SpecificWeight = AppUtilities.ValR(Me.Tb_PesoSpecifico.Text)
 
             .Hydraulics.Flow = AppUtilities.ValR(Me.Tb_Portata.Text)
@@ -363,7 +363,7 @@ Partial Public Class FRM_RILEVATO
 
 
         '**SETTAGGIO DEGI ATTRIBUTI
-        FoundationAnalysis.Project.bww = Me.ColoreFondazPicture.BackColor.ToArgb()
+        FoundationAnalysis.Project.FoundationColor = Me.ColoreFondazPicture.BackColor.ToArgb()
         FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(Me.Text1_13.Text)
         FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(Me.Text1_14.Text)
         If FoundationAnalysis.SlopeGeometry.SlopeLengthRight <= 0 And FoundationAnalysis.SlopeGeometry.SlopeLengthLeft <= 0 Then
@@ -372,12 +372,12 @@ Partial Public Class FRM_RILEVATO
         End If
         '**FALDA
         FoundationAnalysis.Project.a0 = 0.0#
-        FoundationAnalysis.Project.bxs = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
-        FoundationAnalysis.Project.bxk = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.SetbackLeft = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
+        FoundationAnalysis.Project.SetbackRight = ((FoundationAnalysis.Project.B - PileCalculator.CurrentSurvey.BaseUpper) * 0.5)
 
         FoundationAnalysis.Project.D = 0.0#
-        FoundationAnalysis.Project.bxl = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
-        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.bxl
+        FoundationAnalysis.Project.BaseInclination = PileCalculator.CurrentSurvey.Reserved3 * (180 / Math.PI)
+        FoundationAnalysis.SlopeAngle = FoundationAnalysis.Project.BaseInclination
         '**DATI SPINTE
         If SoilData.FoundationLayer.FrictionAngle <= 0.0# Then SoilData.FoundationLayer.FrictionAngle = 20.0#
         FoundationAnalysis.Project.npSpinta = 5
@@ -389,11 +389,11 @@ Partial Public Class FRM_RILEVATO
             Return mess
         End If
         '**Falda
-        FoundationAnalysis.Parameters.bwn = 0.0#
-        FoundationAnalysis.Parameters.bwo = 0.0#
+        FoundationAnalysis.Parameters.BlindingOverhang = 0.0#
+        FoundationAnalysis.Parameters.BlindingThickness = 0.0#
         FoundationAnalysis.Parameters.elast = 1
-        If FoundationAnalysis.Parameters.bwn = 0.0# And FoundationAnalysis.Parameters.bwo = 0.0# Then FoundationAnalysis.Parameters.elast = 0
-        If FoundationAnalysis.Parameters.bwp = 0 Then FoundationAnalysis.Parameters.bwp = RGB(0, 255, 0)
+        If FoundationAnalysis.Parameters.BlindingOverhang = 0.0# And FoundationAnalysis.Parameters.BlindingThickness = 0.0# Then FoundationAnalysis.Parameters.elast = 0
+        If FoundationAnalysis.Parameters.BlindingColor = 0 Then FoundationAnalysis.Parameters.BlindingColor = RGB(0, 255, 0)
 
         SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(Me.TxtFalda.Text)
         FoundationAnalysis.UseGroundwater = False
@@ -419,7 +419,7 @@ Partial Public Class FRM_RILEVATO
     Private Sub PictColoreFondaz_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColoreFondazPicture.Click
         Dim f As New ColorDialog
         ' The dialog opens on the stored project colour, not on the picture's current colour.
-        f.Color = System.Drawing.Color.FromArgb(FoundationAnalysis.Project.bww)
+        f.Color = System.Drawing.Color.FromArgb(FoundationAnalysis.Project.FoundationColor)
         ' On Cancel the picture keeps its current colour. Lay_Cols itself changes only when
         ' Salvadati runs.
         If f.ShowDialog() = DialogResult.OK Then

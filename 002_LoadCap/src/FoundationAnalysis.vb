@@ -92,16 +92,16 @@ Module FoundationAnalysis
 
         Dim leftSlope As Single = SlopeGeometry.SlopeLengthLeft - MinOffsetLeft
         Dim leftFlat As Single = MinOffsetLeft
-        Dim footWidth As Single = Project.B + 2.0! * Parameters.bwn
+        Dim footWidth As Single = Project.B + 2.0! * Parameters.BlindingOverhang
         Dim rightFlat As Single = MinOffsetRight
         Dim rightSlope As Single = SlopeGeometry.SlopeLengthRight - MinOffsetRight
         Dim footDepth As Single = Project.D
         Dim leftAngle As Single = ProjectState.MathHelper.Rad(SlopeAngle)
-        Dim rightAngle As Single = ProjectState.MathHelper.Rad(Project.bxm)
-        Dim baseAngle As Single = ProjectState.MathHelper.Rad(Project.bxl)
+        Dim rightAngle As Single = ProjectState.MathHelper.Rad(Project.GroundInclination)
+        Dim baseAngle As Single = ProjectState.MathHelper.Rad(Project.BaseInclination)
         ' When SlopeDirection is non-zero, the berms and the ground beside the footing follow the
         ' slope angles. Otherwise they stay level.
-        Dim convex As Boolean = SlopeGeometry.bwf <> 0
+        Dim convex As Boolean = SlopeGeometry.FollowSlope <> 0
 
         'Punto 1 per Rankine e Coulomb Lato 1
         xs(1) = 0
@@ -154,7 +154,7 @@ Module FoundationAnalysis
         ProfileIndex = 4
 
         'Calcolo le coordinate del piano campagna per i disegni grafici
-        If Project.bxe = 5 And PileCalculator.CurrentSurvey.IsFreeform Then 'valido solo per pendii
+        If Project.FoundationTypology = 5 And PileCalculator.CurrentSurvey.IsFreeform Then 'valido solo per pendii
             ProfileIndex = 1
             Profile.PointCount = 4
             xs(1) = 0
@@ -180,8 +180,8 @@ Module FoundationAnalysis
         Dim groundAngle As Single
 
         'Angolo esterno parete
-        Dim wallAngle As Single = ProjectState.MathHelper.TrafGrRad(Project.bxl)   'espresso in Radianti
-        groundAngle = ProjectState.MathHelper.TrafGrRad(Project.bxm)
+        Dim wallAngle As Single = ProjectState.MathHelper.TrafGrRad(Project.BaseInclination)   'espresso in Radianti
+        groundAngle = ProjectState.MathHelper.TrafGrRad(Project.GroundInclination)
 
         'Ricavo lo spessore complessivo degli strati
         Dim total As Single = 0.0!
@@ -214,8 +214,8 @@ Module FoundationAnalysis
         ys(3) = ys(2) - Project.D
 
         'Punto 4
-        xs(4) = xs(3) + Project.B + 2.0! * Parameters.bwn
-        ys(4) = ys(3) - ((Project.B + 2.0! * Parameters.bwn) * Math.Sin(wallAngle))
+        xs(4) = xs(3) + Project.B + 2.0! * Parameters.BlindingOverhang
+        ys(4) = ys(3) - ((Project.B + 2.0! * Parameters.BlindingOverhang) * Math.Sin(wallAngle))
 
         'Punto 5
         xs(5) = xs(4)
@@ -251,7 +251,7 @@ Module FoundationAnalysis
     Function CalcoloEccB() As Single
         Dim ecc As Single 'Eccentricita'
         Dim center As Single
-        Select Case Project.bxe
+        Select Case Project.FoundationTypology
             Case 1, 3
                 ' Only shapes 1 and 3 reset the stored eccentricity. Shapes not listed return 0.
                 ecc = 0.0!
@@ -259,7 +259,7 @@ Module FoundationAnalysis
             Case 2, 4
                 ' Shapes 2 and 4 measure the load centre from the footing centre. Overburden 0.3,
                 ' width 2 and EmbedLength 0.5 give 0.9 − 1 = −0.1, plus the effective X offset.
-                center = Project.bxs + (Project.B - (Project.bxs + Project.bxk)) * 0.5
+                center = Project.SetbackLeft + (Project.B - (Project.SetbackLeft + Project.SetbackRight)) * 0.5
                 ecc = center - Project.B * 0.5 + State.Geometry.Offset
         End Select
         CalcoloEccB = ecc
@@ -303,7 +303,7 @@ Module FoundationAnalysis
 
         ' limitValue is taken from AllowableSettlement and written back through ByRef. Here it
         ' sets the time factor.
-        limitValue = Project.bxb
+        limitValue = Project.SettlementTime
         Dim pq As Single = pressure
         Dim footWidth As Single = Project.B
         Dim footLength As Single = Project.l
@@ -439,7 +439,7 @@ Module FoundationAnalysis
         If LayerCount <= 0 Then message = message & HelpModule.LookupTranslation(477, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
 
         For j = 1 To LayerCount
-            If Project.bxp = 2 Then
+            If Project.DrainageType = 2 Then
                 ' In undrained mode, each layer's saturated weight must not be less than its
                 ' natural weight.
                 If SoilData.Layer(j).SaturatedUnitWeight < SoilData.Layer(j).UnitWeight Then message = message & HelpModule.LookupTranslation(478, "") & j & StringTable.GetText(22704) : Congruenza = Congruenza + 1
@@ -451,7 +451,7 @@ Module FoundationAnalysis
             If SoilData.Layer(j).FrictionAngle = 0.0! And SoilData.Layer(j).Cohesion = 0.0! And SoilData.Layer(j).UndrainedCohesion = 0.0! Then message = message & HelpModule.LookupTranslation(480, "") & j & StringTable.GetText(22704) : Congruenza = Congruenza + 1
         Next
 
-        If Project.bxt <> 1 And Project.bxt <> 2 Then message = message & HelpModule.LookupTranslation(481, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
+        If Project.GroundType <> 1 And Project.GroundType <> 2 Then message = message & HelpModule.LookupTranslation(481, "") & StringTable.GetText(22704) : Congruenza = Congruenza + 1
         If Congruenza > 0 Then
             MessageBox.Show(message, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -633,7 +633,7 @@ Module FoundationAnalysis
             End If
 
             'Condizione non drenata
-            If Project.bxp = 2 Then
+            If Project.DrainageType = 2 Then
                 BearingPressure = SoilData.FoundationLayer.SaturatedUnitWeight
                 .FrictionAngle = 0.0!
                 If .UndrainedCohesion > 0.0! Then
@@ -768,7 +768,7 @@ Module FoundationAnalysis
         mi = 0.5 * Project.B * Math.Tan(0.785399 + ProjectState.MathHelper.TrafGrRad(phi) / 2)
 
         'Terreno in presenza di Falda
-        Select Case Project.bxp
+        Select Case Project.DrainageType
             Case 1
                 submerged = SoilData.FoundationLayer.SaturatedUnitWeight - 9.807
             Case 2
@@ -791,7 +791,7 @@ Module FoundationAnalysis
         If waterOffset < mi And waterOffset >= 0 And SoilData.FoundationLayer.SaturatedUnitWeight > 0.0! Then
             BearingPressure = (2 * mi - waterOffset) * waterOffset / mi ^ 2.0# * SoilData.FoundationLayer.UnitWeight +
                 submerged / mi ^ 2 * (mi - waterOffset) ^ 2
-        ElseIf Project.bxp = 1 Then
+        ElseIf Project.DrainageType = 1 Then
             BearingPressure = SoilData.FoundationLayer.UnitWeight
         Else
             'Livello falda al piano campagna
@@ -946,12 +946,12 @@ Module FoundationAnalysis
         ' A single strain factor at one depth times the thickness of one layer. Values are then
         ' ×100 and rounded to two decimals.
         result.SettlementElastic = embedmentFactor * netPressure * strain * thick / layerModulus
-        result.bwi = result.SettlementElastic * creep
-        result.bwj = result.bwi - result.SettlementElastic
+        result.SettlementFinal = result.SettlementElastic * creep
+        result.SettlementCreep = result.SettlementFinal - result.SettlementElastic
 
         result.SettlementElastic = System.Math.Round(result.SettlementElastic * 100.0!, 2)
-        result.bwi = System.Math.Round(result.bwi * 100.0!, 2)
-        result.bwj = System.Math.Round(result.bwj * 100.0!, 2)
+        result.SettlementFinal = System.Math.Round(result.SettlementFinal * 100.0!, 2)
+        result.SettlementCreep = System.Math.Round(result.SettlementCreep * 100.0!, 2)
 
     End Sub
 
@@ -960,7 +960,7 @@ Module FoundationAnalysis
     ''' </summary>
     Function PressioneFondazione() As Single
         Dim value As Single = 0.0!
-        Select Case Project.bxe
+        Select Case Project.FoundationTypology
             Case 1, 3, 4
                 value = State.GeometryAlt.Ratio
             Case 2
@@ -1005,7 +1005,7 @@ Module FoundationAnalysis
         Next
 
         'Corregge il Gamma
-        gamma = ProjectState.BearingSoil.Term_GammaD(Project.bxp, LayerCount, Project.bwz, Project.bwy, SoilData.FoundationLayer.WaterDepth, Project.D, thicknesses, gammas, saturatedGammas)
+        gamma = ProjectState.BearingSoil.Term_GammaD(Project.DrainageType, LayerCount, Project.EmbedmentType, Project.EmbedmentHeight, SoilData.FoundationLayer.WaterDepth, Project.D, thicknesses, gammas, saturatedGammas)
 
         Dim soilTitle As String = HelpModule.LookupTranslation(638, StringTable.GetText(32320) & Chr(224))
         Dim rockTitle As String = HelpModule.LookupTranslation(1030, StringTable.GetText(32363) & Chr(232) & StringTable.GetText(32634))
@@ -1041,36 +1041,36 @@ Module FoundationAnalysis
             If SoilData.FoundationLayer.AdhesionFactor <= 0.0! Then SoilData.FoundationLayer.AdhesionFactor = 0.8
             Select Case method
                 Case 0 ' Hansen
-                    ProjectState.BearingSoil.A_Hansen(gamma, Project.bxe, State.bvw, DrainedCondition, CaseCode, State.bwa, State.bvx,
-                                    State.bvy, Project.bxp, MinOffsetRight, State.bvl, soilTitle, EffectiveWidth, Project.bxm, BearingPressure, IsShallow, UseTerzaghiCorrection,
-                                    SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxn, 0.0!, 0.0!, Eccentricity.ShearStrength, Eccentricity.EccentricityValue, Project.bxl,
+                    ProjectState.BearingSoil.A_Hansen(gamma, Project.FoundationTypology, State.NgammaReducedPhi, DrainedCondition, CaseCode, State.SeismicKv, State.SeismicAnalysisType,
+                                    State.SeismicKh, Project.DrainageType, MinOffsetRight, State.UnitDepthFactors, soilTitle, EffectiveWidth, Project.GroundInclination, BearingPressure, IsShallow, UseTerzaghiCorrection,
+                                    SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxn, 0.0!, 0.0!, Eccentricity.ShearStrength, Eccentricity.EccentricityValue, Project.BaseInclination,
                                     Project.B, baseWidth, Project.D, rst, freeMat)
 
                 Case 1 ' Terzaghi
-                    ProjectState.BearingSoil.A_Terzaghi(gamma, EffectiveWidth, Project.bxm, Project.bxe, MinOffsetRight, IsShallow, UseTerzaghiCorrection, State.bvx, DrainedCondition,
-                                         CaseCode, State.bvy, State.bwa, Project.bxp, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.B,
+                    ProjectState.BearingSoil.A_Terzaghi(gamma, EffectiveWidth, Project.GroundInclination, Project.FoundationTypology, MinOffsetRight, IsShallow, UseTerzaghiCorrection, State.SeismicAnalysisType, DrainedCondition,
+                                         CaseCode, State.SeismicKh, State.SeismicKv, Project.DrainageType, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.B,
                                          BearingPressure, Project.D, baseWidth, Project.bxn, rst, freeMat)
 
                 Case 2 ' Meyerhof
-                    ProjectState.BearingSoil.A_Meyerhof(gamma, Project.bxm, Project.bxe, State.bvw, DrainedCondition, CaseCode, State.bvl, State.bvx,
-                                         State.bvy, State.bwa, Project.bxp, MinOffsetRight, EffectiveWidth, soilTitle, IsShallow, UseTerzaghiCorrection, coefficient, 0.0!, 0.0!,
-                                         0.0!, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxl, Project.B, baseWidth, Project.D, rst, freeMat)
+                    ProjectState.BearingSoil.A_Meyerhof(gamma, Project.GroundInclination, Project.FoundationTypology, State.NgammaReducedPhi, DrainedCondition, CaseCode, State.UnitDepthFactors, State.SeismicAnalysisType,
+                                         State.SeismicKh, State.SeismicKv, Project.DrainageType, MinOffsetRight, EffectiveWidth, soilTitle, IsShallow, UseTerzaghiCorrection, coefficient, 0.0!, 0.0!,
+                                         0.0!, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.BaseInclination, Project.B, baseWidth, Project.D, rst, freeMat)
 
                 Case 3 ' Vesic
-                    ProjectState.BearingSoil.A_Vesic(gamma, Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, State.bvw, State.bvx,
-                                         CaseCode, State.bwa, State.bvy, DrainedCondition, MinOffsetRight, State.bvl, EffectiveWidth, IsShallow, UseTerzaghiCorrection,
-                                         Project.bxp, soilTitle, Project.bxm, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxn, coefficient, 0.0!, 0.0!,
-                                         0.0!, Project.bxl, Project.B, baseWidth, Project.D, rst, freeMat)
+                    ProjectState.BearingSoil.A_Vesic(gamma, Project.FoundationTypology, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, State.NgammaReducedPhi, State.SeismicAnalysisType,
+                                         CaseCode, State.SeismicKv, State.SeismicKh, DrainedCondition, MinOffsetRight, State.UnitDepthFactors, EffectiveWidth, IsShallow, UseTerzaghiCorrection,
+                                         Project.DrainageType, soilTitle, Project.GroundInclination, BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, Project.bxn, coefficient, 0.0!, 0.0!,
+                                         0.0!, Project.BaseInclination, Project.B, baseWidth, Project.D, rst, freeMat)
 
                 Case 4 ' Terzaghi roccia
-                    ProjectState.BearingRock.Terzaghi_Roccia(gamma, Project.bwz, Project.D, Project.bwy, DrainedCondition, State.bvx, State.bvy,
-                                               State.bwa, Project.bxp, baseWidth, Project.B, SoilData.FoundationLayer.Cohesion, rockTitle, SoilData.FoundationLayer.FrictionAngle,
+                    ProjectState.BearingRock.Terzaghi_Roccia(gamma, Project.EmbedmentType, Project.D, Project.EmbedmentHeight, DrainedCondition, State.SeismicAnalysisType, State.SeismicKh,
+                                               State.SeismicKv, Project.DrainageType, baseWidth, Project.B, SoilData.FoundationLayer.Cohesion, rockTitle, SoilData.FoundationLayer.FrictionAngle,
                                                SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, rst, freeMat,
                                                0.0!, 0.0!, 0.0!)
 
                 Case 5 ' Zienkiewicz roccia
-                    ProjectState.BearingRock.Zienkiewicz_Rock(DrainedCondition, State.bvy, State.bwa, Project.bxp, State.bvx, rockTitle, Project.bwz,
-                                            Project.D, Project.bwy, baseWidth, Project.B, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle,
+                    ProjectState.BearingRock.Zienkiewicz_Rock(DrainedCondition, State.SeismicKh, State.SeismicKv, Project.DrainageType, State.SeismicAnalysisType, rockTitle, Project.EmbedmentType,
+                                            Project.D, Project.EmbedmentHeight, baseWidth, Project.B, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle,
                                             SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, rst, freeMat)
 
             End Select
@@ -1162,7 +1162,7 @@ L3:
             ' mid + half thickness is the bottom of the layer, so every layer ending below the
             ' base gets the same total settlement, converted by ×100.
             If mid + SoilData.Layer(j).Thickness * 0.5 > Project.D Then
-                settlements(j) = Settlement.bwi * 100.0!
+                settlements(j) = Settlement.SettlementFinal * 100.0!
             End If
         Next
 
@@ -1334,7 +1334,7 @@ L0:
     Public Structure FoundationState
         Public BurlandResults As BurlandResult
         Public SlidingShear As Single
-        Public bvl As Single
+        Public UnitDepthFactors As Single
         Public SlidingNormal As Single
         Public ResistancePercent As Single
         Public bvo As Single
@@ -1344,12 +1344,12 @@ L0:
         Public GeometryAlt As FootingGeometry
         Public EModulus As Short
         Public PermanentLoad As Single
-        Public bvv As Single
-        Public bvw As Single
-        Public bvx As Single
-        Public bvy As Single
+        Public EarthquakeMagnitude As Single
+        Public NgammaReducedPhi As Single
+        Public SeismicAnalysisType As Single
+        Public SeismicKh As Single
         Public PressioneFalda As Single
-        Public bwa As Single
+        Public SeismicKv As Single
     End Structure
 
     Public Structure SlopeInput
@@ -1357,20 +1357,20 @@ L0:
         Public SlopeLengthRight As Single
         Public SlopeHeight As Single
         Public SlopeInclination As Single
-        Public bwf As Short
+        Public FollowSlope As Short
     End Structure
 
     Public Structure SettlementValues
-        Public bwg As Single
+        Public SettlementOedometric As Single
         Public SettlementElastic As Single
-        Public bwi As Single
-        Public bwj As Single
+        Public SettlementFinal As Single
+        Public SettlementCreep As Single
     End Structure
 
     Public Structure FoundationParams
-        Public bwn As Single
-        Public bwo As Single
-        Public bwp As Integer
+        Public BlindingOverhang As Single
+        Public BlindingThickness As Single
+        Public BlindingColor As Integer
         Public elast As Byte
     End Structure
 
@@ -1383,16 +1383,16 @@ L0:
     Public Structure ProjectData2
         Public FoundationKind As Byte
         Public CalcMethod As Byte
-        Public bww As Integer
+        Public FoundationColor As Integer
         Public BaseFriction As Single
-        Public bwy As Single
-        Public bwz As Byte
+        Public EmbedmentHeight As Single
+        Public EmbedmentType As Byte
         Public DrawingMode As Byte
-        Public bxb As Single
-        Public bxc As Single
+        Public SettlementTime As Single
+        Public BaseHeight As Single
         Public AppArrotondimento As Short
-        Public bxe As Short
-        Public bxf As Single
+        Public FoundationTypology As Short
+        Public PeakGroundAcceleration As Single
         Public Opz_Input As Short
         Public a0 As Boolean
         Public npSpinta As Boolean
@@ -1400,17 +1400,17 @@ L0:
         Public B As Single
         Public l As Single
         Public D As Single
-        Public bxk As Single
-        Public bxl As Short
-        Public bxm As Single
+        Public SetbackRight As Single
+        Public BaseInclination As Short
+        Public GroundInclination As Single
         Public bxn As Byte
         Public Roughness As Single
-        Public bxp As Short
+        Public DrainageType As Short
         Public BaseAdhesion As Single
-        Public bxr As Single
-        Public bxs As Single
-        Public bxt As Short
-        Public bxu As Integer
+        Public UpperHeight As Single
+        Public SetbackLeft As Single
+        Public GroundType As Short
+        Public StressMethod As Integer
         Public ProjectName As String
     End Structure
 
@@ -1466,8 +1466,8 @@ L0:
 
     Public Structure LoadCase
         Public Index As Short
-        Public bzt As Short
-        Public bzu As String
+        Public GoverningStratum As Short
+        Public CaseLabel As String
         Public IsActive As Boolean
         Public Factor As Single
         Public Factor2 As Single

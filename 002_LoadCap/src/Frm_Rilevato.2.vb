@@ -40,12 +40,12 @@ Partial Public Class FRM_RILEVATO
 
         ' Every opening of the form sets IsSeismic to True.
         ProjectState.IsSeismic = True
-        ColoreFondazPicture.BackColor = Color.FromArgb(FoundationAnalysis.Project.bww)
+        ColoreFondazPicture.BackColor = Color.FromArgb(FoundationAnalysis.Project.FoundationColor)
 
         Me.TbLunghezza.Text = FormatDouble(FoundationAnalysis.Project.l / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Me.Text_Base_Superiore.Text = FormatDouble(CurrentSurvey.BaseUpper / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Me.Text_Base_Inferiore.Text = FormatDouble(FoundationAnalysis.Project.B / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-        Me.Text_Altezza.Text = FormatDouble(FoundationAnalysis.Project.bxr / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Me.Text_Altezza.Text = FormatDouble(FoundationAnalysis.Project.UpperHeight / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Me.Text1_13.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Me.Text1_14.Text = FormatDouble(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 

@@ -111,18 +111,18 @@ Partial Friend Class GeneralDataForm
         SeismicParameters.WorkingRecord.Latitude = AppUtilities.ValR(Me.LatitudeBox.Text)
         SeismicParameters.WorkingRecord.Longitude = AppUtilities.ValR(Me.LongitudeBox.Text)
 
-        FoundationAnalysis.State.bvv = AppUtilities.ValR(Me.LimitBox.Text)
-        FoundationAnalysis.Project.bxt = SiteClassCombo.SelectedIndex + 1
+        FoundationAnalysis.State.EarthquakeMagnitude = AppUtilities.ValR(Me.LimitBox.Text)
+        FoundationAnalysis.Project.GroundType = SiteClassCombo.SelectedIndex + 1
         FoundationAnalysis.UseTerzaghiCorrection = (CorrectionCheckBox.CheckState = CheckState.Checked)
         FoundationAnalysis.IsShallow = (FiCorrectionCheckBox.CheckState = CheckState.Checked)
-        FoundationAnalysis.State.bvx = AnalysisTypeCombo.SelectedIndex
+        FoundationAnalysis.State.SeismicAnalysisType = AnalysisTypeCombo.SelectedIndex
 
-        FoundationAnalysis.Project.bxf = AppUtilities.ValR(Me.ReferenceValueBox.Text)
+        FoundationAnalysis.Project.PeakGroundAcceleration = AppUtilities.ValR(Me.ReferenceValueBox.Text)
         SeismicParameters.WorkingRecord.HorizontalSeismicCoefficient = AppUtilities.ValR(Me.SecondFactorBox.Text)
         SeismicParameters.WorkingRecord.VerticalSeismicCoefficient = AppUtilities.ValR(Me.ThirdFactorBox.Text)
 
-        FoundationAnalysis.State.bvw = FirstOptionCheckBox.CheckState
-        FoundationAnalysis.State.bvl = SecondOptionCheckBox.CheckState
+        FoundationAnalysis.State.NgammaReducedPhi = FirstOptionCheckBox.CheckState
+        FoundationAnalysis.State.UnitDepthFactors = SecondOptionCheckBox.CheckState
 
         Me.Close()
     End Sub
@@ -235,8 +235,8 @@ Partial Friend Class GeneralDataForm
         ' Setting SelectedIndex raises StandardCombo.SelectedIndexChanged, which loads that
         ' standard and overwrites the partial factors in ProjectState.Factors. A stored index of 0
         ' or one outside the list falls back to the first item.
-        If ProjectState.Factors.cxa > 0 And ProjectState.Factors.cxa < StandardCombo.Items.Count Then
-            StandardCombo.SelectedIndex = ProjectState.Factors.cxa
+        If ProjectState.Factors.StandardIndex > 0 And ProjectState.Factors.StandardIndex < StandardCombo.Items.Count Then
+            StandardCombo.SelectedIndex = ProjectState.Factors.StandardIndex
         Else
             If StandardCombo.Items.Count > 0 Then StandardCombo.SelectedIndex = 0
         End If
@@ -289,16 +289,16 @@ Partial Friend Class GeneralDataForm
         MapBrowser.MostraToolbar = False
         MapBrowser.MostraRicerca = False
 
-        Me.LimitBox.Text = FoundationAnalysis.State.bvv
+        Me.LimitBox.Text = FoundationAnalysis.State.EarthquakeMagnitude
         AbilitaPulsanteZona()
 
         With Me.SiteClassCombo
             .Items.Clear()
             .Items.Add(HelpModule.LookupTranslation(400, StringTable.erp(58624)))
             .Items.Add(HelpModule.LookupTranslation(401, StringTable.erp(58682)))
-            ' bxt is 1-based. It must be 0, 1 or 2, and 0 leaves nothing selected. Any other value
+            ' GroundType is 1-based. It must be 0, 1 or 2, and 0 leaves nothing selected. Any other value
             ' makes the assignment throw.
-            .SelectedIndex = FoundationAnalysis.Project.bxt - 1
+            .SelectedIndex = FoundationAnalysis.Project.GroundType - 1
         End With
 
         If FoundationAnalysis.UseTerzaghiCorrection Then
@@ -321,29 +321,29 @@ Partial Friend Class GeneralDataForm
             .Items.Add(StringTable.erp(58798))
             .Items.Add(StringTable.erp(57981))
             .Items.Add(StringTable.erp(57959))
-            ' bvx must be -1 to 5 to match the six items added above.
-            .SelectedIndex = CInt(FoundationAnalysis.State.bvx)
+            ' SeismicAnalysisType must be -1 to 5 to match the six items added above.
+            .SelectedIndex = CInt(FoundationAnalysis.State.SeismicAnalysisType)
         End With
 
-        Me.ReferenceValueBox.Text = FoundationAnalysis.Project.bxf
+        Me.ReferenceValueBox.Text = FoundationAnalysis.Project.PeakGroundAcceleration
         Me.SecondFactorBox.Text = SeismicParameters.WorkingRecord.HorizontalSeismicCoefficient
         Me.ThirdFactorBox.Text = SeismicParameters.WorkingRecord.VerticalSeismicCoefficient
 
         ' This replaces any summary that the standard selection above wrote into the header.
         ResultsTextBox.Text = msgBodyNotFountTR(3)
 
-        ' Out-of-range values are corrected in project state as well as on screen. bvw defaults to
-        ' 0 here, but bvl defaults to 1.
-        If FoundationAnalysis.State.bvw < 0 Or FoundationAnalysis.State.bvw > 1 Then FoundationAnalysis.State.bvw = 0
-        Me.FirstOptionCheckBox.CheckState = FoundationAnalysis.State.bvw
+        ' Out-of-range values are corrected in project state as well as on screen. NgammaReducedPhi defaults to
+        ' 0 here, but UnitDepthFactors defaults to 1.
+        If FoundationAnalysis.State.NgammaReducedPhi < 0 Or FoundationAnalysis.State.NgammaReducedPhi > 1 Then FoundationAnalysis.State.NgammaReducedPhi = 0
+        Me.FirstOptionCheckBox.CheckState = FoundationAnalysis.State.NgammaReducedPhi
 
         ' The suffix is appended after Translate_TranslateForm, so the translation does not
         ' overwrite it. Each Load appends it once more.
         Me.SecondOptionCheckBox.Text = Me.SecondOptionCheckBox.Text & StringTable.erp(57966)
-        If FoundationAnalysis.State.bvl < 0 Or FoundationAnalysis.State.bvl > 1 Then
-            FoundationAnalysis.State.bvl = 1
+        If FoundationAnalysis.State.UnitDepthFactors < 0 Or FoundationAnalysis.State.UnitDepthFactors > 1 Then
+            FoundationAnalysis.State.UnitDepthFactors = 1
         End If
-        SecondOptionCheckBox.CheckState = FoundationAnalysis.State.bvl
+        SecondOptionCheckBox.CheckState = FoundationAnalysis.State.UnitDepthFactors
     End Sub
 
     Sub AbilitaPulsanteZona()
@@ -391,9 +391,9 @@ Partial Friend Class GeneralDataForm
         SeismicParameters.WorkingRecord.Longitude = AppUtilities.ValR(Me.LongitudeBox.Text)
 
         ' A default name here keeps the Contains checks from failing on Nothing.
-        If ProjectState.Factors.cwz Is Nothing Then ProjectState.Factors.cwz = StringTable.erp(57990)
+        If ProjectState.Factors.StandardName Is Nothing Then ProjectState.Factors.StandardName = StringTable.erp(57990)
 
-        If ProjectState.Factors.cwz.Contains(StringTable.erp(57990)) Then
+        If ProjectState.Factors.StandardName.Contains(StringTable.erp(57990)) Then
 
             If SeismicParameters.WorkingRecord.WorkTypeOsp = 0 Then SeismicParameters.WorkingRecord.WorkTypeOsp = 2
             NTC.SoftwareName = StringTable.erp(60595)
@@ -419,14 +419,14 @@ Partial Friend Class GeneralDataForm
                 ReferenceValueBox.Text = Math.Round(SeismicParameters.WorkingRecord.PeakAcceleration / 9.81, 3)
             End If
 
-        ElseIf ProjectState.Factors.cwz.Contains(StringTable.erp(60780)) OrElse ProjectState.Factors.cwz.Contains(StringTable.erp(60689)) OrElse ProjectState.Factors.cwz.Contains(StringTable.erp(60702)) Then
+        ElseIf ProjectState.Factors.StandardName.Contains(StringTable.erp(60780)) OrElse ProjectState.Factors.StandardName.Contains(StringTable.erp(60689)) OrElse ProjectState.Factors.StandardName.Contains(StringTable.erp(60702)) Then
 
             ' The dialog receives the current ag, Kh and kv and returns them, and they are written
             ' back into project state.
-            SISMICA.show(FoundationAnalysis.Project.bxf, 1, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa)
-            FoundationAnalysis.Project.bxf = SISMICA.ag
-            FoundationAnalysis.State.bvy = SISMICA.Kh
-            FoundationAnalysis.State.bwa = SISMICA.kv
+            SISMICA.show(FoundationAnalysis.Project.PeakGroundAcceleration, 1, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv)
+            FoundationAnalysis.Project.PeakGroundAcceleration = SISMICA.ag
+            FoundationAnalysis.State.SeismicKh = SISMICA.Kh
+            FoundationAnalysis.State.SeismicKv = SISMICA.kv
 
         End If
 
@@ -493,7 +493,7 @@ Partial Friend Class GeneralDataForm
         errPRovider.Clear()
         ' When no standard name is stored yet, a selection loads nothing and leaves the factors
         ' unchanged.
-        If Not ProjectState.Factors.cwz Is Nothing Then
+        If Not ProjectState.Factors.StandardName Is Nothing Then
             Dim msgbody As String = String.Format(StringTable.erp(60683), StringTable.erp(60710), StringTable.erp(60708), StringTable.erp(60714))
             Dim msg As String = HelpModule.LookupTranslation(1141, StringTable.erp(60712))
 
@@ -504,9 +504,9 @@ Partial Friend Class GeneralDataForm
             ProjectState.NormativeCode = sistemaSismico.CaricaNormativa(StandardCombo.Text)
 
             If Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage = StringTable.erp(60847) Then
-                ' Factors.cwz still holds the previous standard's name here, because it is updated
+                ' Factors.StandardName still holds the previous standard's name here, because it is updated
                 ' only after this block.
-                If ProjectState.Factors.cwz.Contains(StringTable.erp(60844)) Then
+                If ProjectState.Factors.StandardName.Contains(StringTable.erp(60844)) Then
                     ResultsTextBox.Text = StringTable.erp(59991)
 
                 Else
@@ -526,8 +526,8 @@ Partial Friend Class GeneralDataForm
 
             ' From here on, the compute button's branch choice follows the newly selected
             ' standard.
-            ProjectState.Factors.cwz = StandardCombo.Text
-            ProjectState.Factors.cxa = StandardCombo.SelectedIndex
+            ProjectState.Factors.StandardName = StandardCombo.Text
+            ProjectState.Factors.StandardIndex = StandardCombo.SelectedIndex
 
             ' Any failure discards partly copied values and resets the table. Indices 1 and 2 are
             ' used, and index 0 is not.
@@ -547,25 +547,25 @@ Partial Friend Class GeneralDataForm
             ' Indices 1 to 4 are used for both the bearing (First) and sliding (Second) pairs. On
             ' failure the whole array is reset.
             Try
-                ProjectState.Factors.cwx(1).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R1(0)
-                ProjectState.Factors.cwx(1).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R1(1)
-                ProjectState.Factors.cwx(2).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R2(0)
-                ProjectState.Factors.cwx(2).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R2(1)                      'RESISTENZE CARATTERISTICHE
-                ProjectState.Factors.cwx(3).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R3(0)
-                ProjectState.Factors.cwx(3).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R3(1)
-                ProjectState.Factors.cwx(4).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R4(0)
-                ProjectState.Factors.cwx(4).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R4(1)
+                ProjectState.Factors.ResistanceFactors(1).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R1(0)
+                ProjectState.Factors.ResistanceFactors(1).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R1(1)
+                ProjectState.Factors.ResistanceFactors(2).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R2(0)
+                ProjectState.Factors.ResistanceFactors(2).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R2(1)                      'RESISTENZE CARATTERISTICHE
+                ProjectState.Factors.ResistanceFactors(3).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R3(0)
+                ProjectState.Factors.ResistanceFactors(3).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R3(1)
+                ProjectState.Factors.ResistanceFactors(4).First.cwj = ProjectState.NormativeCode.GR_SF.BC.R4(0)
+                ProjectState.Factors.ResistanceFactors(4).First.cwk = ProjectState.NormativeCode.GR_SF.BC.R4(1)
 
-                ProjectState.Factors.cwx(1).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R1(0)
-                ProjectState.Factors.cwx(1).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R1(1)
-                ProjectState.Factors.cwx(2).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R2(0)
-                ProjectState.Factors.cwx(2).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R2(1)
-                ProjectState.Factors.cwx(3).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R3(0)
-                ProjectState.Factors.cwx(3).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R3(1)
-                ProjectState.Factors.cwx(4).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R4(0)
-                ProjectState.Factors.cwx(4).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R4(1)
+                ProjectState.Factors.ResistanceFactors(1).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R1(0)
+                ProjectState.Factors.ResistanceFactors(1).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R1(1)
+                ProjectState.Factors.ResistanceFactors(2).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R2(0)
+                ProjectState.Factors.ResistanceFactors(2).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R2(1)
+                ProjectState.Factors.ResistanceFactors(3).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R3(0)
+                ProjectState.Factors.ResistanceFactors(3).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R3(1)
+                ProjectState.Factors.ResistanceFactors(4).Second.cwj = ProjectState.NormativeCode.GR_SF.SLID.R4(0)
+                ProjectState.Factors.ResistanceFactors(4).Second.cwk = ProjectState.NormativeCode.GR_SF.SLID.R4(1)
             Catch ex As Exception
-                ProjectState.Factors.cwx = New ProjectState.LoadPair(4) {}
+                ProjectState.Factors.ResistanceFactors = New ProjectState.LoadPair(4) {}
             End Try
 
         End If

@@ -174,85 +174,85 @@ Partial Friend Class GeometryForm
             .Items.Clear()
 
             ' Item order must match the Select Case in Cmbtipologia_SelectedIndexChanged: index
-            ' 0..3 maps to bxe 1..4.
+            ' 0..3 maps to FoundationTypology 1..4.
             .Items.Add(LookupTranslation(633, erp(71592)))                     '1-PLATEA DI FONDAZIONE
             .Items.Add(LookupTranslation(374, erp(70771)))                     '2-PLINTI Iterazione I
             .Items.Add(LookupTranslation(375, erp(70772)))                     '3-PLINTI Iterazione II
             .Items.Add(LookupTranslation(692, erp(70781)))                     '4-TRAVI ROVESCE
         End With
 
-        If FoundationAnalysis.Project.bxe = 1 Then
+        If FoundationAnalysis.Project.FoundationTypology = 1 Then
             LookupTranslation(769, "")
-        ElseIf FoundationAnalysis.Project.bxe = 2 Then
+        ElseIf FoundationAnalysis.Project.FoundationTypology = 2 Then
             LookupTranslation(770, "")
-        ElseIf FoundationAnalysis.Project.bxe = 3 Then
+        ElseIf FoundationAnalysis.Project.FoundationTypology = 3 Then
             LookupTranslation(771, "")
-        ElseIf FoundationAnalysis.Project.bxe = 4 Then
+        ElseIf FoundationAnalysis.Project.FoundationTypology = 4 Then
             LookupTranslation(772, "")
         End If
 
         IsSeismic = True
 
-        BackgroundColourPicture.BackColor = Color.FromArgb(FoundationAnalysis.Project.bww)
-        MagazineColourPicture.BackColor = Color.FromArgb(FoundationAnalysis.Parameters.bwp)
+        BackgroundColourPicture.BackColor = Color.FromArgb(FoundationAnalysis.Project.FoundationColor)
+        MagazineColourPicture.BackColor = Color.FromArgb(FoundationAnalysis.Parameters.BlindingColor)
         ' Lengths are stored in one unit and shown divided by LengthFactor. For example, 150 with LengthFactor 100
         ' shows 1.5 before formatting.
-        ValueBoxSix.Text = Format$(FoundationAnalysis.Project.bwy / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxSix.Text = Format$(FoundationAnalysis.Project.EmbedmentHeight / UnitConversions(UserUnit).LengthFactor, erp(70763))
         DimValueSix.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthRight / UnitConversions(UserUnit).LengthFactor, erp(70763))
         DimValueSeven.Text = Format$(FoundationAnalysis.SlopeGeometry.SlopeLengthLeft / UnitConversions(UserUnit).LengthFactor, erp(70763))
         ValueBoxTwo.Text = Format$(FoundationAnalysis.Project.B / UnitConversions(UserUnit).LengthFactor, erp(70763))
         ValueBoxOne.Text = Format$(FoundationAnalysis.Project.l / UnitConversions(UserUnit).LengthFactor, erp(70763))
-        ValueBoxFive.Text = Format$(FoundationAnalysis.Project.bxc / UnitConversions(UserUnit).LengthFactor, erp(70763))
-        ValueBoxSeven.Text = Format$(FoundationAnalysis.Project.bxr / UnitConversions(UserUnit).LengthFactor, erp(70763))
-        ValueBoxEight.Text = Format$(FoundationAnalysis.Project.bxk / UnitConversions(UserUnit).LengthFactor, erp(70763))
-        ValueBoxNine.Text = Format$(FoundationAnalysis.Project.bxs / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxFive.Text = Format$(FoundationAnalysis.Project.BaseHeight / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxSeven.Text = Format$(FoundationAnalysis.Project.UpperHeight / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxEight.Text = Format$(FoundationAnalysis.Project.SetbackRight / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        ValueBoxNine.Text = Format$(FoundationAnalysis.Project.SetbackLeft / UnitConversions(UserUnit).LengthFactor, erp(70763))
         ValueBoxThree.Text = Format$(FoundationAnalysis.Project.D / UnitConversions(UserUnit).LengthFactor, erp(70763))
         ' This value and the next two are shown without the LengthFactor factor.
-        ValueBoxFour.Text = Format$(FoundationAnalysis.Project.bxl, erp(70763))
-        DimValueFive.Text = Format$(FoundationAnalysis.Project.bxm, erp(70763))
+        ValueBoxFour.Text = Format$(FoundationAnalysis.Project.BaseInclination, erp(70763))
+        DimValueFive.Text = Format$(FoundationAnalysis.Project.GroundInclination, erp(70763))
         DimValueTwo.Text = Format$(FoundationAnalysis.SlopeAngle, erp(70763))
         DimValueFour.Text = Format$(FoundationAnalysis.MinOffsetRight / UnitConversions(UserUnit).LengthFactor, erp(70763))
         DimValueOne.Text = Format$(FoundationAnalysis.MinOffsetLeft / UnitConversions(UserUnit).LengthFactor, erp(70763))
-        DimCheck.Checked = FoundationAnalysis.SlopeGeometry.bwf
-        ' This raises SelectedIndexChanged, which shows the matching image and writes bxe back. A
-        ' bxe of 0 gives -1, which clears the selection. Other out-of-range values throw, and the
+        DimCheck.Checked = FoundationAnalysis.SlopeGeometry.FollowSlope
+        ' This raises SelectedIndexChanged, which shows the matching image and writes FoundationTypology back. A
+        ' FoundationTypology of 0 gives -1, which clears the selection. Other out-of-range values throw, and the
         ' error is skipped.
-        ShapeTypeCombo.SelectedIndex = FoundationAnalysis.Project.bxe - 1
-        MagazineValueOne.Text = Format$(FoundationAnalysis.Parameters.bwn / UnitConversions(UserUnit).LengthFactor, erp(70763))
-        MagazineValueTwo.Text = Format$(FoundationAnalysis.Parameters.bwo / UnitConversions(UserUnit).LengthFactor, erp(70763))
-        OptionCheckBox.CheckState = FoundationAnalysis.Project.bwz
+        ShapeTypeCombo.SelectedIndex = FoundationAnalysis.Project.FoundationTypology - 1
+        MagazineValueOne.Text = Format$(FoundationAnalysis.Parameters.BlindingOverhang / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        MagazineValueTwo.Text = Format$(FoundationAnalysis.Parameters.BlindingThickness / UnitConversions(UserUnit).LengthFactor, erp(70763))
+        OptionCheckBox.CheckState = FoundationAnalysis.Project.EmbedmentType
         DimValueThree.Text = Format$(SoilData.FoundationLayer.WaterDepth / UnitConversions(UserUnit).LengthFactor, erp(70763))
 
     End Sub
 
     ''' <summary>
     ''' Stores the boxes back into the project, the inverse of FRM_GEOMETRIA_Load: lengths shown
-    ''' divided by LengthFactor are multiplied by it again, colours are kept as ARGB. The shape type (bxe)
+    ''' divided by LengthFactor are multiplied by it again, colours are kept as ARGB. The shape type (FoundationTypology)
     ''' is already stored by Cmbtipologia_SelectedIndexChanged.
     ''' </summary>
     Sub Salvadati()
-        FoundationAnalysis.Project.bww = BackgroundColourPicture.BackColor.ToArgb()
-        FoundationAnalysis.Parameters.bwp = MagazineColourPicture.BackColor.ToArgb()
-        FoundationAnalysis.Project.bwy = AppUtilities.ValR(ValueBoxSix.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.FoundationColor = BackgroundColourPicture.BackColor.ToArgb()
+        FoundationAnalysis.Parameters.BlindingColor = MagazineColourPicture.BackColor.ToArgb()
+        FoundationAnalysis.Project.EmbedmentHeight = AppUtilities.ValR(ValueBoxSix.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.SlopeGeometry.SlopeLengthRight = AppUtilities.ValR(DimValueSix.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = AppUtilities.ValR(DimValueSeven.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.Project.B = AppUtilities.ValR(ValueBoxTwo.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.Project.l = AppUtilities.ValR(ValueBoxOne.Text) * UnitConversions(UserUnit).LengthFactor
-        FoundationAnalysis.Project.bxc = AppUtilities.ValR(ValueBoxFive.Text) * UnitConversions(UserUnit).LengthFactor
-        FoundationAnalysis.Project.bxr = AppUtilities.ValR(ValueBoxSeven.Text) * UnitConversions(UserUnit).LengthFactor
-        FoundationAnalysis.Project.bxk = AppUtilities.ValR(ValueBoxEight.Text) * UnitConversions(UserUnit).LengthFactor
-        FoundationAnalysis.Project.bxs = AppUtilities.ValR(ValueBoxNine.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.BaseHeight = AppUtilities.ValR(ValueBoxFive.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.UpperHeight = AppUtilities.ValR(ValueBoxSeven.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.SetbackRight = AppUtilities.ValR(ValueBoxEight.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.SetbackLeft = AppUtilities.ValR(ValueBoxNine.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.Project.D = AppUtilities.ValR(ValueBoxThree.Text) * UnitConversions(UserUnit).LengthFactor
         ' These three are shown without the LengthFactor factor, so they are stored as typed.
-        FoundationAnalysis.Project.bxl = AppUtilities.ValR(ValueBoxFour.Text)
-        FoundationAnalysis.Project.bxm = AppUtilities.ValR(DimValueFive.Text)
+        FoundationAnalysis.Project.BaseInclination = AppUtilities.ValR(ValueBoxFour.Text)
+        FoundationAnalysis.Project.GroundInclination = AppUtilities.ValR(DimValueFive.Text)
         FoundationAnalysis.SlopeAngle = AppUtilities.ValR(DimValueTwo.Text)
         FoundationAnalysis.MinOffsetRight = AppUtilities.ValR(DimValueFour.Text) * UnitConversions(UserUnit).LengthFactor
         FoundationAnalysis.MinOffsetLeft = AppUtilities.ValR(DimValueOne.Text) * UnitConversions(UserUnit).LengthFactor
-        FoundationAnalysis.SlopeGeometry.bwf = DimCheck.Checked
-        FoundationAnalysis.Parameters.bwn = AppUtilities.ValR(MagazineValueOne.Text) * UnitConversions(UserUnit).LengthFactor
-        FoundationAnalysis.Parameters.bwo = AppUtilities.ValR(MagazineValueTwo.Text) * UnitConversions(UserUnit).LengthFactor
-        FoundationAnalysis.Project.bwz = OptionCheckBox.CheckState
+        FoundationAnalysis.SlopeGeometry.FollowSlope = DimCheck.Checked
+        FoundationAnalysis.Parameters.BlindingOverhang = AppUtilities.ValR(MagazineValueOne.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Parameters.BlindingThickness = AppUtilities.ValR(MagazineValueTwo.Text) * UnitConversions(UserUnit).LengthFactor
+        FoundationAnalysis.Project.EmbedmentType = OptionCheckBox.CheckState
         SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(DimValueThree.Text) * UnitConversions(UserUnit).LengthFactor
     End Sub
 
@@ -329,7 +329,7 @@ Partial Friend Class GeometryForm
 
         Dim dialog As New ColorDialog()
 
-        dialog.Color = Color.FromArgb(FoundationAnalysis.Project.bww)
+        dialog.Color = Color.FromArgb(FoundationAnalysis.Project.FoundationColor)
         ' On cancel the swatch keeps its colour, including any unsaved pick.
         If dialog.ShowDialog() = DialogResult.OK Then BackgroundColourPicture.BackColor = dialog.Color
 
@@ -340,7 +340,7 @@ Partial Friend Class GeometryForm
 
         Dim dialog As New ColorDialog()
 
-        dialog.Color = Color.FromArgb(FoundationAnalysis.Parameters.bwp)
+        dialog.Color = Color.FromArgb(FoundationAnalysis.Parameters.BlindingColor)
         ' Same as above: cancelling keeps the swatch's colour.
         If dialog.ShowDialog() = DialogResult.OK Then MagazineColourPicture.BackColor = dialog.Color
 
@@ -367,9 +367,9 @@ Partial Friend Class GeometryForm
         Select Case ShapeTypeCombo.SelectedIndex
             Case 0 'PLATEA fondazione
                 ShapeLabel.Visible = True
-                ' Each case writes bxe as soon as the selection changes, independent of Ok or
+                ' Each case writes FoundationTypology as soon as the selection changes, independent of Ok or
                 ' Cancel.
-                FoundationAnalysis.Project.bxe = 1
+                FoundationAnalysis.Project.FoundationTypology = 1
                 ShapeImageFirst.Visible = True
                 FieldLabel3.Text = LookupTranslation(515, "")
                 FieldLabel8.Enabled = True
@@ -380,7 +380,7 @@ Partial Friend Class GeometryForm
                 ValueBoxEight.Enabled = True
                 FieldLabel2.Enabled = True
             Case 1 'PLINT Prima iterazione
-                FoundationAnalysis.Project.bxe = 2
+                FoundationAnalysis.Project.FoundationTypology = 2
                 ShapeImageSecond.Visible = True
                 FieldLabel3.Text = LookupTranslation(515, "")
                 FieldLabel8.Enabled = True
@@ -391,7 +391,7 @@ Partial Friend Class GeometryForm
                 ValueBoxEight.Enabled = True
                 FieldLabel2.Enabled = True
             Case 2 'PLINT Seconda iterazione
-                FoundationAnalysis.Project.bxe = 3
+                FoundationAnalysis.Project.FoundationTypology = 3
                 ShapeImageThird.Visible = True
                 FieldLabel3.Text = LookupTranslation(515, "")
                 ' Types 3 and 4 disable the same three value boxes and their labels. Type 4 also
@@ -404,7 +404,7 @@ Partial Friend Class GeometryForm
                 ValueBoxEight.Enabled = False
                 FieldLabel2.Enabled = True
             Case 3 'TRAVI ROVESCE
-                FoundationAnalysis.Project.bxe = 4
+                FoundationAnalysis.Project.FoundationTypology = 4
                 ShapeImageFourth.Visible = True
                 FieldLabel3.Text = LookupTranslation(693, "")
                 FieldLabel8.Enabled = False
@@ -416,13 +416,13 @@ Partial Friend Class GeometryForm
                 FieldLabel2.Enabled = False
         End Select
 
-        If FoundationAnalysis.Project.bxe = 1 Then
+        If FoundationAnalysis.Project.FoundationTypology = 1 Then
             GeometryGroup.Text = LookupTranslation(769, "")
-        ElseIf FoundationAnalysis.Project.bxe = 2 Then
+        ElseIf FoundationAnalysis.Project.FoundationTypology = 2 Then
             GeometryGroup.Text = LookupTranslation(770, "")
-        ElseIf FoundationAnalysis.Project.bxe = 3 Then
+        ElseIf FoundationAnalysis.Project.FoundationTypology = 3 Then
             GeometryGroup.Text = LookupTranslation(771, "")
-        ElseIf FoundationAnalysis.Project.bxe = 4 Then
+        ElseIf FoundationAnalysis.Project.FoundationTypology = 4 Then
             GeometryGroup.Text = LookupTranslation(772, "")
         End If
 

@@ -70,11 +70,11 @@ Friend Class GraphForm
 
         chartTitle = StringTable.erp(15957) & HelpModule.LookupTranslation(529, "") & StringTable.erp(15961) & Format(currentBase, StringTable.erp(16083)) & StringTable.erp(16076) & Format(currentLoad, StringTable.erp(16112)) & ProjectState.UnitConversions(ProjectState.UserUnit).LengthUnit
 
-        ' bxt selects the method family: 1 for soil, 2 for rock. Any other value only shows a
+        ' GroundType selects the method family: 1 for soil, 2 for rock. Any other value only shows a
         ' message and leaves the previous chart in place.
-        If FoundationAnalysis.Project.bxt = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
             GraphEarth(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-        ElseIf FoundationAnalysis.Project.bxt = 2 Then
+        ElseIf FoundationAnalysis.Project.GroundType = 2 Then
             GraphRock(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Else
             MessageBox.Show(HelpModule.LookupTranslation(619, ""), StringTable.erp(16135), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -101,9 +101,9 @@ Friend Class GraphForm
 
         If currentBase = 0 Then Exit Sub
 
-        If FoundationAnalysis.Project.bxt = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
             GraphEarth(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-        ElseIf FoundationAnalysis.Project.bxt = 2 Then
+        ElseIf FoundationAnalysis.Project.GroundType = 2 Then
             GraphRock(pointCount, chartOffset, currentLoad * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, currentBase * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
         Else
             MessageBox.Show(HelpModule.LookupTranslation(619, ""), StringTable.erp(12050), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -334,7 +334,7 @@ Friend Class GraphForm
             FoundationAnalysis.Project.D = depth
 
             'Calcolo del peso di volume efficace
-            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
+            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.EmbedmentHeight, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
 
             'Aggiorno i livelli stratigrafici ed il peso di volume secondo D passato come parametro
             FoundationAnalysis.CalcStrat()
@@ -345,7 +345,7 @@ Friend Class GraphForm
                 ' Depth is divided by LengthFactor and pressure by PressureFactor to give the axis values in the
                 ' user's units.
                 chartData(row, hansenX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-                ProjectState.BearingSoil.A_Hansen(gammaD, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, methodOptions, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
+                ProjectState.BearingSoil.A_Hansen(gammaD, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.UnitDepthFactors, methodOptions, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.BaseInclination, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, hansenY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
@@ -356,28 +356,28 @@ Friend Class GraphForm
                 ' Vesic uses 3 and 4, and columnCount = 4.
                 terzaghiX = hansenY + 1 : terzaghiY = terzaghiX + 1
                 chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-                ProjectState.BearingSoil.A_Terzaghi(gammaD, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.bvx, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, baseWidth, FoundationAnalysis.BearingPressure, FoundationAnalysis.Project.D, load, FoundationAnalysis.Project.bxn, result, extra)
+                ProjectState.BearingSoil.A_Terzaghi(gammaD, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, baseWidth, FoundationAnalysis.BearingPressure, FoundationAnalysis.Project.D, load, FoundationAnalysis.Project.bxn, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
             If useMeyerhof = 1 Then     'Meyerhof
                 meyerhofX = terzaghiY + 1 : meyerhofY = meyerhofX + 1
                 chartData(row, meyerhofX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-                ProjectState.BearingSoil.A_Meyerhof(gammaD, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, methodOptions, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
+                ProjectState.BearingSoil.A_Meyerhof(gammaD, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.UnitDepthFactors, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, methodOptions, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.BaseInclination, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, meyerhofY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
             If useVesic = 1 Then     'Vesic
                 vesicX = meyerhofY + 1 : vesicY = vesicX + 1
                 chartData(row, vesicX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-                ProjectState.BearingSoil.A_Vesic(gammaD, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, methodOptions, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
+                ProjectState.BearingSoil.A_Vesic(gammaD, FoundationAnalysis.Project.FoundationTypology, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.UnitDepthFactors, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, methodOptions, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.BaseInclination, baseWidth, load, FoundationAnalysis.Project.D, result, extra)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, vesicY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
             If useBrinch = 1 Then     'Brinch Hansen
                 brinchX = vesicY + 1 : brinchY = brinchX + 1
                 chartData(row, brinchX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-                ProjectState.BearingSoil.A_Brich_Hansen_Ec8(gammaD, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, baseWidth, load, FoundationAnalysis.Project.D, result, extra, 0)
+                ProjectState.BearingSoil.A_Brich_Hansen_Ec8(gammaD, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.UnitDepthFactors, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.BaseInclination, baseWidth, load, FoundationAnalysis.Project.D, result, extra, 0)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, brinchY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
@@ -514,12 +514,12 @@ Friend Class GraphForm
             row = row + 1
 
             'Calcolo del peso di volume efficace
-            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
+            gammaD = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.EmbedmentHeight, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, layerDepth, layerT, layerU)
 
             If useTerzaghi = 1 Then     'Terzaghi
                 terzaghiX = 1 : terzaghiY = 2
                 chartData(row, terzaghiX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-                ProjectState.BearingRock.Terzaghi_Roccia(gammaD, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, load, baseWidth, SoilData.FoundationLayer.Cohesion, methodOptions, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra, 0, 0, 0)
+                ProjectState.BearingRock.Terzaghi_Roccia(gammaD, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.D, FoundationAnalysis.Project.EmbedmentHeight, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, load, baseWidth, SoilData.FoundationLayer.Cohesion, methodOptions, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra, 0, 0, 0)
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, terzaghiY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
             End If
@@ -528,7 +528,7 @@ Friend Class GraphForm
                 zienkiewiczX = terzaghiY + 1 : zienkiewiczY = zienkiewiczX + 1
                 chartData(row, zienkiewiczX) = depth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, methodOptions, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, load, baseWidth, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra)
+                ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.State.SeismicAnalysisType, methodOptions, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.D, FoundationAnalysis.Project.EmbedmentHeight, load, baseWidth, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, result, extra)
 
                 limit = FoundationAnalysis.LimiteConvert(result)
                 chartData(row, zienkiewiczY) = limit.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor

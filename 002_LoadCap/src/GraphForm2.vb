@@ -64,9 +64,9 @@ Friend Class GraphForm2
 
         ' CalcType 1 draws the soil methods and 2 the rock methods. Any other value warns and
         ' keeps the old series, yet the tab below still gets the new title.
-        If FoundationAnalysis.Project.bxt = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
             Call GraphEarthB(L_mw, L_Ew, Lc)
-        ElseIf FoundationAnalysis.Project.bxt = 2 Then
+        ElseIf FoundationAnalysis.Project.GroundType = 2 Then
             Call GraphRockB(L_mw, L_Ew, Lc)
         Else
             MessageBox.Show(LookupTranslation(619, ""), "Warning", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -272,7 +272,7 @@ Friend Class GraphForm2
 
             FoundationAnalysis.Project.B = ii
             ' Recomputed for every width; the rock chart computes it once.
-            GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Gam, Fi, dpth1)
+            GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.EmbedmentHeight, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Gam, Fi, dpth1)
 
             Call FoundationAnalysis.CalcStrat()
 
@@ -282,7 +282,7 @@ Friend Class GraphForm2
                 Azmolt = 1 : LunMolt = 2
                 ' X in user length units; the Y column below is in user pressure units.
                 FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Hansen(GmonFS, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, Title, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
+                Call ProjectState.BearingSoil.A_Hansen(GmonFS, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.UnitDepthFactors, Title, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
                 FsR(L, LunMolt) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
@@ -292,17 +292,17 @@ Friend Class GraphForm2
                 FsR(L, IfSer) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingSoil.A_Terzaghi(GmonFS,
                     FoundationAnalysis.EffectiveWidth,
-                    FoundationAnalysis.Project.bxm,
-                    FoundationAnalysis.Project.bxe,
+                    FoundationAnalysis.Project.GroundInclination,
+                    FoundationAnalysis.Project.FoundationTypology,
                     FoundationAnalysis.MinOffsetRight,
                     FoundationAnalysis.IsShallow,
                     FoundationAnalysis.UseTerzaghiCorrection,
-                    FoundationAnalysis.State.bvx,
+                    FoundationAnalysis.State.SeismicAnalysisType,
                     FoundationAnalysis.DrainedCondition,
                     FoundationAnalysis.CaseCode,
-                    FoundationAnalysis.State.bvy,
-                    FoundationAnalysis.State.bwa,
-                    FoundationAnalysis.Project.bxp,
+                    FoundationAnalysis.State.SeismicKh,
+                    FoundationAnalysis.State.SeismicKv,
+                    FoundationAnalysis.Project.DrainageType,
                     SoilData.FoundationLayer.Cohesion,
                     SoilData.FoundationLayer.FrictionAngle,
                     FoundationAnalysis.Project.B,
@@ -318,7 +318,7 @@ Friend Class GraphForm2
             If VarTemp4 = 1 Then
                 VarTemp7 = SottoSerie + 1 : SottoSerieAM = VarTemp7 + 1
                 FsR(L, VarTemp7) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Meyerhof(GmonFS, FoundationAnalysis.Project.bxm, FoundationAnalysis.Project.bxe, FoundationAnalysis.State.bvw, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bvl, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, Title, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
+                Call ProjectState.BearingSoil.A_Meyerhof(GmonFS, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.State.UnitDepthFactors, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.EffectiveWidth, Title, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, 0, 0, 0, 0, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
                 FsR(L, SottoSerieAM) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
@@ -326,7 +326,7 @@ Friend Class GraphForm2
             If VarTemp5 = 1 Then
                 VarTemp8 = SottoSerieAM + 1 : Sottoserievesic = VarTemp8 + 1
                 FsR(L, VarTemp8) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Vesic(GmonFS, FoundationAnalysis.Project.bxe, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.bvw, FoundationAnalysis.State.bvx, FoundationAnalysis.CaseCode, FoundationAnalysis.State.bwa, FoundationAnalysis.State.bvy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.bvl, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, Title, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
+                Call ProjectState.BearingSoil.A_Vesic(GmonFS, FoundationAnalysis.Project.FoundationTypology, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.CaseCode, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.DrainedCondition, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.State.UnitDepthFactors, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, Title, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
                 FsR(L, Sottoserievesic) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
@@ -334,7 +334,7 @@ Friend Class GraphForm2
             If VarTemp3 = 1 Then
                 VarTemp9 = Sottoserievesic + 1 : SottoserieBrichHansen = VarTemp9 + 1
                 FsR(L, VarTemp9) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingSoil.A_Brich_Hansen_Ec8(GmonFS, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.bvw, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.bxp, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxe, FoundationAnalysis.Project.bxm, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.bvl, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.bxl, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli, 0)
+                Call ProjectState.BearingSoil.A_Brich_Hansen_Ec8(GmonFS, FoundationAnalysis.DrainedCondition, FoundationAnalysis.CaseCode, FoundationAnalysis.EffectiveWidth, FoundationAnalysis.MinOffsetRight, FoundationAnalysis.Project.B, FoundationAnalysis.Project.l, FoundationAnalysis.State.NgammaReducedPhi, FoundationAnalysis.IsShallow, FoundationAnalysis.UseTerzaghiCorrection, FoundationAnalysis.Project.DrainageType, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.FoundationTypology, FoundationAnalysis.Project.GroundInclination, FoundationAnalysis.BearingPressure, FoundationAnalysis.State.UnitDepthFactors, SoilData.FoundationLayer.Cohesion, SoilData.FoundationLayer.FrictionAngle, FoundationAnalysis.Project.bxn, 0, 0, 0, 0, 0, FoundationAnalysis.Project.BaseInclination, FoundationAnalysis.Project.B, c, FoundationAnalysis.Project.D, Ris, Dettagli, 0)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
                 FsR(L, SottoserieBrichHansen) = (Lim.LimitPressure / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor)
             End If
@@ -411,7 +411,7 @@ Friend Class GraphForm2
         Next I
 
         ' Computed once for all widths.
-        GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.bxp, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.bwy, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Gam, fim, dpth1)
+        GmonFS = ProjectState.BearingSoil.Term_GammaD(FoundationAnalysis.Project.DrainageType, FoundationAnalysis.LayerCount, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.EmbedmentHeight, SoilData.FoundationLayer.WaterDepth, FoundationAnalysis.Project.D, Gam, fim, dpth1)
 
         'intestazione
         Title = LookupTranslation(638, "")
@@ -444,7 +444,7 @@ Friend Class GraphForm2
             If VarTemp1 = 1 Then
                 Azmolt = 1 : LunMolt = 2
                 FsR(L, Azmolt) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
-                Call ProjectState.BearingRock.Terzaghi_Roccia(GmonFS, FoundationAnalysis.Project.bwz, FoundationAnalysis.Project.D, FoundationAnalysis.Project.bwy, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.bvx, FoundationAnalysis.State.bvy, FoundationAnalysis.State.bwa, FoundationAnalysis.Project.bxp, c, FoundationAnalysis.Project.B, SoilData.FoundationLayer.Cohesion, T1, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Ris, Dettagli, 0, 0, 0)
+                Call ProjectState.BearingRock.Terzaghi_Roccia(GmonFS, FoundationAnalysis.Project.EmbedmentType, FoundationAnalysis.Project.D, FoundationAnalysis.Project.EmbedmentHeight, FoundationAnalysis.DrainedCondition, FoundationAnalysis.State.SeismicAnalysisType, FoundationAnalysis.State.SeismicKh, FoundationAnalysis.State.SeismicKv, FoundationAnalysis.Project.DrainageType, c, FoundationAnalysis.Project.B, SoilData.FoundationLayer.Cohesion, T1, SoilData.FoundationLayer.FrictionAngle, SoilData.FoundationLayer.UnitWeight, SoilData.FoundationLayer.ElasticModulus, SoilData.FoundationLayer.PoissonRatio, SoilData.FoundationLayer.AdhesionFactor, Ris, Dettagli, 0, 0, 0)
                 Lim = FoundationAnalysis.LimiteConvert(Ris)
                 ' Rock pressures are multiplied by RockFactor, whereas the soil chart divides by
                 ' PressureFactor.
@@ -454,14 +454,14 @@ Friend Class GraphForm2
                 Ifser = LunMolt + 1 : SottoSerieVes = Ifser + 1
                 FsR(L, Ifser) = (ii / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
                 Call ProjectState.BearingRock.Zienkiewicz_Rock(FoundationAnalysis.DrainedCondition,
-                    FoundationAnalysis.State.bvy,
-                    FoundationAnalysis.State.bwa,
-                    FoundationAnalysis.Project.bxp,
-                    FoundationAnalysis.State.bvx,
+                    FoundationAnalysis.State.SeismicKh,
+                    FoundationAnalysis.State.SeismicKv,
+                    FoundationAnalysis.Project.DrainageType,
+                    FoundationAnalysis.State.SeismicAnalysisType,
                     T1,
-                    FoundationAnalysis.Project.bwz,
+                    FoundationAnalysis.Project.EmbedmentType,
                     FoundationAnalysis.Project.D,
-                    FoundationAnalysis.Project.bwy,
+                    FoundationAnalysis.Project.EmbedmentHeight,
                     c,
                     FoundationAnalysis.Project.B,
                     SoilData.FoundationLayer.Cohesion,

@@ -100,9 +100,9 @@ Module LiquefactionCalculator
             End If
             ' The cycle ratios, FS and label are computed only when all five conditions hold; SoilType
             ' must equal 2 here, which the form's version does not require.
-            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And SoilData.Layer(indice).SoilType = 2 And FoundationAnalysis.Project.bxf <> 0 And act_SVR > SoilData.FoundationLayer.WaterDepth Then
+            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And SoilData.Layer(indice).SoilType = 2 And FoundationAnalysis.Project.PeakGroundAcceleration <> 0 And act_SVR > SoilData.FoundationLayer.WaterDepth Then
                 nl = act_SVR
-                Siga_max = FoundationAnalysis.Project.bxf
+                Siga_max = FoundationAnalysis.Project.PeakGroundAcceleration
 
                 tau_cyc = 0.65 * Siga_max * (sigma_v / Siga_rid) * (1 - 0.015 * nl)
                 tau_cycR = 0.26 * (0.16 * Sqrt(cnr) + (0.21 * Sqrt(cnr)) ^ 14)

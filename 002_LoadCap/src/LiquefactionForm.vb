@@ -96,8 +96,8 @@ Partial Friend Class LiquefactionForm
         Dim indice As Int16
         Dim stringa As String = ""
 
-        ' With bxf of 0 only index 0 is left, so the grid gets no data rows.
-        If FoundationAnalysis.Project.bxf = 0 Then
+        ' With PeakGroundAcceleration of 0 only index 0 is left, so the grid gets no data rows.
+        If FoundationAnalysis.Project.PeakGroundAcceleration = 0 Then
             ReDim LiquefactionCalculator.Layers(0)  ' redim the array with a given value
             Exit Sub
         Else
@@ -118,7 +118,7 @@ Partial Friend Class LiquefactionForm
             ' 5.
             h_Press = h_Press + SoilData.Layer(indice).Thickness
             act_SVR = h_Press
-            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And FoundationAnalysis.Project.bxf <> 0 Then
+            If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And FoundationAnalysis.Project.PeakGroundAcceleration <> 0 Then
                 ' The return value and Press_Tot, read back afterwards, are both scaled by
                 ' 0.10197, about 1/9.80665.
                 R_Press = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, act_SVR, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, Press_Tot) * 0.10197 ' pressione effettiva
@@ -152,9 +152,9 @@ Partial Friend Class LiquefactionForm
                 End If
 
                 nl = act_SVR
-                Siga_max = FoundationAnalysis.Project.bxf
+                Siga_max = FoundationAnalysis.Project.PeakGroundAcceleration
 
-                ' For example, bxf 0.2, stress ratio 1.5 and depth 10 give 0.65 × 0.2 × 1.5 × 0.85
+                ' For example, PeakGroundAcceleration 0.2, stress ratio 1.5 and depth 10 give 0.65 × 0.2 × 1.5 × 0.85
                 ' ≈ 0.166.
                 tau_cyc = 0.65 * Siga_max * (sigma_v / Siga_rid) * (1 - 0.015 * nl)
                 ' For example, cnr 16 gives 0.26 × (0.64 + 0.84^14) ≈ 0.189, so FS ≈ 1.14 with the

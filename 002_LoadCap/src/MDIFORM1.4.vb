@@ -594,22 +594,22 @@ Partial Public Class MDIForm1
                 Case 574
                     ' Each foundation-type command sets FoundationType and FoundationKind
                     ' together. Types 1, 2, 3 and 5 use kind 1, and only type 4 uses kind 2.
-                    FoundationAnalysis.Project.bxe = 1
+                    FoundationAnalysis.Project.FoundationTypology = 1
                     FoundationAnalysis.Project.FoundationKind = 1
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                     Updatecontrol(MainRibbon)
                 Case 575
-                    FoundationAnalysis.Project.bxe = 2
+                    FoundationAnalysis.Project.FoundationTypology = 2
                     FoundationAnalysis.Project.FoundationKind = 1
                     Updatecontrol(MainRibbon)
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 576
-                    FoundationAnalysis.Project.bxe = 3
+                    FoundationAnalysis.Project.FoundationTypology = 3
                     FoundationAnalysis.Project.FoundationKind = 1
                     Updatecontrol(MainRibbon)
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
                 Case 689
-                    FoundationAnalysis.Project.bxe = 4
+                    FoundationAnalysis.Project.FoundationTypology = 4
                     FoundationAnalysis.Project.FoundationKind = 2
                     Updatecontrol(MainRibbon)
                     My.Forms.DrawingForm.Canvas_Paint_Refresh()
@@ -617,7 +617,7 @@ Partial Public Class MDIForm1
                 Case 1156
                     ' Type 5 also runs Mnu_SistemaFonfazione before the ribbon is refreshed, like
                     ' command 782.
-                    FoundationAnalysis.Project.bxe = 5
+                    FoundationAnalysis.Project.FoundationTypology = 5
                     FoundationAnalysis.Project.FoundationKind = 1
                     Mnu_SistemaFonfazione()
                     Updatecontrol(MainRibbon)

@@ -237,7 +237,7 @@ Partial Public Class MDIForm1
         On Error GoTo errgefsp
         Dim blocco As Boolean
         With FoundationAnalysis.State
-            blocco = (.bvy > 0 Or .bwa > 0)
+            blocco = (.SeismicKh > 0 Or .SeismicKv > 0)
         End With
         If Not blocco Then
             Exit Sub

@@ -287,7 +287,7 @@ Partial Public Class MDIForm1
         Put_FileTemp((File1))
 
         ' Shape 5 uses its own construction dialog.
-        If Project.bxe = 5 Then
+        If Project.FoundationTypology = 5 Then
             My.Forms.FRM_RILEVATO.ShowDialog()
         Else
             My.Forms.GeometryForm.ShowDialog()
@@ -344,13 +344,13 @@ ERR1:
     Sub MostraStratigrafia()
         ' 1 shows the layers dialog and 2 the help form. Any other value is reset to 1 before the
         ' layers dialog opens.
-        If Project.bxt = 1 Then
+        If Project.GroundType = 1 Then
             My.Forms.StratigraphyForm.ShowDialog()
-        ElseIf Project.bxt = 2 Then
+        ElseIf Project.GroundType = 2 Then
             My.Forms.StratumForm.ShowDialog()
             My.Forms.StratumForm.Dispose()
         Else
-            Project.bxt = 1
+            Project.GroundType = 1
             My.Forms.StratigraphyForm.ShowDialog()
         End If
 
@@ -514,28 +514,28 @@ ERR1:
         End With
 
         With Project
-            .bxb = 10
+            .SettlementTime = 10
             .CalcMethod = 1
             .ProjectName = "formation"
-            .bxt = 1
+            .GroundType = 1
             .bxn = 1
-            .bxe = 1
-            .bwz = 1
-            .bwy = 1
-            .bxp = 1
-            .bww = 8454016
+            .FoundationTypology = 1
+            .EmbedmentType = 1
+            .EmbedmentHeight = 1
+            .DrainageType = 1
+            .FoundationColor = 8454016
             .FoundationKind = 0
-            .bxc = 0.3
-            .bxr = 0.3
+            .BaseHeight = 0.3
+            .UpperHeight = 0.3
             .B = 1
-            .bxs = 0.4
-            .bxk = 0.4
+            .SetbackLeft = 0.4
+            .SetbackRight = 0.4
             .Roughness = 3
             .l = 1
             .D = 0.7
-            .bxm = 0
-            .bxl = 0
-            .bxu = 1
+            .GroundInclination = 0
+            .BaseInclination = 0
+            .StressMethod = 1
         End With
 
 

@@ -27,11 +27,11 @@ Partial Public Class MDIForm1
             FoundationAnalysis.Project.l = 6
             FoundationAnalysis.Project.B = 0.7
             FoundationAnalysis.Project.D = 1
-            FoundationAnalysis.Project.bxc = 0.15
-            FoundationAnalysis.Project.bxr = 0.15
-            FoundationAnalysis.Project.bxs = 0.4
-            FoundationAnalysis.Project.bxk = 0.4
-            FoundationAnalysis.Project.Roughness = FoundationAnalysis.Project.bxs + FoundationAnalysis.Project.bxk + 0.1
+            FoundationAnalysis.Project.BaseHeight = 0.15
+            FoundationAnalysis.Project.UpperHeight = 0.15
+            FoundationAnalysis.Project.SetbackLeft = 0.4
+            FoundationAnalysis.Project.SetbackRight = 0.4
+            FoundationAnalysis.Project.Roughness = FoundationAnalysis.Project.SetbackLeft + FoundationAnalysis.Project.SetbackRight + 0.1
             FoundationAnalysis.SlopeGeometry.SlopeLengthLeft = 3
             FoundationAnalysis.SlopeGeometry.SlopeLengthRight = 3
 
@@ -42,7 +42,7 @@ Partial Public Class MDIForm1
         If FoundationAnalysis.LayerCount = 0 Then
             Dim msgBSpess As String = StringTable.GetString(81934) & Chr(232) & StringTable.GetString(81969)
             If MessageBox.Show(HelpModule.LookupTranslation(1017, msgBSpess), StringTable.GetString(82122), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                FoundationAnalysis.Project.bxt = 1
+                FoundationAnalysis.Project.GroundType = 1
                 My.Forms.StratigraphyForm.ShowDialog()
                 Call Updatecontrol(Me.MainRibbon)
                 FoundationAnalysis.UseGroundwater = False
@@ -308,7 +308,7 @@ Partial Public Class MDIForm1
 
         Appo = AppUtilities.Findcontrol(C1Ribbon1, New Integer() {987})
         ' The lookup result is read at index 1. The list lookups below skip Nothing entries.
-        Appo(1).Enabled = FoundationAnalysis.Project.bxf > 0 And IsOK
+        Appo(1).Enabled = FoundationAnalysis.Project.PeakGroundAcceleration > 0 And IsOK
         Appo = AppUtilities.Findcontrol(C1Ribbon1, New Integer() {245})
         Appo(1).Enabled = IsOK
 
@@ -321,7 +321,7 @@ Partial Public Class MDIForm1
         Appo = AppUtilities.Findcontrol(C1Ribbon1, New Integer() {799})
         ' This check accepts any non-zero load, including a negative one, whereas item 987 needs a
         ' load above zero.
-        Appo(1).Enabled = IsOK And FoundationAnalysis.Project.bxf <> 0 And SoilData.FoundationLayer.ElasticModulus <> 0
+        Appo(1).Enabled = IsOK And FoundationAnalysis.Project.PeakGroundAcceleration <> 0 And SoilData.FoundationLayer.ElasticModulus <> 0
 
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {238, 302, 301, 238, 300, 1055, 1102, 282, 573, 283, 284, 268, 849, 453})
             If appItem IsNot Nothing Then appItem.Enabled = IsOK
@@ -335,22 +335,22 @@ Partial Public Class MDIForm1
         Appo(1).Enabled = asum > 0
 
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {269, 270, 271, 272, 846, 1105})
-            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.bxt = 1
+            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.GroundType = 1
         Next
 
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {273, 274})
-            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.bxt = 2
+            If appItem IsNot Nothing Then appItem.Enabled = FoundationAnalysis.Project.GroundType = 2
         Next
         For Each appItem In AppUtilities.Findcontrol(C1Ribbon1, New Integer() {244, 295, 446, 402, 298, 1072, 292, 545})
             If appItem IsNot Nothing Then appItem.Enabled = IsOK
         Next
         ' Exactly one toggle is pressed for FoundationType 1 to 5. Any other value leaves all of
         ' them released.
-        RibbonToggleButtonStatusBar2.Pressed = FoundationAnalysis.Project.bxe = 1
-        RibbonToggleButtonGrid2.Pressed = FoundationAnalysis.Project.bxe = 2
-        ToggleButton01.Pressed = FoundationAnalysis.Project.bxe = 3
-        RibbonToggleButtonRuler2.Pressed = FoundationAnalysis.Project.bxe = 4
-        RibbonToggleButtonLayers2.Pressed = FoundationAnalysis.Project.bxe = 5
+        RibbonToggleButtonStatusBar2.Pressed = FoundationAnalysis.Project.FoundationTypology = 1
+        RibbonToggleButtonGrid2.Pressed = FoundationAnalysis.Project.FoundationTypology = 2
+        ToggleButton01.Pressed = FoundationAnalysis.Project.FoundationTypology = 3
+        RibbonToggleButtonRuler2.Pressed = FoundationAnalysis.Project.FoundationTypology = 4
+        RibbonToggleButtonLayers2.Pressed = FoundationAnalysis.Project.FoundationTypology = 5
         Appo = Nothing
 
 

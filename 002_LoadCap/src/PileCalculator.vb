@@ -189,12 +189,12 @@ Module PileCalculator
     '——— IncrementoCaricoLimitePali ———
     Function IncrementoCaricoLimitePali() As Single
 
-        ' The increase is non-zero only when piles are active and Project.bxe equals 5.
+        ' The increase is non-zero only when piles are active and Project.FoundationTypology equals 5.
         If Not CurrentSurvey.Piles.IsActive Then
             Return 0
         End If
 
-        If FoundationAnalysis.Project.bxe <> 5 Then
+        If FoundationAnalysis.Project.FoundationTypology <> 5 Then
             Return 0
         End If
         '  n di pali
@@ -248,7 +248,7 @@ Module PileCalculator
         If Not CurrentSurvey.IsFreeform Then
             ' This is the trapezoid area (upper + lower base) / 2 * height. Bases 4 and 10 with
             ' height 3 give 21.
-            AreaPianta = (CurrentSurvey.BaseUpper + FoundationAnalysis.Project.B) * 0.5 * FoundationAnalysis.Project.bxr
+            AreaPianta = (CurrentSurvey.BaseUpper + FoundationAnalysis.Project.B) * 0.5 * FoundationAnalysis.Project.UpperHeight
             Peso = AreaPianta * CurrentSurvey.SpecificWeight
             Inclinazione = 0.0
         Else

@@ -272,7 +272,7 @@ Partial Class PostSeismicSettlementForm
       ' 3.5.
       SeismicModule.Layers(i).Depth = FS - SoilData.Layer(i).Thickness * 0.5
       SeismicModule.Layers(i).Load = TensionVert(i)
-      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.bxf * 9.806
+      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.PeakGroundAcceleration * 9.806
       SeismicModule.Layers(i).Sigma = TensorOrizz(i)
       SeismicModule.Layers(i).Factor = tdin
 
@@ -352,7 +352,7 @@ Partial Class PostSeismicSettlementForm
 
       SeismicModule.Layers(i).Load = ValR(Grid(i, 6))
       SeismicModule.Layers(i).Sigma = ValR(Grid(i, 7))
-      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.bxf * 9.86
+      SeismicModule.Layers(i).Stress = FoundationAnalysis.Project.PeakGroundAcceleration * 9.86
       CalcoloDeformazionePostSismica(SeismicModule.Layers(i), i)
     Next i
     Me.LoadDatiOut()

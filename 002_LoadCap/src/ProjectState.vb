@@ -246,11 +246,11 @@ Module ProjectState
             End If
             ' State.Depth must lie in [0, 1], otherwise it becomes 1. State.Nc must lie in [0, 1],
             ' otherwise it becomes 0.
-            If FoundationAnalysis.State.bvl < 0 Or FoundationAnalysis.State.bvl > 1 Then
-                FoundationAnalysis.State.bvl = 1
+            If FoundationAnalysis.State.UnitDepthFactors < 0 Or FoundationAnalysis.State.UnitDepthFactors > 1 Then
+                FoundationAnalysis.State.UnitDepthFactors = 1
             End If
-            If FoundationAnalysis.State.bvw < 0 Or FoundationAnalysis.State.bvw > 1 Then
-                FoundationAnalysis.State.bvw = 0
+            If FoundationAnalysis.State.NgammaReducedPhi < 0 Or FoundationAnalysis.State.NgammaReducedPhi > 1 Then
+                FoundationAnalysis.State.NgammaReducedPhi = 0
             End If
             My.Forms.MDIForm1.AggioraStatusSisma()
             ' Defaults for values the file left empty or zero are applied after all reads and
@@ -277,8 +277,8 @@ Module ProjectState
                 .ProjectName = StringTable.erp(32497)
             End If
             ' Only combinations 1 and 2 exist; any other value becomes 1.
-            If Not (.bxt = 1) And Not (.bxt = 2) Then
-                .bxt = 1
+            If Not (.GroundType = 1) And Not (.GroundType = 2) Then
+                .GroundType = 1
             End If
         End With
         ' Only grades 1 and 2 are accepted; any other value becomes 2.
@@ -313,7 +313,7 @@ Module ProjectState
         ' An all-off set of method flags for the active combination is treated as unset and
         ' switched on. A set with at least one flag on is left as saved. This only enables flags;
         ' SelectMetodX also turns off the other combination's flags.
-        If FoundationAnalysis.Project.bxt = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
             If Not FoundationAnalysis.UseSlopeFlag And Not FoundationAnalysis.UseSurcharge And Not FoundationAnalysis.UseWaterTable And Not FoundationAnalysis.UseSeepage And Not FoundationAnalysis.UseInclination Then
                 FoundationAnalysis.UseSlopeFlag = True
                 FoundationAnalysis.UseSurcharge = True
@@ -321,7 +321,7 @@ Module ProjectState
                 FoundationAnalysis.UseSeepage = True
                 FoundationAnalysis.UseInclination = True
             End If
-        ElseIf FoundationAnalysis.Project.bxt = 2 Then
+        ElseIf FoundationAnalysis.Project.GroundType = 2 Then
             If Not FoundationAnalysis.UseDepthFactors And Not FoundationAnalysis.UseSoilLayers Then
                 FoundationAnalysis.UseDepthFactors = True
                 FoundationAnalysis.UseSoilLayers = True
@@ -346,7 +346,7 @@ Module ProjectState
             Layers(1).Color = ColorTranslator.ToOle(Color.Red)
             ' Shapes 1, 3 and 4 take only the ratio. Shape 2 also takes offset, slope and length.
             ' Any other shape leaves these parameters at zero.
-            Select Case FoundationAnalysis.Project.bxe
+            Select Case FoundationAnalysis.Project.FoundationTypology
                 Case 1, 3, 4
                     Layers(1).Parameters.Ratio = FoundationAnalysis.State.Geometry.Ratio
                 Case 2
@@ -364,7 +364,7 @@ Module ProjectState
             Layers(2).Geometry.PsiMin(1) = 1.1F
             Layers(2).Geometry.PsiMax(1) = 2.3F
             Layers(2).Color = ColorTranslator.ToOle(Color.Red)
-            Select Case FoundationAnalysis.Project.bxe
+            Select Case FoundationAnalysis.Project.FoundationTypology
                 Case 1, 3, 4
                     Layers(2).Parameters.Ratio = FoundationAnalysis.State.GeometryAlt.Ratio
                 Case 2
@@ -378,9 +378,9 @@ Module ProjectState
             FoundationAnalysis.ShearTerms.CoefficientC = 1
             ReDim FoundationAnalysis.LoadCases(0)
             ReDim FoundationAnalysis.LoadCases(0).Strata(0)
-            ReDim Foundation.day(0)
+            ReDim Foundation.LayerSettlements(0)
             ReDim LiquefactionCalculator.Layers(0)
-            ReDim Foundation.day(0)
+            ReDim Foundation.LayerSettlements(0)
         End If
         Exit Sub
 ErrHandler:
@@ -667,7 +667,7 @@ ErrHandler:
     ''' value leaves every flag unchanged.
     ''' </summary>
     Public Sub SelectMetodX()
-        Select Case FoundationAnalysis.Project.bxt
+        Select Case FoundationAnalysis.Project.GroundType
             Case 1
                 FoundationAnalysis.UseSlopeFlag = True
                 FoundationAnalysis.UseSurcharge = True
@@ -823,8 +823,8 @@ ErrHandler:
     Public Function Init(Optional ByRef bRefresh As Boolean = True) As Short
         On Error GoTo ErrHandler
         ReDim ProfileSlices(0)
-        If FoundationAnalysis.Project.bxe = 0 Then
-            FoundationAnalysis.Project.bxe = 1
+        If FoundationAnalysis.Project.FoundationTypology = 0 Then
+            FoundationAnalysis.Project.FoundationTypology = 1
         End If
         FoundationAnalysis.UseGroundwater = False
         FoundationAnalysis.UseSeismicLoad = False
@@ -875,12 +875,12 @@ ErrHandler:
         If UBound(FoundationAnalysis.LoadCases, 1) > 0 Then
             ' The status line uses only load case 0 and its stratum at index Count, which must lie
             ' within Strata.
-            If FoundationAnalysis.LoadCases(0).bzt > 0 And FoundationAnalysis.LoadCases(0).bzt <= UBound(FoundationAnalysis.LoadCases(0).Strata, 1) Then
+            If FoundationAnalysis.LoadCases(0).GoverningStratum > 0 And FoundationAnalysis.LoadCases(0).GoverningStratum <= UBound(FoundationAnalysis.LoadCases(0).Strata, 1) Then
                 ' UserUnit must be 1 to 3, since row 0 of UnitConversions is never filled.
-                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).PressureFactor
+                dLoad = FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.LimitPressure / UnitConversions(UserUnit).PressureFactor
                 If dLoad > 0 Then
-                    sText = FoundationAnalysis.LoadCases(0).bzu & StringTable.erp(42516)
-                    sText = sText & HelpModule.LookupTranslation(945, StringTable.erp(42299)) & StringTable.erp(42453) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.erp(42516)
+                    sText = FoundationAnalysis.LoadCases(0).CaseLabel & StringTable.erp(42516)
+                    sText = sText & HelpModule.LookupTranslation(945, StringTable.erp(42299)) & StringTable.erp(42453) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).Description & StringTable.erp(42516)
                     sText = sText & HelpModule.LookupTranslation(128, StringTable.erp(42485)) & StringTable.erp(42375) & Format(dLoad, StringTable.erp(41289)) & StringTable.erp(42516) & UnitConversions(UserUnit).PressureUnit
                     My.Forms.MDIForm1.TextBox3.Text = sText
                 End If
@@ -901,11 +901,11 @@ ErrHandler:
     ''' set.
     ''' </summary>
     Public Structure FactorSet
-        Public cwx() As LoadPair
+        Public ResistanceFactors() As LoadPair
         Public StepFactors() As StepFactor
         Public Extra() As ExtraFactors
-        Public cwz As String
-        Public cxa As Integer
+        Public StandardName As String
+        Public StandardIndex As Integer
 
         ''' <summary>
         ''' Defaults for a project without a factor set. Step 1 is all 1s, and step 2 has 1.25, 1.25
@@ -913,8 +913,8 @@ ErrHandler:
         ''' nothing is selected.
         ''' </summary>
         Public Sub Inizialized()
-            cwz = ""
-            cxa = -1
+            StandardName = ""
+            StandardIndex = -1
             ReDim StepFactors(2)
             StepFactors(1).Ground = 1
             StepFactors(1).Water = 1
@@ -926,18 +926,18 @@ ErrHandler:
             StepFactors(2).Seismic = 1.25F
             StepFactors(2).Cohesion = 1.25F
             StepFactors(2).Load = 1.4F
-            ReDim cwx(4)
+            ReDim ResistanceFactors(4)
             Dim k As Integer
             For k = 1 To 4
-                cwx(k).First.cwj = 1
-                cwx(k).First.cwk = 1
-                cwx(k).Second.cwj = 1
-                cwx(k).Second.cwk = 1
+                ResistanceFactors(k).First.cwj = 1
+                ResistanceFactors(k).First.cwk = 1
+                ResistanceFactors(k).Second.cwj = 1
+                ResistanceFactors(k).Second.cwk = 1
             Next
-            cwx(3).First.cwj = 2.3F
-            cwx(3).First.cwk = 1.8F
-            cwx(3).Second.cwj = 1.1F
-            cwx(3).Second.cwk = 1.1F
+            ResistanceFactors(3).First.cwj = 2.3F
+            ResistanceFactors(3).First.cwk = 1.8F
+            ResistanceFactors(3).Second.cwj = 1.1F
+            ResistanceFactors(3).Second.cwk = 1.1F
             ReDim Extra(2)
             For k = 1 To 2
                 Extra(k).Alpha = 1
@@ -1131,7 +1131,7 @@ ErrHandler:
         Public Shear As Single
         Public Stress As Single
         Public Safety As Single
-        Public day() As LoadItem
+        Public LayerSettlements() As LoadItem
         Public Footing As FootingGeometry
         Public Friction As Single
         Public Density As Single

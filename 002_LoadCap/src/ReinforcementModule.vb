@@ -34,8 +34,8 @@ Module ReinforcementModule
             MessageBox.Show(HelpModule.LookupTranslation(759, StringTable.GetString(31539)), StringTable.GetString(31732), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         ' Load shape 0 is replaced by 1 before the Boussinesq stresses are computed.
-        If FoundationAnalysis.Project.bxu = 0 Then
-            FoundationAnalysis.Project.bxu = 1
+        If FoundationAnalysis.Project.StressMethod = 0 Then
+            FoundationAnalysis.Project.StressMethod = 1
         End If
         wedgeX = Nothing
         wedgeY = Nothing
@@ -239,7 +239,7 @@ Module ReinforcementModule
             poisson = CSng(IIf(SoilData.Layer(i).PoissonRatio > 0, SoilData.Layer(i).PoissonRatio, 0.3))
             geostaticStress = ProjectState.PressureCalc.Calcpress(FoundationAnalysis.LayerThickness, FoundationAnalysis.LayerWeight, FoundationAnalysis.LayerStrength, FoundationAnalysis.LayerCount, icom, SoilData.FoundationLayer.WaterDepth, MsgBoxResult.Yes, 0)
             ' The Boussinesq depth is measured below the footing base.
-            zf = ProjectState.FootingStress.VerticalPressureBoussinesq(B, l, pointX, pointY, icom - FoundationAnalysis.Project.D, centerX, centerY, FoundationAnalysis.Project.bxu, poisson)
+            zf = ProjectState.FootingStress.VerticalPressureBoussinesq(B, l, pointX, pointY, icom - FoundationAnalysis.Project.D, centerX, centerY, FoundationAnalysis.Project.StressMethod, poisson)
             deltaSigma = netPressure * zf
             If i = m Then
                 Dm = icom - q(m)

@@ -111,7 +111,7 @@ Module ReportPrinter
             StampaF(tx, text, False, False, 0, 0)
             StampaF(tx, StringTable.erp(30343), False, False, 0, 0)
             StampaF(tx, LookupTranslation(762, StringTable.erp(30538)) & Formatta(ProjectState.Foundation.Footing.Thickness / UnitConversions(UserUnit).PressureFactor, UnitConversions(UserUnit).PressureUnit) & StringTable.erp(30585), False, False, 0, 0)
-            StampaF(tx, LookupTranslation(330, StringTable.erp(30607)) & StringTable.erp(29826) & Trasf(FoundationAnalysis.Project.bxb) & StringTable.erp(30585), False, False, 0, 0)
+            StampaF(tx, LookupTranslation(330, StringTable.erp(30607)) & StringTable.erp(29826) & Trasf(FoundationAnalysis.Project.SettlementTime) & StringTable.erp(30585), False, False, 0, 0)
             lines(1) = LookupTranslation(829, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.MeanValue & StringTable.erp(30585)
             lines(2) = LookupTranslation(830, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.ReductionFactor & StringTable.erp(30585)
             lines(3) = LookupTranslation(833, "") & StringTable.erp(29256) & FoundationAnalysis.State.BurlandResults.DepthFactor & StringTable.erp(30585)
@@ -298,56 +298,56 @@ Module ReportPrinter
         On Error Resume Next
         Dim caseIndex, layerIndex As Short
         Dim text, caseName As String
-        ' criterion stays empty unless bxt is 1 and bxp is 1 or 2. It is appended to every method
+        ' criterion stays empty unless GroundType is 1 and DrainageType is 1 or 2. It is appended to every method
         ' heading either way.
-        If FoundationAnalysis.Project.bxt = 1 Then
-            If FoundationAnalysis.Project.bxp = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
+            If FoundationAnalysis.Project.DrainageType = 1 Then
                 criterion = StringTable.erp(37401) & LookupTranslation(486, "") & StringTable.erp(37405)
-            ElseIf FoundationAnalysis.Project.bxp = 2 Then
+            ElseIf FoundationAnalysis.Project.DrainageType = 2 Then
                 criterion = StringTable.erp(37401) & LookupTranslation(487, "") & StringTable.erp(37405)
             End If
         End If
         StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
         ' Entry 0 of LoadCases feeds only this summary header, and the per-case loop below starts
-        ' at 1. bzt selects which entry of bzz the summary reports.
-        text = LookupTranslation(952, StringTable.erp(37388)) & FoundationAnalysis.LoadCases(0).bzu & StringTable.erp(37391)
-        text = text & LookupTranslation(945, StringTable.erp(37595)) & StringTable.erp(37348) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).Description & StringTable.erp(37391)
+        ' at 1. GoverningStratum selects which entry of bzz the summary reports.
+        text = LookupTranslation(952, StringTable.erp(37388)) & FoundationAnalysis.LoadCases(0).CaseLabel & StringTable.erp(37391)
+        text = text & LookupTranslation(945, StringTable.erp(37595)) & StringTable.erp(37348) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).Description & StringTable.erp(37391)
         text &= StringTable.erp(37391)
-        text = text & LookupTranslation(453, StringTable.erp(37353)) & StringTable.erp(37250) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.LimitPressure / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
-        text = text & LookupTranslation(955, StringTable.erp(37311)) & StringTable.erp(40218) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.AdmissibleLoad / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
+        text = text & LookupTranslation(453, StringTable.erp(37353)) & StringTable.erp(37250) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.LimitPressure / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
+        text = text & LookupTranslation(955, StringTable.erp(37311)) & StringTable.erp(40218) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.AdmissibleLoad / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
         ' Printed only when nonzero. byt is printed only when non-empty, and byv only when it is
         ' longer than 3 characters after trimming.
-        If FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SettlementMax <> 0 Then
-            text = text & LookupTranslation(635, StringTable.erp(39667)) & StringTable.erp(34091) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SettlementMax / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
+        If FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.SettlementMax <> 0 Then
+            text = text & LookupTranslation(635, StringTable.erp(39667)) & StringTable.erp(34091) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.SettlementMax / UnitConversions(UserUnit).PressureFactor) & StringTable.erp(37305) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(37391)
         End If
-        If Len(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SafetyFactor) <> 0 Then
-            text = text & LookupTranslation(947, StringTable.erp(34093)) & StringTable.erp(33313) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.SafetyFactor & StringTable.erp(37391)
+        If Len(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.SafetyFactor) <> 0 Then
+            text = text & LookupTranslation(947, StringTable.erp(34093)) & StringTable.erp(33313) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.SafetyFactor & StringTable.erp(37391)
         End If
         StampaF(tx, text, False, False, 0, 0)
-        If Len(Trim(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.VerificationText)) > 3 Then
-            text = LookupTranslation(948, StringTable.erp(33426)) & StringTable.erp(33419) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.VerificationText
+        If Len(Trim(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.VerificationText)) > 3 Then
+            text = LookupTranslation(948, StringTable.erp(33426)) & StringTable.erp(33419) & FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.VerificationText
             StampaF(tx, text & StringTable.erp(37391), False, False, 0, 0)
         End If
         StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
         InsertBookMark(tx, LookupTranslation(946, StringTable.erp(33447)), 0)
-        If FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw <> 0 Then
+        If FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.byw <> 0 Then
             text = LookupTranslation(151, StringTable.erp(33653)) & StringTable.erp(37391)
-            text = text & StringTable.erp(33543) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).bzt).LimitState.byw / UnitConversions(UserUnit).Factor4) & StringTable.erp(37305) & UnitConversions(UserUnit).Label4 & StringTable.erp(37391)
+            text = text & StringTable.erp(33543) & Trasf(FoundationAnalysis.LoadCases(0).Strata(FoundationAnalysis.LoadCases(0).GoverningStratum).LimitState.byw / UnitConversions(UserUnit).Factor4) & StringTable.erp(37305) & UnitConversions(UserUnit).Label4 & StringTable.erp(37391)
             StampaF(tx, text, False, False, 0, 0)
         End If
         StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
 
         For caseIndex = 1 To UBound(FoundationAnalysis.LoadCases)
-            text = FoundationAnalysis.LoadCases(caseIndex).bzu
+            text = FoundationAnalysis.LoadCases(caseIndex).CaseLabel
             StampaF(tx, text & StringTable.erp(37391), True, True, 0, 0)
             StampaF(tx, StringTable.erp(37391), False, False, 0, 0)
-            InsertBookMark(tx, LookupTranslation(946, StringTable.erp(33447)) & StringTable.erp(33757) & FoundationAnalysis.LoadCases(caseIndex).bzu, 0)
+            InsertBookMark(tx, LookupTranslation(946, StringTable.erp(33447)) & StringTable.erp(33757) & FoundationAnalysis.LoadCases(caseIndex).CaseLabel, 0)
             For layerIndex = 1 To UBound(FoundationAnalysis.LoadCases(caseIndex).Strata)
                 ' Stampa_Qlimite_Autore reads its entry from the shared FoundationAnalysis.CurrentStratum,
                 ' not from a parameter, so the field must be set before each call. After the loop
                 ' it still holds the last entry of the last load case.
                 FoundationAnalysis.CurrentStratum = FoundationAnalysis.LoadCases(caseIndex).Strata(layerIndex)
-                caseName = FoundationAnalysis.LoadCases(caseIndex).bzu
+                caseName = FoundationAnalysis.LoadCases(caseIndex).CaseLabel
                 Stampa_Qlimite_Autore(tx, criterion, caseName)
             Next
             ' The sliding check comes after all methods of the case. It prints only when that case
@@ -361,8 +361,8 @@ Module ReportPrinter
         Dim index, count, point As Short
         Dim found
         Dim text As String
-        count = UBound(ProjectState.Foundation.day)
-        ' With no strips in day, this section prints nothing.
+        count = UBound(ProjectState.Foundation.LayerSettlements)
+        ' With no strips in LayerSettlements, this section prints nothing.
         If count = 0 Then Exit Sub
         Dim tab(0, 0) As String
         For index = 1 To count
@@ -370,10 +370,10 @@ Module ReportPrinter
             For point = 1 To 10
                 ' Xs values are used as Booleans: any nonzero point marks the strip as having a
                 ' time curve worth printing.
-                If ProjectState.Foundation.day(index).LoadStrip.Xs(point) Then found = True
+                If ProjectState.Foundation.LayerSettlements(index).LoadStrip.Xs(point) Then found = True
             Next
             If found = True Then
-                With ProjectState.Foundation.day(index).LoadStrip
+                With ProjectState.Foundation.LayerSettlements(index).LoadStrip
                     StampaF(tx, StringTable.erp(33686), False, False, 0, 0)
                     text = LookupTranslation(328, StringTable.erp(33668)) & index & StringTable.erp(32847) & Format$(.StripWidth / UnitConversions(UserUnit).SettlementFactor, StringTable.erp(32888)) & StringTable.erp(32875) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(33686)
                     StampaF(tx, text, False, False, 0, 0)
@@ -428,8 +428,8 @@ Module ReportPrinter
     Public Sub Stampa_CedimentiEdometrici(ByRef tx As TXTextControl.TextControl, ByRef backColor As Integer, ByRef altColor As Integer)
         Dim count, index As Short
         Dim text As String
-        count = UBound(ProjectState.Foundation.day)
-        ' With no entry in day, the whole section is left out, bookmark included.
+        count = UBound(ProjectState.Foundation.LayerSettlements)
+        ' With no entry in LayerSettlements, the whole section is left out, bookmark included.
         If count > 0 Then
             text = StringTable.erp(47013) & LookupTranslation(320, StringTable.erp(46168))
             InsertBookMark(tx, text, 0)
@@ -446,8 +446,8 @@ Module ReportPrinter
             StampaF(tx, StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, LookupTranslation(762, StringTable.erp(46253)) & Formatta(ProjectState.Foundation.Length / UnitConversions(UserUnit).PressureFactor, UnitConversions(UserUnit).PressureUnit) & StringTable.erp(47013), False, False, 0, 0)
-            If FoundationAnalysis.Project.bxb > 0 Then
-                StampaF(tx, LookupTranslation(114, StringTable.erp(46400)) & Trasf(FoundationAnalysis.Project.bxb) & StringTable.erp(47013), False, False, 0, 0)
+            If FoundationAnalysis.Project.SettlementTime > 0 Then
+                StampaF(tx, LookupTranslation(114, StringTable.erp(46400)) & Trasf(FoundationAnalysis.Project.SettlementTime) & StringTable.erp(47013), False, False, 0, 0)
             End If
             StampaF(tx, LookupTranslation(959, StringTable.erp(46458)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.Depth / UnitConversions(UserUnit).LengthFactor, StringTable.erp(45523)) & StringTable.erp(46437) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(47013), False, False, 0, 0)
             StampaF(tx, LookupTranslation(958, StringTable.erp(49005)) & StringTable.erp(46437) & Format$(ProjectState.Foundation.Thickness, StringTable.erp(45523)) & StringTable.erp(46437) & Chr(176) & StringTable.erp(47013), False, False, 0, 0)
@@ -465,20 +465,20 @@ Module ReportPrinter
             tab(1, 7) = StringTable.erp(42680) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(48081)
             tab(1, 8) = StringTable.erp(42658) & UnitConversions(UserUnit).SettlementUnit & StringTable.erp(48081)
             For index = 1 To count
-                tab(index + 1, 1) = ProjectState.Foundation.day(index).Direction
-                tab(index + 1, 2) = TrasfNm(ProjectState.Foundation.day(index).Magnitude / UnitConversions(UserUnit).LengthFactor)
+                tab(index + 1, 1) = ProjectState.Foundation.LayerSettlements(index).Direction
+                tab(index + 1, 2) = TrasfNm(ProjectState.Foundation.LayerSettlements(index).Magnitude / UnitConversions(UserUnit).LengthFactor)
                 ' Rounded to 3 places. The settlement columns 6 to 8 use 5 places.
-                tab(index + 1, 3) = Math.Round(ProjectState.Foundation.day(index).OffsetLoad / UnitConversions(UserUnit).PressureFactor, 3)
-                tab(index + 1, 4) = Math.Round(ProjectState.Foundation.day(index).Spacing / UnitConversions(UserUnit).PressureFactor, 3)
-                tab(index + 1, 5) = ProjectState.Foundation.day(index).Label
-                tab(index + 1, 6) = Math.Round(ProjectState.Foundation.day(index).Area / UnitConversions(UserUnit).SettlementFactor, 5)
+                tab(index + 1, 3) = Math.Round(ProjectState.Foundation.LayerSettlements(index).OffsetLoad / UnitConversions(UserUnit).PressureFactor, 3)
+                tab(index + 1, 4) = Math.Round(ProjectState.Foundation.LayerSettlements(index).Spacing / UnitConversions(UserUnit).PressureFactor, 3)
+                tab(index + 1, 5) = ProjectState.Foundation.LayerSettlements(index).Label
+                tab(index + 1, 6) = Math.Round(ProjectState.Foundation.LayerSettlements(index).Area / UnitConversions(UserUnit).SettlementFactor, 5)
                 ' A czp of 0 prints a fixed placeholder string instead of a rounded value.
-                If ProjectState.Foundation.day(index).Ordinate = 0 Then
+                If ProjectState.Foundation.LayerSettlements(index).Ordinate = 0 Then
                     tab(index + 1, 7) = StringTable.erp(42343)
                 Else
-                    tab(index + 1, 7) = Math.Round(ProjectState.Foundation.day(index).Ordinate / UnitConversions(UserUnit).SettlementFactor, 5)
+                    tab(index + 1, 7) = Math.Round(ProjectState.Foundation.LayerSettlements(index).Ordinate / UnitConversions(UserUnit).SettlementFactor, 5)
                 End If
-                tab(index + 1, 8) = Math.Round(ProjectState.Foundation.day(index).SlopeValue / UnitConversions(UserUnit).SettlementFactor, 5)
+                tab(index + 1, 8) = Math.Round(ProjectState.Foundation.LayerSettlements(index).SlopeValue / UnitConversions(UserUnit).SettlementFactor, 5)
             Next
             TxInserisciTabella(tx, tab, tableColor, -1, 0, False)
         End If
@@ -489,9 +489,9 @@ Module ReportPrinter
             ' And evaluates both operands. The block is skipped when the coefficient is zero or
             ' the check is not valid.
             If (.SafetyFactor <> 0) And .IsValid Then
-                text = UCase(LookupTranslation(957, StringTable.erp(42300))) & StringTable.erp(41052) & Parentesi(FoundationAnalysis.LoadCases(caseIndex).bzu) & StringTable.erp(43583)
+                text = UCase(LookupTranslation(957, StringTable.erp(42300))) & StringTable.erp(41052) & Parentesi(FoundationAnalysis.LoadCases(caseIndex).CaseLabel) & StringTable.erp(43583)
                 StampaF(tx, text & StringTable.erp(43555), True, False, 0, 0)
-                InsertBookMark(tx, LookupTranslation(957, StringTable.erp(42300)) & StringTable.erp(43552) & FoundationAnalysis.LoadCases(caseIndex).bzu, 0)
+                InsertBookMark(tx, LookupTranslation(957, StringTable.erp(42300)) & StringTable.erp(43552) & FoundationAnalysis.LoadCases(caseIndex).CaseLabel, 0)
                 StampaF(tx, StringTable.erp(43556), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(776, StringTable.erp(43749)) & StringTable.erp(43655) & Math.Round(.Normal / UnitConversions(UserUnit).PressureFactor, 2) & StringTable.erp(43655) & UnitConversions(UserUnit).PressureUnit & StringTable.erp(43555), False, False, 0, 0)
                 StampaF(tx, LookupTranslation(778, StringTable.erp(43653)) & StringTable.erp(43655) & .Shear & StringTable.erp(43655) & Chr(176) & StringTable.erp(43555), False, False, 0, 0)
@@ -701,8 +701,8 @@ Module ReportPrinter
     Public Sub Stampa_Liquefazione(ByRef tx As TXTextControl.TextControl, ByRef backColor As Integer, ByRef altColor As Integer)
 
         On Error Resume Next
-        ' Skipped when bxf or dkx is 0, and skipped again below when no layer has a positive bid.
-        If (FoundationAnalysis.Project.bxf = 0) Or (SoilData.FoundationLayer.WaterDepth = 0) Then Exit Sub
+        ' Skipped when PeakGroundAcceleration or dkx is 0, and skipped again below when no layer has a positive bid.
+        If (FoundationAnalysis.Project.PeakGroundAcceleration = 0) Or (SoilData.FoundationLayer.WaterDepth = 0) Then Exit Sub
         Dim txt As String
         Dim row, layer As Short
         Dim liquefiableCount As Single = 0
@@ -826,17 +826,17 @@ Module ReportPrinter
         tab(3, 2) = 1
         Manage_TabTx(tx, tab)
         Stampa_DatiGenerali(tx)
-        ' The seismic block prints only when both bvy and bvx are positive.
-        If (FoundationAnalysis.State.bvy > 0) And (FoundationAnalysis.State.bvx > 0) Then
+        ' The seismic block prints only when both SeismicKh and SeismicAnalysisType are positive.
+        If (FoundationAnalysis.State.SeismicKh > 0) And (FoundationAnalysis.State.SeismicAnalysisType > 0) Then
             text = StringTable.erp(74101) & UCase(LookupTranslation(410, StringTable.erp(74085))) & StringTable.erp(74101)
             StampaF(tx, text, False, False, 0, 0)
             text = StringTable.erp(74095)
             StampaF(tx, text, False, False, 0, 0)
-            If FoundationAnalysis.Project.bxf > 0 Then
-                text = LookupTranslation(872, StringTable.erp(74031)) & StringTable.erp(74177) & FoundationAnalysis.Project.bxf & StringTable.erp(74101)
+            If FoundationAnalysis.Project.PeakGroundAcceleration > 0 Then
+                text = LookupTranslation(872, StringTable.erp(74031)) & StringTable.erp(74177) & FoundationAnalysis.Project.PeakGroundAcceleration & StringTable.erp(74101)
                 StampaF(tx, text, False, False, 0, 0)
             End If
-            Select Case FoundationAnalysis.State.bvx
+            Select Case FoundationAnalysis.State.SeismicAnalysisType
                 Case 0
                     category = LookupTranslation(1027, StringTable.erp(74183))
                 Case 1
@@ -853,11 +853,11 @@ Module ReportPrinter
             text = LookupTranslation(1026, StringTable.erp(77403)) & StringTable.erp(74177) & category & StringTable.erp(74101)
             StampaF(tx, text, False, False, 0, 0)
             text = ""
-            ' Categories 1, 2 and 4 print bvy. Category 3 prints the first two cld values when
-            ' positive, then bvy and bwa, each only when positive. Category 5 adds nothing here.
-            Select Case FoundationAnalysis.State.bvx
+            ' Categories 1, 2 and 4 print SeismicKh. Category 3 prints the first two cld values when
+            ' positive, then SeismicKh and SeismicKv, each only when positive. Category 5 adds nothing here.
+            Select Case FoundationAnalysis.State.SeismicAnalysisType
                 Case 1, 2, 4
-                    text = LookupTranslation(965, StringTable.erp(77427)) & StringTable.erp(74177) & FoundationAnalysis.State.bvy & StringTable.erp(74101)
+                    text = LookupTranslation(965, StringTable.erp(77427)) & StringTable.erp(74177) & FoundationAnalysis.State.SeismicKh & StringTable.erp(74101)
                     StampaF(tx, text, False, False, 0, 0)
 
                 Case 3
@@ -875,21 +875,21 @@ Module ReportPrinter
                             End If
                         End If
                     End If
-                    If FoundationAnalysis.State.bvy > 0 Then
-                        text = LookupTranslation(1023, StringTable.erp(77510)) & StringTable.erp(77456) & FoundationAnalysis.State.bvy & StringTable.erp(74101)
+                    If FoundationAnalysis.State.SeismicKh > 0 Then
+                        text = LookupTranslation(1023, StringTable.erp(77510)) & StringTable.erp(77456) & FoundationAnalysis.State.SeismicKh & StringTable.erp(74101)
                         StampaF(tx, text, False, False, 0, 0)
                     End If
-                    If FoundationAnalysis.State.bwa > 0 Then
-                        text = LookupTranslation(1024, StringTable.erp(77464)) & StringTable.erp(77678) & FoundationAnalysis.State.bwa & StringTable.erp(74101)
+                    If FoundationAnalysis.State.SeismicKv > 0 Then
+                        text = LookupTranslation(1024, StringTable.erp(77464)) & StringTable.erp(77678) & FoundationAnalysis.State.SeismicKv & StringTable.erp(74101)
                         StampaF(tx, text, False, False, 0, 0)
                     End If
             End Select
             text = StringTable.erp(74095)
             StampaF(tx, text, False, False, 0, 0)
-            ' Relies on Stampa_DatiGenerali, which runs earlier, having replaced a Nothing cwz
+            ' Relies on Stampa_DatiGenerali, which runs earlier, having replaced a Nothing StandardName
             ' with an empty string. Exit For keeps the coefficient table to a single copy even
             ' when several combinations have cys = 1.
-            If ProjectState.Factors.cwz.Contains(StringTable.erp(77626)) Then
+            If ProjectState.Factors.StandardName.Contains(StringTable.erp(77626)) Then
                 For index = 1 To UBound(ProjectState.Layers)
                     If ProjectState.Layers(index).Geometry.Cs = 1 Then
                         InsertBookMark(tx, StringTable.erp(77703), 0)
@@ -916,9 +916,9 @@ Module ReportPrinter
         InsertBookMark(tx, LookupTranslation(116, StringTable.erp(77759)), 0)
         StampaF(tx, StringTable.erp(74101) & LookupTranslation(116, StringTable.erp(77759)) & StringTable.erp(74101), False, False, 0, 0)
 
-        If FoundationAnalysis.Project.bxt = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
             Stampa_StratigrafiaS(tx, tableColor, headerColor)
-        ElseIf FoundationAnalysis.Project.bxt = 2 Then
+        ElseIf FoundationAnalysis.Project.GroundType = 2 Then
             Stampa_StratigrafiaR(tx, tableColor, headerColor)
         End If
 
@@ -953,12 +953,12 @@ Module ReportPrinter
         ' When the code starts with a positive number, its first two characters are dropped, so
         ' "12ABC" gives "ABC". The code must therefore be at least two characters long for
         ' Substring to succeed.
-        If Val(ProjectState.Factors.cwz) > 0 Then
-            normCode = ProjectState.Factors.cwz.Substring(2)
-        ElseIf ProjectState.Factors.cwz Is Nothing Then
-            ProjectState.Factors.cwz = ""
+        If Val(ProjectState.Factors.StandardName) > 0 Then
+            normCode = ProjectState.Factors.StandardName.Substring(2)
+        ElseIf ProjectState.Factors.StandardName Is Nothing Then
+            ProjectState.Factors.StandardName = ""
         Else
-            normCode = ProjectState.Factors.cwz
+            normCode = ProjectState.Factors.StandardName
         End If
 
         Dim text, line As String
@@ -979,9 +979,9 @@ Module ReportPrinter
         If SeismicParameters.WorkingRecord.Latitude Then text = text & StringTable.erp(77154) & SeismicParameters.WorkingRecord.Latitude & StringTable.erp(77085) & SeismicParameters.WorkingRecord.Longitude & StringTable.erp(77047)
         StampaF(tx, text, False, False, 0, 0)
 
-        ' When bxe is 5, the dimension lines are replaced by the text from
+        ' When FoundationTypology is 5, the dimension lines are replaced by the text from
         ' ReportBuilder.RilevatoStampa.
-        If FoundationAnalysis.Project.bxe = 5 Then
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
             text = ReportBuilder.RilevatoStampa()
             StampaF(tx, text, False, False, 0, 0)
         Else
@@ -1002,16 +1002,16 @@ Module ReportPrinter
             StampaF(tx, LookupTranslation(108, "") & text, False, False, 0, 0)
             ' Numeric fields serve as conditions here, so each line appears only for a nonzero
             ' value.
-            If FoundationAnalysis.Project.bwy Then
-                text = Trasf(FoundationAnalysis.Project.bwy / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
+            If FoundationAnalysis.Project.EmbedmentHeight Then
+                text = Trasf(FoundationAnalysis.Project.EmbedmentHeight / UnitConversions(UserUnit).LengthFactor) & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(109, "") & text, False, False, 0, 0)
             End If
-            If FoundationAnalysis.Project.bxl Then
-                text = Trasf(FoundationAnalysis.Project.bxl) & StringTable.erp(77168) & Chr(176) & StringTable.erp(77047)
+            If FoundationAnalysis.Project.BaseInclination Then
+                text = Trasf(FoundationAnalysis.Project.BaseInclination) & StringTable.erp(77168) & Chr(176) & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(110, "") & text, False, False, 0, 0)
             End If
-            If FoundationAnalysis.Project.bxm Then
-                text = Trasf(FoundationAnalysis.Project.bxm) & StringTable.erp(77168) & Chr(176) & StringTable.erp(77047)
+            If FoundationAnalysis.Project.GroundInclination Then
+                text = Trasf(FoundationAnalysis.Project.GroundInclination) & StringTable.erp(77168) & Chr(176) & StringTable.erp(77047)
                 StampaF(tx, LookupTranslation(111, "") & text, False, False, 0, 0)
             End If
             If FoundationAnalysis.MinOffsetRight <> 0 Then
@@ -1022,10 +1022,10 @@ Module ReportPrinter
             If SoilData.FoundationLayer.WaterDepth > 0 Then
                 StampaF(tx, LookupTranslation(115, "") & Trasf(SoilData.FoundationLayer.WaterDepth) & StringTable.erp(77047), False, False, 0, 0)
             End If
-            If FoundationAnalysis.Parameters.bwn Then
+            If FoundationAnalysis.Parameters.BlindingOverhang Then
                 ' CInt requires this table string to parse as an integer, which is then used as a
                 ' translation id.
-                text = LookupTranslation(932, StringTable.erp(77102)) & StringTable.erp(77278) & LookupTranslation(CInt(StringTable.erp(77259)), StringTable.erp(77296)) & StringTable.erp(77168) & FoundationAnalysis.Parameters.bwn & StringTable.erp(77085) & FoundationAnalysis.Parameters.bwo / UnitConversions(UserUnit).LengthFactor & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
+                text = LookupTranslation(932, StringTable.erp(77102)) & StringTable.erp(77278) & LookupTranslation(CInt(StringTable.erp(77259)), StringTable.erp(77296)) & StringTable.erp(77168) & FoundationAnalysis.Parameters.BlindingOverhang & StringTable.erp(77085) & FoundationAnalysis.Parameters.BlindingThickness / UnitConversions(UserUnit).LengthFactor & StringTable.erp(77168) & UnitConversions(UserUnit).LengthUnit & StringTable.erp(77047)
                 StampaF(tx, text, False, False, 0, 0)
             End If
             If (FoundationAnalysis.IsShallow Or FoundationAnalysis.UseTerzaghiCorrection) Then

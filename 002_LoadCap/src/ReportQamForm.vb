@@ -41,7 +41,7 @@ Partial Friend Class ReportQamForm
 
         ' This mapping must match the item order added in Load. Mode 1 gives Piano 0 to 3 and mode
         ' 2 gives Piano 4 and 5. Any other mode keeps the previous Piano.
-        If FoundationAnalysis.Project.bxt = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
 
             Select Case ViewModeCombo.SelectedIndex
                 Case 0
@@ -54,7 +54,7 @@ Partial Friend Class ReportQamForm
                     Piano = 3
 
             End Select
-        ElseIf FoundationAnalysis.Project.bxt = 2 Then
+        ElseIf FoundationAnalysis.Project.GroundType = 2 Then
             Select Case ViewModeCombo.SelectedIndex
 
                 Case 0
@@ -209,13 +209,13 @@ ext:
 
         Me.ViewModeCombo.Items.Clear()
         ttip.SetToolTip(Me.StepCombo, HelpModule.LookupTranslation(103, ""))
-        If FoundationAnalysis.Project.bxt = 1 Then
+        If FoundationAnalysis.Project.GroundType = 1 Then
             ViewModeCombo.Items.Add(StringTable.erp(22635))
             ViewModeCombo.Items.Add(StringTable.erp(22636))
 
             ViewModeCombo.Items.Add(StringTable.erp(22555))
             ViewModeCombo.Items.Add(StringTable.erp(22530))
-        ElseIf FoundationAnalysis.Project.bxt = 2 Then
+        ElseIf FoundationAnalysis.Project.GroundType = 2 Then
             ViewModeCombo.Items.Add(StringTable.erp(22636))
             ViewModeCombo.Items.Add(StringTable.erp(22588))
         Else
@@ -245,7 +245,7 @@ ext:
         Next
         Me.StepCombo.Items.Add(StringTable.erp(22748))
 
-        If FoundationAnalysis.Project.bxe <> 0 Then
+        If FoundationAnalysis.Project.FoundationTypology <> 0 Then
             changed = False
 
             FoundationAnalysis.CalcStrat()

@@ -147,14 +147,14 @@ Module SectionDrawer
             'disegna quote strato
             w = AppUtilities.vb6_Format(FoundationAnalysis.Project.D / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.erp(17016), "")
             quota = ProjectState.SoilMaterials.DimensionStyle.FontHeight
-            ysuol = ConfigFile.Settings.DimensionOffset + FoundationAnalysis.Parameters.bwn + quota
+            ysuol = ConfigFile.Settings.DimensionOffset + FoundationAnalysis.Parameters.BlindingOverhang + quota
 
             If ConfigFile.Settings.ShowDimensions Then
                 'disegna quote terreno fondazione
                 DrawingHelpers.Quotag(drawing, puntx(FoundationAnalysis.ProfileIndex), punty(FoundationAnalysis.ProfileIndex),
                                       puntx(FoundationAnalysis.ProfileIndex), punty(FoundationAnalysis.ProfileIndex - 1), ysuol, quota, w, 2,
                                       ProjectState.SoilMaterials.DimensionStyle.FontColor, CSng(ProjectState.SoilMaterials.DimensionStyle.FontHeight), 2)
-                If FoundationAnalysis.Project.bxm > 0 Then
+                If FoundationAnalysis.Project.GroundInclination > 0 Then
                     'disegna quote da quotare
                     w = Format((punty(FoundationAnalysis.ProfileIndex + 2) - punty(FoundationAnalysis.ProfileIndex + 1)) * scale, StringTable.erp(16908))
                     DrawingHelpers.Quotag(drawing, puntx(FoundationAnalysis.ProfileIndex + 1), punty(FoundationAnalysis.ProfileIndex + 1),
@@ -163,9 +163,9 @@ Module SectionDrawer
                 End If
             End If
         End If
-        ' Wedge width is the footing width plus the margin bwn on both sides, in model units: B =
-        ' 2 and bwn = 0.5 give 3.
-        If FoundationAnalysis.UseFriction Then Draw_Cunei(drawing, FoundationAnalysis.Project.B + FoundationAnalysis.Parameters.bwn * 2!, puntx(3),
+        ' Wedge width is the footing width plus the margin BlindingOverhang on both sides, in model units: B =
+        ' 2 and BlindingOverhang = 0.5 give 3.
+        If FoundationAnalysis.UseFriction Then Draw_Cunei(drawing, FoundationAnalysis.Project.B + FoundationAnalysis.Parameters.BlindingOverhang * 2!, puntx(3),
                                                           punty(FoundationAnalysis.ProfileIndex), puntx, punty)
 
         ' disegna Reinforce
@@ -199,11 +199,11 @@ Module SectionDrawer
         'disegna falda acquifera
         Draw_Falda(drawing, puntx, punty, 1)
         'disegna fondazione
-        xfond = CSng(puntx(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + FoundationAnalysis.Parameters.bwn)
-        yfond = CSng(punty(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + FoundationAnalysis.Parameters.bwo)
-        If FoundationAnalysis.Project.B > 0 Then Draw_Fondazione(drawing, xfond, yfond, FoundationAnalysis.Project.B, scale, FoundationAnalysis.Project.bxe,
-                                                                 FoundationAnalysis.Project.bxc, FoundationAnalysis.Project.bxr, FoundationAnalysis.Project.bxl,
-                                                                 FoundationAnalysis.Project.bxs, FoundationAnalysis.Project.bxk)
+        xfond = CSng(puntx(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + FoundationAnalysis.Parameters.BlindingOverhang)
+        yfond = CSng(punty(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + FoundationAnalysis.Parameters.BlindingThickness)
+        If FoundationAnalysis.Project.B > 0 Then Draw_Fondazione(drawing, xfond, yfond, FoundationAnalysis.Project.B, scale, FoundationAnalysis.Project.FoundationTypology,
+                                                                 FoundationAnalysis.Project.BaseHeight, FoundationAnalysis.Project.UpperHeight, FoundationAnalysis.Project.BaseInclination,
+                                                                 FoundationAnalysis.Project.SetbackLeft, FoundationAnalysis.Project.SetbackRight)
         '=--------------------disegna opere di sottofondazione
         Dim n As Short, n1 As Short, LK As Short
         Dim x1!, y1!
@@ -376,9 +376,9 @@ Module SectionDrawer
             DrawingHelpers.DrawPoly(drawing, ptx, pty, Color.Blue.ToArgb, Color.Transparent.ToArgb, DrawingHelpers.PolyFillStyle.Solid, "", 0, True, -1, 1)
         End If
 
-        ' Without bxm the level is one straight line across the whole section, and the symbol sits
+        ' Without GroundInclination the level is one straight line across the whole section, and the symbol sits
         ' at x = puntx(4) / 2.
-        If FoundationAnalysis.Project.bxm = 0 Then
+        If FoundationAnalysis.Project.GroundInclination = 0 Then
             DrawingHelpers.DrawLine(drawing, puntx(1), x2, puntx(FoundationAnalysis.Profile.PointCount), x2, colo, "", 1)
             quota = puntx(4) * 0.5
         Else
@@ -677,14 +677,14 @@ Module SectionDrawer
                 ptx(5) = ptx(1) : pty(5) = pty(1)
                 If foundationType = 4 Then
                     ' The pile circle sits on the base midpoint and takes its fill colour from
-                    ' bww.
+                    ' FoundationColor.
                     pileCircle = DrawingHelpers.DrawCircle(drawing, CSng(baseX + width * 0.5), baseY, CSng(FoundationAnalysis.Project.l * 0.5), CSng(width * 0.5))
                     pileCircle.ExtrusionVector = New Vector(0, 1, 0)
                     pileCircle.FadeEffect = 255
                     pileCircle.HatchProperties = New vdHatchProperties()
                     pileCircle.HatchProperties.FillMode = VdConstFill.VdFillModeSolid
                     pileCircle.HatchProperties.FillColor.AlphaBlending = 100
-                    pileCircle.HatchProperties.FillColor.SystemColor = ColorTranslator.FromOle(FoundationAnalysis.Project.bww)
+                    pileCircle.HatchProperties.FillColor.SystemColor = ColorTranslator.FromOle(FoundationAnalysis.Project.FoundationColor)
                 End If
         End Select
         ' dxtb is the last vertex index. Every loop below runs from 1, and slot 0 is set only just
@@ -724,16 +724,16 @@ Module SectionDrawer
             Vertices(j).Y = pty(j)
         Next
         'disegna campitura
-        If FoundationAnalysis.Project.bww = 0 Then FoundationAnalysis.Project.bww = 65280
+        If FoundationAnalysis.Project.FoundationColor = 0 Then FoundationAnalysis.Project.FoundationColor = 65280
         ptx(0) = ptx(1) : pty(0) = pty(1)
-        DrawingHelpers.DrawPoly(drawing, ptx, pty, FoundationAnalysis.Project.bww, 0, DrawingHelpers.PolyFillStyle.Solid, "", 0, True, -1, 1)
+        DrawingHelpers.DrawPoly(drawing, ptx, pty, FoundationAnalysis.Project.FoundationColor, 0, DrawingHelpers.PolyFillStyle.Solid, "", 0, True, -1, 1)
         If PileCalculator.CurrentSurvey.Piles.IsActive Then Call PileCalculator.Draw_Pali(drawing, CSng(ptx(0)), pty(0))
         ' disegnare una linea per coprire la zona interna tra il quadrato ed il plinto di fondazione
         If FoundationAnalysis.Parameters.elast = 1 And angle = 0 Then
-            DrawingHelpers.DrawLine(drawing, ptx(1) - FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, CSng(pty(1)),
-                                    ptx(2) + FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor,
-                                    pty(2) - FoundationAnalysis.Parameters.bwo / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor,
-                                    FoundationAnalysis.Parameters.bwp, StringTable.erp(19179), Width:=1)
+            DrawingHelpers.DrawLine(drawing, ptx(1) - FoundationAnalysis.Parameters.BlindingOverhang / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, CSng(pty(1)),
+                                    ptx(2) + FoundationAnalysis.Parameters.BlindingOverhang / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor,
+                                    pty(2) - FoundationAnalysis.Parameters.BlindingThickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor,
+                                    FoundationAnalysis.Parameters.BlindingColor, StringTable.erp(19179), Width:=1)
         End If
         'disegna le quotature della fondazione
         x2 = -x2

@@ -182,9 +182,9 @@ Module SeismicModule
                         message = HelpModule.LookupTranslation(1099, StringTable.erp(17532)) & StringTable.erp(16427)
                     End If
                 Case 1
-                    If FoundationAnalysis.State.bvv > 4.1 AndAlso blowCount > 0 Then
+                    If FoundationAnalysis.State.EarthquakeMagnitude > 4.1 AndAlso blowCount > 0 Then
                         Dim scaledStrain As Single = shearStrain * (blowCount / 20.0!) ^ -1.2
-                        finesTerm = (FoundationAnalysis.State.bvv - 4.0!) ^ 2.17
+                        finesTerm = (FoundationAnalysis.State.EarthquakeMagnitude - 4.0!) ^ 2.17
                         normalizedStrain = scaledStrain * (finesTerm / 15.0!) ^ 0.45
                         postSettlement = 2.0! * normalizedStrain
                     Else

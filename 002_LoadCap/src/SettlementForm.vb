@@ -106,8 +106,8 @@ Partial Class SettlementForm : Inherits System.Windows.Forms.Form
 
         ' The footing side is widened by the base depth on both sides. For example, B = 2 and
         ' BaseDepth = 1 give 4.
-        vL1 = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
-        vL2 = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+        vL1 = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang
+        vL2 = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang
 
 
         Dim dn As String = HelpModule.LookupTranslation(755, "D.Piano d'imposta")

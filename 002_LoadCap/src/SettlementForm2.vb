@@ -52,7 +52,7 @@ Friend Class SettlementForm2
         Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
         ProjectState.Foundation.Shear = ProjectState.Foundation.Load + Me.LuceDist * Math.Cos(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         ProjectState.Foundation.Stress = ProjectState.Foundation.Moment + Me.LuceDist * Math.Sin(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
-        FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
+        FoundationAnalysis.Project.SettlementTime = AppUtilities.ValR(Me.LoadValueCombo.Text)
         If PointLoadRadio.Checked Then
             FoundationAnalysis.ConsolidationGrade = 1
         ElseIf StripLoadRadio.Checked Then
@@ -79,7 +79,7 @@ Friend Class SettlementForm2
                 ' and angle 90, Shear = 3 + 2 * 0 = 3 and Stress = 1 + 2 * 1 = 3.
                 ProjectState.Foundation.Shear = ProjectState.Foundation.Load + Me.LuceDist * Math.Cos(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
                 ProjectState.Foundation.Stress = ProjectState.Foundation.Moment + Me.LuceDist * Math.Sin(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
-                FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
+                FoundationAnalysis.Project.SettlementTime = AppUtilities.ValR(Me.LoadValueCombo.Text)
                 If PointLoadRadio.Checked Then
                     FoundationAnalysis.ConsolidationGrade = 1
                 ElseIf StripLoadRadio.Checked Then
@@ -101,7 +101,7 @@ Friend Class SettlementForm2
         ' content.
         If ProjectState.Foundation.Length <> 0 Then Call LoadAngoloDistanza()
 
-        LoadValueCombo.Text = FoundationAnalysis.Project.bxb
+        LoadValueCombo.Text = FoundationAnalysis.Project.SettlementTime
         Select Case FoundationAnalysis.ConsolidationGrade
             Case 1
                 PointLoadRadio.Checked = True
@@ -109,15 +109,15 @@ Friend Class SettlementForm2
                 StripLoadRadio.Checked = True
         End Select
 
-        ' A bxu outside 1 and 2 is forced to 1 so one pressure option is always checked.
-        If FoundationAnalysis.Project.bxu = 1 Or FoundationAnalysis.Project.bxu = 2 Then
-            If FoundationAnalysis.Project.bxu = 1 Then
+        ' A StressMethod outside 1 and 2 is forced to 1 so one pressure option is always checked.
+        If FoundationAnalysis.Project.StressMethod = 1 Or FoundationAnalysis.Project.StressMethod = 2 Then
+            If FoundationAnalysis.Project.StressMethod = 1 Then
                 Pressure1Radio.Checked = True
             Else
                 Pressure2Radio.Checked = True
             End If
         Else
-            FoundationAnalysis.Project.bxu = 1
+            FoundationAnalysis.Project.StressMethod = 1
             Pressure1Radio.Checked = True
         End If
 
@@ -139,15 +139,15 @@ Friend Class SettlementForm2
     Sub LoadCedimentiStrato()
         Dim j As Short
         On Error GoTo ResumeErrore
-        For j = 1 To UBound(ProjectState.Foundation.day)
-            Me.StrataGrid(j, 1) = ProjectState.Foundation.day(j).Direction
-            Me.StrataGrid(j, 2) = ProjectState.Foundation.day(j).Magnitude / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-            Me.StrataGrid(j, 3) = ProjectState.Foundation.day(j).OffsetLoad / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-            Me.StrataGrid(j, 4) = ProjectState.Foundation.day(j).Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-            Me.StrataGrid(j, 5) = ProjectState.Foundation.day(j).Label
-            Me.StrataGrid(j, 6) = ProjectState.Foundation.day(j).Area / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
-            Me.StrataGrid(j, 7) = ProjectState.Foundation.day(j).Ordinate / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
-            Me.StrataGrid(j, 8) = ProjectState.Foundation.day(j).SlopeValue / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+        For j = 1 To UBound(ProjectState.Foundation.LayerSettlements)
+            Me.StrataGrid(j, 1) = ProjectState.Foundation.LayerSettlements(j).Direction
+            Me.StrataGrid(j, 2) = ProjectState.Foundation.LayerSettlements(j).Magnitude / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            Me.StrataGrid(j, 3) = ProjectState.Foundation.LayerSettlements(j).OffsetLoad / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            Me.StrataGrid(j, 4) = ProjectState.Foundation.LayerSettlements(j).Spacing / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            Me.StrataGrid(j, 5) = ProjectState.Foundation.LayerSettlements(j).Label
+            Me.StrataGrid(j, 6) = ProjectState.Foundation.LayerSettlements(j).Area / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            Me.StrataGrid(j, 7) = ProjectState.Foundation.LayerSettlements(j).Ordinate / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            Me.StrataGrid(j, 8) = ProjectState.Foundation.LayerSettlements(j).SlopeValue / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
         Next j
 
         ' After the loop j is one past the last layer, so the total lands on the row below the
@@ -156,9 +156,9 @@ Friend Class SettlementForm2
         Me.SummaryLabel.Text = HelpModule.LookupTranslation(611) & Chr(9) & "(" & Me.StrataGrid(j, 8) & Chr(9) & Chr(253) & "s = " & Chr(253) & "n" & " * " & ProjectState.UnitConversions(ProjectState.UserUnit).SettlementUnit & ")"
         Exit Sub
 ResumeErrore:
-        ' On any error Foundation.day is cut to index 0 only, so later loops from 1 to UBound do
+        ' On any error Foundation.LayerSettlements is cut to index 0 only, so later loops from 1 to UBound do
         ' nothing.
-        ReDim ProjectState.Foundation.day(0)
+        ReDim ProjectState.Foundation.LayerSettlements(0)
     End Sub
 
 
@@ -171,11 +171,11 @@ ResumeErrore:
 
         ' ij runs across all layers, so each layer takes UBound(Xs) consecutive rows, ten after
         ' Decorso_Cedimenti_T. The label and width go only on the layer's first row.
-        For j = 1 To UBound(ProjectState.Foundation.day)
-            With ProjectState.Foundation.day(j).LoadStrip
+        For j = 1 To UBound(ProjectState.Foundation.LayerSettlements)
+            With ProjectState.Foundation.LayerSettlements(j).LoadStrip
                 Me.DecorsoGrid(ij, 1) = HelpModule.LookupTranslation(610) & ": " & CStr(.StartIndex)
                 Me.DecorsoGrid(ij, 2) = "/S = " & Format(.StripWidth, "0.00")
-                For ij1 = 1 To UBound(ProjectState.Foundation.day(j).LoadStrip.Xs)
+                For ij1 = 1 To UBound(ProjectState.Foundation.LayerSettlements(j).LoadStrip.Xs)
                     Me.DecorsoGrid(ij, 3) = Format(.Xs(ij1), "0.00")
                     ' Percent of the final settlement, matching Vari in Decorso_Cedimenti_T.
                     Me.DecorsoGrid(ij, 4) = ij1 * 10
@@ -228,10 +228,10 @@ ResumeErrore:
             .Add(HelpModule.LookupTranslation(369))
             .Add(HelpModule.LookupTranslation(367))
         End With
-        ' A bxb of zero or less falls back to 7. The combo shows the number as text rather than
+        ' A SettlementTime of zero or less falls back to 7. The combo shows the number as text rather than
         ' selecting an item.
-        If FoundationAnalysis.Project.bxb <= 0 Then FoundationAnalysis.Project.bxb = 7
-        Me.LoadValueCombo.Text = FoundationAnalysis.Project.bxb
+        If FoundationAnalysis.Project.SettlementTime <= 0 Then FoundationAnalysis.Project.SettlementTime = 7
+        Me.LoadValueCombo.Text = FoundationAnalysis.Project.SettlementTime
         With Me.SchmertmannCombo.Items
             .Clear()
             .Add(HelpModule.LookupTranslation(1088))
@@ -292,10 +292,10 @@ ResumeErrore:
         Call FoundationAnalysis.CalcStrat()
         LunUp = 0
         LunDw = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-        ' ScQuota and ScPosYmin are the section width and height with 2 * bwn added. ScQuota is
+        ' ScQuota and ScPosYmin are the section width and height with 2 * BlindingOverhang added. ScQuota is
         ' passed as ds to every calculation, so a value of zero or less stops CalcoloCedimentoXY.
-        ScQuota = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
-        ScPosYmin = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+        ScQuota = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang
+        ScPosYmin = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang
         ' The mode combo is enabled only when some layer qualifies. DoEvents lets the parent's
         ' label repaint at once.
         If TEST_SCHMERTMANN() Then
@@ -387,25 +387,25 @@ ResumeErrore:
                 Exit For
             End If
         Next s
-        ' Nothing was listed, so Foundation.day and the time grid keep their previous contents.
+        ' Nothing was listed, so Foundation.LayerSettlements and the time grid keep their previous contents.
         If nlstratisenzamod = 0 Then Exit Sub
         ' Preserve keeps the earlier entries, but every field from 1 to nlstratisenzamod is
         ' rewritten below.
-        ReDim Preserve ProjectState.Foundation.day(nlstratisenzamod)
+        ReDim Preserve ProjectState.Foundation.LayerSettlements(nlstratisenzamod)
 
-        For s = 1 To UBound(ProjectState.Foundation.day)
-            ProjectState.Foundation.day(s).Direction = CShort(StrataGrid(s, 1))
-            ProjectState.Foundation.day(s).Magnitude = AppUtilities.ValR((StrataGrid(s, 2))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-            ProjectState.Foundation.day(s).OffsetLoad = AppUtilities.ValR(StrataGrid(s, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-            ProjectState.Foundation.day(s).Spacing = AppUtilities.ValR(StrataGrid(s, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-            ProjectState.Foundation.day(s).Label = Trim(StrataGrid(s, 5))
-            ProjectState.Foundation.day(s).Area = AppUtilities.ValR(StrataGrid(s, 6)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
-            ProjectState.Foundation.day(s).Ordinate = AppUtilities.ValR(StrataGrid(s, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
-            ProjectState.Foundation.day(s).SlopeValue = AppUtilities.ValR(StrataGrid(s, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+        For s = 1 To UBound(ProjectState.Foundation.LayerSettlements)
+            ProjectState.Foundation.LayerSettlements(s).Direction = CShort(StrataGrid(s, 1))
+            ProjectState.Foundation.LayerSettlements(s).Magnitude = AppUtilities.ValR((StrataGrid(s, 2))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+            ProjectState.Foundation.LayerSettlements(s).OffsetLoad = AppUtilities.ValR(StrataGrid(s, 3)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            ProjectState.Foundation.LayerSettlements(s).Spacing = AppUtilities.ValR(StrataGrid(s, 4)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
+            ProjectState.Foundation.LayerSettlements(s).Label = Trim(StrataGrid(s, 5))
+            ProjectState.Foundation.LayerSettlements(s).Area = AppUtilities.ValR(StrataGrid(s, 6)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            ProjectState.Foundation.LayerSettlements(s).Ordinate = AppUtilities.ValR(StrataGrid(s, 7)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
+            ProjectState.Foundation.LayerSettlements(s).SlopeValue = AppUtilities.ValR(StrataGrid(s, 8)) * ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor
         Next s
 
         For s = 1 To nlstratisenzamod
-            With ProjectState.Foundation.day(s).LoadStrip
+            With ProjectState.Foundation.LayerSettlements(s).LoadStrip
                 ' StartIndex is the layer number J from column 1. Decorso_Cedimenti_T uses it as
                 ' an index into SoilData.Layer.
                 .StartIndex = CShort(StrataGrid(s, 1))
@@ -431,22 +431,22 @@ ResumeErrore:
 
         With ProjectState.Foundation
 
-            If FoundationAnalysis.Project.bxe = 5 Then
+            If FoundationAnalysis.Project.FoundationTypology = 5 Then
                 Dim altezza As Single
                 If PileCalculator.CurrentSurvey.IsFreeform Then
                     altezza = PileCalculator.CurrentSurvey.Vertices(4).X - PileCalculator.CurrentSurvey.Vertices(1).X
                 Else
-                    altezza = FoundationAnalysis.Project.bxs + PileCalculator.CurrentSurvey.BaseUpper + FoundationAnalysis.Project.bxk
+                    altezza = FoundationAnalysis.Project.SetbackLeft + PileCalculator.CurrentSurvey.BaseUpper + FoundationAnalysis.Project.SetbackRight
                 End If
-                ' For bxe = 5 the centre X is bwl(1) plus half the summed band widths in altezza.
+                ' For FoundationTypology = 5 the centre X is bwl(1) plus half the summed band widths in altezza.
                 .Load = (FoundationAnalysis.Profile.bwl(1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + altezza * 0.5)
             Else
                 ' Load and Moment are the centre of the drawn section. X is the profile start plus
-                ' half of B + 2 * bwn, and Y is half of l + 2 * bwn. With LengthFactor = 1, bwl = 1, B + 2
-                ' * bwn = 4 and l + 2 * bwn = 2, the centre is (3, 1).
-                .Load = (FoundationAnalysis.Profile.bwl(sc) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn) * 0.5)
+                ' half of B + 2 * BlindingOverhang, and Y is half of l + 2 * BlindingOverhang. With LengthFactor = 1, bwl = 1, B + 2
+                ' * BlindingOverhang = 4 and l + 2 * BlindingOverhang = 2, the centre is (3, 1).
+                .Load = (FoundationAnalysis.Profile.bwl(sc) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor + (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang) * 0.5)
             End If
-            .Moment = (FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn) * 0.5
+            .Moment = (FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang) * 0.5
             .Shear = p1X
             .Stress = p1Y
             ' Depth is the straight distance from the centre to the point. Centre (3, 1) and point
@@ -479,22 +479,22 @@ ResumeErrore:
 
         Call Drawer.dwCLS()
         ' Drawing is in display units, so section sizes are divided by LengthFactor.
-        BaseV = (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-        HeightV = (FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        BaseV = (FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        HeightV = (FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Numero = Format(BaseV, "0.00")
 
-        Dim Y2 As Single = (FoundationAnalysis.Parameters.bwn / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
+        Dim Y2 As Single = (FoundationAnalysis.Parameters.BlindingOverhang / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
 
         sc = FoundationAnalysis.ProfileIndex
         sc1 = FoundationAnalysis.ProfileIndex + 1
 
-        If FoundationAnalysis.Project.bxe <> 5 Then
+        If FoundationAnalysis.Project.FoundationTypology <> 5 Then
             ' The whole profile from bwl(1) to bwl(bwk) is drawn as a white background before the
             ' section.
             Drawer.DwRect((FoundationAnalysis.Profile.bwl(1)), 0, (FoundationAnalysis.Profile.bwl(FoundationAnalysis.Profile.PointCount)), HeightV, 0, System.Drawing.Color.White.ToArgb, "", 0)
         End If
 
-        If FoundationAnalysis.Project.bxe = 5 Then
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
             Dim pt1 As Single
             Dim pt2 As Single
             Dim pt3 As Single
@@ -506,9 +506,9 @@ ResumeErrore:
                 pt3 = (PileCalculator.CurrentSurvey.Vertices(3).X - PileCalculator.CurrentSurvey.Vertices(2).X) / pt1
                 pt4 = (PileCalculator.CurrentSurvey.Vertices(4).X - PileCalculator.CurrentSurvey.Vertices(3).X) / pt1
             Else
-                pt2 = (FoundationAnalysis.Project.bxs) / pt1
+                pt2 = (FoundationAnalysis.Project.SetbackLeft) / pt1
                 pt3 = (PileCalculator.CurrentSurvey.BaseUpper) / pt1
-                pt4 = (FoundationAnalysis.Project.bxk) / pt1
+                pt4 = (FoundationAnalysis.Project.SetbackRight) / pt1
             End If
             x1 = FoundationAnalysis.Profile.bwl(1)
             x2 = x1 + pt2
@@ -537,7 +537,7 @@ ResumeErrore:
         Else
             Drawer.DwRect((FoundationAnalysis.Profile.bwl(sc)), 0, (FoundationAnalysis.Profile.bwl(sc1)), HeightV, 0, RGB(255, 252, 0), "", 0)
             If Y2 <> 0 Then
-                ' A grey inner rectangle inset by bwn on every side, drawn only when bwn is not
+                ' A grey inner rectangle inset by BlindingOverhang on every side, drawn only when BlindingOverhang is not
                 ' zero.
                 Drawer.DwRect((FoundationAnalysis.Profile.bwl(sc)) + Y2, Y2, (FoundationAnalysis.Profile.bwl(sc1)) - Y2, HeightV - Y2, 0, RGB(235, 235, 235), "", 0)
             End If
@@ -550,13 +550,13 @@ ResumeErrore:
         ' from 2 to 4.
         Drawer.DwLine(tt, (HeightV * 0.25), tt, (HeightV * 0.75), RGB(0, 0, 0)).LineType = Drawer.CurrentDocument.LineTypes.DPIDash
         Drawer.DwLine((tt - ttt * 0.25), (HeightV * 0.5), (tt + ttt * 0.25), (HeightV * 0.5), RGB(0, 0, 0)).LineType = Drawer.CurrentDocument.LineTypes.DPIDash
-        If FoundationAnalysis.Project.bxe = 4 Then
+        If FoundationAnalysis.Project.FoundationTypology = 4 Then
             Dim sc9 As Single = ((FoundationAnalysis.Project.B * 0.5) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor)
             ' A circle of radius B / 2 touching the section's left edge and base.
             Call Drawer.dwCircle(FoundationAnalysis.Profile.bwl(sc) + sc9, sc9, sc9, 0, RGB(255, 255, 0), 0)
         End If
-        If FoundationAnalysis.Project.bxe = 5 Then
-            ' For bxe = 5 the width label shows the total band width ttt.
+        If FoundationAnalysis.Project.FoundationTypology = 5 Then
+            ' For FoundationTypology = 5 the width label shows the total band width ttt.
             Numero = Format(ttt, "0.00")
         End If
         tx = tt
@@ -575,7 +575,7 @@ ResumeErrore:
     End Sub
 
     ''' <summary>
-    ''' Fills StrataGrid with one row per layer below D and adds each layer's bwi to TotXX. It then
+    ''' Fills StrataGrid with one row per layer below D and adds each layer's SettlementFinal to TotXX. It then
     ''' writes the totals row and returns TotXX as text.
     ''' </summary>
     Public Function CalcolaCedimentiCaricaGriglia(ByRef d As Single, ByVal LunUp As Single, ByVal LunDw As Single, ByRef ds As Single, ByRef XX As Single, ByRef YY As Single) As String
@@ -603,9 +603,9 @@ ResumeErrore:
                 ' upper layers are skipped. Column 1 keeps the layer number.
                 c1 = c1 + 1
 
-                ' The oedometric branch is tested first, so it wins over Schmertmann whenever bxt
+                ' The oedometric branch is tested first, so it wins over Schmertmann whenever GroundType
                 ' = 1 and OedometricModulus > 0 or CompressibilityMode = 2.
-                If FoundationAnalysis.Project.bxt = 1 And (SoilData.Layer(J).OedometricModulus > 0 Or SoilData.Layer(J).CompressibilityMode = 2) Then
+                If FoundationAnalysis.Project.GroundType = 1 And (SoilData.Layer(J).OedometricModulus > 0 Or SoilData.Layer(J).CompressibilityMode = 2) Then
                     Call SettlementModule.Cedimento_Edometrico(d, ScCXm, ds, FoundationAnalysis.Project.D, Me.ScPosYmin, ScTXX2, LunUp, LunDw, XX, YY, ScTXX1)
                     With Me.StrataGrid
                         Me.StrataGrid(c1, 1) = CStr(J)
@@ -613,12 +613,12 @@ ResumeErrore:
                         Me.StrataGrid(c1, 3) = Format(ScTXX1 / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "0.00")
                         Me.StrataGrid(c1, 4) = Format(ScTXX2 / ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor, "0.00")
                         Me.StrataGrid(c1, 5) = HelpModule.LookupTranslation(675)
-                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.bwg / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
-                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
-                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.SettlementOedometric / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.SettlementCreep / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.SettlementFinal / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
                     End With
                 ElseIf SoilData.Layer(J).ElasticModulus > 0 Then
-                    Call FoundationAnalysis.Cedimenti_Schmertmann(d, FoundationAnalysis.Project.bxb, Me.ScPosYmin, ds, ScCXm, FoundationAnalysis.Settlement)
+                    Call FoundationAnalysis.Cedimenti_Schmertmann(d, FoundationAnalysis.Project.SettlementTime, Me.ScPosYmin, ds, ScCXm, FoundationAnalysis.Settlement)
                     With Me.StrataGrid
                         Me.StrataGrid(c1, 1) = CStr(J)
                         Me.StrataGrid(c1, 2) = Format(ScCXm / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, "0.00")
@@ -626,17 +626,17 @@ ResumeErrore:
                         Me.StrataGrid(c1, 4) = ""
                         Me.StrataGrid(c1, 5) = HelpModule.LookupTranslation(1093)
                         Me.StrataGrid(c1, 6) = Math.Round(FoundationAnalysis.Settlement.SettlementElastic / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
-                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.bwj / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
-                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.bwi / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 7) = Math.Round(FoundationAnalysis.Settlement.SettlementCreep / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
+                        Me.StrataGrid(c1, 8) = Math.Round(FoundationAnalysis.Settlement.SettlementFinal / ProjectState.UnitConversions(ProjectState.UserUnit).SettlementFactor, 2)
                     End With
                 Else
-                    ' A layer with neither method is set to zero so TotXX does not add the bwi
+                    ' A layer with neither method is set to zero so TotXX does not add the SettlementFinal
                     ' still held from the previous layer.
-                    FoundationAnalysis.Settlement.bwi = 0
+                    FoundationAnalysis.Settlement.SettlementFinal = 0
                     With Me.StrataGrid
                         ' Column 1 stays empty on this row. The scan in CalcolaCaricaCedimenti
                         ' stops at the first row whose column 1 reads as zero, so layers listed
-                        ' after this one are not copied into Foundation.day and get no time curve.
+                        ' after this one are not copied into Foundation.LayerSettlements and get no time curve.
                         Me.StrataGrid(c1, 5) = HelpModule.LookupTranslation(1073)
                         Me.StrataGrid(c1, 6) = HelpModule.LookupTranslation(1073)
                         Me.StrataGrid(c1, 7) = HelpModule.LookupTranslation(1073)
@@ -644,7 +644,7 @@ ResumeErrore:
                     End With
                 End If
 
-                Me.TotXX = Me.TotXX + FoundationAnalysis.Settlement.bwi
+                Me.TotXX = Me.TotXX + FoundationAnalysis.Settlement.SettlementFinal
             End If
         Next J
 
@@ -739,7 +739,7 @@ errore:
     Private Sub VD_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles DrawingControl.MouseDown
         If eventArgs.Button = System.Windows.Forms.MouseButtons.Left Then
             ProjectState.Foundation.Length = AppUtilities.ValR((Me.PressureTextBox.Text)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-            FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
+            FoundationAnalysis.Project.SettlementTime = AppUtilities.ValR(Me.LoadValueCombo.Text)
             ' No drag starts while the load is zero or less, so MouseMove never calculates.
             If ProjectState.Foundation.Length <= 0 Then Exit Sub
 
@@ -780,8 +780,8 @@ errore:
         MDIForm1.TextBox2.Text = CStr(Math.Round(FlPositX, 2)) & "" & CStr(Math.Round(FlPositY, 2))
 
         ProjectState.Foundation.Length = AppUtilities.ValR((Me.PressureTextBox.Text)) * ProjectState.UnitConversions(ProjectState.UserUnit).PressureFactor
-        FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
-        MDIForm1.Label1.Text = "" & CStr(ProjectState.Foundation.Length) & "" & CStr(FoundationAnalysis.Project.bxb)
+        FoundationAnalysis.Project.SettlementTime = AppUtilities.ValR(Me.LoadValueCombo.Text)
+        MDIForm1.Label1.Text = "" & CStr(ProjectState.Foundation.Length) & "" & CStr(FoundationAnalysis.Project.SettlementTime)
 
         ' Outside a drag only the coordinate labels change and no calculation runs.
         If Not cvgs_Disegnamento OrElse cvgs_Line1 Is Nothing Then
@@ -845,16 +845,16 @@ errore:
 
     ''' <summary>
     ''' Acts only on the button being checked, so the other button's unchecking event does not
-    ''' overwrite bxu.
+    ''' overwrite StressMethod.
     ''' </summary>
     Private Sub Optpressoure_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Pressure1Radio.CheckedChanged
-        If Pressure1Radio.Checked Then FoundationAnalysis.Project.bxu = 1
+        If Pressure1Radio.Checked Then FoundationAnalysis.Project.StressMethod = 1
     End Sub
 
     Private Sub Optpressoure_2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Pressure2Radio.CheckedChanged
         ' Acts only on the button being checked, so the other button's unchecking event does not
-        ' overwrite bxu.
-        If Pressure2Radio.Checked Then FoundationAnalysis.Project.bxu = 2
+        ' overwrite StressMethod.
+        If Pressure2Radio.Checked Then FoundationAnalysis.Project.StressMethod = 2
     End Sub
 
     Private Sub ControlComboCombinazioni_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CombinationCombo.SelectedIndexChanged
@@ -869,7 +869,7 @@ errore:
         Me.LuceNorm = AppUtilities.ValR(Replace(Me.AngleTextBox.Text, "°", ""))
         ProjectState.Foundation.Shear = ProjectState.Foundation.Load + Me.LuceDist * Math.Cos(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
         ProjectState.Foundation.Stress = ProjectState.Foundation.Moment + Me.LuceDist * Math.Sin(ProjectState.MathHelper.TrafGrRad(Me.LuceNorm))
-        FoundationAnalysis.Project.bxb = AppUtilities.ValR(Me.LoadValueCombo.Text)
+        FoundationAnalysis.Project.SettlementTime = AppUtilities.ValR(Me.LoadValueCombo.Text)
         If PointLoadRadio.Checked Then
             FoundationAnalysis.ConsolidationGrade = 1
         ElseIf StripLoadRadio.Checked Then

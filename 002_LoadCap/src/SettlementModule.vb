@@ -70,7 +70,7 @@ Module SettlementModule
         ' This also covers layerIndex 0, where poisson was never read.
         If poisson <= 0 Then poisson = 0.3
 
-        influence = ProjectState.FootingStress.VerticalPressureBoussinesq(foundationWidth, foundationLength, pointX, pointY, depthBelowBase, offset, unitValue, FoundationAnalysis.Project.bxu, poisson)
+        influence = ProjectState.FootingStress.VerticalPressureBoussinesq(foundationWidth, foundationLength, pointX, pointY, depthBelowBase, offset, unitValue, FoundationAnalysis.Project.StressMethod, poisson)
         Dim baseIncrement As Single
         baseIncrement = netPressure * influence
         Dim surchargeBreadth As Single, surchargeHeight As Single
@@ -85,7 +85,7 @@ Module SettlementModule
                 surchargeBreadth = .Breadth
                 surchargeHeight = .Height
                 surchargeUnit = .Unit
-                influence = ProjectState.FootingStress.VerticalPressureBoussinesq(surchargeBreadth, surchargeHeight, pointX, pointY, depthBelowBase, offset, surchargeUnit, FoundationAnalysis.Project.bxu, poisson)
+                influence = ProjectState.FootingStress.VerticalPressureBoussinesq(surchargeBreadth, surchargeHeight, pointX, pointY, depthBelowBase, offset, surchargeUnit, FoundationAnalysis.Project.StressMethod, poisson)
                 upperIncrement = influence * FoundationAnalysis.buf(1).Load
             End If
         End With
@@ -97,7 +97,7 @@ Module SettlementModule
                 surchargeBreadth = .Breadth
                 surchargeHeight = .Height
                 surchargeUnit = .Unit
-                influence = ProjectState.FootingStress.VerticalPressureBoussinesq(surchargeBreadth, surchargeHeight, pointX, pointY, depthBelowBase, offset, surchargeUnit, FoundationAnalysis.Project.bxu, poisson)
+                influence = ProjectState.FootingStress.VerticalPressureBoussinesq(surchargeBreadth, surchargeHeight, pointX, pointY, depthBelowBase, offset, surchargeUnit, FoundationAnalysis.Project.StressMethod, poisson)
                 lowerIncrement = influence * FoundationAnalysis.buf(2).Load
             End If
         End With
@@ -140,16 +140,16 @@ Module SettlementModule
                     ' Example: verticalStress 100, increment 50, thickness 2 and ratio 0.01 give 2
                     ' x 0.01 x log10(1.5) = 0.003522. A zero verticalStress gives 0 instead of
                     ' dividing by zero.
-                    FoundationAnalysis.Settlement.bwg = thickness * compressionRatio * Math.Log10((verticalStress + stressIncrement) / verticalStress)
+                    FoundationAnalysis.Settlement.SettlementOedometric = thickness * compressionRatio * Math.Log10((verticalStress + stressIncrement) / verticalStress)
                 Else
-                    FoundationAnalysis.Settlement.bwg = 0
+                    FoundationAnalysis.Settlement.SettlementOedometric = 0
                 End If
-                If FoundationAnalysis.Project.bxb > 0 Then
-                    ' This runs before the x100 scaling, so bwg is still in thickness units. A bxb
+                If FoundationAnalysis.Project.SettlementTime > 0 Then
+                    ' This runs before the x100 scaling, so SettlementOedometric is still in thickness units. A SettlementTime
                     ' of 1 gives log10(1) = 0, so there is no creep term.
-                    FoundationAnalysis.Settlement.bwj = (thickness - FoundationAnalysis.Settlement.bwg) * creepCoeff * Math.Log10(FoundationAnalysis.Project.bxb / 1.0!)
+                    FoundationAnalysis.Settlement.SettlementCreep = (thickness - FoundationAnalysis.Settlement.SettlementOedometric) * creepCoeff * Math.Log10(FoundationAnalysis.Project.SettlementTime / 1.0!)
                 Else
-                    FoundationAnalysis.Settlement.bwj = 0
+                    FoundationAnalysis.Settlement.SettlementCreep = 0
                 End If
             Case 2
                 'calcolo del modulo elastico equivalente
@@ -163,21 +163,21 @@ Module SettlementModule
                 If SoilData.Layer(layerIndex).OedometricModulus > 0 Then
                     ' Example: increment 50, thickness 2 and modulus 10000 give 0.01, shown as 1
                     ' after scaling.
-                    FoundationAnalysis.Settlement.bwg = stressIncrement * thickness / elasticModuli(layerIndex)
+                    FoundationAnalysis.Settlement.SettlementOedometric = stressIncrement * thickness / elasticModuli(layerIndex)
                 Else
-                    FoundationAnalysis.Settlement.bwg = 0
+                    FoundationAnalysis.Settlement.SettlementOedometric = 0
                 End If
-                FoundationAnalysis.Settlement.bwj = 0
-                If FoundationAnalysis.Project.bxb > 0 Then FoundationAnalysis.Settlement.bwj = (thickness - FoundationAnalysis.Settlement.bwg) * creepCoeff * Math.Log10(FoundationAnalysis.Project.bxb / 1.0!)
+                FoundationAnalysis.Settlement.SettlementCreep = 0
+                If FoundationAnalysis.Project.SettlementTime > 0 Then FoundationAnalysis.Settlement.SettlementCreep = (thickness - FoundationAnalysis.Settlement.SettlementOedometric) * creepCoeff * Math.Log10(FoundationAnalysis.Project.SettlementTime / 1.0!)
             Case Else
                 MessageBox.Show(HelpModule.LookupTranslation(754, ""), StringTable.erp(18070), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Select
 
         '-------------Moltiplicazione per 100 dei cedimenti in modo da leggere i centimetri------
-        FoundationAnalysis.Settlement.bwg = System.Math.Round(FoundationAnalysis.Settlement.bwg * 100, 4)
-        ' Both values are rounded to 4 decimals after scaling, so 0.003522 becomes 0.3522. bwi
+        FoundationAnalysis.Settlement.SettlementOedometric = System.Math.Round(FoundationAnalysis.Settlement.SettlementOedometric * 100, 4)
+        ' Both values are rounded to 4 decimals after scaling, so 0.003522 becomes 0.3522. SettlementFinal
         ' sums the rounded values.
-        FoundationAnalysis.Settlement.bwj = System.Math.Round(FoundationAnalysis.Settlement.bwj * 100, 4)
-        FoundationAnalysis.Settlement.bwi = FoundationAnalysis.Settlement.bwg + FoundationAnalysis.Settlement.bwj
+        FoundationAnalysis.Settlement.SettlementCreep = System.Math.Round(FoundationAnalysis.Settlement.SettlementCreep * 100, 4)
+        FoundationAnalysis.Settlement.SettlementFinal = FoundationAnalysis.Settlement.SettlementOedometric + FoundationAnalysis.Settlement.SettlementCreep
     End Sub
 End Module

@@ -156,9 +156,9 @@ Partial Class SismicaForm
             GridWrapper.TextMatrix(row, 1) = StringTable.erp(30928)
             GridWrapper.TextMatrix(row, 2) = StringTable.erp(30934) & FoundationAnalysis.Project.D
 
-            ' Any other bxp leaves loadType at 0, so column 3 shows 0 and neither column 5 nor
+            ' Any other DrainageType leaves loadType at 0, so column 3 shows 0 and neither column 5 nor
             ' column 6 is filled.
-            If FoundationAnalysis.Project.bxp = 1 Then loadType = 2 Else If FoundationAnalysis.Project.bxp = 2 Then loadType = 1
+            If FoundationAnalysis.Project.DrainageType = 1 Then loadType = 2 Else If FoundationAnalysis.Project.DrainageType = 2 Then loadType = 1
             GridWrapper.TextMatrix(row, 3) = CStr(CInt(loadType))
             caseIndex = caseType2
             elem = CShort(elemType2)

@@ -17,9 +17,9 @@ Partial Class CombinationForm
 
             ' "S" is tested before "U" and "T", so a Tipo holding both "S" and "U" gets the set
             ' for 9. memo_corr ends as 9, 8 or 0.
-            If ProjectState.Factors.cwz.Contains("S") Then
+            If ProjectState.Factors.StandardName.Contains("S") Then
                 memo_corr = 9
-            ElseIf ProjectState.Factors.cwz.Contains("U") Or ProjectState.Factors.cwz.Contains("T") Then
+            ElseIf ProjectState.Factors.StandardName.Contains("U") Or ProjectState.Factors.StandardName.Contains("T") Then
                 memo_corr = 8
             Else
                 memo_corr = 0

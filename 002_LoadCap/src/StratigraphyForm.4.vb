@@ -566,9 +566,9 @@ Partial Friend Class StratigraphyForm
             SoilData.Layer(irecord).SaturatedUnitWeight = ptg6 * 0.00980665 'Ysat
             SoilData.Layer(irecord).FrictionAngle = pt6  'Phi
 
-            ' When bxp is 1 the cu field is stored in dkv; otherwise the psiu field is stored
+            ' When DrainageType is 1 the cu field is stored in dkv; otherwise the psiu field is stored
             ' there.
-            If FoundationAnalysis.Project.bxp = 1 Then
+            If FoundationAnalysis.Project.DrainageType = 1 Then
                 SoilData.Layer(irecord).Cohesion = cu * 98.0665 'cu
             Else
                 SoilData.Layer(irecord).Cohesion = psiu * 98.0665 'cu

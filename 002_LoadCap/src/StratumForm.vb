@@ -372,9 +372,9 @@ Inherits System.Windows.Forms.Form
             SoilData.Layer(NLayer).UnitWeight = Peso * 0.00980665
             SoilData.Layer(NLayer).SaturatedUnitWeight = gam * 0.00980665
             SoilData.Layer(NLayer).FrictionAngle = Delphi
-            ' With bxp = 1 the c field feeds dkv. Otherwise the coefficiente field does, and the
+            ' With DrainageType = 1 the c field feeds dkv. Otherwise the coefficiente field does, and the
             ' unused one is ignored.
-            If FoundationAnalysis.Project.bxp = 1 Then
+            If FoundationAnalysis.Project.DrainageType = 1 Then
                 SoilData.Layer(NLayer).Cohesion = c * 98.0665
             Else
                 SoilData.Layer(NLayer).Cohesion = coefficiente * 98.0665

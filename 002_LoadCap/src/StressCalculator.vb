@@ -54,13 +54,13 @@ Module StressCalculator
         ' Depth starts at 0.05, so no grid row lies on the loaded surface.
         Zmin = 0.05F
         Zmax = ProjectState.GeneralParams.Steps 'zmax
-        ' For example, with xPuntoCarico = 0, LateralMargin = 2, B = 2 and bwn = 0 the range is -2 to 4.
-        ' With bwn = 0.5 it is -2.5 to 5.
-        PuntoDistanzaMin = xPuntoCarico - ProjectState.GeneralParams.LateralMargin - FoundationAnalysis.Parameters.bwn
-        If FoundationAnalysis.Parameters.bwn = 0 Then
+        ' For example, with xPuntoCarico = 0, LateralMargin = 2, B = 2 and BlindingOverhang = 0 the range is -2 to 4.
+        ' With BlindingOverhang = 0.5 it is -2.5 to 5.
+        PuntoDistanzaMin = xPuntoCarico - ProjectState.GeneralParams.LateralMargin - FoundationAnalysis.Parameters.BlindingOverhang
+        If FoundationAnalysis.Parameters.BlindingOverhang = 0 Then
             PuntoDistanzaMax = xPuntoCarico + ProjectState.GeneralParams.LateralMargin + FoundationAnalysis.Project.B
         Else
-            PuntoDistanzaMax = xPuntoCarico + FoundationAnalysis.Project.B + FoundationAnalysis.Parameters.bwn * 2 + ProjectState.GeneralParams.LateralMargin
+            PuntoDistanzaMax = xPuntoCarico + FoundationAnalysis.Project.B + FoundationAnalysis.Parameters.BlindingOverhang * 2 + ProjectState.GeneralParams.LateralMargin
         End If
 
         ' Element 0 stays at its default value. Every loop below starts at 1.
@@ -76,7 +76,7 @@ Module StressCalculator
                 ReDim Preserve ProjectState.Points(i)
                 ProjectState.Points(i).x = y
                 ProjectState.Points(i).y = Yf - z
-                ProjectState.Points(i).z = ProjectState.FootingStress.VerticalPressureBoussinesq(p, VisualLx, y, VisualLx * alfa, z, xPuntoCarico, 0, FoundationAnalysis.Project.bxu, Gsoil)
+                ProjectState.Points(i).z = ProjectState.FootingStress.VerticalPressureBoussinesq(p, VisualLx, y, VisualLx * alfa, z, xPuntoCarico, 0, FoundationAnalysis.Project.StressMethod, Gsoil)
             Next
         Next
 
@@ -103,7 +103,7 @@ Module StressCalculator
                         i = i + 1
                         Ci(i).x = y
                         Ci(i).y = Yf - z
-                        Ci(i).z = ProjectState.FootingStress.VerticalPressureBoussinesq(pLoad, bLoad, y, VisualLx * alfa, z, xPuntoCarico, aLoad, FoundationAnalysis.Project.bxu, Gsoil)
+                        Ci(i).z = ProjectState.FootingStress.VerticalPressureBoussinesq(pLoad, bLoad, y, VisualLx * alfa, z, xPuntoCarico, aLoad, FoundationAnalysis.Project.StressMethod, Gsoil)
                     Next
                 Next
             End If
@@ -125,7 +125,7 @@ Module StressCalculator
                         i = i + 1
                         CF(i).x = y
                         CF(i).y = Yf - z
-                        CF(i).z = ProjectState.FootingStress.VerticalPressureBoussinesq(pLoad, bLoad, y, VisualLx * alfa, z, xPuntoCarico, aLoad, FoundationAnalysis.Project.bxu, Gsoil)
+                        CF(i).z = ProjectState.FootingStress.VerticalPressureBoussinesq(pLoad, bLoad, y, VisualLx * alfa, z, xPuntoCarico, aLoad, FoundationAnalysis.Project.StressMethod, Gsoil)
                     Next
                 Next
             End If
@@ -184,8 +184,8 @@ Tensioni_B_err:
         Dim K1 As Single
         Dim D3PuntiCi() As CoordXYZ
 
-        VisualBx = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.bwn
-        VisualLx = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.bwn
+        VisualBx = FoundationAnalysis.Project.B + 2 * FoundationAnalysis.Parameters.BlindingOverhang
+        VisualLx = FoundationAnalysis.Project.l + 2 * FoundationAnalysis.Parameters.BlindingOverhang
 
         K0 = FoundationAnalysis.Profile.bwl(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         K1 = FoundationAnalysis.Profile.YCoordinates(FoundationAnalysis.ProfileIndex) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor

@@ -67,7 +67,7 @@ Partial Class TensionForm
             End If
 
             If Depth > 0 Then
-                N = ProjectState.FootingStress.ComputeInfluenceValue(io, Ay, Depth, FoundationAnalysis.Project.bxu, Tension1)
+                N = ProjectState.FootingStress.ComputeInfluenceValue(io, Ay, Depth, FoundationAnalysis.Project.StressMethod, Tension1)
             End If
             IncY = Rp * N * Dmed
 
@@ -180,11 +180,11 @@ Partial Class TensionForm
         Dim labelx As String
         Dim k, Iq, Ip As Short
         'intervallo di integrazione
-        Select Case FoundationAnalysis.Project.bxu
+        Select Case FoundationAnalysis.Project.StressMethod
             Case 1 : labelx = "m"
             Case 2 : labelx = "Cm"
             ' Any other IntEuler value is reset to 1 in the project as well.
-            Case Else : FoundationAnalysis.Project.bxu = 1 : labelx = "m"
+            Case Else : FoundationAnalysis.Project.StressMethod = 1 : labelx = "m"
         End Select
         GraphTension(FoundationAnalysis.Project.B, FoundationAnalysis.Project.L, FoundationAnalysis.Eccentricity.ShearStrength, 0.5, True, mTensione)
 

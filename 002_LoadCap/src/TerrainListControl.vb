@@ -63,8 +63,8 @@ Partial Friend Class TerrainListControl
             Case 0
                 'seleziona un indice valido
             Case Else
-                ' With bxt 1 a soil with tz 3 is refused; with bxt 2, tz 1 or 2.
-                Select Case FoundationAnalysis.Project.bxt
+                ' With GroundType 1 a soil with tz 3 is refused; with GroundType 2, tz 1 or 2.
+                Select Case FoundationAnalysis.Project.GroundType
                     Case 1
                         If ItemStore.Soils(z).SoilType = 3 Then
                             MessageBox.Show(HelpModule.LookupTranslation(607, "") + vbCrLf + HelpModule.LookupTranslation(608, ""), TitleMsgbox, MessageBoxButtons.OK, MessageBoxIcon.Information)
