@@ -450,31 +450,31 @@ Public NotInheritable Class ClassPub
 
        Try
            Using mailClient = New SmtpClient(), message = New MailMessage()
-           mailClient.Credentials = New Net.NetworkCredential(
-               strMailInfoUsrn,
-               strMailInfoPssw)
+               mailClient.Credentials = New Net.NetworkCredential(
+                   strMailInfoUsrn,
+                   strMailInfoPssw)
 
-           ' The port text is converted to Integer here, and non-numeric text makes the method
-           ' return False.
-           mailClient.Port = prt
-           mailClient.Host = smtp
-           ' 60000 ms, so Send can block the calling thread for up to 60 seconds. Any failure
-           ' returns False without detail.
-           mailClient.Timeout = 60000
-           message.From = New MailAddress(mailFrom)
-           message.To.Add(mailTo)
+               ' The port text is converted to Integer here, and non-numeric text makes the method
+               ' return False.
+               mailClient.Port = prt
+               mailClient.Host = smtp
+               ' 60000 ms, so Send can block the calling thread for up to 60 seconds. Any failure
+               ' returns False without detail.
+               mailClient.Timeout = 60000
+               message.From = New MailAddress(mailFrom)
+               message.To.Add(mailTo)
 
-           If Not String.IsNullOrEmpty(BccTo) Then
-               message.Bcc.Add(BccTo)
-           End If
+               If Not String.IsNullOrEmpty(BccTo) Then
+                   message.Bcc.Add(BccTo)
+               End If
 
-           message.Subject = mailSubject
-           message.Body = mailBody
-           If FileName.Length > 0 Then
-               message.Attachments.Add(New Net.Mail.Attachment(FileName))
-           End If
+               message.Subject = mailSubject
+               message.Body = mailBody
+               If FileName.Length > 0 Then
+                   message.Attachments.Add(New Net.Mail.Attachment(FileName))
+               End If
 
-           mailClient.Send(message)
+               mailClient.Send(message)
            End Using
 
            Return True

@@ -202,41 +202,41 @@ Partial Friend Class CombinationForm
 
       FileOpen(1, _openFileDialog.FileName, OpenMode.Input)
       Try
-      n = 0
+        n = 0
 
-      Do Until EOF(1)
+        Do Until EOF(1)
 
-        scarto1 = LineInput(1)
+          scarto1 = LineInput(1)
 
-        ' Each line is expected as "caption:value", for example "G1:250" gives caption "G1" and
-        ' value 250.
-        Pos = scarto1.IndexOf(":"c) + 1
-        If Pos = 0 Then Continue Do
-        scarto4 = scarto1.Substring(0, Math.Min((Pos - 1), scarto1.Length))
-        num = AppUtilities.ValR(scarto1.Substring(Pos, Math.Min(Len(scarto1), (scarto1.Length - Pos))))
+          ' Each line is expected as "caption:value", for example "G1:250" gives caption "G1" and
+          ' value 250.
+          Pos = scarto1.IndexOf(":"c) + 1
+          If Pos = 0 Then Continue Do
+          scarto4 = scarto1.Substring(0, Math.Min((Pos - 1), scarto1.Length))
+          num = AppUtilities.ValR(scarto1.Substring(Pos, Math.Min(Len(scarto1), (scarto1.Length - Pos))))
 
-        If (scarto4.ToUpper <> "INDIRIZZO") Then
+          If (scarto4.ToUpper <> "INDIRIZZO") Then
 
-          n += 1
-          ' n counts every accepted line, but only the first five are written to the grid.
-          If n <= 5 Then
+            n += 1
+            ' n counts every accepted line, but only the first five are written to the grid.
+            If n <= 5 Then
 
-            SecondGrid(n, 1) = CStr(n)
-            SecondGrid(n, 2) = scarto4
-            If FoundationAnalysis.Project.B * FoundationAnalysis.Project.l > 0 Then
-              ' The value becomes a load per unit area, for example 300/(2*1.5)=100. If B*l is not
-              ' positive, num1 keeps its previous value.
-              num1 = num / (FoundationAnalysis.Project.B * FoundationAnalysis.Project.l)
-              If ProjectState.UserUnit = ProjectState.UnitUserE.S_TECNICO Then
-                num1 = num1 * 0.010197
+              SecondGrid(n, 1) = CStr(n)
+              SecondGrid(n, 2) = scarto4
+              If FoundationAnalysis.Project.B * FoundationAnalysis.Project.l > 0 Then
+                ' The value becomes a load per unit area, for example 300/(2*1.5)=100. If B*l is not
+                ' positive, num1 keeps its previous value.
+                num1 = num / (FoundationAnalysis.Project.B * FoundationAnalysis.Project.l)
+                If ProjectState.UserUnit = ProjectState.UnitUserE.S_TECNICO Then
+                  num1 = num1 * 0.010197
+                End If
               End If
+              SecondGrid(n, 3) = CStr(Math.Round(num1, 2))
+
             End If
-            SecondGrid(n, 3) = CStr(Math.Round(num1, 2))
-
           End If
-        End If
 
-      Loop
+        Loop
       Finally
         FileClose(1)
       End Try

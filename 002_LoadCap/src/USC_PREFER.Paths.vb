@@ -22,32 +22,32 @@ Partial Public Class USC_PREFER
                 ' Start the process associated with the file specified by the FileName property
                 Using proc As Process = Process.Start(startInfo)
 
-                ' Wait for the process to be ready (start)
-                proc.WaitForInputIdle()
+                    ' Wait for the process to be ready (start)
+                    proc.WaitForInputIdle()
 
-                ' Wait for the timeout or until the application exits
-                Await Task.Run(Function() proc.WaitForExit(timeoutMilliseconds))
+                    ' Wait for the timeout or until the application exits
+                    Await Task.Run(Function() proc.WaitForExit(timeoutMilliseconds))
 
-                ' The process did not exit within the specified timeout
-                If Not proc.HasExited Then
-                    ' Attempt to close it normally
-                    If proc.Responding Then
-                        proc.CloseMainWindow()
-                        Await Task.Delay(4000)
-                    Else
-                        ' The process is not responding; force kill it
-                        proc.Kill()
-                        MessageBox.Show(StringTable.erp(83923))
+                    ' The process did not exit within the specified timeout
+                    If Not proc.HasExited Then
+                        ' Attempt to close it normally
+                        If proc.Responding Then
+                            proc.CloseMainWindow()
+                            Await Task.Delay(4000)
+                        Else
+                            ' The process is not responding; force kill it
+                            proc.Kill()
+                            MessageBox.Show(StringTable.erp(83923))
+                        End If
                     End If
-                End If
 
-                Dim path As String = GetSetting(StringTable.erp(83810), StringTable.erp(83729), StringTable.erp(83736), Application.StartupPath)
-                If Directory.Exists(path) Then
-                    Text1_0.Text = path & StringTable.erp(83722)
-                    Text1_1.Text = path & StringTable.erp(83764)
-                    Text1_2.Text = path & StringTable.erp(83746)
-                    Text1_3.Text = path & StringTable.erp(83755)
-                End If
+                    Dim path As String = GetSetting(StringTable.erp(83810), StringTable.erp(83729), StringTable.erp(83736), Application.StartupPath)
+                    If Directory.Exists(path) Then
+                        Text1_0.Text = path & StringTable.erp(83722)
+                        Text1_1.Text = path & StringTable.erp(83764)
+                        Text1_2.Text = path & StringTable.erp(83746)
+                        Text1_3.Text = path & StringTable.erp(83755)
+                    End If
                 End Using
             End If
         Else
