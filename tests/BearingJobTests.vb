@@ -206,6 +206,23 @@ Public Class BearingJobTests
         Near(760.61, values(2))
         ' the project's own width is put back
         Assert.Equal(2.0F, FoundationAnalysis.Project.B)
+        ' Its form, for a ground type with no views, shows its message and opens empty.
+        StartedProgram.ShownDrawingForm()
+        FoundationAnalysis.Project.FoundationTypology = 1
+        FoundationAnalysis.Project.GroundType = 0
+        Dim closer As New MessageBoxCloser
+        Dim errors As Integer = ClassPub.ElencoErrori.Count
+        AddHandler Application.ThreadException, AddressOf ClassPub.ErrorHandler
+        closer.Start()
+        Using f As New ReportQamForm
+            f.Show()
+            Application.DoEvents()
+            f.Close()
+        End Using
+        closer.Stop()
+        RemoveHandler Application.ThreadException, AddressOf ClassPub.ErrorHandler
+        Assert.Single(closer.Boxes)
+        Assert.Equal(errors, ClassPub.ElencoErrori.Count)
     End Sub
 
     ' Newmark's influence factor of a uniform rectangle m·z × n·z at the corner, depth z (Boussinesq).
@@ -234,5 +251,23 @@ Public Class BearingJobTests
             End If
         Next
         Assert.True(found > 0)
+        ' A grid of more than 32767 points (101 columns x 326 rows) keeps every point.
+        ProjectState.GeneralParams.LateralMargin = 4 : ProjectState.GeneralParams.Steps = 32.6F
+        ProjectState.GeneralParams.Ratio = 0.1F : ProjectState.GeneralParams.Damping = 0.1F
+        Dim closer As New MessageBoxCloser
+        closer.Start()
+        StressCalculator.Tensioni_B(2, 2, 100, 0, 0, 0, False, False, 0.5)
+        closer.Stop()
+        Assert.Empty(closer.Boxes)
+        Assert.True(UBound(ProjectState.Points) > 32767)
+        ' The bulb pane shows the vertical load of the combination picked.
+        ReDim Preserve ProjectState.Layers(2)
+        ProjectState.Layers(2) = ProjectState.Layers(1)
+        ProjectState.Layers(2).Parameters.Length = 1500
+        Using pane As New BulbSettingsControl
+            pane.LoadDati()
+            pane.CmbCombination.SelectedIndex = 1
+            Assert.Equal(1500.0, CDbl(pane.TxtResult.Text), 3)
+        End Using
     End Sub
 End Class

@@ -58,6 +58,12 @@ Public Class DrawingJobTests
         Next
         FoundationAnalysis.CoordinateDisegno(FoundationAnalysis.Profile.bwl, FoundationAnalysis.Profile.YCoordinates, FoundationAnalysis.Profile.PointCount)
         ConfigFile.Settings.MaterialA = 1
+        ' Two surcharge blocks alike, 1 thick and 0.5 above the ground line.
+        For k As Integer = 1 To 2
+            With FoundationAnalysis.buf(k)
+                .LayerThickness = 1 : .Load = 10 : .Weight = 0.5F : .Breadth = 1 : .LayerDepth = 0.5F : .Label = "Q" & k
+            End With
+        Next
         ' The drawing-options pane (Tag 588): unit weight (CheckOption9, ShowUnitWeight) and cohesion (CheckOption7, ShowCohesion) only.
         Dim pane As OptionsPanel = CType(GetType(DrawingForm).GetField("Options", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), OptionsPanel)
         f.Mostra_Pane(588)
@@ -74,6 +80,11 @@ Public Class DrawingJobTests
         Assert.Equal(2, texts.Where(Function(t) t.StartsWith(StringTable.erp(29945))).Count())
         Assert.Equal(2, texts.Where(Function(t) t.StartsWith(StringTable.erp(30188))).Count())
         Assert.Empty(texts.Where(Function(t) t.StartsWith(StringTable.erp(29836))))
+        ' Their labels, centred in the blocks, stand level.
+        Dim labels = f.DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.Cast(Of Object).OfType(Of VectorDraw.Professional.vdFigures.vdMText).Where(Function(t) t.TextString.StartsWith("Q")).ToList()
+        Assert.Equal(2, labels.Count)
+        Assert.Equal(labels(0).InsertionPoint.y, labels(1).InsertionPoint.y, 4)
+        FoundationAnalysis.buf(1) = Nothing : FoundationAnalysis.buf(2) = Nothing
     End Sub
 
     <Fact>
@@ -131,6 +142,34 @@ Public Class DrawingJobTests
         f.Canvas_Paint_Refresh()
         Assert.Equal(1, f.FindText(2.5, -0.85))
         Assert.Equal(0, f.FindText(2.5, -1.1))
+        ' Apply with an entry's text emptied removes that entry and leaves the next one as it was.
+        ReDim Preserve ProjectState.Profiles(2)
+        ProjectState.Profiles(2) = ProjectState.Profiles(1)
+        ProjectState.Profiles(2).TextContent = "Second"
+        Dim panel As TextStylePanel = CType(GetType(DrawingForm).GetField("GruppoTesto", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), TextStylePanel)
+        panel.StyleCode = 1
+        panel.SampleText = ""
+        f.TextApplica(Nothing, EventArgs.Empty)
+        Assert.Equal(1, UBound(ProjectState.Profiles))
+        Assert.Equal("Second", ProjectState.Profiles(1).TextContent)
+    End Sub
+
+    ' The chart-parameter pane shows lengths in the user's unit and stores them back as they were.
+    <Fact>
+    Public Sub ChartParametersKeepTheirLengthsInFeet()
+        ProjectState.SetConversione()
+        ProjectState.UserUnit = ProjectState.UnitUserE.S_IMPERIALE
+        ProjectState.GeneralParams.DepthMin = 1 : ProjectState.GeneralParams.DepthMax = 6 : ProjectState.GeneralParams.DepthStep = 0.5F
+        ProjectState.Limits.ScaleStart = 0.5F : ProjectState.Limits.ScaleEnd = 8 : ProjectState.Limits.ScaleStep = 0.5F
+        Using pane As New ParameterChartControl
+            pane.LoadDati()
+            GetType(ParameterChartControl).GetMethod("cmdok_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pane, {pane.OkButton2, EventArgs.Empty})
+        End Using
+        ProjectState.UserUnit = ProjectState.UnitUserE.SiUnits
+        Assert.Equal(1.0, ProjectState.GeneralParams.DepthMin, 3)
+        Assert.Equal(6.0, ProjectState.GeneralParams.DepthMax, 3)
+        Assert.Equal(0.5, ProjectState.GeneralParams.DepthStep, 3)
+        Assert.Equal(8.0, ProjectState.Limits.ScaleEnd, 3)
     End Sub
 
     <Fact>

@@ -51,6 +51,12 @@ Public Class GeometryStrataTests
         Assert.Equal(4.0F * Ddc, FoundationAnalysis.Project.l, 3)
         Assert.Equal(1.2F * Ddc, FoundationAnalysis.Project.D, 3)
         Assert.Equal(2S, FoundationAnalysis.Project.FoundationTypology)
+        ' Another type picked and then cancelled leaves the applied one.
+        form = LoadCap.My.MyProject.Forms.GeometryForm
+        form.Show()
+        form.ShapeTypeCombo.SelectedIndex = 3
+        form.ButtonCancel.PerformClick()
+        Assert.Equal(2S, FoundationAnalysis.Project.FoundationTypology)
     End Sub
 
     <Fact>
@@ -84,6 +90,28 @@ Public Class GeometryStrataTests
             Assert.True(.Piles.IsActive)
             Assert.False(.IsFreeform)
         End With
+        ' Its report rows give the pile spacing and X positions in the user's unit, like its other lengths.
+        Dim unit = ProjectState.UserUnit
+        ProjectState.UserUnit = ProjectState.UnitUserE.S_IMPERIALE
+        Dim report As String = ReportBuilder.RilevatoStampa()
+        ProjectState.UserUnit = unit
+        Dim feet = Function(v As Single) CDbl(v / 0.3048F).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+        With PileCalculator.CurrentSurvey.Piles
+            Assert.Contains(feet(.SpacingX) & " x " & feet(.SpacingZ), report)
+            Assert.Contains(feet(.FirstPositionX) & " x " & feet(.LastPositionX), report)
+        End With
+        ' A single pile column with no X spacing takes spacing 1, as a missing Z spacing does: 3 piles 0.5 across give
+        ' alpha 0.5, efficiency 1 - 0.5 x 2 / 3, and 800 x 1 x 1 / 2 x 0.667 = 266.7.
+        With PileCalculator.CurrentSurvey.Piles
+            .FirstPositionX = 2 : .LastPositionX = 2 : .SpacingX = 0
+            .FirstPositionZ = 0 : .LastPositionZ = 4 : .SpacingZ = 2 : .Diameter = 0.5F : .LoadLimit = 800
+        End With
+        FoundationAnalysis.Project.FoundationTypology = 5
+        BoxCloser.Start()
+        Dim increase As Single = PileCalculator.IncrementoCaricoLimitePali()
+        BoxCloser.Stop()
+        Assert.Empty(BoxCloser.Boxes)
+        Assert.Equal(266.67, increase, 1)
     End Sub
 
     <Fact>

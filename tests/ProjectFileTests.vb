@@ -68,12 +68,20 @@ Public Class ProjectFileTests
     <Fact>
     Public Sub SavedProjectReadsBackItsValues()
         SmallProject()
+        ReDim MeshGeometry.CurrentState.Fondo(1)
+        MeshGeometry.CurrentState.Fondo(1).Distance = 2.5
+        ReDim SoilData.Stratigraphies(0)
         Dim file As String = TempFile()
         ProjectState.Scrive_Dati(file)
+        ' saving keeps the mesh distances
+        Assert.Equal(2.5, MeshGeometry.CurrentState.Fondo(1).Distance)
         LoadCap.My.MyProject.Forms.DrawingForm.InizializzaMatrici()
         Assert.Equal(0S, FoundationAnalysis.LayerCount)
         ProjectState.Legge_Dati(file)
         AssertSmallProject()
+        ' a file with no layer group gets one, holding the project's layers
+        Assert.Equal(2, UBound(SoilData.Stratigraphies(1).Layers))
+        Assert.Equal(28.0F, SoilData.Stratigraphies(1).Layers(1).FrictionAngle)
         IO.File.Delete(file)
     End Sub
 

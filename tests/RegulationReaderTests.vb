@@ -8,16 +8,15 @@ Public Class RegulationReaderTests
         Dim folder As String = Path.Combine(Path.GetTempPath(), "loadcap-reader-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         For Each name As String In {"TEST", "INCOMPLETE"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name & ".db"), Path.Combine(folder, name & ".db"))
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name & ".db"), Path.Combine(folder, name & ".csv"))
         Next
-        File.WriteAllText(Path.Combine(folder, "TEST.csv"), "")
         Return folder
     End Function
 
     <Fact>
     Public Sub LoadsEverySectionOfACompleteFile()
         Dim reader As New Reader(DataFolder())
-        Assert.Equal({"TEST"}, reader.ElencoNormative())
+        Assert.Equal({"INCOMPLETE", "TEST"}, reader.ElencoNormative().OrderBy(Function(s) s))
         Dim n As Normativa = reader.CaricaNormativa("TEST")
         Assert.Equal("GEO_M", n.GM_M.Codice)
         Assert.Equal(1.25F, n.GM_M.FI.M2)
@@ -45,9 +44,9 @@ Public Class RegulationReaderTests
     <Fact>
     Public Sub ASectionWithTooFewRowsNamesItsSection()
         Dim folder As String = DataFolder()
-        Dim lines As New List(Of String)(File.ReadAllLines(Path.Combine(folder, "TEST.db")))
+        Dim lines As New List(Of String)(File.ReadAllLines(Path.Combine(folder, "TEST.csv")))
         lines.RemoveAt(lines.IndexOf("GEO_M;Coefficienti parziali M1 M2") + 4)
-        File.WriteAllLines(Path.Combine(folder, "SHORT.db"), lines)
+        File.WriteAllLines(Path.Combine(folder, "SHORT.csv"), lines)
         Dim ex = Assert.Throws(Of ArgumentException)(Function() New Reader(folder).CaricaNormativa("SHORT"))
         Assert.EndsWith("GEO_M", ex.Message)
     End Sub

@@ -108,6 +108,13 @@ Public Class SiteSeismicTests
         SeismicModule.CalcoloDeformazionePostSismica(silt, 1)
         Assert.Equal(0.0, CDbl(silt.Settlement))
         Assert.Equal(HelpModule.LookupTranslation(1099, StringTable.erp(17532)) & StringTable.erp(19852), silt.Result)
+        ' A layer that fails the liquefaction check (here a clay, type 1) gets no safety factor, not the layer above's.
+        Global.SoilData.Layer(3).SoilType = 1
+        Dim stress() As Single = Nothing, safety() As Single = Nothing
+        LiquefactionCalculator.METODO_CNR(stress, safety)
+        Assert.True(safety(2) > 0)
+        Assert.Equal(0.0F, safety(3))
+        Assert.Equal("", LiquefactionCalculator.Layers(3).Message)
     End Sub
 
     <Fact>
@@ -128,6 +135,9 @@ Public Class SiteSeismicTests
                 f.DataGrid(2, c) = bad(c)
             Next
             f.Validazione(1)
+            ' The mouse over the grid outside every cell leaves the tooltip as it is.
+            GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DataGrid, {New MouseEventArgs(MouseButtons.None, 0, -10, -10, 0)})
+            Assert.Equal(-1, f.DataGrid.MouseRow)
             f.Validazione(2)
             Assert.Equal(StringTable.erp(26490), CStr(f.DataGrid(1, 12)))
             Assert.Equal(StringTable.erp(30874) & StringTable.erp(31003) & StringTable.erp(31130) & StringTable.erp(26209) &
@@ -178,8 +188,7 @@ Public Class SiteSeismicTests
         ReDim ProjectState.Factors.ResistanceFactors(4)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "loadcap-site-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "TEST.db"), Path.Combine(folder, "TEST.db"))
-        File.WriteAllText(Path.Combine(folder, "TEST.csv"), "")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "TEST.db"), Path.Combine(folder, "TEST.csv"))
         Using f As New GeneralDataForm
             ' The form opens its reader on StartupPath & a hidden folder name; the test hands it one on the test folder
             ' and lists the standard under its own name (the combo's hidden item format is left out).

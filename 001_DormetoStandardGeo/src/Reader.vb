@@ -98,7 +98,7 @@ Public Class Reader
         Dim fd As FileInfo = Nothing
 
         ' elencho tutti i file contenuti nella cartella
-        Dim files As FileInfo() = m_percorso_Cartella.GetFiles("*.db")
+        Dim files As FileInfo() = m_percorso_Cartella.GetFiles(FILE_SEARCH_PATTERN)
 
 
         Dim i As Integer = 0

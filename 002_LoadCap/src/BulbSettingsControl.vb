@@ -13,11 +13,8 @@ Friend Class BulbSettingsControl
 		' Val reads only the leading number in characters 25 to 30 of the item text, just after
 		' "Allowable Combination N " (LoadDati); anything else gives 0 and the notice below.
 		Dim el As Short = CShort(Val(Mid(CmbCombination.Text, 25, 6)))
-		' Both branches set el to 1, so the box always shows layer 1's vertical load; the range
-		' check only decides whether the notice appears.
-		If el > 0 And el <= UBound(ProjectState.Layers) Then
-			el = 1
-		Else
+		' A number outside the combinations falls back to combination 1, with the notice.
+		If el <= 0 Or el > UBound(ProjectState.Layers) Then
 			el = 1
 			MessageBox.Show("No Results", vbNullString, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		End If

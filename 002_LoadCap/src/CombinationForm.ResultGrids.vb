@@ -266,7 +266,7 @@ Partial Class CombinationForm
                     QlimOutGrid.Item(k, 9) = Format(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SettlementMax / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, StringTable.GetString(34392))
 
                     ' Tecnico mode picks the row with the lowest limit pressure and Imperiale mode
-                    ' picks the lowest safety factor. In any other mode aa and RifS stay 0, so no
+                    ' picks the lowest non-zero safety factor. In any other mode aa and RifS stay 0, so no
                     ' row is highlighted and slot 0 is assigned to itself.
                     If ProjectState.ModeCode = ProjectState.UnitUserE.S_TECNICO Then
                         If (FoundationAnalysis.LoadCases(i).Strata(n).LimitState.LimitPressure < _footingWidth) Then
@@ -279,10 +279,10 @@ Partial Class CombinationForm
                         If (AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor) < rul) Then
                             If AppUtilities.ValR(FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor) <> 0 Then
                                 rul = FoundationAnalysis.LoadCases(i).Strata(n).LimitState.SafetyFactor
+                                RifS = i
+                                kb = n
+                                aa = k
                             End If
-                            RifS = i
-                            kb = n
-                            aa = k
                         End If
                     End If
 

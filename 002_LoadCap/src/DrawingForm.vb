@@ -353,6 +353,7 @@ Friend Class DrawingForm
             Next
             ReDim Preserve ProjectState.Profiles(UBound(ProjectState.Profiles) - 1)
             Canvas_Paint_Refresh()
+            Exit Sub
         End If
 
         ' An index past the end is clamped to the last entry, so a stale StyleCode edits the last

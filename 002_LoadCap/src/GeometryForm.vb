@@ -18,6 +18,8 @@ Partial Friend Class GeometryForm
     Dim regions(14) As ShapeRegion
     Dim valueBoxes() As TextBox
     Dim selectedBox As TextBox
+    ''' <summary>The shape type that Cancel puts back: the one at Load, or at the last Ok or Apply.</summary>
+    Dim savedTypology As Short
 
     Sub LoadSchemaCoordinate()
         Dim index As Integer
@@ -217,6 +219,7 @@ Partial Friend Class GeometryForm
         ' This raises SelectedIndexChanged, which shows the matching image and writes FoundationTypology back. A
         ' FoundationTypology of 0 gives -1, which clears the selection. Other out-of-range values throw, and the
         ' error is skipped.
+        savedTypology = FoundationAnalysis.Project.FoundationTypology
         ShapeTypeCombo.SelectedIndex = FoundationAnalysis.Project.FoundationTypology - 1
         MagazineValueOne.Text = Format$(FoundationAnalysis.Parameters.BlindingOverhang / UnitConversions(UserUnit).LengthFactor, erp(70763))
         MagazineValueTwo.Text = Format$(FoundationAnalysis.Parameters.BlindingThickness / UnitConversions(UserUnit).LengthFactor, erp(70763))
@@ -228,9 +231,10 @@ Partial Friend Class GeometryForm
     ''' <summary>
     ''' Stores the boxes back into the project, the inverse of FRM_GEOMETRIA_Load: lengths shown
     ''' divided by LengthFactor are multiplied by it again, colours are kept as ARGB. The shape type (FoundationTypology)
-    ''' is already stored by Cmbtipologia_SelectedIndexChanged.
+    ''' is already stored by Cmbtipologia_SelectedIndexChanged, and is kept as the one Cancel puts back.
     ''' </summary>
     Sub Salvadati()
+        savedTypology = FoundationAnalysis.Project.FoundationTypology
         FoundationAnalysis.Project.FoundationColor = BackgroundColourPicture.BackColor.ToArgb()
         FoundationAnalysis.Parameters.BlindingColor = MagazineColourPicture.BackColor.ToArgb()
         FoundationAnalysis.Project.EmbedmentHeight = AppUtilities.ValR(ValueBoxSix.Text) * UnitConversions(UserUnit).LengthFactor
@@ -311,7 +315,8 @@ Partial Friend Class GeometryForm
     Private Sub cmdcancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCancel.Click
 
         ' ButtonCancel is also the form's CancelButton, so Esc ends here and closes without
-        ' saving.
+        ' saving, putting back the shape type that the combo already wrote.
+        FoundationAnalysis.Project.FoundationTypology = savedTypology
         Me.Close()
 
     End Sub
@@ -367,8 +372,8 @@ Partial Friend Class GeometryForm
         Select Case ShapeTypeCombo.SelectedIndex
             Case 0 'PLATEA fondazione
                 ShapeLabel.Visible = True
-                ' Each case writes FoundationTypology as soon as the selection changes, independent of Ok or
-                ' Cancel.
+                ' Each case writes FoundationTypology as soon as the selection changes; Cancel puts the
+                ' saved one back.
                 FoundationAnalysis.Project.FoundationTypology = 1
                 ShapeImageFirst.Visible = True
                 FieldLabel3.Text = LookupTranslation(515, "")

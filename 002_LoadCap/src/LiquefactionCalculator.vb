@@ -99,7 +99,9 @@ Module LiquefactionCalculator
                 cnr = qc1 + 0
             End If
             ' The cycle ratios, FS and label are computed only when all five conditions hold; SoilType
-            ' must equal 2 here, which the form's version does not require.
+            ' must equal 2 here, which the form's version does not require. A layer that fails keeps
+            ' zeros and no label, not the previous layer's.
+            tau_cyc = 0 : tau_cycR = 0 : FS = 0 : stringa = ""
             If act_SVR > FoundationAnalysis.Project.D And SoilData.Layer(indice).SptBlows > 0 And SoilData.Layer(indice).SoilType = 2 And FoundationAnalysis.Project.PeakGroundAcceleration <> 0 And act_SVR > SoilData.FoundationLayer.WaterDepth Then
                 nl = act_SVR
                 Siga_max = FoundationAnalysis.Project.PeakGroundAcceleration

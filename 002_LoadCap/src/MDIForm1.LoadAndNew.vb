@@ -181,7 +181,7 @@ Partial Public Class MDIForm1
                 If estensione = ".lcp" Then
                     OpenRecent(percorso, False)
                 ElseIf estensione = ".dormeto" Then
-                    Process.Start(New ProcessStartInfo() With {.FileName = Application.StartupPath & "\..\dormetoLauncher.exe", .Arguments = percorso, .WindowStyle = ProcessWindowStyle.Normal})
+                    Process.Start(New ProcessStartInfo() With {.FileName = Application.StartupPath & "\..\dormetoLauncher.exe", .Arguments = """" & percorso & """", .WindowStyle = ProcessWindowStyle.Normal})
                 End If
             End If
         End If

@@ -3,15 +3,16 @@ Partial Friend Class ParameterChartControl
     Private Sub cmdok_Click(ByVal a As Object, ByVal b As System.EventArgs) Handles OkButton2.Click
         ' Val returns 0 for empty or unreadable text and stops at the first character it cannot
         ' read. A blank box therefore stores 0, and only the step fallbacks below replace it.
-        ProjectState.GeneralParams.DepthMin = Val(Replace(PrimaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.GeneralParams.DepthMax = Val(Replace(PrimaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.GeneralParams.DepthStep = Val(Replace(PrimaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.GeneralParams.WidthMin = Val(Replace(SecondaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.GeneralParams.WidthMax = Val(Replace(SecondaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.GeneralParams.WidthStep = Val(Replace(SecondaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.Limits.ScaleStart = Val(Replace(TertiaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.Limits.ScaleEnd = Val(Replace(TertiaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
-        ProjectState.Limits.ScaleStep = Val(Replace(TertiaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208)))
+        ' Lengths are shown divided by LengthFactor (LoadDati) and stored multiplied by it.
+        ProjectState.GeneralParams.DepthMin = Val(Replace(PrimaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.GeneralParams.DepthMax = Val(Replace(PrimaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.GeneralParams.DepthStep = Val(Replace(PrimaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.GeneralParams.WidthMin = Val(Replace(SecondaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.GeneralParams.WidthMax = Val(Replace(SecondaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.GeneralParams.WidthStep = Val(Replace(SecondaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.Limits.ScaleStart = Val(Replace(TertiaryStartBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.Limits.ScaleEnd = Val(Replace(TertiaryEndBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        ProjectState.Limits.ScaleStep = Val(Replace(TertiaryStepBox2.Text, StringTable.GetString(71083), StringTable.GetString(70208))) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' This is the inverse of the conversion in LoadDati, so reopening the panel shows the same
         ' figure.
         ProjectState.GeneralParams.TotalLoad = AppUtilities.ValR(ValueBox2.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).ForceFactor
@@ -62,16 +63,17 @@ Partial Friend Class ParameterChartControl
             MessageBox.Show(HelpModule.LookupTranslation(662, ""), StringTable.GetString(70249), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        dr = Val(Replace(CStr(FoundationAnalysis.Project.D), ".", StringTable.GetString(70187)))
-        dp = Val(Replace(CStr(FoundationAnalysis.Project.B), ".", StringTable.GetString(70187)))
+        dr = Val(Replace(CStr(FoundationAnalysis.Project.D), ".", StringTable.GetString(70187))) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        dp = Val(Replace(CStr(FoundationAnalysis.Project.B), ".", StringTable.GetString(70187))) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         ' The end is four times the start and the step is fixed at 0.2, e.g. 1.5 gives 1.5, 6 and
-        ' 0.2. Nothing is stored until OK is pressed.
+        ' 0.2 with a LengthFactor of 1; as in LoadDati, the boxes show stored lengths divided by
+        ' LengthFactor. Nothing is stored until OK is pressed.
         PrimaryStartBox2.Text = dr
         PrimaryEndBox2.Text = dr * 4
-        PrimaryStepBox2.Text = 0.2
+        PrimaryStepBox2.Text = 0.2 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         SecondaryStartBox2.Text = dp
         SecondaryEndBox2.Text = dp * 4
-        SecondaryStepBox2.Text = 0.2
+        SecondaryStepBox2.Text = 0.2 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
     End Sub
     'Command2_Click
     Public Sub LoadDati()

@@ -204,6 +204,10 @@ Module PileCalculator
         Dim nrPali As Integer = CInt(nrPaliposizionatix * nrPaliposizionatiy)
         ' With B1 = 1, alpha is Diameter / SpacingX. Spacing 2 and diameter 0.5 give 0.25. Only
         ' the X spacing is used.
+        ' A missing X spacing (a single column) gets the same default as SpacingZ below.
+        If CurrentSurvey.Piles.SpacingX <= 0.0 Then
+            CurrentSurvey.Piles.SpacingX = 1.0
+        End If
         Dim alpha As Single = CalcolaAlpha(CurrentSurvey.Piles.SpacingX, CurrentSurvey.Piles.Diameter, 1.0R)
         ' Nine piles with alpha 0.25 give 1 - 0.25 * 8 / 9 = 0.778.
         Dim CPL As Single = CalcolaEfficienzaPalificataConverseLabarre(nrPali, alpha)

@@ -229,8 +229,8 @@ Module ProjectState
                 ReDim MeshGeometry.CurrentState.Curves(0)
                 ReDim MeshGeometry.CurrentState.Fondo(0)
                 ReDim MeshGeometry.CurrentState.Impronte(0)
-                ReDim Global.SoilData.Stratigraphies(1)
-                ReDim Global.SoilData.Stratigraphies(1).Layers(0)
+                ReDim Preserve Global.SoilData.Stratigraphies(1)
+                ReDim Preserve Global.SoilData.Stratigraphies(1).Layers(FoundationAnalysis.LayerCount)
                 ReDim MeshGeometry.CurrentState.Quota_Limiti(0)
             End If
             ' Range repairs: a left offset outside (0, 300] becomes 0, and slope lengths outside
@@ -463,7 +463,7 @@ ErrHandler:
             Next
             nMesh = CShort(UBound(MeshGeometry.CurrentState.Fondo, 1))
             FilePut(nFile, nMesh)
-            ReDim MeshGeometry.CurrentState.Fondo(nMesh)
+            ReDim Preserve MeshGeometry.CurrentState.Fondo(nMesh)
             For k = 1 To nMesh
                 FilePut(nFile, MeshGeometry.CurrentState.Fondo(k))
             Next

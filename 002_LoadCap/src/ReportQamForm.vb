@@ -219,7 +219,9 @@ ext:
             ViewModeCombo.Items.Add(StringTable.erp(22636))
             ViewModeCombo.Items.Add(StringTable.erp(22588))
         Else
+            ' With no view to list, the table is not filled.
             MessageBox.Show(HelpModule.LookupTranslation(619, ""), StringTable.erp(22568), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
         End If
 
         Me.StepCombo.Items.Clear()

@@ -310,7 +310,7 @@ Module SectionDrawer
             px1! = FoundationAnalysis.Profile.bwl(5) + FoundationAnalysis.buf(2).Weight / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             py1! = FoundationAnalysis.Profile.YCoordinates(2) - FoundationAnalysis.buf(2).LayerDepth / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             px2! = FoundationAnalysis.Profile.bwl(5) + (FoundationAnalysis.buf(2).Weight + FoundationAnalysis.buf(2).Breadth) / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-            py2! = FoundationAnalysis.Profile.YCoordinates(2) + FoundationAnalysis.buf(2).LayerThickness
+            py2! = py1! + FoundationAnalysis.buf(2).LayerThickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
             ptx(1) = px1!
             pty(1) = py1!
             ptx(2) = px1!

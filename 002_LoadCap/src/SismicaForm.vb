@@ -244,8 +244,8 @@ Partial Class SismicaForm
     Private Sub Fg2_MouseMove(sender As Object, e As MouseEventArgs) Handles DataGrid.MouseMove
 
         Dim hint As String = ""
-        ' The tooltip shows the text of the cell under the mouse.
-        CellToolTip.SetToolTip(DataGrid, CStr(DataGrid.Item(DataGrid.MouseRow, DataGrid.MouseCol)))
+        ' The tooltip shows the text of the cell under the mouse; outside the cells it is left as it is.
+        If DataGrid.MouseRow >= 0 And DataGrid.MouseCol >= 0 Then CellToolTip.SetToolTip(DataGrid, CStr(DataGrid.Item(DataGrid.MouseRow, DataGrid.MouseCol)))
         ' The hint follows the current cell, not the hovered one. Columns without a case leave the
         ' previous text in the label.
         Select Case DataGrid.Col

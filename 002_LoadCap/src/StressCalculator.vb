@@ -31,11 +31,11 @@ Module StressCalculator
         Dim z As Single, y As Single
         Dim PuntoDistanzaMin As Single, PuntoDistanzaMax As Single
         Dim stepp As Single, stepz As Single
-        Dim i As Short = 1
+        Dim i As Integer = 1
         Dim Zmin As Single, Zmax As Single
         Dim KPcorrente As Short
         Dim pLoad As Single, bLoad As Single, aLoad As Single
-        Dim NNt, v As Short
+        Dim NNt, v As Integer
         Dim Ci() As CoordXYZ
         Dim CF() As CoordXYZ
 
@@ -175,7 +175,7 @@ Tensioni_B_err:
     Public Sub Genera_bulbi(p As Single,
                             ByRef Z0 As Single, ByRef At As Single, ByRef div As Single)
 #Enable Warning IDE1006 ' Stili di denominazione
-        Dim i, NC As Short
+        Dim i, NC As Integer
         Dim v As Integer
         Dim VMax, VMin, Cstep As Single
         Dim VisualBx As Single
