@@ -8,7 +8,7 @@ Public Class RegulationReaderTests
         Dim folder As String = Path.Combine(Path.GetTempPath(), "loadcap-reader-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         For Each name As String In {"TEST", "INCOMPLETE"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name & ".db"), Path.Combine(folder, name & ".csv"))
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name & ".csv"), Path.Combine(folder, name & ".csv"))
         Next
         Return folder
     End Function

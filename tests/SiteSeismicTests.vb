@@ -188,7 +188,7 @@ Public Class SiteSeismicTests
         ReDim ProjectState.Factors.ResistanceFactors(4)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "loadcap-site-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "TEST.db"), Path.Combine(folder, "TEST.csv"))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "TEST.csv"), Path.Combine(folder, "TEST.csv"))
         Using f As New GeneralDataForm
             ' The form opens its reader on StartupPath & a hidden folder name; the test hands it one on the test folder
             ' and lists the standard under its own name (the combo's hidden item format is left out).
