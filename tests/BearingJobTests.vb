@@ -268,6 +268,23 @@ Public Class BearingJobTests
             pane.LoadDati()
             pane.CmbCombination.SelectedIndex = 1
             Assert.Equal(1500.0, CDbl(pane.TxtResult.Text), 3)
+            ' On its host the pane offers percentages of the footing's length; picking one computes with it.
+            Dim host As New Form
+            host.Controls.Add(pane)
+            closer.Start()
+            host.Show()
+            pane.CmbFoundationPercent.SelectedIndex = 4
+            Assert.Equal(50.0F, ProjectState.GeneralParams.FoundationPercent)
+            ' Lengths and cover typed with a decimal comma keep their decimals (stored as whole numbers).
+            pane.TxtForceX.Text = "2,6" : pane.TxtCover.Text = "2,6"
+            ' A load below the ground's weight leaves no bulbs, and OK with bulbs ticked says why.
+            pane.TxtResult.Text = "0.01" : pane.ChkBulbVoltage.Checked = True
+            pane.BtnOk.PerformClick()
+            closer.Stop()
+            host.Close()
+            Assert.Equal({3S, 3S}, {ProjectState.GeneralParams.LateralMargin, CShort(ProjectState.GeneralParams.Mode)})
+            Assert.False(FoundationAnalysis.UseGroundwater)
+            Assert.Single(closer.Boxes.Where(Function(b) b.Contains("bulbs out")))
         End Using
     End Sub
 End Class

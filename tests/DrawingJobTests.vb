@@ -33,8 +33,20 @@ Public Class DrawingJobTests
         Next
         ReDim ProjectState.Layers(0)
         ReDim SectionDrawer.Vertices(0)
+        ReDim Preserve ProjectState.SeismicPoints(2)
         ProjectState.SeismicPoints(1).X = 0 : ProjectState.SeismicPoints(1).Y = -1
         ProjectState.SeismicPoints(2).X = 10 : ProjectState.SeismicPoints(2).Y = -1
+    End Sub
+
+    ' A wall (shape 5, not free-form) whose outline points 1 to 4 are (1,-1), (3,-1), (3,-0.5) and (1,0).
+    Private Shared Sub WallOutline()
+        FoundationAnalysis.Project.FoundationTypology = 5
+        PileCalculator.CurrentSurvey.IsFreeform = False
+        ReDim SectionDrawer.Vertices(4)
+        Dim xs() As Double = {0, 1, 3, 3, 1}, ys() As Double = {0, -1, -1, -0.5, 0}
+        For k As Integer = 1 To 4
+            SectionDrawer.Vertices(k).X = xs(k) : SectionDrawer.Vertices(k).Y = ys(k)
+        Next
     End Sub
 
     Private Shared Function Entities(f As DrawingForm) As Integer
@@ -105,6 +117,12 @@ Public Class DrawingJobTests
         Assert.Equal({10.0F, -1.5F}, pts(1))
         Assert.Equal({10.0F, 0.5F}, pts(2))
         Assert.Equal({0.0F, 0.0F}, pts(3))
+        ' A wall's outline is written the same way at each export.
+        WallOutline()
+        f.Salva_File_Gfas(file)
+        Dim once As String = IO.File.ReadAllText(file)
+        f.Salva_File_Gfas(file)
+        Assert.Equal(once, IO.File.ReadAllText(file))
     End Sub
 
     <Fact>
@@ -127,6 +145,69 @@ Public Class DrawingJobTests
         ' The ground line is the profile, after its own marker.
         Dim prof As Integer = Array.LastIndexOf(lines, """" & StringTable.erp(14778) & """")
         Assert.Equal({"2", "0,0", "10,0.5"}, lines.Skip(prof + 1).Take(3).ToArray())
+        ' A wall: after the layer marker its line comes first, each point with its X and Y.
+        Dim slope As MethodInfo = GetType(DrawingForm).GetMethod("Salva_File_Slope", BindingFlags.NonPublic Or BindingFlags.Instance)
+        WallOutline()
+        BoxCloser.Start()
+        slope.Invoke(f, {file})
+        lines = IO.File.ReadAllLines(file)
+        at = Array.LastIndexOf(lines, """" & StringTable.erp(9608) & """")
+        Assert.Equal({"5", "0,0", "3,-0.5"}, lines.Skip(at + 1).Take(3).ToArray())
+        ' An export that fails (no second base point) says so, and the next export can write its file.
+        BoxCloser.Boxes.Clear()
+        ReDim Preserve ProjectState.SeismicPoints(1)
+        slope.Invoke(f, {file})
+        TwoLayerSection()
+        slope.Invoke(f, {file})
+        BoxCloser.Stop()
+        Assert.Contains(BoxCloser.Boxes, Function(b) b.Contains("Index was outside"))
+        lines = IO.File.ReadAllLines(file)
+        Assert.Equal({"2", "0,-2"}, lines.Skip(Array.LastIndexOf(lines, """" & StringTable.erp(9608) & """") + 1).Take(2).ToArray())
+    End Sub
+
+    ' The wedge under a 2 m footing (drawn when friction is shown) takes the friction angle of the layer at the footing's
+    ' base, or the foundation layer's below every layer: its apex lies (B / 2) tan(45° + φ / 2) below the base.
+    <Fact>
+    Public Sub TheWedgeTakesTheAngleOfTheLayerAtTheFootingBase()
+        Dim f As DrawingForm = ShownDrawingForm()
+        TwoLayerSection()
+        SoilData.Layer(1).Thickness = 2 : SoilData.Layer(2).Thickness = 3
+        SoilData.FoundationLayer.FrictionAngle = 20
+        Dim unit = ProjectState.UserUnit
+        ProjectState.UserUnit = ProjectState.UnitUserE.S_IMPERIALE
+        Dim half As Double = 1 / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+        For Each c In {New Single() {3, 30}, New Single() {6, 20}}
+            FoundationAnalysis.Project.D = c(0)
+            f.DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.EraseAll()
+            SectionDrawer.Draw_Cunei(f.Engine, 2, 0, 0, Nothing, Nothing)
+            Dim apex = f.DrawingCanvas.ActiveDocument.ActiveLayOut.Entities.Cast(Of Object).OfType(Of VectorDraw.Professional.vdFigures.vdLine).First(Function(l) l.StartPoint.x = 0 AndAlso l.StartPoint.y = 0 AndAlso Math.Abs(l.EndPoint.x - half) < 0.001)
+            Assert.Equal(-half * Math.Tan((45 + c(1) / 2) * Math.PI / 180), apex.EndPoint.y, 2)
+        Next
+        ProjectState.UserUnit = unit
+    End Sub
+
+    ' Select mode: a click on a layer's second water-line point, then a drag of the base line, each ask for the new value;
+    ' Cancel keeps the value stored.
+    <Fact>
+    Public Sub ACancelledPromptKeepsTheWaterAngleAndDepth()
+        Dim f As DrawingForm = ShownDrawingForm()
+        TwoLayerSection()
+        SoilData.Layer(1).WaterDepth = 12
+        SoilData.FoundationLayer.WaterDepth = 2
+        SectionDrawer.ActiveStyle = 0
+        For Each setting In {New Object() {"SelectedLine", 1S}, New Object() {"SelectedPoint", 2S}, New Object() {"WaterTableMoved", False}, New Object() {"BaseMoved", True}}
+            GetType(DrawingForm).GetField(CStr(setting(0)), BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, setting(1))
+        Next
+        Dim cancel As New Timer With {.Interval = 200}
+        AddHandler cancel.Tick, Sub()
+                                    For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
+                                        d.Close()
+                                    Next
+                                End Sub
+        cancel.Start()
+        GetType(DrawingForm).GetMethod("VD_MouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.DrawingCanvas, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+        cancel.Stop()
+        Assert.Equal({12.0F, 2.0F}, {SoilData.Layer(1).WaterDepth, SoilData.FoundationLayer.WaterDepth})
     End Sub
 
     ' Delete text (276) finds the text under the click: a text stands on its Y, its box Load wide and Weight high; the

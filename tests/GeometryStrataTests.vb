@@ -20,6 +20,15 @@ Public Class GeometryStrataTests
         Return board
     End Function
 
+    Private Shared Function AllControls(parent As Control) As List(Of Control)
+        Dim found As New List(Of Control)
+        For Each c As Control In parent.Controls
+            found.Add(c)
+            found.AddRange(AllControls(c))
+        Next
+        Return found
+    End Function
+
     Private Shared ReadOnly Property Ddc As Single
         Get
             Return ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
@@ -127,6 +136,13 @@ Public Class GeometryStrataTests
         Assert.Empty(BoxCloser.Boxes)
         Assert.Equal(2S, FoundationAnalysis.LayerCount)
         Assert.Equal({28.0F, 28.0F}, {SoilData.Layer(1).FrictionAngle, SoilData.Layer(2).FrictionAngle})
+        ' In feet, a layer added below all others is stored in the same unit as they are: 2 drawing units below -5.
+        Dim unit = ProjectState.UserUnit
+        ProjectState.UserUnit = ProjectState.UnitUserE.S_IMPERIALE
+        TwoLayers()
+        board.IntroduciStrato(-7.0F)
+        Assert.Equal(2 * Ddc, SoilData.Layer(3).Thickness, 4)
+        ProjectState.UserUnit = unit
     End Sub
 
     ' Assign soil (283): a click on a layer points the soil pane at that layer; its combo holds every layer number, with
@@ -159,6 +175,14 @@ Public Class GeometryStrataTests
         Assert.Equal({"1.5", "2.5", "3.5", "4.5"}, {again.txtRef1.Text, again.txtRef2.Text, again.txtRef3.Text, again.txtRef4.Text})
         Assert.Equal(1, again.cmbRif.SelectedIndex)
         again.Close()
+        ' The hatch tab lists the texture folder's Dek patterns; a texture folder without Dek lists none.
+        Dim folder As String = Path.Combine(Directory.GetParent(Application.StartupPath).FullName, "AddImg")
+        Directory.CreateDirectory(folder)
+        Using view As New ListView
+            TextureLoader.LoadRetiniHatch(view, "EN", StringTable.erp(70354))
+            Assert.Empty(view.Items)
+        End Using
+        Directory.Delete(folder)
     End Sub
 
     <Fact>
@@ -176,6 +200,21 @@ Public Class GeometryStrataTests
             BoxCloser.Start()
             Dim form As ImageDropForm = LoadCap.My.MyProject.Forms.ImageDropForm
             form.Show()
+            ' Export: a file that can't be written gives its error, not a silent end.
+            Dim export As String = "/proc/loadcap-soils.txt"
+            Dim save As New Timer With {.Interval = 300}
+            AddHandler save.Tick, Sub()
+                                      For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
+                                          Dim all = AllControls(d)
+                                          If Not all.OfType(Of Button)().Any(Function(b) b.Text = "Save") Then Continue For
+                                          all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = export
+                                          all.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                      Next
+                                  End Sub
+            save.Start()
+            form.ExportButton.PerformClick()
+            save.Stop()
+            Assert.Contains(BoxCloser.Boxes, Function(b) b.Contains(export))
             form.ConfirmButton.PerformClick()
             BoxCloser.Stop()
             Assert.True(File.Exists(path))

@@ -72,6 +72,13 @@ Public Class SiteSeismicTests
             Assert.Equal(96.0, CDbl(f.ResultGrid(2, 5)), 1)
             Assert.Equal(1.11, CDbl(f.ResultGrid(2, 9)), 2)
             Assert.Equal(r(3).Message, CStr(f.ResultGrid(3, 10)))
+            ' In imperial units the report's stresses take the table's factor (x 0.14223), not 0.
+            ProjectState.UserUnit = ProjectState.UnitUserE.S_IMPERIALE
+            ReportHelpers.ReportPrinter = New Dormeto.Report.ClassPrintReport
+            Dim tx As TXTextControl.TextControl = ReportHelpers.ReportPrinter.getTxTextControl
+            ReportPrinter.Stampa_Liquefazione(tx, 0, 0)
+            Dim table As TXTextControl.Table = tx.Tables.Cast(Of TXTextControl.Table)().Last()
+            Assert.Equal(Format$(r(2).EffectiveStress * 0.14223, StringTable.erp(73904)), table.Cells.GetItem(3, 5).Text)
         End Using
     End Sub
 
@@ -142,6 +149,21 @@ Public Class SiteSeismicTests
             Assert.Equal(StringTable.erp(26490), CStr(f.DataGrid(1, 12)))
             Assert.Equal(StringTable.erp(30874) & StringTable.erp(31003) & StringTable.erp(31130) & StringTable.erp(26209) &
                          StringTable.erp(26320) & StringTable.erp(26260), CStr(f.DataGrid(2, 12)))
+        End Using
+        ' On load the first row takes the element of least limit pressure of each type: of type 1, 5.7 (ratio 100), not 5.9.
+        ReDim FoundationAnalysis.LoadCases(3)
+        Dim pressures() As Single = {0, 100, 5.7F, 5.9F}
+        For c As Integer = 1 To 3
+            ReDim FoundationAnalysis.LoadCases(c).Strata(1)
+            FoundationAnalysis.LoadCases(c).Index = If(c = 1, 2, 1)
+            FoundationAnalysis.LoadCases(c).Strata(1).LimitState.LimitPressure = pressures(c)
+            FoundationAnalysis.LoadCases(c).Strata(1).LimitState.byw = 1000000 * (c - 1)
+        Next
+        Using f As New SismicaForm
+            f.DataGrid.Cols.Count = 13
+            f.Show()
+            Application.DoEvents()
+            Assert.Equal(Format(100, StringTable.erp(30932)), CStr(f.DataGrid(1, 11)))
         End Using
     End Sub
 

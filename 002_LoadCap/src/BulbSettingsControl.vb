@@ -42,16 +42,16 @@ Friend Class BulbSettingsControl
 
 		With CmbFoundationPercent
 			.Items.Clear()
-			.Items.Add("Normal Static")
-			.Items.Add("Static indeterminate")
-			.Items.Add("Dynamic not blocked")
-			.Items.Add("Numeryil Exceptional A")
-			.Items.Add("Numeryil Exceptional B")
-			.Items.Add("Numeryil Seismic A")
-			.Items.Add("Numeryil Seismic B")
-			.Items.Add("Spectra")
-			.Items.Add("Spectra search")
-			.Items.Add("tabled")
+			.Items.Add("10%")
+			.Items.Add("20%")
+			.Items.Add("30%")
+			.Items.Add("40%")
+			.Items.Add("50%")
+			.Items.Add("60%")
+			.Items.Add("70%")
+			.Items.Add("80%")
+			.Items.Add("90%")
+			.Items.Add("100%")
 		End With
 	End Sub
 
@@ -121,15 +121,15 @@ Friend Class BulbSettingsControl
 		' Percentages outside 0 to 100 fall back to 50.
 		If ProjectState.GeneralParams.FoundationPercent > 100 Or ProjectState.GeneralParams.FoundationPercent < 0 Then ProjectState.GeneralParams.FoundationPercent = 50
 
-		ProjectState.GeneralParams.LateralMargin = Val(TxtForceX.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
-		ProjectState.GeneralParams.Steps = Val(TxtForceY.Text) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+		ProjectState.GeneralParams.LateralMargin = Val(Replace(TxtForceX.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
+		ProjectState.GeneralParams.Steps = Val(Replace(TxtForceY.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 		' Val stops at a comma, so commas are turned into dots here to keep the decimals.
 		ProjectState.GeneralParams.Ratio = Val(Replace(TxtMomentX.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 		ProjectState.GeneralParams.Damping = Val(Replace(TxtMomentY.Text, ",", ".", 1, -1)) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
 		ProjectState.GeneralParams.Distance = Val(Replace(TxtDistance.Text, ",", ".", 1, -1))
 
-		ProjectState.GeneralParams.Mode = Val(TxtCover.Text)
+		ProjectState.GeneralParams.Mode = Val(Replace(TxtCover.Text, ",", ".", 1, -1))
 
 		If ChkFlagEnabled.Checked Then ProjectState.GeneralParams.FlagEnabled = 1 Else ProjectState.GeneralParams.FlagEnabled = 0
 		If (RdoModeA.Checked) Then FoundationAnalysis.Project.StressMethod = 1
@@ -191,7 +191,7 @@ Friend Class BulbSettingsControl
 			FoundationAnalysis.UseGroundwater = False
 		End If
 
-		If FoundationAnalysis.UseGroundwater Then
+		If ChkBulbVoltage.Checked Then
 			If qn > 0 Then
 				' The percentage becomes a fraction, e.g. 50 gives 0.5.
 				Dim percC As Single = ProjectState.GeneralParams.FoundationPercent / 100

@@ -656,7 +656,7 @@ err_Canvas_Paint_Refresh:
             FoundationAnalysis.LayerCount = FoundationAnalysis.LayerCount + 1
             ReDim Preserve SoilData.Layer(FoundationAnalysis.LayerCount)
             SoilData.Layer(FoundationAnalysis.LayerCount) = Q(FoundationAnalysis.LayerCount - 1)
-            SoilData.Layer(FoundationAnalysis.LayerCount).Thickness = n1 - y1
+            SoilData.Layer(FoundationAnalysis.LayerCount).Thickness = (n1 - y1) * ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
         Else
             ' y1 above the top of the profile or exactly on a boundary lands here and nothing is
             ' added.
@@ -1143,122 +1143,129 @@ err_Open_Prova_Penetrometrica:
         ' at least that many entries.
         numerostrati = CShort(UBound(ProjectState.LevelBlocks))
         ' File number 1 is used directly and must not be open elsewhere when this runs.
-        FileOpen(1, VoC, OpenMode.Output)
-        WriteLine(1, StringTable.erp(14508))
-        WriteLine(1, StringTable.erp(14702))
-        'Muro
-        If FoundationAnalysis.Project.FoundationTypology = 5 Then
-            ' With FoundationTypology 5 one extra material is written before the layers, so the count is one more
-            ' than LayerCount.
-            WriteLine(1, FoundationAnalysis.LayerCount + 1)
-            WriteLine(1, PileCalculator.CurrentSurvey.SpecificWeight)
-            WriteLine(1, 0)
-            WriteLine(1, PileCalculator.CurrentSurvey.FrictionAngle)
-            WriteLine(1, PileCalculator.CurrentSurvey.Cohesion)
-            WriteLine(1, 0)
-            ' In this branch colours are written as OLE colours; the other branch writes LayerColor as
-            ' stored.
-            WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(FoundationAnalysis.Project.FoundationColor)))
-            WriteLine(1, "")
-            If PileCalculator.CurrentSurvey.Description Is Nothing Then PileCalculator.CurrentSurvey.Description = ""
-            WriteLine(1, PileCalculator.CurrentSurvey.Description)
-            For K = 1 To numerostrati
-                WriteLine(1, SoilData.Layer(K).UnitWeight)
-                WriteLine(1, SoilData.Layer(K).SaturatedUnitWeight)
-                WriteLine(1, SoilData.Layer(K).FrictionAngle)
-                WriteLine(1, SoilData.Layer(K).Cohesion)
-                WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
-                WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(SoilData.Layer(K).LayerColor)))
-                If SoilData.Layer(K).TexturePath Is Nothing Then SoilData.Layer(K).TexturePath = ""
-                WriteLine(1, SoilData.Layer(K).TexturePath)
-                If SoilData.Layer(K).FormationName Is Nothing Then SoilData.Layer(K).FormationName = ""
-                WriteLine(1, SoilData.Layer(K).FormationName)
-            Next
-        Else
+        ' A failed write closes the file and says why, so the next export can open it again.
+        Try
+            FileOpen(1, VoC, OpenMode.Output)
+            WriteLine(1, StringTable.erp(14508))
+            WriteLine(1, StringTable.erp(14702))
+            'Muro
+            If FoundationAnalysis.Project.FoundationTypology = 5 Then
+                ' With FoundationTypology 5 one extra material is written before the layers, so the count is one more
+                ' than LayerCount.
+                WriteLine(1, FoundationAnalysis.LayerCount + 1)
+                WriteLine(1, PileCalculator.CurrentSurvey.SpecificWeight)
+                WriteLine(1, 0)
+                WriteLine(1, PileCalculator.CurrentSurvey.FrictionAngle)
+                WriteLine(1, PileCalculator.CurrentSurvey.Cohesion)
+                WriteLine(1, 0)
+                ' In this branch colours are written as OLE colours; the other branch writes LayerColor as
+                ' stored.
+                WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(FoundationAnalysis.Project.FoundationColor)))
+                WriteLine(1, "")
+                If PileCalculator.CurrentSurvey.Description Is Nothing Then PileCalculator.CurrentSurvey.Description = ""
+                WriteLine(1, PileCalculator.CurrentSurvey.Description)
+                For K = 1 To numerostrati
+                    WriteLine(1, SoilData.Layer(K).UnitWeight)
+                    WriteLine(1, SoilData.Layer(K).SaturatedUnitWeight)
+                    WriteLine(1, SoilData.Layer(K).FrictionAngle)
+                    WriteLine(1, SoilData.Layer(K).Cohesion)
+                    WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
+                    WriteLine(1, ColorTranslator.ToOle(Color.FromArgb(SoilData.Layer(K).LayerColor)))
+                    If SoilData.Layer(K).TexturePath Is Nothing Then SoilData.Layer(K).TexturePath = ""
+                    WriteLine(1, SoilData.Layer(K).TexturePath)
+                    If SoilData.Layer(K).FormationName Is Nothing Then SoilData.Layer(K).FormationName = ""
+                    WriteLine(1, SoilData.Layer(K).FormationName)
+                Next
+            Else
 
-            WriteLine(1, FoundationAnalysis.LayerCount)
-            For K = 1 To numerostrati
-                WriteLine(1, SoilData.Layer(K).UnitWeight)
-                WriteLine(1, SoilData.Layer(K).SaturatedUnitWeight)
-                WriteLine(1, SoilData.Layer(K).FrictionAngle)
-                WriteLine(1, SoilData.Layer(K).Cohesion)
-                WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
-                WriteLine(1, SoilData.Layer(K).LayerColor)
-                If SoilData.Layer(K).TexturePath Is Nothing Then SoilData.Layer(K).TexturePath = ""
-                WriteLine(1, SoilData.Layer(K).TexturePath)
-                If SoilData.Layer(K).FormationName Is Nothing Then SoilData.Layer(K).FormationName = ""
-                WriteLine(1, SoilData.Layer(K).FormationName)
+                WriteLine(1, FoundationAnalysis.LayerCount)
+                For K = 1 To numerostrati
+                    WriteLine(1, SoilData.Layer(K).UnitWeight)
+                    WriteLine(1, SoilData.Layer(K).SaturatedUnitWeight)
+                    WriteLine(1, SoilData.Layer(K).FrictionAngle)
+                    WriteLine(1, SoilData.Layer(K).Cohesion)
+                    WriteLine(1, SoilData.Layer(K).UndrainedCohesion)
+                    WriteLine(1, SoilData.Layer(K).LayerColor)
+                    If SoilData.Layer(K).TexturePath Is Nothing Then SoilData.Layer(K).TexturePath = ""
+                    WriteLine(1, SoilData.Layer(K).TexturePath)
+                    If SoilData.Layer(K).FormationName Is Nothing Then SoilData.Layer(K).FormationName = ""
+                    WriteLine(1, SoilData.Layer(K).FormationName)
 
-            Next
-        End If
-        WriteLine(1, StringTable.erp(14623))
-        ' The water flag is 2 when a water depth is set and 0 otherwise.
-        If SoilData.FoundationLayer.WaterDepth <> 0 Then VarT = 2 Else VarT = 0
-        WriteLine(1, VarT)
-        ' At least two seismic points must exist.
-        WriteLine(1, ProjectState.SeismicPoints(1).X, ProjectState.SeismicPoints(1).Y)
-        WriteLine(1, ProjectState.SeismicPoints(2).X, ProjectState.SeismicPoints(2).Y)
-        WriteLine(1, StringTable.erp(14603))
-        If FoundationAnalysis.Project.FoundationTypology = 5 AndAlso PileCalculator.CurrentSurvey.IsFreeform = False Then
-            ' The reversed array replaces SectionDrawer.Vertices, so every export of a
-            ' non-freeform wall reverses the stored order again; Salva_File_Gfas does the same.
-            SectionDrawer.Vertices = InvertiPoligono(SectionDrawer.Vertices)
-        End If
+                Next
+            End If
+            WriteLine(1, StringTable.erp(14623))
+            ' The water flag is 2 when a water depth is set and 0 otherwise.
+            If SoilData.FoundationLayer.WaterDepth <> 0 Then VarT = 2 Else VarT = 0
+            WriteLine(1, VarT)
+            ' At least two seismic points must exist.
+            WriteLine(1, ProjectState.SeismicPoints(1).X, ProjectState.SeismicPoints(1).Y)
+            WriteLine(1, ProjectState.SeismicPoints(2).X, ProjectState.SeismicPoints(2).Y)
+            WriteLine(1, StringTable.erp(14603))
+            ' The reversed outline is written from a copy, so the stored one keeps its order.
+            Dim wall As ProjectState.AxisValues() = SectionDrawer.Vertices
+            If FoundationAnalysis.Project.FoundationTypology = 5 AndAlso PileCalculator.CurrentSurvey.IsFreeform = False Then
+                wall = InvertiPoligono(SectionDrawer.Vertices)
+            End If
 
-        WriteLine(1, UBound(SectionDrawer.Vertices))
-        For IK1 = 1 To CShort(UBound(SectionDrawer.Vertices))
-            WriteLine(1, SectionDrawer.Vertices(IK1).X, SectionDrawer.Vertices(IK1).Y)
-        Next IK1
-        WriteLine(1, StringTable.erp(14811))
-        x = 0
-
-        ' Writes the largest cye among the layers, or 0 when none is above 0.
-        For IK1 = 1 To CShort(UBound(ProjectState.Layers))
-
-            If (ProjectState.Layers(IK1).Parameters.Ratio > x) Then x = ProjectState.Layers(IK1).Parameters.Ratio
-        Next IK1
-        WriteLine(1, x, PileCalculator.CurrentSurvey.BaseUpper)
-        WriteLine(1, StringTable.erp(14778))
-        Dim fg(5) As ProjectState.AxisValues
-        ' The wall line starts at the first point of level 0 and continues through wall vertices 1
-        ' to 4, so Vertices needs at least four points after index 0.
-        If FoundationAnalysis.Project.FoundationTypology = 5 Then
-            fg(1).X = ProjectState.LevelBlocks(0).Levels(1).X
-            fg(1).Y = ProjectState.LevelBlocks(0).Levels(1).Y
-            fg(2).X = SectionDrawer.Vertices(1).X
-            fg(2).Y = SectionDrawer.Vertices(1).Y
-            fg(3).X = SectionDrawer.Vertices(2).X
-            fg(3).Y = SectionDrawer.Vertices(2).Y
-            fg(4).X = SectionDrawer.Vertices(3).X
-            fg(4).Y = SectionDrawer.Vertices(3).Y
-            fg(5).X = SectionDrawer.Vertices(4).X
-            fg(5).Y = SectionDrawer.Vertices(4).Y
-
-            WriteLine(1, UBound(fg))
-            For IK1 = 1 To CShort(UBound(fg))
-                WriteLine(1, fg(IK1).X, fg(IK1).Y)
+            WriteLine(1, UBound(wall))
+            For IK1 = 1 To CShort(UBound(wall))
+                WriteLine(1, wall(IK1).X, wall(IK1).Y)
             Next IK1
-        Else
-            WriteLine(1, UBound(ProjectState.LevelBlocks(0).Levels))
-            For IK1 = 1 To CShort(UBound(ProjectState.LevelBlocks(0).Levels))
-                WriteLine(1, ProjectState.LevelBlocks(0).Levels(IK1).X, ProjectState.LevelBlocks(0).Levels(IK1).Y)
-            Next IK1
-        End If
-        WriteLine(1, StringTable.erp(9608))
-        If FoundationAnalysis.Project.FoundationTypology = 5 Then
-            WriteLine(1, UBound(fg))
-            For IK1 = 1 To CShort(UBound(fg))
-                WriteLine(1, fg(IK1).X, fg(1).X)
-            Next IK1
-        End If
+            WriteLine(1, StringTable.erp(14811))
+            x = 0
 
-        For K = 1 To CShort(UBound(ProjectState.LevelBlocks))
-            WriteLine(1, UBound(ProjectState.LevelBlocks(K).Levels))
-            For IK1 = 1 To CShort(UBound(ProjectState.LevelBlocks(K).Levels))
-                WriteLine(1, ProjectState.LevelBlocks(K).Levels(IK1).X, ProjectState.LevelBlocks(K).Levels(IK1).Y)
-            Next IK1
-        Next K
+            ' Writes the largest cye among the layers, or 0 when none is above 0.
+            For IK1 = 1 To CShort(UBound(ProjectState.Layers))
 
+                If (ProjectState.Layers(IK1).Parameters.Ratio > x) Then x = ProjectState.Layers(IK1).Parameters.Ratio
+            Next IK1
+            WriteLine(1, x, PileCalculator.CurrentSurvey.BaseUpper)
+            WriteLine(1, StringTable.erp(14778))
+            Dim fg(5) As ProjectState.AxisValues
+            ' The wall line starts at the first point of level 0 and continues through wall vertices 1
+            ' to 4, so Vertices needs at least four points after index 0.
+            If FoundationAnalysis.Project.FoundationTypology = 5 Then
+                fg(1).X = ProjectState.LevelBlocks(0).Levels(1).X
+                fg(1).Y = ProjectState.LevelBlocks(0).Levels(1).Y
+                fg(2).X = wall(1).X
+                fg(2).Y = wall(1).Y
+                fg(3).X = wall(2).X
+                fg(3).Y = wall(2).Y
+                fg(4).X = wall(3).X
+                fg(4).Y = wall(3).Y
+                fg(5).X = wall(4).X
+                fg(5).Y = wall(4).Y
+
+                WriteLine(1, UBound(fg))
+                For IK1 = 1 To CShort(UBound(fg))
+                    WriteLine(1, fg(IK1).X, fg(IK1).Y)
+                Next IK1
+            Else
+                WriteLine(1, UBound(ProjectState.LevelBlocks(0).Levels))
+                For IK1 = 1 To CShort(UBound(ProjectState.LevelBlocks(0).Levels))
+                    WriteLine(1, ProjectState.LevelBlocks(0).Levels(IK1).X, ProjectState.LevelBlocks(0).Levels(IK1).Y)
+                Next IK1
+            End If
+            WriteLine(1, StringTable.erp(9608))
+            If FoundationAnalysis.Project.FoundationTypology = 5 Then
+                WriteLine(1, UBound(fg))
+                For IK1 = 1 To CShort(UBound(fg))
+                    WriteLine(1, fg(IK1).X, fg(IK1).Y)
+                Next IK1
+            End If
+
+            For K = 1 To CShort(UBound(ProjectState.LevelBlocks))
+                WriteLine(1, UBound(ProjectState.LevelBlocks(K).Levels))
+                For IK1 = 1 To CShort(UBound(ProjectState.LevelBlocks(K).Levels))
+                    WriteLine(1, ProjectState.LevelBlocks(K).Levels(IK1).X, ProjectState.LevelBlocks(K).Levels(IK1).Y)
+                Next IK1
+            Next K
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            FileClose(1)
+            Exit Sub
+        End Try
         FileClose(1)
         Canvas_Paint_Refresh()
 
@@ -1305,14 +1312,16 @@ err_Open_Prova_Penetrometrica:
         ' **************** Intestazione del file
         WriteLine(Temp_File, StringTable.erp(8965), "", "", "")
         If FoundationAnalysis.Project.FoundationTypology = 5 Then
+            ' The reversed outline is written from a copy, so the stored one keeps its order.
+            Dim wall As ProjectState.AxisValues() = SectionDrawer.Vertices
             If PileCalculator.CurrentSurvey.IsFreeform = False Then
-                SectionDrawer.Vertices = InvertiPoligono(SectionDrawer.Vertices)
+                wall = InvertiPoligono(SectionDrawer.Vertices)
             End If
-            NX = CShort(UBound(SectionDrawer.Vertices))
+            NX = CShort(UBound(wall))
             ' K is still 0 here, so the wall polygon is written with index 0.
             WriteLine(Temp_File, StringTable.erp(10787), CStr(K), NX, "")
             For IK2 = 1 To NX
-                WriteLine(Temp_File, StringTable.erp(10792), CStr(IK2), SectionDrawer.Vertices(IK2).X, SectionDrawer.Vertices(IK2).Y)
+                WriteLine(Temp_File, StringTable.erp(10792), CStr(IK2), wall(IK2).X, wall(IK2).Y)
             Next IK2
         End If
         ' **************** Parte dedicata alla carta litologica
@@ -1761,9 +1770,9 @@ exMisura:
             Case 0
                 'START MODALITA' SELEZIONA
                 If SelectedPoint = 2 And Not WaterTableMoved And SelectedLine > 0 Then
-                    ' A click on the second point without a drag only asks for the angle.
-                    D0001007 = HelpModule.LookupTranslation(795, "")
-                    SoilData.Layer(SelectedLine).WaterDepth = AppUtilities.ValR(InputBox(D0001007, My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).WaterDepth)))
+                    ' A click on the second point without a drag only asks for the angle; Cancel keeps it.
+                    D0001007 = InputBox(HelpModule.LookupTranslation(795, ""), My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).WaterDepth))
+                    If D0001007 <> "" Then SoilData.Layer(SelectedLine).WaterDepth = AppUtilities.ValR(D0001007)
                     Canvas_Paint_Refresh()
                     WaterTableMoved = False
                     Variabilex_1 = 0
@@ -1773,8 +1782,8 @@ exMisura:
                     ' the thickness.
                     If SelectedPoint = 1 Or SelectedPoint = UBound(ProjectState.ProfileSlices(SelectedLine).Points) - 1 Or SelectedPoint = 2 Then
                         'se scelgo una delle pole estreme della piezometrica allora
-                        D0001007 = HelpModule.LookupTranslation(795, "")
-                        SoilData.Layer(SelectedLine).WaterDepth = AppUtilities.ValR(InputBox(D0001007, My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).WaterDepth)))
+                        D0001007 = InputBox(HelpModule.LookupTranslation(795, ""), My.Application.Info.Title, CStr(SoilData.Layer(SelectedLine).WaterDepth))
+                        If D0001007 <> "" Then SoilData.Layer(SelectedLine).WaterDepth = AppUtilities.ValR(D0001007)
                         Canvas_Paint_Refresh()
                         WaterTableMoved = False
                         Variabilex_1 = 0
@@ -1799,10 +1808,11 @@ exMisura:
                     ProjectState.Put_FileTemp(My.Forms.MDIForm1.File1)
                 End If
                 If BaseMoved Then
-                    ' The drag offset is subtracted only to form the prompt default; the answer
-                    ' replaces it. A depth of 2 dragged up 0.5 offers 1.5.
+                    ' The drag offset is subtracted to form the prompt default; an answer replaces it
+                    ' and Cancel keeps it. A depth of 2 dragged up 0.5 offers 1.5.
                     SoilData.FoundationLayer.WaterDepth = SoilData.FoundationLayer.WaterDepth - Variabilex_1
-                    SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(InputBox(HelpModule.LookupTranslation(371, StringTable.erp(22005)), My.Application.Info.Title, CStr(SoilData.FoundationLayer.WaterDepth)))
+                    D0001007 = InputBox(HelpModule.LookupTranslation(371, StringTable.erp(22005)), My.Application.Info.Title, CStr(SoilData.FoundationLayer.WaterDepth))
+                    If D0001007 <> "" Then SoilData.FoundationLayer.WaterDepth = AppUtilities.ValR(D0001007)
                     Canvas_Paint_Refresh()
                     Variabilex_1 = 0
                     BaseMoved = False

@@ -34,12 +34,14 @@ Friend Class DrawingHelper
 
     Public Sub PrintAll(Optional ByVal printname As String = "")
         Dim DwSaveas As New SaveFileDialog
-        ' Only an empty name opens the dialog; otherwise the given name is used directly as the
-        ' printer name.
+        ' Only an empty name opens the dialog, and a cancelled dialog prints nothing; otherwise the
+        ' given name is used directly as the printer name.
         If printname.Length = 0 Then
             DwSaveas.Filter = StringTable.erp(41612)
             If DwSaveas.ShowDialog = DialogResult.OK Then
                 printname = DwSaveas.FileName
+            Else
+                Exit Sub
             End If
         End If
 

@@ -194,8 +194,8 @@ Partial Friend Class ImageDropForm
         Dim NumF As Short
         Dim DESC_LAY As String
 
-        ' From here on, any failed statement is skipped without a message, including dialog, open
-        ' and write errors.
+        ' Until a file is chosen, any failed statement is skipped without a message, including dialog
+        ' errors.
         On Error Resume Next
         ' FreeFile returns a file number that is not in use.
         NumF = FreeFile()
@@ -209,6 +209,8 @@ Partial Friend Class ImageDropForm
         NomeFile = NomeFilePS
         ' A cancelled dialog leaves FileName empty, and nothing is written.
         If Len(NomeFile) = 0 Then Exit Sub
+        ' From here on, a failed open or write shows its error and closes the file.
+        On Error GoTo err_Export
         ' FilterIndex is 1-based. The first filter entry writes one delimited line per layer, and
         ' any other entry writes the formatted text layout.
         If [tO].FilterIndex = 1 Then
@@ -227,7 +229,7 @@ Partial Friend Class ImageDropForm
                     ' order shifts every column after it.
                     Rigo = .SoilCode & StringTable.GetString(36434) & .SoilDescription & StringTable.GetString(36434) & DESC_LAY & StringTable.GetString(36434) & .NaturalUnitWeight & StringTable.GetString(36434) & .SatUnitWeight & StringTable.GetString(36434) & .InternalFrictionAngle & StringTable.GetString(36434) & .DrainedCohesion & StringTable.GetString(36434) & .UndrainedStrength _
                         & StringTable.GetString(36434) & .YoungModulus & StringTable.GetString(36434) & .RecompressionRatio & StringTable.GetString(36434) & .Ocr & StringTable.GetString(36434) & .Poisson & StringTable.GetString(36434) & .CompressionRatio & StringTable.GetString(36434) &
-                         .Rqd & StringTable.GetString(36434) & .CreepCoefficient & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .ShearModulus & StringTable.GetString(36434) & .Cc & StringTable.GetString(36434) & .ConsolidationCoefficient & StringTable.GetString(36434) & .Param8
+                         .Rqd & StringTable.GetString(36434) & .CreepCoefficient & StringTable.GetString(36434) & .InitialVoidRatio & StringTable.GetString(36434) & .Ipl & StringTable.GetString(36434) & .ShearModulus & StringTable.GetString(36434) & .Cc & StringTable.GetString(36434) & .ConsolidationCoefficient & StringTable.GetString(36434) & .Param8
 
                     PrintLine(NumF, Rigo)
                 End With
@@ -270,6 +272,10 @@ Partial Friend Class ImageDropForm
             FileClose(NumF)
         End If
 
+        Exit Sub
+err_Export:
+        MessageBox.Show(Err.Description, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        FileClose(NumF)
     End Sub
     Private Sub TB_Alfa_Leave(a As Object, b As EventArgs) Handles AlfaTextBox.Leave
         _currentIndex = Val(Microsoft.VisualBasic.Right(LandTree.SelectedNode.Name, Len(LandTree.SelectedNode.Name) - 2))

@@ -196,7 +196,7 @@ Partial Public Class MDIForm1
     Public Sub Salva_Nome()
         Dim Appo As String
         Dim cd As SaveFileDialog
-        On Error Resume Next
+        On Error GoTo err_Salva_Nome
         cd = New SaveFileDialog()
         Dim FilterIndex As Short
         Appo = GetFileName(cd, ProjectState.ActiveFile, FilterIndex)
@@ -212,8 +212,12 @@ Partial Public Class MDIForm1
                 My.Forms.DrawingForm.Salva_File_Gfas(Appo)
             End If
         End If
-        ' _initialized ends True only when no file name was chosen.
+        ' _initialized ends True only when no file name was chosen or the file could not be written.
         If Appo = "" Then _initialized = True
+        Exit Sub
+err_Salva_Nome:
+        MessageBox.Show(Err.Description, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        _initialized = True
     End Sub
     Private Sub Open_Sondaggio()
         Dim cd As OpenFileDialog

@@ -731,11 +731,14 @@ Module ReportPrinter
         txt = TITLE(1) & TITLE(2) & TITLE(3) & TITLE(4) & TITLE(5) & TITLE(6) & TITLE(7)
         StampaF(tx, txt, False, False, 0, 0)
         ' bie and bif are multiplied by this factor in columns 5 and 6, so it must be set before
-        ' the table loop. In SI units a bie of 2 prints as 2 × 9.80665 = 19.6133.
+        ' the table loop. In SI units a bie of 2 prints as 2 × 9.80665 = 19.6133; other units take
+        ' LiquefactionForm's factor.
         If UserUnit = ProjectState.UnitUserE.S_TECNICO Then
             gravity = 0.1
         ElseIf UserUnit = ProjectState.UnitUserE.SiUnits Then
             gravity = 9.80665
+        Else
+            gravity = 0.14223
         End If
         ' liquefiableCount is a Single used as an array bound; it only ever holds a whole count,
         ' so the conversion is exact. Row 1 is the header and rows 2 to count+1 are the layers.

@@ -470,12 +470,12 @@ Module SectionDrawer
         Dim somma As Single = 0, x1!
         Dim k2 As Short = 0
         ' Same layer choice as Draw_Cunei: the first layer whose running thickness exceeds D at
-        ' two decimals.
+        ' two decimals, else the foundation layer.
         For k2 = 1 To FoundationAnalysis.LayerCount
             somma += SoilData.Layer(k2).Thickness
             If Math.Round(somma, 2) > Math.Round(FoundationAnalysis.Project.D, 2) Then Exit For
         Next
-        If k2 = 0 Then
+        If k2 > FoundationAnalysis.LayerCount Then
             x1 = SoilData.FoundationLayer.FrictionAngle
         Else
             x1 = SoilData.Layer(k2).FrictionAngle
@@ -511,16 +511,16 @@ Module SectionDrawer
         ' profondita D riferita al piano di imposta della fondazione
         Somma = 0
         k = 0
-        ' The friction angle comes from the first layer whose running thickness, in drawing units,
-        ' exceeds D at two decimals. A sum equal to D moves on: thicknesses 1.00 and 2.00 with D =
-        ' 1.00 select layer 2.
+        ' The friction angle comes from the first layer whose running thickness exceeds D, both in
+        ' drawing units, at two decimals. A sum equal to D moves on: thicknesses 1.00 and 2.00 with
+        ' D = 1.00 select layer 2. With D at or below every layer, the foundation layer's is used.
         For k = 1 To FoundationAnalysis.LayerCount
 
             Somma += SoilData.Layer(k).Thickness / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor
 
-            If Math.Round(Somma, 2) > Math.Round(FoundationAnalysis.Project.D, 2) Then Exit For
+            If Math.Round(Somma, 2) > Math.Round(FoundationAnalysis.Project.D / ProjectState.UnitConversions(ProjectState.UserUnit).LengthFactor, 2) Then Exit For
         Next
-        If k = 0 Then
+        If k > FoundationAnalysis.LayerCount Then
             phi = SoilData.FoundationLayer.FrictionAngle
         Else
             phi = SoilData.Layer(k).FrictionAngle

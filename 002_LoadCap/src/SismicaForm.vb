@@ -80,7 +80,7 @@ Partial Class SismicaForm
         elemType2 = 0
         GridWrapper = New LoadCap.Class_Flexgrid(DataGrid)
         Dim minType2 As Object
-        Dim minType1, caseType2, caseType1 As Integer
+        Dim minType1 As Single, caseType2, caseType1 As Integer
         Dim elem, loadCase, row, loadType As Short
         Dim Colore As Integer = RGB(77, 156, 53) 'verde  
         GridHelpers.Flex_Body(DataGrid, C1.Win.FlexGrid.TextAlignEnum.RightTop)
@@ -120,7 +120,7 @@ Partial Class SismicaForm
 
                 ElseIf FoundationAnalysis.LoadCases(loadCase).Index = 1 Then
                     If FoundationAnalysis.LoadCases(loadCase).Strata(elem).LimitState.LimitPressure < minType1 Then
-                        minType1 = CInt(FoundationAnalysis.LoadCases(loadCase).Strata(elem).LimitState.LimitPressure)
+                        minType1 = FoundationAnalysis.LoadCases(loadCase).Strata(elem).LimitState.LimitPressure
                         caseType1 = loadCase
                         elemType1 = elem
 

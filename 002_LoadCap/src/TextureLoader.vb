@@ -28,10 +28,9 @@ Module TextureLoader
         ' The images are cleared first, and the thumbnails are 64 by 64 pixels.
         thumbnails.ImageSize = New Size(64, thumbnails.ImageSize.Height)
         thumbnails.ImageSize = New Size(thumbnails.ImageSize.Width, 64)
-        If IO.Directory.Exists(texturePath) Then
+        If IO.Directory.Exists(texturePath & "\Dek") Then
 
 
-            ' Only texturePath is checked, so its Dek subfolder must exist or GetFiles throws.
             Fls = IO.Directory.GetFiles(texturePath & "\Dek", "*.png", IO.SearchOption.AllDirectories)
 
             For i = 0 To UBound(Fls)

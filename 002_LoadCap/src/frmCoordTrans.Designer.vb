@@ -49,6 +49,7 @@ Partial Class frmCoordTrans
         cmdOK.Size = New System.Drawing.Size(72, 23)
         cmdOK.TabIndex = 0
         cmdOK.Text = "OK"
+        cmdOK.DialogResult = System.Windows.Forms.DialogResult.OK
         ' 
         ' cmdCancel
         ' 

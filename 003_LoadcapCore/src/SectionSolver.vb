@@ -663,10 +663,11 @@ Module SectionSolver
 			IterationCount = -1
 			ComputeSectionStep(ModeFlag, IterationCount, NodeX, NodeY)
 			
-			' Stop breaks into the debugger when the area is not positive; counterclockwise nodes
-			' give a negative area.
+			' A non-positive area (counterclockwise nodes give a negative one) ends the run with the
+			' non-converged flag.
 			If Area <= 0 Then
-				Stop
+				convergedFlag = StringResources.Lookup(23062)
+				Exit Sub
 			End If
 			
 			momentSumX = SumAx
