@@ -206,9 +206,10 @@ Public Class GeometryStrataTests
             AddHandler save.Tick, Sub()
                                       For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
                                           Dim all = AllControls(d)
-                                          If Not all.OfType(Of Button)().Any(Function(b) b.Text = "Save") Then Continue For
+                                          Dim saveButton = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Save")
+                                          If saveButton Is Nothing Then Continue For
                                           all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = export
-                                          all.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                          saveButton.PerformClick()
                                       Next
                                   End Sub
             save.Start()
